@@ -1,0 +1,77 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
+Partial Class F_KuV_neu_
+    Inherits System.Windows.Forms.Form
+
+    'Das Formular überschreibt den Löschvorgang, um die Komponentenliste zu bereinigen.
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Wird vom Windows Form-Designer benötigt.
+    Private components As System.ComponentModel.IContainer
+
+    'Hinweis: Die folgende Prozedur ist für den Windows Form-Designer erforderlich.
+    'Das Bearbeiten ist mit dem Windows Form-Designer möglich.  
+    'Das Bearbeiten mit dem Code-Editor ist nicht möglich.
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(F_KuV_neu_))
+        Me.Button_OK = New System.Windows.Forms.Button()
+        Me.Label_Bez = New System.Windows.Forms.Label()
+        Me.TextBox_Bez = New System.Windows.Forms.TextBox()
+        Me.SuspendLayout()
+        '
+        'Button_OK
+        '
+        Me.Button_OK.Location = New System.Drawing.Point(148, 60)
+        Me.Button_OK.Name = "Button_OK"
+        Me.Button_OK.Size = New System.Drawing.Size(111, 27)
+        Me.Button_OK.TabIndex = 5
+        Me.Button_OK.Text = "OK"
+        Me.Button_OK.UseVisualStyleBackColor = True
+        '
+        'Label_Bez
+        '
+        Me.Label_Bez.AutoSize = True
+        Me.Label_Bez.Location = New System.Drawing.Point(12, 20)
+        Me.Label_Bez.Name = "Label_Bez"
+        Me.Label_Bez.Size = New System.Drawing.Size(84, 16)
+        Me.Label_Bez.TabIndex = 4
+        Me.Label_Bez.Text = "Bezeichnung:"
+        '
+        'TextBox_Bez
+        '
+        Me.TextBox_Bez.Location = New System.Drawing.Point(148, 17)
+        Me.TextBox_Bez.Name = "TextBox_Bez"
+        Me.TextBox_Bez.Size = New System.Drawing.Size(202, 23)
+        Me.TextBox_Bez.TabIndex = 3
+        '
+        'F_KuV_neu_
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 16.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(225, Byte), Integer), CType(CType(237, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.ClientSize = New System.Drawing.Size(396, 108)
+        Me.Controls.Add(Me.Button_OK)
+        Me.Controls.Add(Me.Label_Bez)
+        Me.Controls.Add(Me.TextBox_Bez)
+        Me.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
+        Me.Name = "F_KuV_neu_"
+        Me.Text = "F_KuV_neu"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents Button_OK As Button
+    Friend WithEvents Label_Bez As Label
+    Friend WithEvents TextBox_Bez As TextBox
+End Class

@@ -1,0 +1,70 @@
+Partial Class F_MDB_Main_
+    Inherits System.Windows.Forms.Form
+
+
+    Friend WithEvents Column10 As System.Windows.Forms.DataGridViewTextBoxColumn
+
+    Friend WithEvents Column23 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column24 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column27 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Schichtenverbund As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents MDB_Button_Ber_SModul As System.Windows.Forms.Button
+    Friend WithEvents Label_RREV2 As System.Windows.Forms.Label
+    Friend WithEvents Label_Kennung As System.Windows.Forms.Label
+    Friend WithEvents MDB_text_Kennung As System.Windows.Forms.TextBox
+    Friend WithEvents Label_MatAusw As System.Windows.Forms.Label
+    Friend WithEvents MDB_combo_MatA As System.Windows.Forms.ComboBox
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents MDB_MWD_txt_Steif As System.Windows.Forms.TextBox
+    Friend WithEvents MDB_MWD_label_Steif As System.Windows.Forms.Label
+    Friend WithEvents Label_SteifD As System.Windows.Forms.Label
+    Friend WithEvents MDB_DataGrid_Steif As System.Windows.Forms.DataGridView
+    Friend WithEvents Bezeichnung As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn1 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn2 As DataGridViewTextBoxColumn
+    Friend WithEvents TabPage2 As TabPage
+    Friend WithEvents MDB_MWD_txt_Erm As TextBox
+    Friend WithEvents MDB_MWD_label_Erm As Label
+    Friend WithEvents Label_ErmD As Label
+    Friend WithEvents MDB_DataGrid_Erm As DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn3 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn4 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn5 As DataGridViewTextBoxColumn
+    Friend WithEvents TabPage3 As TabPage
+    Friend WithEvents MDB_txt_Kaelte As TextBox
+    Friend WithEvents MDB_check_Kaelte As CheckBox
+    Friend WithEvents Label_KaelteD As Label
+    Friend WithEvents MDB_DataGrid_Kaelte As DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn6 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn7 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn8 As DataGridViewTextBoxColumn
+    Friend WithEvents TabPage4 As TabPage
+    Friend WithEvents Label_KostenP As Label
+    Friend WithEvents MDB_DataGrid_Kosten As DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn9 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn10 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn11 As DataGridViewTextBoxColumn
+    Friend WithEvents TabPage5 As TabPage
+    Friend WithEvents Label_ProbErm As Label
+    Friend WithEvents Label_ProbSteif As Label
+    Friend WithEvents MDB_DataGrid_ProbSteif As DataGridView
+    Friend WithEvents MDB_DataGrid_ProbErm As DataGridView
+    Friend WithEvents Label_Prob As Label
+    Friend WithEvents DataGridViewTextBoxColumn12 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn13 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn14 As DataGridViewTextBoxColumn
+    Friend WithEvents Column6 As DataGridViewTextBoxColumn
+    Friend WithEvents Column7 As DataGridViewTextBoxColumn
+    Friend WithEvents Column8 As DataGridViewTextBoxColumn
+    Friend WithEvents MDB_Button_DateiSteif As Button
+    Friend WithEvents MDB_Button_DateiErm As Button
+    Friend WithEvents Column1 As DataGridViewTextBoxColumn
+    Friend WithEvents Column2 As DataGridViewTextBoxColumn
+    Friend WithEvents Column3 As DataGridViewTextBoxColumn
+    Friend WithEvents Column4 As DataGridViewCheckBoxColumn
+    Friend WithEvents Column5 As DataGridViewButtonColumn
+    Friend WithEvents PicBox_MatImport As PictureBox
+    Friend WithEvents PicBox_MatSort As PictureBox
+    Friend WithEvents TabPage6 As TabPage
+End Class

@@ -1,0 +1,4 @@
+Partial Class F_RSO_Asphalt_prob_
+    Inherits System.Windows.Forms.Form
+
+End Class

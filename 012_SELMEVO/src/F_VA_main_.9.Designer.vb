@@ -1,0 +1,4 @@
+Partial Class F_VA_main_
+    Inherits System.Windows.Forms.Form
+
+End Class

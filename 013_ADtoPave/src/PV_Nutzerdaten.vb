@@ -1,0 +1,8 @@
+Module PV_Nutzerdaten
+    Public Sub PV_Nutzerdaten_From_laden()
+
+        ' Modal: returns only after F_PV_Nutzerdaten is closed.
+        F_PV_Nutzerdaten.ShowDialog()
+
+    End Sub
+End Module

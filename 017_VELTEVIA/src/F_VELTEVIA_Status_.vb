@@ -1,0 +1,27 @@
+Imports AD_0
+
+Public Class F_VELTEVIA_Status_
+
+    ' sprachenauswahl setzen
+    Private Sub F_VELTEVIA_Status__Load(sender As Object, e As EventArgs) Handles Me.Load
+        ' sprachauswahl
+        Select Case Mod_0.Prog_SPN_index
+            ' Any other index keeps the designer caption "Abbrechen".
+            Case 1
+                Button_Abbrechen.Text = "Abbrechen"
+            Case 2
+                Button_Abbrechen.Text = "Abort"
+        End Select
+    End Sub
+
+    Private Sub Button_OK_Click(sender As Object, e As EventArgs) Handles Button_OK.Click
+        Mod_0.Prog_Abfrage = 1
+        Me.Close()
+    End Sub
+
+    Private Sub Button_Abbrechen_Click(sender As Object, e As EventArgs) Handles Button_Abbrechen.Click
+        ' Set before Close, so the shared flag is already set when the window closes.
+        Mod_0.Prog_Abort = 1
+        Me.Close()
+    End Sub
+End Class
