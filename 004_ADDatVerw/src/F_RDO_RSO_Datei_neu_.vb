@@ -159,7 +159,7 @@ Public Class F_RDO_RSO_Datei_neu_
         If Prog_Abfrage = 0 Then
 
             ReDim Mat_db(1, 1)
-            MDB_Auswahl_Erstellen(Mat_db, Anz_MatName)
+            DALRODOR_DatV.MDB_Auswahl_Erstellen(Mat_db, Anz_MatName)
 
             ' Mat_db(0, 0) holds the entry count, and names sit in column 1 of rows 1 to count.
             ' With a count of 0 the list stays empty, and SelectedIndex = 0 below throws

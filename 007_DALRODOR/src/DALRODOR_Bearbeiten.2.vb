@@ -59,7 +59,7 @@ Partial Module DALRODOR_Bearbeiten
                 Exit Sub
             End If
             Error_Code = 0                                      'Einlesen der Daten
-            SELMEVO.SELMEVO_DatV.VA_AWT_ZF_oeffnen(Testdat, AZF, Error_Code)
+            AD_DatVerw.SELMEVO_DatV.VA_AWT_ZF_oeffnen(Testdat, AZF, Error_Code)
             If Error_Code <> 0 Then
                 Exit Sub
             End If
@@ -118,7 +118,7 @@ Partial Module DALRODOR_Bearbeiten
                 Exit Sub
             End If
 
-            SELMEVO.SELMEVO_DatV.VA_AWT_ZF_oeffnen(Testdat, AZF, Error_Code)        'Einlesen der Daten
+            AD_DatVerw.SELMEVO_DatV.VA_AWT_ZF_oeffnen(Testdat, AZF, Error_Code)        'Einlesen der Daten
             If Error_Code <> 0 Then
                 Exit Sub
             End If

@@ -2,7 +2,7 @@ Imports System.Math
 Imports AD_0.Mod_0
 Imports AD_0.Mod_3
 Imports AD_1.Func_1
-Imports SELMEVO.SELMEVO_DatV
+Imports AD_DatVerw.SELMEVO_DatV
 
 Partial Module DALRODOR_Bearbeiten
 

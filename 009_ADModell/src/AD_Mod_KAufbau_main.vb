@@ -423,4 +423,157 @@ Public Class AD_Mod_Kaufbau_main
 
         End If
     End Sub
+
+#Region "Hilfsroutinen der Formulare"
+
+    ''' <summary>
+    ''' Follows the layer count of the dialog: both grids get the new number of rows (bond grid one
+    ''' fewer). New rows get their number and the material names of the stiffness database
+    ''' (MDB_Daten_Steif) as choices; existing rows keep their values.
+    ''' </summary>
+    Public Shared Sub AD_Mod_Konstruktion_Schichtanzahl_aendern(ByVal temp_Form As F_Mod_KAufbau_)
+
+        Dim AnzZeilen_alt As Integer = temp_Form.Mod_DataGrid_Schichten.RowCount
+        Dim AnzZeilen_neu As Integer = CInt(temp_Form.Mod_num_anzBef.Value)
+
+        If AnzZeilen_neu = 0 Then
+            temp_Form.Mod_DataGrid_Schichten.RowCount = 0
+            temp_Form.Mod_DataGrid_Schichtenverbund.RowCount = 0
+            Exit Sub
+        End If
+
+        temp_Form.Mod_DataGrid_Schichten.RowCount = AnzZeilen_neu
+        If AnzZeilen_neu > 1 Then
+            temp_Form.Mod_DataGrid_Schichtenverbund.RowCount = AnzZeilen_neu - 1
+        Else
+            temp_Form.Mod_DataGrid_Schichtenverbund.RowCount = 0
+        End If
+
+        For i As Integer = AnzZeilen_alt + 1 To AnzZeilen_neu
+            temp_Form.Mod_DataGrid_Schichten.Rows(i - 1).Cells(0).Value = i
+            For j As Integer = 1 To MDB_Daten_Steif(0, 0)
+                CType(temp_Form.Mod_DataGrid_Schichten.Rows(i - 1).Cells(1), DataGridViewComboBoxCell).Items.Add(MDB_Daten_Steif(j, 1))
+            Next
+            temp_Form.Mod_DataGrid_Schichten.Rows(i - 1).Cells(0).ReadOnly = True
+            temp_Form.Mod_DataGrid_Schichten.Rows(i - 1).Cells(2).ReadOnly = True
+        Next
+
+    End Sub
+
+    ''' <summary>
+    ''' Sets the Kennung (column 2) of every layer whose material is chosen from the stiffness
+    ''' database, with its material colour. Rows without a material are left as they are.
+    ''' </summary>
+    Public Shared Sub AD_Mod_Konstruktion_MatKennung_setzen(ByVal temp_Form As F_Mod_KAufbau_)
+        MatKennung_setzen(temp_Form.Mod_DataGrid_Schichten)
+    End Sub
+
+    ''' <summary>
+    ''' Checks the layer dialog before OK: at least two layers, every layer with a material, the
+    ''' last layer "Boden", thicknesses above 0 and a bond for every interface. The first failure
+    ''' shows its error text (211, 212, 218, 213, 214) and sets Prog_Abort = 1.
+    ''' </summary>
+    Public Shared Sub AD_Mod_Konstruktion_prüfen(ByVal temp_Form As F_Mod_KAufbau_)
+
+        Dim AnzZeilen As Integer = CInt(temp_Form.Mod_num_anzBef.Value)
+
+        If AnzZeilen < 2 Then
+            AD_Error.E_RDO_RSO.E_RDO_RSO_Error(211, Prog_SPN_index)
+            Prog_Abort = 1
+            Exit Sub
+        End If
+
+        For i As Integer = 1 To AnzZeilen
+            temp_Form.Mod_DataGrid_Schichten.Rows(i - 1).Cells(0).Value = i
+        Next
+
+        For i As Integer = 1 To AnzZeilen
+            If CStr(temp_Form.Mod_DataGrid_Schichten.Rows(i - 1).Cells(1).Value) = Nothing Then
+                AD_Error.E_RDO_RSO.E_RDO_RSO_Error(212, Prog_SPN_index)
+                Prog_Abort = 1
+                Exit Sub
+            End If
+        Next
+
+        Dim temp_Mat As String = ""
+        Dim Text_Steif_Mat As String = temp_Form.Mod_DataGrid_Schichten.Rows(AnzZeilen - 1).Cells(1).Value
+        For j As Integer = 1 To MDB_Daten_Steif(0, 0)
+            If MDB_Daten_Steif(j, 1) = Text_Steif_Mat Then
+                temp_Mat = MDB_Daten_Steif(j, 2)
+                Exit For
+            End If
+        Next
+        If temp_Mat <> "Boden" Then
+            AD_Error.E_RDO_RSO.E_RDO_RSO_Error(218, Prog_SPN_index)
+            Prog_Abort = 1
+            Exit Sub
+        End If
+
+        For i As Integer = 1 To AnzZeilen - 2
+            If AD_0.Func_2.Str2Val(temp_Form.Mod_DataGrid_Schichten.Rows(i - 1).Cells(3).Value) <= 0 Then
+                AD_Error.E_RDO_RSO.E_RDO_RSO_Error(213, Prog_SPN_index)
+                Prog_Abort = 1
+                Exit Sub
+            End If
+        Next
+
+        For i As Integer = 1 To AnzZeilen - 1
+            If CStr(temp_Form.Mod_DataGrid_Schichtenverbund.Rows(i - 1).Cells(0).Value) = Nothing Then
+                AD_Error.E_RDO_RSO.E_RDO_RSO_Error(214, Prog_SPN_index)
+                Prog_Abort = 1
+                Exit Sub
+            End If
+        Next
+
+    End Sub
+
+    ''' <summary>
+    ''' Follows the sublayer count of the dialog; new rows get their number and the material
+    ''' names of the stiffness database as choices.
+    ''' </summary>
+    Public Shared Sub AD_Mod_SubSModell_Schichtanzahl_aendern(ByVal temp_Form As F_Mod_SubSModell_)
+
+        Dim AnzZeilen_alt As Integer = temp_Form.DataGrid_Subschichten.RowCount
+        Dim AnzZeilen_neu As Integer = CInt(temp_Form.Num_Anz_SubSchichten.Value)
+
+        temp_Form.DataGrid_Subschichten.RowCount = AnzZeilen_neu
+
+        For i As Integer = AnzZeilen_alt + 1 To AnzZeilen_neu
+            temp_Form.DataGrid_Subschichten.Rows(i - 1).Cells(0).Value = i
+            For j As Integer = 1 To MDB_Daten_Steif(0, 0)
+                CType(temp_Form.DataGrid_Subschichten.Rows(i - 1).Cells(1), DataGridViewComboBoxCell).Items.Add(MDB_Daten_Steif(j, 1))
+            Next
+            temp_Form.DataGrid_Subschichten.Rows(i - 1).Cells(0).ReadOnly = True
+            temp_Form.DataGrid_Subschichten.Rows(i - 1).Cells(2).ReadOnly = True
+        Next
+
+    End Sub
+
+    Public Shared Sub AD_Mod_SubSModell_MatKennung_setzen(ByVal temp_Form As F_Mod_SubSModell_)
+        MatKennung_setzen(temp_Form.DataGrid_Subschichten)
+    End Sub
+
+    ''' <summary>
+    ''' Column 1 holds the material name, column 2 gets its Kennung from MDB_Daten_Steif and the
+    ''' material colour. With repeated names the last match wins.
+    ''' </summary>
+    Private Shared Sub MatKennung_setzen(ByVal temp_Grid As DataGridView)
+
+        Dim Text_Steif_Mat As String
+
+        For i As Integer = 1 To temp_Grid.RowCount
+            If temp_Grid.Rows(i - 1).Cells(1).Value <> Nothing Then
+                Text_Steif_Mat = temp_Grid.Rows(i - 1).Cells(1).Value
+                For j As Integer = 1 To MDB_Daten_Steif(0, 0)
+                    If MDB_Daten_Steif(j, 1) = Text_Steif_Mat Then
+                        temp_Grid.Rows(i - 1).Cells(2).Value = MDB_Daten_Steif(j, 2)
+                        temp_Grid.Rows(i - 1).Cells(2).Style.BackColor = AD_0.Func_1.Mat_Color(MDB_Daten_Steif(j, 2))
+                    End If
+                Next
+            End If
+        Next
+
+    End Sub
+
+#End Region
 End Class

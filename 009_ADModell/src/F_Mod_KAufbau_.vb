@@ -79,13 +79,13 @@ Public Class F_Mod_KAufbau_
     ''' </summary>
     Private Sub Mod_num_anzBef_ValueChanged(sender As System.Object, e As System.EventArgs) Handles Mod_num_anzBef.ValueChanged
 
-        AD_Mod_KAufbau_bearbeiten.AD_Mod_Konstruktion_Schichtanzahl_aendern(Me)
+        AD_Mod_Kaufbau_main.AD_Mod_Konstruktion_Schichtanzahl_aendern(Me)
 
     End Sub
 
     Private Sub Mod_DataGrid_Schichten_CellContentClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles Mod_DataGrid_Schichten.CellContentClick
 
-        AD_Mod_KAufbau_bearbeiten.AD_Mod_Konstruktion_MatKennung_setzen(Me)
+        AD_Mod_Kaufbau_main.AD_Mod_Konstruktion_MatKennung_setzen(Me)
 
 
     End Sub
@@ -98,10 +98,10 @@ Public Class F_Mod_KAufbau_
 
         '// Setze vorsichtshalber automatisch die Kennung
 
-        AD_Mod_KAufbau_bearbeiten.AD_Mod_Konstruktion_MatKennung_setzen(Me)
+        AD_Mod_Kaufbau_main.AD_Mod_Konstruktion_MatKennung_setzen(Me)
 
         ' Runs after the Kennung step so the check reads the current Kennung values.
-        AD_Mod_KAufbau_bearbeiten.AD_Mod_Konstruktion_prüfen(Me)
+        AD_Mod_Kaufbau_main.AD_Mod_Konstruktion_prüfen(Me)
 
         ' Hide rather than Close, so the form and the values entered stay available after OK.
         If AD_0.Mod_0.Prog_Abort = 0 Then Me.Hide()

@@ -227,7 +227,7 @@ Public Class F_Mod_SubSModell_
     Private Sub Num_Anz_SubSchichten_ValueChanged(sender As Object, e As EventArgs) Handles Num_Anz_SubSchichten.ValueChanged
 
         ' This also runs when Button_SubAuto_Click sets Value, not only on user input.
-        AD_Mod_KAufbau_bearbeiten.AD_Mod_SubSModell_Schichtanzahl_aendern(Me)
+        AD_Mod_Kaufbau_main.AD_Mod_SubSModell_Schichtanzahl_aendern(Me)
 
     End Sub
 
@@ -521,7 +521,7 @@ Public Class F_Mod_SubSModell_
         Next
 
         ' This runs only after every row holds the generated values.
-        AD_Mod_KAufbau_bearbeiten.AD_Mod_SubSModell_MatKennung_setzen(Me)
+        AD_Mod_Kaufbau_main.AD_Mod_SubSModell_MatKennung_setzen(Me)
 
     End Sub
 

@@ -271,7 +271,7 @@ Partial Public Class F_RDO_Asphalt_Q_main_
             End If
         End If
 
-        Call QUADAVAN_Asphalt_Q_Aufbau_laden()
+        Call QUADAVAN_Asphalt_Q_Aufbau_laden(Me)
         ProgressBar1.Value = 50
         F_Prog_Bar.ProgBar.Value = 50
         Call F_Prog_Bar.ProgBar.Refresh()

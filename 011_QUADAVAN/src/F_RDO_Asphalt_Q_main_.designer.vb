@@ -281,5 +281,5 @@ Partial Class F_RDO_Asphalt_Q_main_
     Friend WithEvents TableLayoutPanel5 As TableLayoutPanel
     Friend WithEvents Panel4 As Panel
     Friend WithEvents Panel5 As Panel
-    Private tt As ToolTip
+    Private tt As New ToolTip
 End Class

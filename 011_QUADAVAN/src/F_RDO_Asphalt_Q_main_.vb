@@ -84,7 +84,7 @@ Partial Public Class F_RDO_Asphalt_Q_main_
         End Select
     End Sub
 
-    Private Sub F_RDO_Asphalt_Q_main__Load(sender As Object, e As EventArgs)
+    Private Sub F_RDO_Asphalt_Q_main__Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' The controls are set up first and then cleared. The form starts empty before any
         ' handed-over file is loaded into it.

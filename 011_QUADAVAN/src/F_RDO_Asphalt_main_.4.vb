@@ -334,7 +334,7 @@ Partial Public Class F_RDO_Asphalt_main_
                     End If
                 End If
                 '   Lesen und Überprüfen der Eingabedaten anhand der Ramedata...
-                QUADAVAN_Asphalt_Aufbau_laden()
+                QUADAVAN_Asphalt_Aufbau_laden(Me)
                 QUADAVAN_Asphalt_NP_laden()
                 '   Berechnung... lesen der Berechnungspunkte und Teilstückbereichsgrenzen...
                 QUADAVAN_Asphalt_GUI_fuellen()

@@ -267,5 +267,5 @@ Partial Class F_RDO_Asphalt_main_
     Friend WithEvents DataGridViewTextBoxColumn4 As DataGridViewTextBoxColumn
     Friend WithEvents DataGridViewTextBoxColumn5 As DataGridViewTextBoxColumn
     Friend WithEvents DataGridViewTextBoxColumn6 As DataGridViewTextBoxColumn
-    Private tt As ToolTip
+    Private tt As New ToolTip
 End Class

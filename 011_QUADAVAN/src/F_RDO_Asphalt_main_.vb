@@ -85,7 +85,7 @@ Partial Public Class F_RDO_Asphalt_main_
 
         End Select
     End Sub
-    Private Sub F_RDO_Asphalt_main__Load(sender As Object, e As EventArgs)
+    Private Sub F_RDO_Asphalt_main__Load(sender As Object, e As EventArgs) Handles MyBase.Load
         QUADAVAN_Asphalt_GUI_einrichten()
         ' Sub-layer editing is offered only in user mode 2; every other mode value, including an
         ' unset one, leaves the button disabled.

@@ -69,7 +69,7 @@ Public Class F_RSO_AF_det_
         bkl = Combo_BK.SelectedIndex + 1
 
 
-        Call QUADAVAN_RSO_AF.RSO_AF_determ(AF_det, AF_prob, AD_0.Mod_1.Prog_Ber_Methode(0), 1)
+        Call QUADAVAN_RSO_AF.AD_PMS_AF_prob(AF_det, AF_prob, AD_0.Mod_1.Prog_Ber_Methode(0), 1)
         ' The factor is only looked up when both lists have a selection. Otherwise the box shows
         ' 0.
         If spnr > 0 And bkl > 0 Then

@@ -93,7 +93,7 @@ Public Class F_RSO_AF_prob_
         Dim AusfW_index As Integer = Combo_AusfW.SelectedIndex + 1
 
         ' The table is refilled on every change, even while a selection is still missing.
-        QUADAVAN_RSO_AF.F_RSO_AF_prob_aktualisieren_etc(RSO_Det_AF0, RSO_Det_AF, Mod_1.Prog_Ber_Methode(0), Such_Gruppe)
+        QUADAVAN_RSO_AF.AD_PMS_AF_prob(RSO_Det_AF0, RSO_Det_AF, Mod_1.Prog_Ber_Methode(0), Such_Gruppe)
 
         ' Until all three lists have a choice, the shown factor stays 0.
         If index_probvdf > 0 And BK_index > 0 And AusfW_index > 0 Then

@@ -29,7 +29,7 @@ Partial Class F_RSO_Asphalt_det_
     ''' Order matters here: labels and lists first, then editing rights, then the initial view, and
     ''' only then a project handed over from another module.
     ''' </summary>
-    Private Sub F_RSO_Asphalt_det__Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub F_RSO_Asphalt_det__Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call AD_RSO_Asphalt_det_GUI_einrichten()
 
         ' Only user mode 2, labelled expert, may edit the calculation model. Every other mode

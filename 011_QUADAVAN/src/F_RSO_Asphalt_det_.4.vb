@@ -65,8 +65,8 @@ Partial Public Class F_RSO_Asphalt_det_
             DirInfo = New DirectoryInfo(Ordner_RDO)
             Files = DirInfo.GetFiles(Dateity)
             ' Only the project subfolders directly under RDO are searched for .DIM files.
-            For Each Dir In Verzeichnis
-                DirInfo = New DirectoryInfo(Dir)
+            For Each Unterordner In Verzeichnis
+                DirInfo = New DirectoryInfo(Unterordner)
                 Files = DirInfo.GetFiles(Dateity)
                 For Each Datei In Files
 
@@ -220,8 +220,8 @@ Partial Public Class F_RSO_Asphalt_det_
         Dim DirInfo As New DirectoryInfo(Ordner_RDO)
         Dim Files() As FileInfo
         Files = DirInfo.GetFiles(Dateity)
-        For Each Dir In Verzeichnis
-            DirInfo = New DirectoryInfo(Dir)
+        For Each Unterordner In Verzeichnis
+            DirInfo = New DirectoryInfo(Unterordner)
             Files = DirInfo.GetFiles(Dateity)
             For Each Datei In Files
 

@@ -245,5 +245,5 @@ Partial Class F_RSO_Asphalt_det_
     Friend WithEvents TableLayoutPanel5 As TableLayoutPanel
     Friend WithEvents Panel4 As Panel
     Friend WithEvents Panel5 As Panel
-    Private tt As ToolTip
+    Private tt As New ToolTip
 End Class

@@ -305,5 +305,5 @@ Partial Class F_RSO_Asphalt_prob_
     Friend WithEvents Label_NP_Sub_ADS_ABS As Label
     Friend WithEvents Label11 As Label
     Friend WithEvents Label10 As Label
-    Private tt As ToolTip
+    Private tt As New ToolTip
 End Class

@@ -99,7 +99,7 @@ Partial Public Class F_RSO_Asphalt_prob_
         End Select
     End Sub
 
-    Private Sub F_RSO_Asphalt_prob__Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub F_RSO_Asphalt_prob__Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The layout is set up first, and the button state and view below are applied on top of
         ' it.
         AD_RSO_Asphalt_prob_GUI_einrichten()

@@ -217,5 +217,5 @@ Partial Class F_RStO_main_
     Friend WithEvents TableLayoutPanel6 As TableLayoutPanel
     Friend WithEvents Panel4 As Panel
     Friend WithEvents RSTO_Label_MinDicke_Kriterium As Label
-    Private tt As ToolTip
+    Private tt As New ToolTip
 End Class

@@ -159,7 +159,7 @@ Partial Public Class F_RStO_main_
     ''' Opening the window resets the state: the current name is cleared, the GUI is set up, then
     ''' the view is reset.
     ''' </summary>
-    Private Sub F_RStO_main__Load(sender As Object, e As EventArgs)
+    Private Sub F_RStO_main__Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' The name is cleared before AD_RStO_GUI_einrichten runs, so setup never sees a name left
         ' over from an earlier session.

@@ -25,7 +25,7 @@ Module QUADAVAN_Asphalt_Ber
         Dim temp_tektonik As Integer = False
         ' ----------------------------------------------------------------------------------------------
         ' Multilayertool initiieren
-        AD_MLT_DET.AD_MLT_det(Prog_Aufbau, Prog_Para_KontaktSp, Prog_BerPunkte, Prog_SModul_MDB, temp_tektonik, Prog_Para_BerOpt,
+        AD_MLT.AD_MLT_DET.AD_MLT_det(Prog_Aufbau, Prog_Para_KontaktSp, Prog_BerPunkte, Prog_SModul_MDB, temp_tektonik, Prog_Para_BerOpt,
                               MDB_Daten_Steif, Para_ncT_TG, Para_RDO09_TG, H_ALK, H_T_ncT, H_T_RDO, Prog_TOF_zuord, Prog_ID)
 
         ' BK - TuE - Kombinationen zu berechnen
@@ -62,7 +62,7 @@ Module QUADAVAN_Asphalt_Ber
 
             ' ----------------------------------------------------------------------------------------------
             ' Multilayertool initiieren
-            AD_MLT_DET.AD_MLT_det(Prog_Aufbau, Prog_Para_KontaktSp, Prog_BerPunkte, Prog_SModul_MDB, temp_tektonik, Prog_Para_BerOpt,
+            AD_MLT.AD_MLT_DET.AD_MLT_det(Prog_Aufbau, Prog_Para_KontaktSp, Prog_BerPunkte, Prog_SModul_MDB, temp_tektonik, Prog_Para_BerOpt,
                                   MDB_Daten_Steif, Para_ncT_TG, Para_RDO09_TG, H_ALK, H_T_ncT, H_T_RDO, Prog_TOF_zuord, Prog_ID)
 
             ' BK - TuE - Kombinationen zu berechnen

@@ -62,7 +62,7 @@ Module QUADAVAN_Asphalt_Q_Ber
         ReDim temp_KlZuordWahr(1)
 
         ' Klassengrenzen anpassen:
-        temp_Kappa = Func_2.Prob_StandardNormInv(temp_UnterWahr)
+        temp_Kappa = AD_1.Func_2.Prob_StandardNormInv(temp_UnterWahr)
         temp_VertPunkt = temp_MW + temp_StandAbw * temp_Kappa
         ' A remainder of 0 or of a full width means temp_VertPunkt lies on a class boundary.
         ' Rounding to 2 decimals absorbs floating-point noise. Mod keeps the sign of the dividend,
@@ -86,7 +86,7 @@ Module QUADAVAN_Asphalt_Q_Ber
         ' RDO_Q_Gen_QV(0, 4) and in the text box.
         temp_VertPunkt = temp_MW - (temp_AnzKl - 1) / 2 * temp_KlBreite
         temp_Kappa = (temp_VertPunkt - temp_MW) / temp_StandAbw
-        temp_UnterWahr = Round(Func_2.Prob_StandardNormVert(temp_Kappa), 10)
+        temp_UnterWahr = Round(AD_1.Func_2.Prob_StandardNormVert(temp_Kappa), 10)
         ' ReDim drops any earlier classes. Row 0 holds count, mean, width, σ and the adjusted
         ' probability. Row 1 holds the class probabilities 1 … temp_AnzKl, with (1, 0) as the
         ' on/off flag.
@@ -102,7 +102,7 @@ Module QUADAVAN_Asphalt_Q_Ber
         For Iteration = 1 To temp_AnzKl
 
             ' Wahrscheinlichkeiten der normierten Klassengrenzen berechnen:
-            temp_KlZuordWahr(Iteration) = Func_2.Prob_StandardNormWahr(temp_UnterWahr, temp_AnzKl, Iteration)
+            temp_KlZuordWahr(Iteration) = AD_1.Func_2.Prob_StandardNormWahr(temp_UnterWahr, temp_AnzKl, Iteration)
             Mod_1.RDO_Q_Gen_QV(1, Iteration) = temp_KlZuordWahr(Iteration)
 
         Next Iteration
@@ -156,7 +156,7 @@ Module QUADAVAN_Asphalt_Q_Ber
         ' Klassengrenzen ausrechnen:
         For temp_Iter = 1 To temp_AnzKl
             temp_VertPunkt = Temp_KL_Punkt + (temp_Iter - 1) * temp_KlBreite
-            temp_dVert = Func_2.Prob_StandardNormVert((temp_VertPunkt - temp_MW) / temp_StandAbw)
+            temp_dVert = AD_1.Func_2.Prob_StandardNormVert((temp_VertPunkt - temp_MW) / temp_StandAbw)
             F_RDO_Asphalt_Q_main.RDO_Q_Vorschau_QV_chart_VertFunktion.Series(0).Points.AddXY(temp_VertPunkt, temp_dVert)
         Next temp_Iter
 
@@ -1413,7 +1413,7 @@ Error_Zeichnen:
                         temp_ErmStatus_Output.DataGridView_Erg.Rows(temp_IterZeile - 1).Cells(1).Value = temp_MAX_ErmStatus(temp_IterZeile, 1)  'MATERIALBEZEICHNUNG
                         temp_ErmStatus_Output.DataGridView_Erg.Rows(temp_IterZeile - 1).Cells(2).Value = temp_MAX_ErmStatus(temp_IterZeile, 2)  'MATERIAL
                         strTiefenLage = CStr(temp_MAX_ErmStatus(temp_IterZeile, 2))                                                              'für Farbbezeichnung!!!!!
-                        temp_ErmStatus_Output.DataGridView_Erg.Rows(temp_IterZeile - 1).Cells(2).Style.BackColor = Func_1.Mat_Color(strTiefenLage)  'MATERIALBEZEICHNUNG-BACKCOLOR
+                        temp_ErmStatus_Output.DataGridView_Erg.Rows(temp_IterZeile - 1).Cells(2).Style.BackColor = AD_0.Func_1.Mat_Color(strTiefenLage)  'MATERIALBEZEICHNUNG-BACKCOLOR
                         temp_ErmStatus_Output.DataGridView_Erg.Rows(temp_IterZeile - 1).Cells(3).Value = temp_MAX_ErmStatus(temp_IterZeile, 3)  'Schicht
                         temp_ErmStatus_Output.DataGridView_Erg.Rows(temp_IterZeile - 1).Cells(4).Value = temp_MAX_ErmStatus(temp_IterZeile, 4)  'KNOTEN-Y
                         ' Shown with the sign flipped so that depth is positive.

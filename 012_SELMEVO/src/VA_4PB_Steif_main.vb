@@ -1632,7 +1632,7 @@ Ende:
 
             ReDim temp_Daten_GM(Anz_daten)
             For j = 1 To Anz_daten
-                temp_Daten_GM(j) = Func_1.E_Modul_Typ1(Emin_VD, Emax_VD, _
+                temp_Daten_GM(j) = AD_1.Func_1.E_Modul_Typ1(Emin_VD, Emax_VD, _
                                    temp_Daten_MasterE(j, 1), temp_Daten_MasterE(j, 2), _
                                    temp_T0, temp_PK_r, temp_Regress_PK(2), temp_Regress_PK(3))
             Next j
@@ -1865,7 +1865,7 @@ Ende:
         For i = 1 To 30
             temp_Max_min = temp_Max_min + 0.5
             temp_x(i, 1) = temp_Max_min
-            temp_x(i, 2) = Func_1.E_Modul_Typ1_fkorr(temp_Emin, temp_Emax, temp_Max_min, Koeff(2), Koeff(3))
+            temp_x(i, 2) = AD_1.Func_1.E_Modul_Typ1_fkorr(temp_Emin, temp_Emax, temp_Max_min, Koeff(2), Koeff(3))
         Next i
 
         temp_y(1) = 0.0#

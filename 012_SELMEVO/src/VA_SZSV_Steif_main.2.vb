@@ -9,7 +9,7 @@ Partial Module VA_SZSV_Steif_main
     '***********************************************************************************************************
     'Routine zur Bestimmung der Steifigkeiten ...
     '***********************************************************************************************************
-    Public Sub VA_SZSV_Steifigkeiten_DIA_MWD(temp_index As Integer, ByRef F_VA_main As F_VA_main)
+    Public Sub VA_SZSV_Steifigkeiten_DIA_MWD(temp_index As Integer, ByRef F_VA_main As F_VA_main_)
 
         ' Mode 1 plots raw data in the index window VA_MWD_Para(3) to VA_MWD_Para(4). Mode 2 plots
         ' every row of VA_MWD_Daten. Any other temp_index changes nothing. Element 0 of x_Pos and

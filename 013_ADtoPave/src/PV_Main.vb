@@ -198,6 +198,23 @@ Module PV_Main
 
     End Sub
 
+    '---------------------------------------------------------------------------------
+    'Programmeinstellungen speichern (Format wie PV_Programm_Einst_laden es liest)
+    '---------------------------------------------------------------------------------
+    Public Sub PV_Programm_Einst_speichern()
+        Dim temp_dateiname As String = Prog_AppDataPfad_global(2) & "\Einstellungen\" & "ADtoPave.SUP"
+        Dim temp_FileHandle As Integer = FreeFile()
+
+        FileOpen(temp_FileHandle, temp_dateiname, OpenMode.Output)
+        PrintLine(temp_FileHandle, "#########################################################################################")
+        PrintLine(temp_FileHandle, "########## ADtoPave - Programmeinstellungen #############################################")
+        PrintLine(temp_FileHandle, "#########################################################################################")
+        PrintLine(temp_FileHandle, "#")
+        PrintLine(temp_FileHandle, "Sprache: " & CStr(Prog_SPN_index))              'Zeile 5, ab Spalte 10
+        PrintLine(temp_FileHandle, "Benutzermodus: " & CStr(Prog_Nutzer_Mod))       'Zeile 6, ab Spalte 16
+        FileClose(temp_FileHandle)
+    End Sub
+
     '--------------------------------------------------------------------------------------
     'Programm: Module anhand der Lizenzinformation Initialisieren
     '--------------------------------------------------------------------------------------

@@ -91,7 +91,7 @@ Partial Public Class F_SPP_main_
         End Select
     End Sub
 
-    Private Sub F_SPP_main__Load(sender As Object, e As EventArgs)
+    Private Sub F_SPP_main__Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         PicBox_Modul.Image = Prog_Modul_Pic(11, 2)
 

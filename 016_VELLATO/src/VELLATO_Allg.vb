@@ -1113,7 +1113,7 @@ Module VELLATO_Allg
 
                 If temp_Verschiebung_x(i) <> 0 Then '*** Prüfung ob Verschiebungen auftreten
 
-                    Func_1.Func_Para_ImKK(Sigma_Temp, MC_Sigma_Ohne_Absenk, temp_Verschiebung_x(i), Para_Temp)
+                    AD_1.Func_1.Func_Para_ImKK(Sigma_Temp, MC_Sigma_Ohne_Absenk, temp_Verschiebung_x(i), Para_Temp)
                     temp_New_paIMme = Para_Temp(1)
                     temp_New_m = Para_Temp(2)
 
@@ -1446,7 +1446,7 @@ Module VELLATO_Allg
 
                     ' The curve parameters depend on the current value. Para_Temp(1) becomes the
                     ' factor temp_New_paIMme and Para_Temp(2) the exponent temp_New_m.
-                    Func_1.Func_Para_ImKK(Sigma_Temp, MC_Sigma_Ohne_Absenk, temp_Verschiebung_x(i), Para_Temp)
+                    AD_1.Func_1.Func_Para_ImKK(Sigma_Temp, MC_Sigma_Ohne_Absenk, temp_Verschiebung_x(i), Para_Temp)
                     temp_New_paIMme = Para_Temp(1)
                     temp_New_m = Para_Temp(2)
 
@@ -1640,7 +1640,7 @@ Module VELLATO_Allg
                     ' Same rules as above, applied to columns 1, 5 and 6 and to the flag in (0,
                     ' 5), driven by the y value. The curve parameters are recomputed for that
                     ' value.
-                    Func_1.Func_Para_ImKK(Sigma_Temp, MC_Sigma_Ohne_Absenk, temp_Verschiebung_y(i), Para_Temp)
+                    AD_1.Func_1.Func_Para_ImKK(Sigma_Temp, MC_Sigma_Ohne_Absenk, temp_Verschiebung_y(i), Para_Temp)
                     temp_New_paIMme = Para_Temp(1)
                     temp_New_m = Para_Temp(2)
 
@@ -1806,7 +1806,7 @@ Module VELLATO_Allg
 
             If SPP_KoordKn(temp_Knoten(2), 1) = 2000 AndAlso (i = 2 Or i = 4) AndAlso temp_Verschiebung_x(i) <> 0 Then
 
-                Func_1.Func_Para_ImKK(Sigma_Temp, MC_Sigma_Ohne_Absenk, temp_Verschiebung_x(i), Para_Temp)
+                AD_1.Func_1.Func_Para_ImKK(Sigma_Temp, MC_Sigma_Ohne_Absenk, temp_Verschiebung_x(i), Para_Temp)
                 temp_New_paIMme = Para_Temp(1)
                 temp_New_m = Para_Temp(2)
 
@@ -1888,7 +1888,7 @@ Module VELLATO_Allg
 
                 If temp_Verschiebung_y(i) <> 0 Then
 
-                    Func_1.Func_Para_ImKK(Sigma_Temp, MC_Sigma_Ohne_Absenk, temp_Verschiebung_y(i), Para_Temp)
+                    AD_1.Func_1.Func_Para_ImKK(Sigma_Temp, MC_Sigma_Ohne_Absenk, temp_Verschiebung_y(i), Para_Temp)
                     temp_New_paIMme = Para_Temp(1)
                     temp_New_m = Para_Temp(2)
 

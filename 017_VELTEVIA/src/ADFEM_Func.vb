@@ -8,6 +8,11 @@ Imports System.Math
 ''' </summary>
 Public Class ADFEM_Func
 
+    ' Bounds of the deck writers (DAT_GEN_*): materials, nodes and PAD rows, as the arrays they walk.
+    Public Const LMax As Integer = MaxMate      ' SM2/SMa(MaxMate)
+    Public Const XMax As Integer = MaxElKn      ' SKv/STp/SFt/BKn(MaxElKn)
+    Public Const NMax As Integer = 5118         ' SPa(5118), two Pa values per row
+
     ''' <summary>
     ''' True only if the code in column j + 23 of KnPar row i is in the list for component k. Any k
     ''' outside 1 to 5, or a code in no list, gives False.

@@ -140,6 +140,7 @@ Partial Module Block_D
 
     Dim f(1) As Integer
     Dim c, Ko, ff As Double
+    Dim iot As Integer
 
     Prozess(1) = 1
     Prozess(2) = 0
@@ -234,6 +235,16 @@ Partial Module Block_D
     End If
     Prozess(1) = -1
 
+  End Sub
+  ' Reads the two values from position c (counted in Doubles) of the result file Dat_Log(iot).
+  Private Sub Dat_Verw(ByVal iot As Integer, ByVal c As Double, ByRef Ko As Double, ByRef ff As Double)
+    If Not File.Exists(Dat_Log(iot)) Then Exit Sub
+    Using br As New BinaryReader(File.Open(Dat_Log(iot), FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
+      If (c + 1) * 8 > br.BaseStream.Length Then Exit Sub
+      br.BaseStream.Position = CLng((c - 1) * 8)
+      Ko = br.ReadDouble()
+      ff = br.ReadDouble()
+    End Using
   End Sub
   Public Sub D011(ENr As Integer, Pa_64 As Integer)
     Dim i, j As Integer

@@ -575,8 +575,6 @@ Partial Module Block_D
         End If
 
         ku = Pa(7)
-        ' Entries 1 to 99999 are copied, because the upper bound is exclusive.
-        Parallel.For(1, 100000, Sub(inr) ALN1n(inr) = ALN(inr))
 
         Prozess(2) = -1
 
