@@ -181,6 +181,18 @@ Partial Public Class F_ANA_main_
 
     End Sub
 
+    Private Sub ÖffnenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ÖffnenToolStripMenuItem.Click
+
+        SELVALIO_Datei_oeffnen()
+
+    End Sub
+
+    Private Sub SpeichernToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SpeichernToolStripMenuItem.Click
+
+        SELVALIO_Datei_speichern()
+
+    End Sub
+
 #End Region
 
 #Region "KAUFBAU"

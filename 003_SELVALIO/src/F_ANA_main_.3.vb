@@ -240,6 +240,11 @@ Partial Public Class F_ANA_main_
         End Select
 
     End Sub
+    Private Sub BerechnungDurchführenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BerechnungDurchführenToolStripMenuItem.Click
+
+        SELVALIO_Berechnung()
+
+    End Sub
     Private Sub BerechnungsparameterToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BerechnungsparameterToolStripMenuItem.Click
 
     End Sub

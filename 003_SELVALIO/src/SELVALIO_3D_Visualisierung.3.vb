@@ -412,7 +412,7 @@ Partial Module SELVALIO_3D_Visualisierung
                 ANA_Daten_laden = 1
             Else
                 temp_KompoNr = ANA_Kompo(0)
-                VELTEVIA.VELTEVIA_BE_Einlesen(temp_KnKo, temp_KompoNr, temp_kp, temp_kl, 1)
+                VELTEVIA_BE_Einlesen(temp_KnKo, temp_KompoNr, temp_kp, temp_kl, 1)
                 SELVALIO_3D_Kompo_Auswahl(temp_KnKo, temp_KompoNr, temp_kp, temp_kl)
             End If
         End If

@@ -91,8 +91,8 @@ Partial Module SELVALIO_3D_Visualisierung
         If Mod_6.ANA_Ele_Auswahl_index = 1 Then gf_flg.DrawImage(ANA_temp_PicBox_2.Image, 0, 0)
 
 
-        Dim FEM3D_LLS_r As Double = Mod_1.Pa(1)
-        Dim FEM3D_QS_r As Double = Mod_1.Pa(4)
+        Dim FEM3D_LLS_r As Double = MELSADEX.Mod_1.Pa(1)
+        Dim FEM3D_QS_r As Double = MELSADEX.Mod_1.Pa(4)
 
         ' Elements are tested in list order, and the first face that contains the click ends the
         ' search. Where elements overlap on screen, the one listed earlier in ANA_Elemente_Darst
@@ -102,14 +102,14 @@ Partial Module SELVALIO_3D_Visualisierung
             Dim temp_e = Mod_6.ANA_Elemente_Darst(i_El)
 
             ' Only elements whose type value is exactly 22 are hit-tested; all others are skipped.
-            Select Case Mod_1.ElPar(temp_e, 1)
+            Select Case MELSADEX.Mod_1.ElPar(temp_e, 1)
                 Case 22
 
                     If Mod_6.ANA_AOptionen(5) = 0 Then
                         For i_temp = 1 To 8
-                            X3D(i_temp, 1) = Mod_1.KnKLS(1, Mod_1.ElPar(temp_e, 3 + i_temp), 1)
-                            X3D(i_temp, 2) = Mod_1.KnKLS(1, Mod_1.ElPar(temp_e, 3 + i_temp), 2)
-                            X3D(i_temp, 3) = Mod_1.KnKLS(1, Mod_1.ElPar(temp_e, 3 + i_temp), 3)
+                            X3D(i_temp, 1) = MELSADEX.Mod_1.KnKLS(1, MELSADEX.Mod_1.ElPar(temp_e, 3 + i_temp), 1)
+                            X3D(i_temp, 2) = MELSADEX.Mod_1.KnKLS(1, MELSADEX.Mod_1.ElPar(temp_e, 3 + i_temp), 2)
+                            X3D(i_temp, 3) = MELSADEX.Mod_1.KnKLS(1, MELSADEX.Mod_1.ElPar(temp_e, 3 + i_temp), 3)
                         Next
                     End If
 
@@ -118,10 +118,10 @@ Partial Module SELVALIO_3D_Visualisierung
                     ' shape. The displacement rows are looked up by the absolute node number.
                     If Mod_6.ANA_AOptionen(5) <> 0 Then
                         For i_temp = 1 To 8
-                            Kn_Nr = Math.Abs(Mod_1.ElPar(temp_e, 3 + i_temp))
-                            X3D(i_temp, 1) = Mod_1.KnKLS(1, Mod_1.ElPar(temp_e, 3 + i_temp), 1) + Mod_6.ANA_V_XYZ(Kn_Nr, 1) * Mod_6.ANA_AOptionen(5)
-                            X3D(i_temp, 2) = Mod_1.KnKLS(1, Mod_1.ElPar(temp_e, 3 + i_temp), 2) + Mod_6.ANA_V_XYZ(Kn_Nr, 2) * Mod_6.ANA_AOptionen(5)
-                            X3D(i_temp, 3) = Mod_1.KnKLS(1, Mod_1.ElPar(temp_e, 3 + i_temp), 3) + Mod_6.ANA_V_XYZ(Kn_Nr, 3) * Mod_6.ANA_AOptionen(5)
+                            Kn_Nr = Math.Abs(MELSADEX.Mod_1.ElPar(temp_e, 3 + i_temp))
+                            X3D(i_temp, 1) = MELSADEX.Mod_1.KnKLS(1, MELSADEX.Mod_1.ElPar(temp_e, 3 + i_temp), 1) + Mod_6.ANA_V_XYZ(Kn_Nr, 1) * Mod_6.ANA_AOptionen(5)
+                            X3D(i_temp, 2) = MELSADEX.Mod_1.KnKLS(1, MELSADEX.Mod_1.ElPar(temp_e, 3 + i_temp), 2) + Mod_6.ANA_V_XYZ(Kn_Nr, 2) * Mod_6.ANA_AOptionen(5)
+                            X3D(i_temp, 3) = MELSADEX.Mod_1.KnKLS(1, MELSADEX.Mod_1.ElPar(temp_e, 3 + i_temp), 3) + Mod_6.ANA_V_XYZ(Kn_Nr, 3) * Mod_6.ANA_AOptionen(5)
                         Next
                     End If
 
@@ -395,7 +395,7 @@ Aussprung:
 
             temp_el_Nr = F_ANA_3D_Diagramm.ANA2_DataGrid.Rows(i - 1).Cells(0).Value
             'Nur für Quader-Elemente
-            If Math.Abs(Mod_1.ElPar(temp_el_Nr, 1)) = 22 Then
+            If Math.Abs(MELSADEX.Mod_1.ElPar(temp_el_Nr, 1)) = 22 Then
 
                 temp_FlNr = F_ANA_3D_Diagramm.ANA2_DataGrid.Rows(i - 1).Cells(1).Value
                 'x- und y-Achse

@@ -55,7 +55,7 @@ Partial Module SELVALIO_3D_Visualisierung
             ReDim MELSADEX.Mod_1.KnKLS(6, 99999, 12)
             MELSADEX.Mod_1.Pa(63) = 1
 
-            VELTEVIA.ADFEM_3D_Gen("A01", 2)
+            ADFEM_3D_Gen("A01", 2)
 
             ' Marks every layer visible; index 0 is set outside the loop, which starts at 1.
             ReDim Mod_6.ANA_Auswahl_Schicht(ANA_Aufbau(0, 0) - 1)

@@ -57,8 +57,8 @@ Partial Module SELVALIO_Gen_Modell_FEM3D
         Else
             DFile = ADFEM_Func.str_replace(DFile, Par_Block_Anz - 5, Par_Block_Anz - 4, iBlock)
         End If
-        If Par_Block = 1 Then VELTEVIA.ADFEM_3D_Gen("A01", 4)
-        Prozess(1) = -2 : Status(1) = 0 : VELTEVIA.ADFEM_3D_Gen("G08_2", 0) : VELTEVIA.ADFEM_3D_Gen("G08_4", 0)
+        If Par_Block = 1 Then ADFEM_3D_Gen("A01", 4)
+        Prozess(1) = -2 : Status(1) = 0 : ADFEM_3D_Gen("G08_2", 0) : ADFEM_3D_Gen("G08_4", 0)
 
         KgNum = 0 : KlNum = 0 : FdNum = 0 : BgNum = 0 : VgNum = 0
         ReDim SNN(99999) : ReDim SNK(99999) : ReDim SNE(99999)
@@ -195,7 +195,7 @@ G08_Zaehler_End:
         Call SELVALIO_Gen_3D_Modell_Rand_V_Schicht(temp_SubSchicht_act)
         Call SELVALIO_Gen_3D_Modell_Rand_F_Schicht(temp_SubSchicht_act)
         Call ANA2_Gen_3D_Modell_Lasten_Schicht(kn, temp_SubSchicht_act)
-        VELTEVIA.ADFEM_3D_Gen("A02", 3) : VELTEVIA.ADFEM_3D_Gen("A01", 3)
+        ADFEM_3D_Gen("A02", 3) : ADFEM_3D_Gen("A01", 3)
     End Sub
     Sub SELVALIO_Gen_3D_Modell_Block_generieren(ByVal temp_Raster_Nr As Integer, ByRef temp_EL_Block() As Integer, ByVal temp_SubSchicht_act As Integer)
         Dim j As Integer
@@ -230,13 +230,13 @@ G08_Zaehler_End:
         Else
             DFile = ADFEM_Func.str_replace(DFile, Par_Block_Anz - 5, Par_Block_Anz - 4, iBlock)
         End If
-        If Par_Block = 1 Then VELTEVIA.ADFEM_3D_Gen("A01", 4)
+        If Par_Block = 1 Then ADFEM_3D_Gen("A01", 4)
         Call SELVALIO_Gen_3D_Modell_Blockparameter(temp_Raster_Nr, temp_SubSchicht_act)
-        VELTEVIA.ADFEM_3D_Gen("G08", 0)
+        ADFEM_3D_Gen("G08", 0)
         Call SELVALIO_Gen_3D_Modell_Lasten(temp_Raster_Nr, temp_SubSchicht_act)
         Call SELVALIO_Gen_3D_Modell_Rand_V(temp_Raster_Nr, temp_SubSchicht_act)
         Call SELVALIO_Gen_3D_Modell_Rand_F(temp_Raster_Nr, temp_SubSchicht_act)
-        VELTEVIA.ADFEM_3D_Gen("A02", 5) : VELTEVIA.ADFEM_3D_Gen("A02", 3) : VELTEVIA.ADFEM_3D_Gen("A01", 3)
+        ADFEM_3D_Gen("A02", 5) : ADFEM_3D_Gen("A02", 3) : ADFEM_3D_Gen("A01", 3)
     End Sub
     Sub SELVALIO_Gen_3D_Modell_Block_koppeln(ByRef temp_EL_Block() As Integer, ByVal temp_Koppel_Index As Integer, ByVal temp_Koppel_Mat As Integer)
         Dim jj As Integer
@@ -266,11 +266,11 @@ G08_Zaehler_End:
         ' temp_Koppel_Mat.
         If temp_Koppel_Index = 1 Then
             BStFe = 1
-            VELTEVIA.ADFEM_3D_Gen("G16", 0)
+            ADFEM_3D_Gen("G16", 0)
         End If
         If temp_Koppel_Index = 2 Then
             BStFe = 2 : BKMNr = temp_Koppel_Mat
-            VELTEVIA.ADFEM_3D_Gen("G17", 0)
+            ADFEM_3D_Gen("G17", 0)
         End If
 
         jb = Len(DFile)
@@ -280,7 +280,7 @@ G08_Zaehler_End:
         Else
             DFile = ADFEM_Func.str_replace(DFile, jb - 5, jb - 4, iBlock)
         End If
-        VELTEVIA.ADFEM_3D_Gen("A02", 3) : VELTEVIA.ADFEM_3D_Gen("A01", 3)
+        ADFEM_3D_Gen("A02", 3) : ADFEM_3D_Gen("A01", 3)
 
         ' Every flagged block that belongs to no sublayer and is not the coupling block is passed
         ' to G00_7 and G00_8 and then unflagged in temp_EL_Block and Block.
@@ -290,7 +290,7 @@ G08_Zaehler_End:
                     If ANA_Modell_3D_BlockNr(jk) = j Then GoTo Koppeln_Weiter
                 Next jk
                 If temp_EL_Block(0) <> j Then
-                    VELTEVIA.ADFEM_3D_Gen("G00_7", j) : VELTEVIA.ADFEM_3D_Gen("G00_8", j) : temp_EL_Block(j) = 0 : Block(j) = 0
+                    ADFEM_3D_Gen("G00_7", j) : ADFEM_3D_Gen("G00_8", j) : temp_EL_Block(j) = 0 : Block(j) = 0
                 End If
             End If
 Koppeln_Weiter:

@@ -142,7 +142,7 @@ Partial Module SELVALIO_Gen_Modell_FEM3D
 				Stop
 			End If
 
-			XP1_Flag_Pos = ADFEM_3D_Gen("G10", 0)
+			ADFEM_3D_Gen("G10", 0)
 		End If
 
 	End Sub
@@ -266,8 +266,98 @@ Partial Module SELVALIO_Gen_Modell_FEM3D
 			Stop
 		End If
 
-		XP1_Flag_Pos = ADFEM_3D_Gen("G10", 0)
+		ADFEM_3D_Gen("G10", 0)
 
+	End Sub
+
+
+	''' <summary>
+	''' Lagerung der Modellränder für die Elemente der Schicht (Randbedingungstyp 2 unverschieblich,
+	''' 4 vorg. Verschiebung [mm]). G11 wirkt nur auf die Flächen, die G10_4 als Modellrand markiert hat.
+	''' </summary>
+	Public Sub SELVALIO_Gen_3D_Modell_Rand_V_Schicht(ByVal temp_SubSchicht_act As Integer)
+		Dim Rand() As Integer = {0, 1, 1, 1, 1, 1, 1}
+		Call SELVALIO_Gen_3D_Modell_Rand_V_setzen(Rand)
+	End Sub
+
+	''' <summary>
+	''' Federlagerung der Modellränder (Randbedingungstyp 3) für die Elemente der Schicht.
+	''' </summary>
+	Public Sub SELVALIO_Gen_3D_Modell_Rand_F_Schicht(ByVal temp_SubSchicht_act As Integer)
+		Dim Rand() As Integer = {0, 1, 1, 1, 1, 1, 1}
+		Call SELVALIO_Gen_3D_Modell_Rand_F_setzen(Rand)
+	End Sub
+
+	''' <summary>
+	''' Wie _Rand_V_Schicht für den Block eines einzelnen Rasterelements: G08 markiert alle sechs
+	''' Flächen, daher gelten nur die Flächen, die am Modellrand liegen.
+	''' </summary>
+	Public Sub SELVALIO_Gen_3D_Modell_Rand_V(ByVal temp_Raster_Nr As Integer, ByVal temp_SubSchicht_act As Integer)
+		Call SELVALIO_Gen_3D_Modell_Rand_V_setzen(SELVALIO_Gen_3D_Modell_Rand_Flaechen(temp_Raster_Nr, temp_SubSchicht_act))
+	End Sub
+
+	Public Sub SELVALIO_Gen_3D_Modell_Rand_F(ByVal temp_Raster_Nr As Integer, ByVal temp_SubSchicht_act As Integer)
+		Call SELVALIO_Gen_3D_Modell_Rand_F_setzen(SELVALIO_Gen_3D_Modell_Rand_Flaechen(temp_Raster_Nr, temp_SubSchicht_act))
+	End Sub
+
+	' Flächen 1-6 des Rasterelements, die am Modellrand liegen (wie G10_4 in ..._Schicht_Block_generieren)
+	Private Function SELVALIO_Gen_3D_Modell_Rand_Flaechen(ByVal temp_Raster_Nr As Integer, ByVal temp_SubSchicht_act As Integer) As Integer()
+		Dim Rand(6) As Integer
+		If ANA_Raster_Mod_Koord(temp_Raster_Nr, 1, 1) = 0 Then Rand(1) = 1
+		If ANA_Raster_Mod_Koord(temp_Raster_Nr, 3, 1) = ANA_Modell_Para(1) Then Rand(2) = 1
+		If ANA_Raster_Mod_Koord(temp_Raster_Nr, 1, 2) = 0 Then Rand(3) = 1
+		If ANA_Raster_Mod_Koord(temp_Raster_Nr, 2, 2) = ANA_Modell_Para(2) Then Rand(4) = 1
+		If temp_SubSchicht_act = ANA_Aufbau(0, 0) - 1 Then Rand(5) = 1
+		If temp_SubSchicht_act = 1 Then Rand(6) = 1
+		Return Rand
+	End Function
+
+	' ANA_Modell_Para_Rand(Rand, 1, Richtung) = Typ, (Rand, 2, Richtung) = Wert; 1111 = kein Wert
+	Private Sub SELVALIO_Gen_3D_Modell_Rand_V_setzen(ByVal temp_Rand() As Integer)
+		Dim k4, j2, Typ As Integer
+		Dim Wert As Double
+
+		ReDim BVL(156, 3)
+		ReDim BVE(156, 3)
+		ReDim BVZ(156, 3)
+		BV1 = 0
+		BV2 = 0
+		For k4 = 1 To 6
+			If temp_Rand(k4) = 1 Then
+				For j2 = 1 To 3
+					Typ = ANA_Modell_Para_Rand(k4, 1, j2)
+					Wert = ANA_Modell_Para_Rand(k4, 2, j2)
+					If Typ = 2 Or (Typ = 4 And Wert = 0) Then
+						BVZ(k4, j2) = 1 : BV1 = 1                   'unverschieblich
+					ElseIf Typ = 4 And Wert <> 1111 Then
+						BVL(k4, j2) = Wert : BV1 = 1                'vorg. Verschiebung [mm], G11: /1000 -> [m]
+					End If
+				Next j2
+			End If
+		Next k4
+		If BV1 = 1 Then ADFEM_3D_Gen("G11", 0)
+	End Sub
+
+	Private Sub SELVALIO_Gen_3D_Modell_Rand_F_setzen(ByVal temp_Rand() As Integer)
+		Dim k4, j2 As Integer
+		Dim Wert As Double
+
+		ReDim BFL(156, 3)
+		ReDim BFE(156, 3)
+		ReDim BFZ(156, 3)
+		BF1 = 0
+		BF2 = 0
+		For k4 = 1 To 6
+			If temp_Rand(k4) = 1 Then
+				For j2 = 1 To 3
+					Wert = ANA_Modell_Para_Rand(k4, 2, j2)
+					If ANA_Modell_Para_Rand(k4, 1, j2) = 3 And Wert <> 1111 And Wert <> 0 Then
+						BFL(k4, j2) = Wert : BF1 = 1                'Federsteifigkeit
+					End If
+				Next j2
+			End If
+		Next k4
+		If BF1 = 1 Then ADFEM_3D_Gen("G12", 0)
 	End Sub
 
 

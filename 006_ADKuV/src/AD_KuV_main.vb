@@ -217,7 +217,7 @@ Public Class AD_KuV_main
         Next
 
         '---ncT---
-        Ladepfad = Prog_Projekt_Pfad & "verkehr\Verteilung_T_ncT.HNC"
+        Ladepfad = Prog_Projekt_Pfad & "Verkehr\Verteilung_T_ncT.HNC"
 
         err = 0
 

@@ -144,6 +144,7 @@ Partial Class F_KuV_Para_TG_
         'DataGrid_Para_RDO09
         '
         Me.DataGrid_Para_RDO09.AllowDrop = True
+        Me.DataGrid_Para_RDO09.AllowUserToAddRows = False
         Me.DataGrid_Para_RDO09.AllowUserToDeleteRows = False
         Me.DataGrid_Para_RDO09.AllowUserToResizeColumns = False
         Me.DataGrid_Para_RDO09.AllowUserToResizeRows = False
@@ -262,6 +263,7 @@ Partial Class F_KuV_Para_TG_
         'DataGrid_Para_ncT
         '
         Me.DataGrid_Para_ncT.AllowDrop = True
+        Me.DataGrid_Para_ncT.AllowUserToAddRows = False
         Me.DataGrid_Para_ncT.AllowUserToDeleteRows = False
         Me.DataGrid_Para_ncT.AllowUserToResizeColumns = False
         Me.DataGrid_Para_ncT.AllowUserToResizeRows = False

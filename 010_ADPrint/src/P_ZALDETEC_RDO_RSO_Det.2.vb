@@ -2916,7 +2916,6 @@ Partial Module P_ZALDETEC_RDO_RSO_Det
                 e.HasMorePages = False
                 ' Resetting the counter makes the next print job start again at the cover sheet.
                 m_AktPage = 0
-                e.Graphics.Dispose()
 
         End Select
     End Sub

@@ -21,9 +21,11 @@ Module P_ZALDETEC_RDO_RSO_Prob
         PrintDokument.DocumentName = "Bericht_" & Prog_RDO_RSO_Name
 
         Inhalt_Text = ""
-        For Zeile = 1 To ZALDETEC_RDO_Text(1, 0)
-            Inhalt_Text &= ZALDETEC_RDO_Text(1, Zeile) & vbNewLine
-        Next
+        If ZALDETEC_RDO_Text(1, 0) > 0 Then
+            For Zeile = 1 To ZALDETEC_RDO_Text(1, 0)
+                Inhalt_Text &= ZALDETEC_RDO_Text(1, Zeile) & vbNewLine
+            Next
+        End If
         Form_Print_Main.Text_Projekt.Text = Inhalt_Text
 
         Inhalt_Text = ""

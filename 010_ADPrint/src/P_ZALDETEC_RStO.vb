@@ -1875,7 +1875,6 @@ Module P_ZALDETEC_RStO
                 ' Case, so 0 restarts the report at page 1.
                 m_AktPage = 0
 
-                e.Graphics.Dispose()
 
 
         End Select

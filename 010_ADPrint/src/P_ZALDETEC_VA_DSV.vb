@@ -750,14 +750,12 @@ Module P_ZALDETEC_VA_DSV
                 ' document again, starts at the cover page.
                 m_AktPage = 0
 
-                e.Graphics.Dispose()
 
         End Select
 
         Exit Sub
 
 ErrH:
-        e.Graphics.Dispose()
         Exit Sub
     End Sub
 

@@ -607,7 +607,6 @@ Module P_ZALDETEC_VA_PKDaten
                 If ZALDETEC_VA_VD(0, 1) = ZALDETEC_VA_VD(0, 2) Then
                     e.HasMorePages = False
                     m_AktPage = 0
-                    e.Graphics.Dispose()
                     ZALDETEC_VA_VD(0, 1) = 0
                 Else
                     e.HasMorePages = True
@@ -617,7 +616,6 @@ Module P_ZALDETEC_VA_PKDaten
         End Select
         Exit Sub
 ENDE:
-        e.Graphics.Dispose()
 
     End Sub
 

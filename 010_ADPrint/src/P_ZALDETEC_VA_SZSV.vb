@@ -27,9 +27,11 @@ Module P_ZALDETEC_VA_SZSV
 
         ' Projekt
         m_PrintText = ""
-        For punkt = 1 To ZALDETEC_VA_Text(1, 0)
-            m_PrintText = m_PrintText & ZALDETEC_VA_Text(1, punkt) & vbCrLf
-        Next
+        If ZALDETEC_VA_Text(1, 0) > 0 Then
+            For punkt = 1 To ZALDETEC_VA_Text(1, 0)
+                m_PrintText = m_PrintText & ZALDETEC_VA_Text(1, punkt) & vbCrLf
+            Next
+        End If
         m_PF.Text_Projekt.Text = m_PrintText
         ' Bearbeiter
         m_PrintText = ""

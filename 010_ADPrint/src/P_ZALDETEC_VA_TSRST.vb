@@ -612,7 +612,6 @@ Module P_ZALDETEC_VA_TSRST
                 ' page.
                 m_AktPage = 0
 
-                e.Graphics.Dispose()
 
 
         End Select
@@ -621,7 +620,6 @@ Module P_ZALDETEC_VA_TSRST
 
 Fehler:
 
-        e.Graphics.Dispose()
 
     End Sub
 

@@ -640,7 +640,6 @@ Module P_ZALDETEC_VA_UTST
                 ' 1.
                 e.HasMorePages = False
                 m_AktPage = 0
-                e.Graphics.Dispose()
 
             Case Else
         End Select
@@ -650,7 +649,6 @@ Module P_ZALDETEC_VA_UTST
 ' Any error while drawing a page ends up here. HasMorePages stays at its default of False, so no
 ' further page follows.
 on_err:
-        e.Graphics.Dispose()
 
     End Sub
     ''' <summary>

@@ -483,11 +483,9 @@ Module P_ZALDETEC_VA_zSEV
                 ' Resetting to 0 lets a later run of the document, such as printing from the
                 ' preview, start again at the cover page.
                 m_AktPage = 0
-                e.Graphics.Dispose()
         End Select
         Exit Sub
 Fehler_Print_Prev:
-        e.Graphics.Dispose()
         Exit Sub
     End Sub
     ''' <summary>

@@ -4,7 +4,9 @@ Imports AD_0
 Imports AD_1
 Imports AD_DatVerw
 Imports AD_KuV
+Imports AD_KuV.AD_KuV_main
 Imports DALRODOR
+Imports DALRODOR.DALRODOR_SModul
 Imports AD_Modell
 #Disable Warning IDE1006 ' Benennungsstile
 Module AD_PMS_Asphalt_Ber

@@ -123,6 +123,27 @@ Partial Public Class F_RSO_Asphalt_det_
         End If
     End Sub
 
+    Private Sub Button_MDicke_RStO_Click(sender As Object, e As EventArgs) Handles Button_MDicke_RStO.Click
+        AD_RSO_Asphalt_det_GUI_Ansicht(20)
+    End Sub
+
+    Private Sub RStO_Button_MDuebernehmen_Click(sender As Object, e As EventArgs) Handles RStO_Button_MDuebernehmen.Click
+        TextBox_Dicke_OBB.Text = CInt(Str2Val(RStO_txt_MinDicke.Text))
+        AD_RSO_Asphalt_det_GUI_Ansicht(1)
+    End Sub
+
+    Private Sub RStO_Combo_SelectedIndexChanged(sender As Object, e As EventArgs) Handles RStO_Combo_BKL.SelectedIndexChanged, RStO_Combo_FEK.SelectedIndexChanged,
+        RStO_Combo_FZone.SelectedIndexChanged, RStO_Combo_KlimaU.SelectedIndexChanged, RStO_Combo_Wasser.SelectedIndexChanged, RStO_Combo_Grad.SelectedIndexChanged,
+        RStO_Combo_Rand.SelectedIndexChanged
+        If sender Is RStO_Combo_FZone Then QUADAVAN_GUI_RStO_Mehrdicke(RStO_Combo_FZone, RStO_txt_FZone_Wert, {0, 5, 15})
+        If sender Is RStO_Combo_KlimaU Then QUADAVAN_GUI_RStO_Mehrdicke(RStO_Combo_KlimaU, RStO_txt_KlimaU_Wert, {5, 0, -5})
+        If sender Is RStO_Combo_Wasser Then QUADAVAN_GUI_RStO_Mehrdicke(RStO_Combo_Wasser, RStO_txt_Wasser_Wert, {0, 5})
+        If sender Is RStO_Combo_Grad Then QUADAVAN_GUI_RStO_Mehrdicke(RStO_Combo_Grad, RStO_txt_Grad_Wert, {5, 0, -5})
+        If sender Is RStO_Combo_Rand Then QUADAVAN_GUI_RStO_Mehrdicke(RStO_Combo_Rand, RStO_txt_Rand_Wert, {0, -5})
+        QUADAVAN_GUI_RStO_MDicke(RStO_Combo_BKL, RStO_Combo_FEK, RStO_txt_ADicke,
+                                 {RStO_txt_FZone_Wert, RStO_txt_Grad_Wert, RStO_txt_Rand_Wert, RStO_txt_Wasser_Wert, RStO_txt_KlimaU_Wert}, RStO_txt_MinDicke)
+    End Sub
+
     Private Sub Picbox_Vorschau_Click(sender As Object, e As EventArgs) Handles Picbox_Vorschau.Click
         AD_RSO_Asphalt_det_Bef_Aufbau_darstellen(2, Me)
     End Sub

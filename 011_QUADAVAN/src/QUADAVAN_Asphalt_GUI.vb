@@ -355,4 +355,34 @@ Module QUADAVAN_Asphalt_GUI
         End If
     End Sub
 
+    ''' <summary>
+    ''' Frost-safe minimum thickness of the RStO page in the RDO cross-section and RSO windows, as
+    ''' QUADAVAN_Asphalt_RStO_MDicke_fsOB_berechnen of the RDO window: base value from load class
+    ''' and frost class plus the five additions.
+    ''' </summary>
+    Public Sub QUADAVAN_GUI_RStO_MDicke(ByVal RStO_Combo_BKL As ComboBox, ByVal RStO_Combo_FEK As ComboBox, ByVal RStO_txt_ADicke As TextBox,
+                                        ByVal RStO_txt_Werte() As TextBox, ByVal RStO_txt_MinDicke As TextBox)
+        Dim temp_BKL As String = ""
+        Dim temp_FEK As String = ""
+        Dim temp_Min_Dicke As Integer = 0
+
+        If RStO_Combo_BKL.SelectedIndex <> -1 Then temp_BKL = RStO_Combo_BKL.SelectedItem
+        If RStO_Combo_FEK.SelectedIndex <> -1 Then temp_FEK = RStO_Combo_FEK.SelectedItem
+        If temp_FEK = "F2" Then
+            If temp_BKL = "BK100" Or temp_BKL = "BK32" Or temp_BKL = "BK10" Then temp_Min_Dicke = 55
+            If temp_BKL = "BK3,2" Or temp_BKL = "BK1,8" Or temp_BKL = "BK1,0" Then temp_Min_Dicke = 50
+            If temp_BKL = "BK0,3" Then temp_Min_Dicke = 40
+        End If
+        If temp_FEK = "F3" Then
+            If temp_BKL = "BK100" Or temp_BKL = "BK32" Or temp_BKL = "BK10" Then temp_Min_Dicke = 65
+            If temp_BKL = "BK3,2" Or temp_BKL = "BK1,8" Or temp_BKL = "BK1,0" Then temp_Min_Dicke = 60
+            If temp_BKL = "BK0,3" Then temp_Min_Dicke = 50
+        End If
+        RStO_txt_ADicke.Text = temp_Min_Dicke
+        For Each temp_TextBox As TextBox In RStO_txt_Werte
+            temp_Min_Dicke = temp_Min_Dicke + Str2Val(temp_TextBox.Text)
+        Next
+        RStO_txt_MinDicke.Text = temp_Min_Dicke
+    End Sub
+
 End Module

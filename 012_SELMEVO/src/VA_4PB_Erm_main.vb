@@ -2230,4 +2230,34 @@ Module VA_4PB_Erm_main
 
     End Sub
 
+    ''' <summary>
+    ''' Result list of the four-point bending fatigue test: rows 1 to 28 as the stiffness
+    ''' evaluation, then N(f/50), the first cycle where S(mix) of VA_MWD_Daten_long (column 5) has
+    ''' fallen to half of its first value, and the last cycle N(Ende). Both go to
+    ''' VA_MWD_Daten_long(0, 4) and (0, 5) too, where VA_4PB_Erm_DIA_Erg draws them.
+    ''' </summary>
+    Public Sub VA_4PB_Erm_Auswertung(ByRef F_VA_main As F_VA_main_, ByRef temp_Error As Integer)
+        Dim n As Integer
+        Dim S_0, N_50 As Double
+
+        VA_4PB_Steifigkeiten_Auswertung(F_VA_main, temp_Error)
+        If temp_Error <> 0 Then Exit Sub
+
+        n = VA_MWD_Daten_long(0, 0)
+        If n = 0 Then Exit Sub
+        S_0 = 0
+        N_50 = VA_MWD_Daten_long(n, 1)
+        For i = 1 To n
+            If S_0 = 0 And VA_MWD_Daten_long(i, 5) > 0 Then S_0 = VA_MWD_Daten_long(i, 5)
+            If S_0 > 0 And VA_MWD_Daten_long(i, 5) > 0 And VA_MWD_Daten_long(i, 5) <= S_0 / 2 Then
+                N_50 = VA_MWD_Daten_long(i, 1)
+                Exit For
+            End If
+        Next i
+        VA_MWD_Daten_long(0, 4) = N_50
+        VA_MWD_Daten_long(0, 5) = VA_MWD_Daten_long(n, 1)
+        F_VA_main.VA_AWT_DataGrid_Erg.Rows(28).Cells(1).Value = N_50
+        F_VA_main.VA_AWT_DataGrid_Erg.Rows(29).Cells(1).Value = VA_MWD_Daten_long(n, 1)
+    End Sub
+
 End Module

@@ -2548,4 +2548,74 @@ Ende:
 
     End Sub
 
+    ''' <summary>
+    ''' Result list of the four-point bending test after DIN EN 12697-26 Annex B, the 28 values of
+    ''' VA_4PB_Steifigkeiten_Form_load, from the fits of force (VA_Reg_Koeff row 1) and deflection z
+    ''' (row 3). The rig takes L = VA_MWD_PK4PB(1), A = (2), x(s) = (3) and the masses of specimen (4),
+    ''' clamps (5) and moving parts (6) in g, as VA_MWD_Daten_aufbereiten_Erm4PB does:
+    ''' R(x) = 12·L³ / (A·(3·L·x - 3·x² - A²)), M(äq) = R(x)/π⁴·m(PK) + R(x)/R(A)·m(Klemme) + m(WA),
+    ''' γ = 12·L³ / (R(x)·b·h³), E1 = γ·(F/z·cos φ + M(äq)·ω²·10⁻³), E2 = γ·F/z·sin φ,
+    ''' S(mix) = √(E1² + E2²), K(x) = A·R(x)·h / (4·L³), ε(x) = K(x)·z, σ(x) = 3·F·A / (b·h²).
+    ''' </summary>
+    Public Sub VA_4PB_Steifigkeiten_Auswertung(ByRef F_VA_main As F_VA_main_, ByRef temp_Error As Integer)
+        Dim L, A, x, b, h, M, w, F, z, phi, R_x, R_A, gam, E1, E2, K_x As Double
+        Dim Erg(28) As Object
+
+        L = Str2Val(VA_MWD_PK4PB(1))
+        A = Str2Val(VA_MWD_PK4PB(2))
+        x = Str2Val(VA_MWD_PK4PB(3))
+        b = Str2Val(VA_MWD_PKDat(4))
+        h = Str2Val(VA_MWD_PKDat(5))
+        F = VA_Reg_Doppelamplitude(1) / 2
+        z = VA_Reg_Doppelamplitude(3) / 2
+        If L <= 0 Or A <= 0 Or x <= 0 Or b <= 0 Or h <= 0 Or F = 0 Or z = 0 Then
+            temp_Error = 1
+            Exit Sub
+        End If
+
+        R_x = 12 * L ^ 3 / (A * (3 * L * x - 3 * x ^ 2 - A ^ 2))
+        R_A = 12 * L ^ 3 / (A * (3 * L * A - 3 * A ^ 2 - A ^ 2))
+        M = R_x / Math.PI ^ 4 * Str2Val(VA_MWD_PK4PB(4)) / 1000 + R_x / R_A * Str2Val(VA_MWD_PK4PB(5)) / 1000 + Str2Val(VA_MWD_PK4PB(6)) / 1000
+        w = 2 * Math.PI * Str2Val(VA_MWD_Para(1))
+        phi = VA_Reg_Phasenverschiebung(1, 3)
+        gam = 12 * L ^ 3 / (R_x * b * h ^ 3)
+        E1 = gam * (F / z * Math.Cos(phi) + M * w ^ 2 * 0.001)
+        E2 = gam * F / z * Math.Sin(phi)
+        K_x = A * R_x * h / (4 * L ^ 3)
+
+        Erg(1) = VA_MWD_PKDat(1)
+        Erg(2) = Math.Round(Str2Val(VA_MWD_Para(2)), 1)
+        Erg(3) = Str2Val(VA_MWD_Para(1))
+        Erg(4) = VA_MWD_PKDat(3)
+        Erg(5) = VA_MWD_PKDat(4)
+        Erg(6) = VA_MWD_PKDat(5)
+        Erg(7) = Str2Val(VA_MWD_PKDat(2))
+        Erg(8) = VA_MWD_PK4PB(4)
+        Erg(9) = L
+        Erg(10) = A
+        Erg(11) = x
+        Erg(12) = VA_MWD_PK4PB(5)
+        Erg(13) = VA_MWD_PK4PB(6)
+        Erg(14) = VA_LW_Bereich_Text()
+        Erg(15) = Math.Round(F, 2)
+        Erg(16) = Math.Round(Str2Val(VA_Reg_Koeff(1, 7)), 4)
+        Erg(17) = Math.Round(z, 5)
+        Erg(18) = Math.Round(Str2Val(VA_Reg_Koeff(3, 7)), 4)
+        Erg(19) = Math.Round(R_x, 4)
+        Erg(20) = Math.Round(R_A, 4)
+        Erg(21) = Math.Round(M, 4)
+        Erg(22) = Math.Round(w, 3)
+        Erg(23) = Math.Round(M * w ^ 2 * 0.001 / (F / z), 5)
+        Erg(24) = Math.Round(Math.Atan2(E2, E1), 4)
+        Erg(25) = Math.Round(Math.Sqrt(E1 ^ 2 + E2 ^ 2), 0)
+        Erg(26) = Math.Round(K_x, 7)
+        Erg(27) = Math.Round(K_x * z * 1000000.0, 1)
+        Erg(28) = Math.Round(3 * F * A / (b * h ^ 2), 4)
+
+        For i = 1 To 28
+            F_VA_main.VA_AWT_DataGrid_Erg.Rows(i - 1).Cells(1).Value = Erg(i)
+        Next i
+        temp_Error = 0
+    End Sub
+
 End Module

@@ -1653,4 +1653,22 @@ Module VA_SZSV_Erm_main
 
     End Sub
 
+    ''' <summary>
+    ''' Result list of the fatigue test: rows 1 to 22 as the stiffness evaluation of the load cycle
+    ''' range, then N(Makro) at the maximum of the fitted energy ratio, its R² and the last load
+    ''' cycle N(Ende) of VA_MWD_Daten_long.
+    ''' </summary>
+    Sub VA_SZSV_Erm_Auswertung(ByRef F_VA_main As F_VA_main_, ByRef temp_Error As Integer)
+
+        VA_SZSV_Steifigkeiten_Auswertung(F_VA_main, temp_Error)
+        If temp_Error <> 0 Then Exit Sub
+
+        If VA_Reg_Para(2, 1) = 1 And VA_MWD_Daten_long(0, 0) > 0 Then
+            F_VA_main.VA_AWT_DataGrid_Erg.Rows(22).Cells(1).Value = VA_ER_N_Makro()
+            F_VA_main.VA_AWT_DataGrid_Erg.Rows(23).Cells(1).Value = Math.Round(Str2Val(VA_Reg_Koeff(2, 7)), 4)
+            F_VA_main.VA_AWT_DataGrid_Erg.Rows(24).Cells(1).Value = VA_MWD_Daten_long(VA_MWD_Daten_long(0, 0), 1)
+        End If
+
+    End Sub
+
 End Module

@@ -1469,4 +1469,76 @@ Module VA_UCTST_main
 
     End Sub
 
+    ''' <summary>
+    ''' Result list of the uniaxial cyclic tension stress test (TP Asphalt-StB Teil 46 B), the 24
+    ''' values of VA_UCTST_Form_load: stresses σ = F / A, strain ε(v,100) = Δs(v) / measuring base and
+    ''' stiffness S(Mix,100) = Δσ(v) / ε(v,100) of the evaluated load cycle range, then from
+    ''' VA_MWD_Daten_long the last cycle N(F), the cycle N(f/50) where the stiffness (column 5) has
+    ''' fallen to half its first value, N(Makro) at the maximum of the energy ratio fit, N(WP) of
+    ''' the turning point fit (VA_Reg_Koeff(4, 0)) and the mean stiffness change per cycle ΔS(Mix).
+    ''' </summary>
+    Sub VA_UCTST_Auswertung(ByRef F_VA_main As F_VA_main_, ByRef temp_Error As Integer)
+        Dim A, MB, a0, dF, ds_v, eps_v As Double
+        Dim n As Integer
+        Dim S_0, N_50 As Double
+        Dim Erg(24) As Object
+
+        A = VA_PK_Querschnitt()
+        MB = Str2Val(VA_PM_config(VA_PM_config(0, 3), 6))
+        If MB <= 0 Then MB = Str2Val(VA_MWD_PKDat(3))
+        dF = VA_Reg_Doppelamplitude(1)
+        ds_v = VA_Reg_Doppelamplitude(3)
+        If A <= 0 Or MB <= 0 Or dF = 0 Or ds_v = 0 Then
+            temp_Error = 1
+            Exit Sub
+        End If
+        a0 = Str2Val(VA_Reg_Koeff(1, 1))
+        eps_v = ds_v / MB * 1000
+
+        Erg(1) = VA_MWD_PKDat(1)
+        Erg(2) = VA_MWD_PKDat(3)
+        Erg(3) = VA_MWD_PKDat(4)
+        Erg(4) = VA_MWD_PKDat(5)
+        Erg(5) = MB
+        Erg(6) = Str2Val(VA_MWD_PKDat(2))
+        Erg(7) = Math.Round(Str2Val(VA_MWD_Para(2)), 1)
+        Erg(8) = Str2Val(VA_MWD_Para(1))
+        Erg(9) = VA_LW_Bereich_Text()
+        Erg(10) = Math.Round(dF, 1)
+        Erg(11) = Math.Round(Str2Val(VA_Reg_Koeff(1, 7)), 4)
+        Erg(12) = Math.Round(ds_v, 5)
+        Erg(13) = Math.Round(Str2Val(VA_Reg_Koeff(3, 7)), 4)
+        Erg(14) = Math.Round(eps_v, 4)
+        Erg(15) = Math.Round((a0 - dF / 2) / A, 4)
+        Erg(16) = Math.Round((a0 + dF / 2) / A, 4)
+        Erg(17) = Math.Round(dF / A, 4)
+        Erg(18) = Math.Round(dF / A / (eps_v / 1000), 0)
+        Erg(19) = Math.Round(VA_Reg_Phasenverschiebung(1, 3), 4)
+
+        n = VA_MWD_Daten_long(0, 0)
+        If n > 0 Then
+            Erg(20) = VA_MWD_Daten_long(n, 1)
+            S_0 = 0
+            N_50 = VA_MWD_Daten_long(n, 1)
+            For i = 1 To n
+                If S_0 = 0 And VA_MWD_Daten_long(i, 5) > 0 Then S_0 = VA_MWD_Daten_long(i, 5)
+                If S_0 > 0 And VA_MWD_Daten_long(i, 5) > 0 And VA_MWD_Daten_long(i, 5) <= S_0 / 2 Then
+                    N_50 = VA_MWD_Daten_long(i, 1)
+                    Exit For
+                End If
+            Next i
+            Erg(21) = N_50
+            If VA_Reg_Para(2, 1) = 1 Then Erg(22) = VA_ER_N_Makro()
+            If VA_Reg_Para(4, 1) = 1 Then Erg(23) = Math.Round(Str2Val(VA_Reg_Koeff(4, 0)), 0)
+            If VA_MWD_Daten_long(n, 1) > VA_MWD_Daten_long(1, 1) Then
+                Erg(24) = (VA_MWD_Daten_long(n, 5) - VA_MWD_Daten_long(1, 5)) / (VA_MWD_Daten_long(n, 1) - VA_MWD_Daten_long(1, 1))
+            End If
+        End If
+
+        For i = 1 To 24
+            F_VA_main.VA_AWT_DataGrid_Erg.Rows(i - 1).Cells(1).Value = Erg(i)
+        Next i
+        temp_Error = 0
+    End Sub
+
 End Module

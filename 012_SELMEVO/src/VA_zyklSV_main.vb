@@ -1055,4 +1055,52 @@ Module VA_zyklSV_main
 
     End Sub
 #End Region
+#Region "VA_zyklSV: Auswertung (Schersteifigkeiten)"
+    ''' <summary>
+    ''' Fills column 1 of the result grid (19 values of VA_zyklSV_Schersteifigkeit_Form_load) from
+    ''' the fits of VA_zyklSV_Reg_Schersteifigkeiten: force (row 1), normal pressure (mean, row 2),
+    ''' vertical (row 3) and horizontal deformation (row 4). The shear stress amplitude is
+    ''' σ(Scher) = ΔF / A over the cylinder section and the shear stiffness S(Scher) = σ(Scher) /
+    ''' Δs(v); δ(1) is the phase lag of s(v) behind F.
+    ''' </summary>
+    Sub VA_zyklSV_Auswertung(ByVal F_VA_main As F_VA_main_, ByRef temp_Error As Integer)
+        Dim A, dF, ds_v, sig As Double
+        Dim Erg(19) As Object
+
+        A = PI / 4 * Str2Val(VA_MWD_PKDat(4)) ^ 2
+        dF = VA_Reg_Doppelamplitude(1)
+        ds_v = VA_Reg_Doppelamplitude(3)
+        If A <= 0 Or dF = 0 Or ds_v = 0 Then
+            temp_Error = 1
+            Exit Sub
+        End If
+        sig = dF / A
+
+        Erg(1) = VA_MWD_PKDat(1)
+        Erg(2) = Round(Str2Val(VA_MWD_Para(2)), 1)
+        Erg(3) = Str2Val(VA_MWD_Para(1))
+        Erg(4) = VA_MWD_PKDat(3)
+        Erg(5) = VA_MWD_PKDat(4)
+        Erg(6) = Str2Val(VA_MWD_PKDat(2))
+        Erg(7) = VA_LW_Bereich_Text()
+        Erg(8) = Round(dF, 1)
+        Erg(9) = Round(Str2Val(VA_Reg_Koeff(1, 7)), 4)
+        Erg(10) = Round(Str2Val(VA_Reg_Koeff(2, 1)), 2)
+        Erg(11) = Round(Str2Val(VA_Reg_Koeff(2, 7)), 4)
+        Erg(12) = Round(ds_v, 5)
+        Erg(13) = Round(Str2Val(VA_Reg_Koeff(3, 7)), 4)
+        Erg(14) = Round(VA_Reg_Doppelamplitude(4), 5)
+        Erg(15) = Round(Str2Val(VA_Reg_Koeff(4, 7)), 4)
+        Erg(16) = Round(A, 1)
+        Erg(17) = Round(sig, 4)
+        Erg(18) = Round(sig / ds_v, 4)
+        Erg(19) = Round(VA_Reg_Phasenverschiebung(1, 3), 4)
+
+        For i = 1 To 19
+            F_VA_main.VA_AWT_DataGrid_Erg.Rows(i - 1).Cells(1).Value = Erg(i)
+        Next i
+        temp_Error = 0
+    End Sub
+#End Region
+
 End Module
