@@ -119,7 +119,7 @@ Public Class F_MDB_Import_
             ' Scans backwards from the second-to-last character to the last backslash. For
             ' "C:\db\Stahl.MDB" (15 chars) it stops at i = 9, giving the path "C:\db\" with its
             ' trailing backslash and the name "Stahl.MDB".
-            Do While Buch(0) <> "\"
+            Do While Buch(0) <> "\" And Buch(0) <> "/"
                 i = i + 1
                 Buch(0) = Mid$(ext_Temp_1_Pfad, Bez_Len - i, 1)
             Loop
@@ -433,8 +433,8 @@ Public Class F_MDB_Import_
     Private Shared Function Pfad_in_Ordner(Basis As String, Pfad As String) As Boolean
         ' The single trailing backslash keeps "C:\db" from matching "C:\db2\x". An empty base
         ' resolves to the current directory.
-        Dim basisVoll As String = System.IO.Path.GetFullPath(If(String.IsNullOrEmpty(Basis), ".", Basis)).TrimEnd("\"c) & "\"
-        Dim pfadVoll As String = System.IO.Path.GetFullPath(Pfad)
+        Dim basisVoll As String = System.IO.Path.GetFullPath(If(String.IsNullOrEmpty(Basis), ".", Basis).Replace("\"c, IO.Path.DirectorySeparatorChar)).TrimEnd(IO.Path.DirectorySeparatorChar) & IO.Path.DirectorySeparatorChar
+        Dim pfadVoll As String = System.IO.Path.GetFullPath(Pfad.Replace("\"c, IO.Path.DirectorySeparatorChar))
         ' Uses a case-insensitive comparison, as Windows file paths are case-insensitive.
         Return pfadVoll.StartsWith(basisVoll, StringComparison.OrdinalIgnoreCase)
     End Function
