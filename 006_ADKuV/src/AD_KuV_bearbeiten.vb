@@ -1209,7 +1209,7 @@ Module AD_KuV_bearbeiten
             ' 36 points per curve. The third argument is ten times the plotted depth, e.g. j =
             ' 35 passes 350 and plots at y = -35. The result of Func_T_RDO is the x value.
             For j = 0 To 35
-                temp_form.Chart_Temp_RDO09.Series(i - 1).Points.AddXY(Func_1.Func_T_RDO(Para_RDO09_TG(i), temp_min, j * 10), -j)
+                temp_form.Chart_Temp_RDO09.Series(i - 1).Points.AddXY(AD_1.Func_1.Func_T_RDO(Para_RDO09_TG(i), temp_min, j * 10), -j)
             Next
         Next
         ' The x axis spans exactly the 13 levels in steps of 5.

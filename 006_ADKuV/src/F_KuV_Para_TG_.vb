@@ -91,7 +91,7 @@ Public Class F_KuV_Para_TG_
                     ' -j so depth grows downward, matching the Y axis range of -35 to 0.
                     For j = 0 To 35 Step 1
 
-                        wT = Func_1.Func_T_ncT(auswahl, 0, j, Para_ncT_TG)
+                        wT = AD_1.Func_1.Func_T_ncT(auswahl, 0, j, Para_ncT_TG)
                         Chart_Temp_ncT.Series(0).Points.AddXY(wT, -j)
 
                     Next
@@ -123,7 +123,7 @@ Public Class F_KuV_Para_TG_
 
                         For j = 0 To 35 Step 1
 
-                            wT = Func_1.Func_T_ncT(i, 0, j, Para_ncT_TG)
+                            wT = AD_1.Func_1.Func_T_ncT(i, 0, j, Para_ncT_TG)
                             Chart_Temp_ncT.Series(i - 1).Points.AddXY(wT, -j)
 
                         Next

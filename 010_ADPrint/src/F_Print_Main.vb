@@ -2,7 +2,7 @@ Imports AD_0.Mod_0
 
 ''' <summary>
 ''' Print settings filled and read by every DruckRoutine_*: project and author text, date, logo
-''' and printer. OK sets Prog_Abfrage = 1, Abbrechen 0; the form is only hidden, so the caller
+''' and printer. OK sets Prog_Abfrage = 1, Abbrechen 0; a closed dialog is only hidden, so the caller
 ''' can still read the fields.
 ''' </summary>
 Public Class F_Print_Main
@@ -30,12 +30,12 @@ Public Class F_Print_Main
 
     Private Sub Button_OK_Click(sender As Object, e As EventArgs) Handles Button_OK.Click
         Prog_Abfrage = 1
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub Button_Abbrechen_Click(sender As Object, e As EventArgs) Handles Button_Abbrechen.Click
         Prog_Abfrage = 0
-        Me.Hide()
+        Me.Close()
     End Sub
 
 End Class

@@ -386,7 +386,7 @@ Partial Module P_ZALDETEC_RDO_RSO_Det
                 Dim myImage As New Bitmap(1, 1)
                 ' FromFile throws when the file is missing or is not an image. The exception
                 ' leaves this handler before page 2 is finished.
-                myImage = System.Drawing.Image.FromFile(as_pfad_img)
+                myImage = System.Drawing.Image.FromFile(as_pfad_img.Replace("\", "/"))
                 'den neuen Bitmap mit einem Image(äquivalent zu Bitmap)-Objekt verknüpfen
                 Dim img_resize As New Bitmap(1, 1)
                 img_resize = AD_Grafik.AD_Grafik_Tools.AD_Grafik_AutoSizeImage(myImage, 600, 600, False)

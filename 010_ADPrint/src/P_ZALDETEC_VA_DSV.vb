@@ -72,8 +72,8 @@ Module P_ZALDETEC_VA_DSV
             myPrint_Form.CheckBox_Logo.Checked = True
             ' The file is loaded twice: one copy is scaled into the dialog preview, the other is
             ' kept unscaled for printing.
-            temp_bmp = Bitmap.FromFile(temp_log_fnam)  'Laden des Bildes'
-            ZALDETEC_VA_Logo = Bitmap.FromFile(temp_log_fnam)  'Laden des Bildes'
+            temp_bmp = Bitmap.FromFile(temp_log_fnam.Replace("\", "/"))  'Laden des Bildes'
+            ZALDETEC_VA_Logo = Bitmap.FromFile(temp_log_fnam.Replace("\", "/"))  'Laden des Bildes'
             myPrint_Form.PicBox_Logo.Image = AD_Grafik_AutoSizeImage(temp_bmp, 150, 150, False)  'Einpassen in Bildbox'
         Else
             myPrint_Form.PicBox_Logo.Enabled = False

@@ -54,9 +54,9 @@ Module P_ZALDETEC_VA_PKDaten
         If IO.File.Exists(m_Path) = True Then
             m_PF.PicBox_Logo.Enabled = True
             m_PF.CheckBox_Logo.Checked = True
-            m_Logo = Bitmap.FromFile(m_Path)
+            m_Logo = Bitmap.FromFile(m_Path.Replace("\", "/"))
 
-            ZALDETEC_VA_Logo = Bitmap.FromFile(m_Path)
+            ZALDETEC_VA_Logo = Bitmap.FromFile(m_Path.Replace("\", "/"))
 
             m_PF.PicBox_Logo.Image = AD_Grafik_AutoSizeImage(m_Logo, 150, 150, False)
 

@@ -84,8 +84,8 @@ Module P_ZALDETEC_VA_TSRST
 
             F_Print.PicBox_Logo.Enabled = True
             F_Print.CheckBox_Logo.Checked = True
-            ZALDETEC_VA_Logo_ = System.Drawing.Bitmap.FromFile(Pfad_Text)
-            ZALDETEC_VA_Logo = System.Drawing.Bitmap.FromFile(Pfad_Text)
+            ZALDETEC_VA_Logo_ = System.Drawing.Bitmap.FromFile(Pfad_Text.Replace("\", "/"))
+            ZALDETEC_VA_Logo = System.Drawing.Bitmap.FromFile(Pfad_Text.Replace("\", "/"))
             F_Print.PicBox_Logo.Image = AD_Grafik.AD_Grafik_Tools.AD_Grafik_AutoSizeImage(ZALDETEC_VA_Logo_, 150, 150, False)
         Else
             F_Print.PicBox_Logo.Enabled = False

@@ -67,8 +67,8 @@ Module P_ZALDETEC_VA_UTST
             m_Druck.CheckBox_Logo.Checked = True
             ' The file is loaded twice. The 150 x 150 copy is only for the dialog preview;
             ' ZALDETEC_VA_Logo is kept at module level for PrintPage.
-            logoimage = Bitmap.FromFile(l_Pfadname_KopfText_Logo)
-            ZALDETEC_VA_Logo = Bitmap.FromFile(l_Pfadname_KopfText_Logo)
+            logoimage = Bitmap.FromFile(l_Pfadname_KopfText_Logo.Replace("\", "/"))
+            ZALDETEC_VA_Logo = Bitmap.FromFile(l_Pfadname_KopfText_Logo.Replace("\", "/"))
             m_Druck.PicBox_Logo.Image = AD_Grafik_AutoSizeImage(logoimage, 150, 150, False)
         Else
             ' Unchecking and disabling the box keeps the logo flag at 0 below.

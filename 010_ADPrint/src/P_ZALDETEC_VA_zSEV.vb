@@ -71,8 +71,8 @@ Module P_ZALDETEC_VA_zSEV
             Form_Druck.CheckBox_Logo.Checked = True
             ' img is only scaled for the preview box, and ZALDETEC_VA_Logo keeps the full image for the
             ' printed page.
-            img = Image.FromFile(Datei1)
-            ZALDETEC_VA_Logo = Image.FromFile(Datei1)
+            img = Image.FromFile(Datei1.Replace("\", "/"))
+            ZALDETEC_VA_Logo = Image.FromFile(Datei1.Replace("\", "/"))
             Form_Druck.PicBox_Logo.Image = AD_Grafik_AutoSizeImage(img, 150, 150, False)
         Else
             Form_Druck.PicBox_Logo.Enabled = False

@@ -47,6 +47,7 @@ Partial Public Class F_RDO_Asphalt_Q_main_
         If temp_Error > 0 Then Exit Sub
 
         QUADAVAN_Asphalt_Datei_schreiben()
+        QUADAVAN_Asphalt_TOF_Zuordnung()
         AD_DatVerw.QUADAVAN_DV.RDO_A_Q_AF_speichern(Prog_RDO_RSO_Name, RDO_Q_AF)
         RDO_A_Q_QV_speichern(Prog_RDO_RSO_Name, RDO_Q_Gen_QV)
 

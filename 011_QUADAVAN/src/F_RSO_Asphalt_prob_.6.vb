@@ -421,6 +421,7 @@ Partial Public Class F_RSO_Asphalt_prob_
         AD_RSO_Asphalt_prob_Eingangsdaten(2, temp_Error)
         If temp_Error > 0 Then Exit Sub
         AD_RSO_Asphalt_prob_speichern()
+        QUADAVAN_Asphalt_TOF_Zuordnung()
 
         AD_RSO_Asphalt_prob_Berechnung(Me, temp_Error)
         If temp_Error = 0 And Prog_Error = 0 And Prog_Abort = 0 Then

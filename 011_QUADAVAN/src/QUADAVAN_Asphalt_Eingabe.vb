@@ -186,6 +186,7 @@ Module QUADAVAN_Asphalt_Eingabe
         Application.DoEvents()
 
         QUADAVAN_Asphalt_Datei_schreiben()
+        QUADAVAN_Asphalt_TOF_Zuordnung()
 
         Prog_Error = 0
         DALRODOR.DALRODOR_SModul.MDB_SModul_anpassen(temp_Error, Prog_Para_BerOpt, Prog_SModul_MDB, Prog_Aufbau)
@@ -221,6 +222,24 @@ Ende:
         If temp_Error > 0 Then E_RDO_RSO_Error(temp_Error, Prog_SPN_index)
         Return temp_Error
     End Function
+
+    ''' <summary>
+    ''' Load cases of the surface temperature (Prog_TOF_zuord) for the stress calculation: with ncT
+    ''' (Prog_Para_BerOpt(2) = 1) month × temperature of the chosen distribution (AD_PMS_ncT_Zuordnung),
+    ''' with RDO Asphalt 09 the 13 steps -12.5 … 47.5 °C (row, TOF).
+    ''' </summary>
+    Public Sub QUADAVAN_Asphalt_TOF_Zuordnung()
+        If Prog_Para_BerOpt(2) = 1 Then
+            AD_PMS_ncT_Zuordnung()
+        Else
+            ReDim Prog_TOF_zuord(13, 2)
+            Prog_TOF_zuord(0, 0) = 13
+            For i As Integer = 1 To 13
+                Prog_TOF_zuord(i, 1) = i
+                Prog_TOF_zuord(i, 2) = -12.5 + 5 * (i - 1)
+            Next
+        End If
+    End Sub
 
     ''' <summary>
     ''' Writes the calculation file (.DIM), the .RGW and, with variable traffic, the .VFA of the

@@ -50,8 +50,9 @@ Public Class F_VA_AWG_TP_neu_
         ' An empty name leaves the dialog open and Prog_Abfrage unchanged.
         If VA_AWG_txt.Text <> "" Then
             Prog_Abfrage = 1
-            ' Hidden rather than closed so the caller can still read the name and selection.
-            Me.Hide()
+            ' Closing a dialog shown with ShowDialog only hides it, so the caller can still read the name
+            ' and selection. Hide would leave the owner window disabled under Mono.
+            Me.Close()
         End If
     End Sub
 

@@ -28,7 +28,7 @@ Public Class F_VA_AWG_open_
     Private Sub DataGrid_Datei_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGrid_Datei.CellContentClick
         If e.RowIndex >= 0 And e.ColumnIndex = 4 Then
             Prog_Abfrage = e.RowIndex + 1
-            Me.Hide()
+            Me.Close()
         End If
     End Sub
 

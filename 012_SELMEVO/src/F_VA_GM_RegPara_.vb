@@ -55,7 +55,7 @@ Public Class F_VA_GM_RegPara_
     Private Sub Button_OK_Click(sender As Object, e As EventArgs) Handles Button_OK.Click
         ' Prog_Abfrage reports OK as 1; Cancel writes 0.
         Prog_Abfrage = 1
-        Me.Hide()
+        Me.Close()
     End Sub
 
 End Class

@@ -50,6 +50,6 @@ Public Class F_VA_HK_Para_
         ' Prog_Abfrage = 1 tells the caller the input was accepted. Hiding instead of closing
         ' keeps the form's selection and E_min/E_max values readable.
         Prog_Abfrage = 1
-        Me.Hide()
+        Me.Close()
     End Sub
 End Class

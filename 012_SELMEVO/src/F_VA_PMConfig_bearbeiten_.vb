@@ -766,10 +766,10 @@ Public Class F_VA_PMConfig_bearbeiten_
     Private Sub Button_OK_Click(sender As Object, e As EventArgs) Handles Button_OK.Click
         ' The click is accepted only when the grid was built (the empty state has one row, any
         ' built table at least four) and a name is given. Otherwise it does nothing and shows no
-        ' message. Hide, unlike Close, leaves the form and its entered values in place.
+        ' message. Closing a dialog only hides it and leaves its entered values in place.
         If Me.VA_PM_DataGrid.RowCount > 2 AndAlso Not Me.TextBox_PM_Bez.Text = "" Then
             Prog_Abfrage = 1
-            Me.Hide()
+            Me.Close()
         End If
     End Sub
 

@@ -80,7 +80,7 @@ Public Class F_VA_RegPara_
             If MW(k).Checked Then VA_Reg_Para(k, 3) = 1 Else VA_Reg_Para(k, 3) = 0
         Next k
         Prog_Abfrage = 1
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub Button_Abbrechen_Click(sender As Object, e As EventArgs) Handles Button_Abbrechen.Click

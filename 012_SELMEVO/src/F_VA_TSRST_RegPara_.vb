@@ -29,11 +29,11 @@ Partial Public Class F_VA_TSRST_RegPara_
 
     Private Sub Button_OK_Click(sender As Object, e As EventArgs) Handles Button_OK.Click
 
-        ' Prog_Abfrage 1 marks confirmation. Hide keeps the instance alive, so the caller can read
+        ' Prog_Abfrage 1 marks confirmation. Close only hides a dialog, so the caller can read
         ' which button is checked.
         Prog_Abfrage = 1
 
-        Me.Hide()
+        Me.Close()
 
     End Sub
 

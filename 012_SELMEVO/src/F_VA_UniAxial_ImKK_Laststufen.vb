@@ -10,11 +10,11 @@ Public Class F_VA_UniAxial_ImKK_Laststufen
     End Sub
 
     ''' <summary>
-    ''' Hides rather than closes and reports 1 to the caller through Prog_Abfrage.
+    ''' Closes (a dialog is only hidden) and reports 1 to the caller through Prog_Abfrage.
     ''' </summary>
     Private Sub Button_weiter_Click(sender As Object, e As EventArgs) Handles Button_weiter.Click
         Prog_Abfrage = 1
-        Me.Hide()
+        Me.Close()
     End Sub
 
     ''' <summary>

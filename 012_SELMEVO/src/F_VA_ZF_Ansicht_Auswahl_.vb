@@ -25,7 +25,7 @@ Public Class F_VA_ZF_Ansicht_Auswahl_
         ' Commits a tick still being edited, so its value is read back.
         DataGrid.EndEdit()
         Prog_Abfrage = 1
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub Button_Abbrechen_Click(sender As Object, e As EventArgs) Handles Button_Abbrechen.Click

@@ -2,7 +2,7 @@ Imports AD_0.Mod_0
 
 ''' <summary>
 ''' Asks for the name of a new or copied test machine configuration. Title and label are set by
-''' the caller. OK sets Prog_Abfrage = 1 and only hides the form, so TextBox_Bez stays readable.
+''' the caller. OK sets Prog_Abfrage = 1 and closes; a dialog is only hidden, so TextBox_Bez stays readable.
 ''' </summary>
 Public Class F_VA_neu_
 
@@ -19,7 +19,7 @@ Public Class F_VA_neu_
         ' An empty name keeps the dialog open.
         If TextBox_Bez.Text <> "" Then
             Prog_Abfrage = 1
-            Me.Hide()
+            Me.Close()
         End If
     End Sub
 

@@ -48,20 +48,18 @@ Public Class BaseTests
     <Fact>
     Public Sub Error_window_shows_code_and_text_in_the_chosen_language()
         Dim Code As String = "", Text As String = ""
-        Dialoge.Beantworten(Of AD_Error.F_AD_Error)(Sub(f)
-                                                        Code = Dialoge.Feld(f, "Fehlercode_txt").Text
-                                                        Text = Dialoge.Feld(f, "Fehlerbeschreibung_txt").Text
-                                                        DirectCast(Dialoge.Feld(f, "Button1"), Button).PerformClick()
-                                                    End Sub)
-        AD_Error.E_RDO_RSO_Error(211, 2)
-        Assert.Equal("211", Code)
-        Assert.Contains("two layers", Text)
-        Dialoge.Beantworten(Of AD_Error.F_AD_Error)(Sub(f)
-                                                        Text = Dialoge.Feld(f, "Fehlerbeschreibung_txt").Text
-                                                        DirectCast(Dialoge.Feld(f, "Button1"), Button).PerformClick()
-                                                    End Sub)
-        AD_Error.E_RDO_RSO_Error(211, 1)
-        Assert.Contains("zwei Schichten", Text)
+        Fenster(Sub()
+                    For Each Sprache In {2, 1}
+                        Beantworten("F_AD_Error", Sub(f)
+                                                      Code = CType(Feld(f, "Fehlercode_txt"), TextBox).Text
+                                                      Text = CType(Feld(f, "Fehlerbeschreibung_txt"), TextBox).Text
+                                                      Klick(Feld(f, "Button1"))
+                                                  End Sub)
+                        AD_Error.E_RDO_RSO_Error(211, Sprache)
+                        Assert.Equal("211", Code)
+                        Assert.Contains(If(Sprache = 2, "two layers", "zwei Schichten"), Text)
+                    Next
+                End Sub)
     End Sub
 
     <Fact>

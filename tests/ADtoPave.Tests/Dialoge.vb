@@ -1,16 +1,53 @@
+Imports System.Reflection
+Imports System.Runtime.ExceptionServices
 Imports System.Windows.Forms
 
-' Answers the modal dialogs that a job opens: a timer finds the dialog once it is shown and hands it to the test.
+' What the tests share: one thread for all windows (WinForms under Mono wants one), answers to the
+' modal dialogs that a job opens, and the controls and handlers of a window by name.
 Friend Module Dialoge
 
-    Public Sub Beantworten(Of T As Form)(ByVal Antwort As Action(Of T))
-        Dim Uhr As New Timer With {.Interval = 50}
+    Private ReadOnly Auftraege As New Concurrent.BlockingCollection(Of Action)
+    Private Faden As Threading.Thread
+
+    ''' <summary>Runs a test's steps on the one window thread, as the program's start has set it up.</summary>
+    Public Sub Fenster(ByVal Auftrag As Action)
+        SyncLock Auftraege
+            If Faden Is Nothing Then
+                Faden = New Threading.Thread(Sub()
+                                                 AD_0.Mod_Dialoge.Dialoge_freigeben_einrichten()
+                                                 For Each a In Auftraege.GetConsumingEnumerable()
+                                                     a()
+                                                 Next
+                                             End Sub)
+                Faden.IsBackground = True
+                Faden.SetApartmentState(Threading.ApartmentState.STA)
+                Faden.Start()
+            End If
+        End SyncLock
+        Dim Fehler As Exception = Nothing
+        Dim Fertig As New Threading.ManualResetEventSlim
+        Auftraege.Add(Sub()
+                          Try
+                              Auftrag()
+                          Catch ex As Exception
+                              Fehler = ex
+                          Finally
+                              Fertig.Set()
+                          End Try
+                      End Sub)
+        Fertig.Wait()
+        If Fehler IsNot Nothing Then ExceptionDispatchInfo.Capture(Fehler).Throw()
+    End Sub
+
+    ''' <summary>Once a form whose type name ends with Typ is shown, hands it to Antwort (a timer of its own per answer).</summary>
+    Public Sub Beantworten(ByVal Typ As String, ByVal Antwort As Action(Of Form))
+        Dim Uhr As New Timer With {.Interval = 100}
         AddHandler Uhr.Tick, Sub()
-                                 For Each f As Form In Application.OpenForms
-                                     If TypeOf f Is T AndAlso f.Visible Then
+                                 For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                     If f.Visible AndAlso f.GetType().Name.EndsWith(Typ) Then
                                          Uhr.Stop()
                                          Uhr.Dispose()
-                                         Antwort(DirectCast(f, T))
+                                         Antwort(f)
                                          Return
                                      End If
                                  Next
@@ -18,9 +55,32 @@ Friend Module Dialoge
         Uhr.Start()
     End Sub
 
-    ''' <summary>A control of a form by its name, also where the form keeps it Friend.</summary>
-    Public Function Feld(ByVal f As Control, ByVal Name As String) As Control
-        Return f.Controls.Find(Name, True)(0)
+    Public Sub Beantworten(Of T As Form)(ByVal Antwort As Action(Of T))
+        Beantworten(GetType(T).Name, Sub(f) Antwort(DirectCast(f, T)))
+    End Sub
+
+    ''' <summary>A member (control, field or property) of an object by its name, also where it is Friend or Private.</summary>
+    Public Function Feld(ByVal o As Object, ByVal Name As String) As Object
+        Dim t = o.GetType()
+        While t IsNot Nothing
+            Dim fi = t.GetField(Name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.IgnoreCase)
+            If fi IsNot Nothing Then Return fi.GetValue(o)
+            Dim pi = t.GetProperty(Name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.IgnoreCase Or BindingFlags.DeclaredOnly)
+            If pi IsNot Nothing Then Return pi.GetValue(o)
+            t = t.BaseType
+        End While
+        Throw New ArgumentException("no member " & Name)
     End Function
+
+    ''' <summary>Clicks a button, menu item or picture box as the user would.</summary>
+    Public Sub Klick(ByVal o As Object)
+        If TypeOf o Is ToolStripItem Then
+            DirectCast(o, ToolStripItem).PerformClick()
+        ElseIf TypeOf o Is Button Then
+            DirectCast(o, Button).PerformClick()
+        Else
+            GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(o, New Object() {EventArgs.Empty})
+        End If
+    End Sub
 
 End Module
