@@ -253,7 +253,7 @@ Module SELVALIO_KAufbau
                 Slz_Bef_Aufbau = Prog_Projekt_Pfad + "Analyse\" + ANA_Name + "\" + ANA_Name + ".bmp" ' Pfad + Name festlegen
 
                 ' --speichern
-                Bmp_Bef_Aufbau.Save(Slz_Bef_Aufbau)
+                Bmp_Bef_Aufbau.Save(Slz_Bef_Aufbau.Replace("\", "/"))
 
                 ' --Darstellung in Picbox GUI
                 F_ANA_main.Picbox_Vorschau.Image = Bmp_Bef_Aufbau

@@ -95,8 +95,6 @@ L1:
         Dim PMS_Anz As Integer
         Dim PMS_akt_Modell_Pfad As String
         Dim temp_Error As Integer
-        Dim temp_BK As Double
-        Dim temp_0 As Integer
         Dim temp_Baujahr As Integer
         Dim temp_ND As Integer
 
@@ -126,8 +124,7 @@ L1:
             If Func_2.Str2Val(PMS_EinDaten(i, 51)) > 0 Then
                 Prog_Para_RDO_RSO(2) = Func_2.Str2Val(PMS_EinDaten(i, 51))
             Else
-                temp_BK = Func_2.Str2Val(PMS_EinDaten(i, 11))
-                Prog_Para_RDO_RSO(2) = QUADAVAN_RSO_AF.QUADAVAN_RSO_AF_Aufbau(10, Prog_Aufbau, temp_BK, Prog_Ber_Methode, temp_0, temp_0)
+                Prog_Para_RDO_RSO(2) = AD_PMS_AF_prob_Aufbau(Func_2.Str2Val(PMS_EinDaten(i, 11)), Prog_Para_RDO_RSO(7))
             End If
 
             'Diskretisierung: Asphaltschichten mit PMS_KlAnz Klassen, Unterschreitungsw. 1 %
@@ -205,6 +202,44 @@ L1:
             PMS_Progress = (i / PMS_Anz) * 100
         Next i
     End Sub
+
+    ''' <summary>
+    ''' AF of the probabilistic ROU table (AD_PMS_AF_prob) for the build-up in Prog_Aufbau: row by the
+    ''' layers under the asphalt as in QUADAVAN_RSO_AF_Aufbau(10) (FSS 1, HGT 2, VFS 3, ToB 6, none 8),
+    ''' column by the load class (Bk100 … Bk0,3 as in F_RSO_AF_prob_), third index by the allowed failure
+    ''' probability 10/15/20 %.
+    ''' </summary>
+    Private Function AD_PMS_AF_prob_Aufbau(ByVal temp_BK As Double, ByVal temp_AusfW As Double) As Integer
+        Dim temp_AF(8, 7) As Integer
+        Dim temp_AF_prob(8, 7, 3) As Integer
+        Dim comp(4) As Boolean
+        Dim temp_Zeile, temp_Spalte, temp_W As Integer
+
+        QUADAVAN_RSO_AF.AD_PMS_AF_prob(temp_AF, temp_AF_prob, 2, 2)
+        For s = 1 To Prog_Aufbau(0, 0)
+            If Prog_Aufbau(s, 3) = "FSS" Then comp(1) = True
+            If Prog_Aufbau(s, 3) = "HGT" And Prog_Aufbau(s, 2) = "HGT" Then comp(2) = True
+            If Prog_Aufbau(s, 3) = "HGT" And Prog_Aufbau(s, 2) = "VFS" Then comp(3) = True
+            If Prog_Aufbau(s, 3) = "ToB" Then comp(4) = True
+        Next s
+        If comp(2) Then
+            temp_Zeile = 2
+        ElseIf comp(3) Then
+            temp_Zeile = 3
+        ElseIf comp(4) Then
+            temp_Zeile = 6
+        ElseIf comp(1) Then
+            temp_Zeile = 1
+        Else
+            temp_Zeile = 8
+        End If
+        temp_Spalte = Array.IndexOf(New Double() {100, 32, 10, 3.2, 1.8, 1.0, 0.3}, temp_BK) + 1
+        If temp_AusfW = 10 Then temp_W = 1
+        If temp_AusfW = 15 Then temp_W = 2
+        If temp_AusfW = 20 Then temp_W = 3
+        If temp_Spalte = 0 Or temp_W = 0 Then Return 0
+        Return temp_AF_prob(temp_Zeile, temp_Spalte, temp_W)
+    End Function
 
     ''' <summary>
     ''' Model name of section temp_i: PMS name and the ID padded to four digits (as in

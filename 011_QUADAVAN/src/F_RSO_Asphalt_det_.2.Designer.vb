@@ -1036,7 +1036,7 @@ Partial Class F_RSO_Asphalt_det_
         NumUpDown_ErmStatus.Name = "NumUpDown_ErmStatus"
         NumUpDown_ErmStatus.Size = New System.Drawing.Size(72, 23)
         NumUpDown_ErmStatus.TabIndex = 18
-        NumUpDown_ErmStatus.Value = New Decimal(New Integer() {10, 0, 0, 0})
+        NumUpDown_ErmStatus.Value = New Decimal(New Integer() {100, 0, 0, 0})
         ' 
         ' TextBox2
         ' 

@@ -36,11 +36,14 @@ Module QUADAVAN_Asphalt_Eingabe
         End If
         Prog_Para_RDO_RSO(7) = CInt(NumUpDown_ErmStatus.Value)
 
-        ' RDO Asphalt 09 keeps the safety factor F in (1), 09/24 the adjustment factor in (2).
+        ' RDO Asphalt 09 keeps the safety factor F in (1) with the shift factor 1500 in (2), 09/24 the
+        ' adjustment factor in (2) with F = 1 (as 013's RDO_RSO_AF_bestimmen); the fatigue uses (2) / (1).
         If Prog_Para_RDO_RSO(9) = 1 Then
             Prog_Para_RDO_RSO(1) = Str2Val(TextBox_ASP_AF.Text)
+            Prog_Para_RDO_RSO(2) = 1500
         Else
             Prog_Para_RDO_RSO(2) = Str2Val(TextBox_ASP_AF.Text)
+            Prog_Para_RDO_RSO(1) = 1
         End If
         Prog_Para_RDO_RSO(3) = Str2Val(TextBox_F_SoB.Text)
         Prog_Para_RDO_RSO(4) = Str2Val(TextBox_F_HGT.Text)

@@ -177,9 +177,7 @@ Public Class F_AD_Main
             Case 19
                 QUADAVAN.AD_PMS_Asphalt_main.PMS_Asphalt_Starten()
             Case 23
-                Dim fm_AirField As New BriviVex.F_AirField_Main_
-                Prog_Tool_Status = 23
-                fm_AirField.ShowDialog()
+                Main_AirField_starten()
         End Select
 
         'Modulwechsel
@@ -198,6 +196,13 @@ Public Class F_AD_Main
 
         PV_Modul_Auswahl_laden()
 
+    End Sub
+
+    ''' <summary>
+    ''' AirField has no starter of its own; F_AD_Main.AirField.vb opens its window. It comes into the
+    ''' build once BriviVex builds F_AirField_Main_ (until then the box opens nothing).
+    ''' </summary>
+    Partial Private Sub Main_AirField_starten()
     End Sub
 
 End Class

@@ -85,7 +85,7 @@ Partial Class F_PV_Main
         '
         'DataGrid_MDB_Column3
         '
-        Me.DataGrid_MDB_Column3.HeaderText = "Normung"
+        Me.DataGrid_MDB_Column3.HeaderText = "Anzahl Materialien"
         Me.DataGrid_MDB_Column3.Name = "DataGrid_MDB_Column3"
         Me.DataGrid_MDB_Column3.ReadOnly = True
         '

@@ -193,7 +193,7 @@ Module PV_Verwaltung
         Dim VA_Anz As Integer = 0
 
         'Auswahl der vorhandenen Versuchsauswertungen
-        SELMEVO_DatV.SELMEVO_AWG_Auswahl_erstellen(VA_Selection_Array, VA_Anz)
+        AD_DatVerw.SELMEVO_DatV.SELMEVO_AWG_Auswahl_erstellen(VA_Selection_Array, VA_Anz)
 
         'Ausgabe der vorhandenen VA als Übersichtsliste mit Editiermöglichkeit
         '------------------------------------------------------------------------------------------------------------------
@@ -362,7 +362,7 @@ Module PV_Verwaltung
         'k= 0: RDO, ansonst RSO
         'String ausgegeben wird dabei der Knotenname aufgerufen von der XML-Datei
 
-        QUADAVAN_DV.RDO_RSO_Auswahl(RDO_RSO_Selection_Array)
+        AD_DatVerw.QUADAVAN_DV.RDO_RSO_Auswahl(RDO_RSO_Selection_Array)
 
         'setzen der Anzahl der RDO_RSO Formen Dateien im Anzeigegitter
         F_PV_Main.DataGrid_RDO_RSO.RowCount = RDO_RSO_Selection_Array(0, 0)
@@ -476,7 +476,7 @@ Module PV_Verwaltung
             'k= 0: RDO, ansonst RSO
             'String ausgegeben wird dabei der Knotenname aufgerufen von der XML-Datei
 
-            QUADAVAN_DV.RDO_RSO_Auswahl(RDO_RSO_Selection_Array)
+            AD_DatVerw.QUADAVAN_DV.RDO_RSO_Auswahl(RDO_RSO_Selection_Array)
 
             'Um den Dateinamen für die Löschbefehle zu erhalten
             'RDO_RSO_Selection_Array(temp_Nr, 3)=1 für "RDO"

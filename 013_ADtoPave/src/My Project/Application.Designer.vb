@@ -12,6 +12,7 @@ Namespace My
         End Sub
 
         Protected Overrides Sub OnCreateMainForm()
+            AD_0.Mod_Dialoge.Dialoge_freigeben_einrichten()
             Me.MainForm = Global.ADtoPave.F_AD_Main
         End Sub
     End Class

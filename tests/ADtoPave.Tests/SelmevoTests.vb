@@ -1,0 +1,603 @@
+Imports System.Drawing.Printing
+Imports System.Globalization
+Imports System.IO
+Imports System.Reflection
+Imports System.Runtime.ExceptionServices
+Imports System.Windows.Forms
+Imports AD_0
+Imports AD_0.Mod_5
+
+' What SelmevoTests and PrintTests share: a project and an app data folder in the temp folder as
+' the program's start leaves them, the lab machine's raw data files, and answers to the dialogs.
+Friend Module VA_Hilfe
+
+    Public Basis As String
+    Private ReadOnly Offen As New List(Of Timer)
+    Private Fehler As Exception
+    Private Formen As Dictionary(Of FieldInfo, Integer())
+
+    ''' <summary>A fresh project with the global test machine configurations "Probe" (8 columns)
+    ''' and "zyklSV" (with frequency and pressure), and the lab test state as at the program's start.</summary>
+    Public Sub Einrichten()
+        Basis = Path.Combine(Path.GetTempPath(), "ADtoPave_VA_" & Guid.NewGuid().ToString("N")) & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(Basis & "daten")
+        Directory.CreateDirectory(Basis & "appdata/PM_Konfiguration")
+        Directory.CreateDirectory(Basis & "projekt/Versuche")
+        For Each d In Directory.GetFiles(Path.Combine(AppContext.BaseDirectory, "Vorlageprojekt", "Versuche"))
+            File.Copy(d, Basis & "projekt/Versuche/" & Path.GetFileName(d))
+        Next
+        Prog_SPN_index = 1
+        Prog_AppDataPfad_global(1) = 1
+        Prog_AppDataPfad_global(2) = Basis & "appdata"
+        Prog_Projekt_Pfad = Basis & "projekt" & Path.DirectorySeparatorChar
+        Dim Strich = New String("-"c, 113)
+        Dim Kopf = Function(Art As String) String.Join(vbCrLf, {Strich, Art, Strich, "Anzahl Konfigurationen: 2", Strich, "Titel", Strich}) & vbCrLf
+        File.WriteAllText(Basis & "appdata/PM_Konfiguration/VA_PM_config.CFG", Kopf("Konfigurationsdatei") &
+                          "Probe" & vbTab & "1" & vbTab & "2" & vbTab & "8" & vbTab & "2" & vbTab & "100" & vbTab & "2" & vbTab & "100" & vbTab & "0" & vbTab & "0" & vbTab & "0" & vbCrLf &
+                          "zyklSV" & vbTab & "1" & vbTab & "2" & vbTab & "10" & vbTab & "2" & vbTab & "100" & vbTab & "2" & vbTab & "100" & vbTab & "0" & vbTab & "0" & vbTab & "0" & vbCrLf)
+        Dim Eins = String.Join(vbTab, Enumerable.Repeat("1", 20)) & vbCrLf
+        File.WriteAllText(Basis & "appdata/PM_Konfiguration/VA_PM_config_Zuordnung.CFG", Kopf("Zuordnungsdatei") &
+                          "1 2 3 4 0 5 6 0 0 0 0 0 0 0 7 8 0 0 0 0".Replace(" ", vbTab) & vbCrLf & Eins &
+                          "1 2 3 4 10 5 6 0 0 0 0 0 0 0 7 8 9 0 0 0".Replace(" ", vbTab) & vbCrLf & Eins)
+        ' AD_0.Mod_5 back to its first shapes, empty
+        If Formen Is Nothing Then
+            Formen = New Dictionary(Of FieldInfo, Integer())
+            For Each fi In GetType(Mod_5).GetFields(BindingFlags.Public Or BindingFlags.Static).Where(Function(x) x.FieldType.IsArray)
+                Dim a = CType(fi.GetValue(Nothing), Array)
+                Formen(fi) = Enumerable.Range(0, a.Rank).Select(Function(r) a.GetLength(r)).ToArray()
+            Next
+        End If
+        For Each kv In Formen
+            kv.Key.SetValue(Nothing, Array.CreateInstance(kv.Key.FieldType.GetElementType(), kv.Value))
+        Next
+    End Sub
+
+    ''' <summary>Like Beantworten, but a fault in Aktion closes the dialog and fails the test, and an
+    ''' answer still waiting when the test ends is dropped.</summary>
+    Public Sub Antwort(ByVal Typ As String, ByVal Aktion As Action(Of Form))
+        Dim Uhr As New Timer With {.Interval = 100}
+        Offen.Add(Uhr)
+        AddHandler Uhr.Tick, Sub()
+                                 Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().Name.EndsWith(Typ))
+                                 If f Is Nothing Then Return
+                                 Uhr.Stop()
+                                 Offen.Remove(Uhr)
+                                 Try
+                                     Aktion(f)
+                                 Catch ex As Exception
+                                     If Fehler Is Nothing Then Fehler = If(TryCast(ex, TargetInvocationException)?.InnerException, ex)
+                                     If f.Visible Then f.Close()
+                                 End Try
+                             End Sub
+        Uhr.Start()
+    End Sub
+
+    ''' <summary>Runs Schritte on the window thread and fails the test with the first fault.</summary>
+    Public Sub Ausfuehren(ByVal Schritte As Action)
+        Fehler = Nothing
+        Fenster(Sub()
+                    Try
+                        Schritte()
+                    Finally
+                        For Each u In Offen : u.Stop() : Next
+                        Offen.Clear()
+                    End Try
+                End Sub)
+        If Fehler IsNot Nothing Then ExceptionDispatchInfo.Capture(Fehler).Throw()
+    End Sub
+
+    ''' <summary>Answers the settings dialog with OK and the preview by printing its document through a
+    ''' PreviewPrintController: the pages printed until HasMorePages ends (-1 if it never ends).</summary>
+    Public Sub Druck_zaehlen(ByVal Ergebnis As Action(Of Integer))
+        Antwort("F_Print_Main", Sub(d) Klick(Feld(d, "Button_OK")))
+        Antwort("PrintPreviewDialog", Sub(d)
+                                          Dim n = 0, Ende = False
+                                          Dim Dok = CType(d, PrintPreviewDialog).Document
+                                          AddHandler Dok.PrintPage, Sub(s, e)
+                                                                        n += 1
+                                                                        Ende = Not e.HasMorePages
+                                                                    End Sub
+                                          Dok.PrintController = New PreviewPrintController()
+                                          Try
+                                              Dok.Print()
+                                          Finally
+                                              d.Close()
+                                          End Try
+                                          Ergebnis(If(Ende, n, -1))
+                                      End Sub)
+    End Sub
+
+    ''' <summary>A raw data file of the lab machine in the temp folder: a title line, then tab rows.</summary>
+    Public Function Messdatei(ByVal Name As String, ByVal Zeilen As IEnumerable(Of Double()), Optional ByVal Spalten As String = "t N T F rad1 rad2 vert1 vert2") As String
+        Dim Pfad = Basis & "daten/" & Name
+        Using w As New StreamWriter(Pfad)
+            w.WriteLine(Spalten.Replace(" ", vbTab))
+            For Each z In Zeilen
+                w.WriteLine(String.Join(vbTab, z.Select(Function(v) v.ToString("0.######", CultureInfo.InvariantCulture))))
+            Next
+        End Using
+        Return Pfad
+    End Function
+
+    ''' <summary>Load cycles 1..n of f Hz with Proben samples each: t, N, then Werte(N, phase).</summary>
+    Public Iterator Function Zyklen(ByVal n As Integer, ByVal Proben As Integer, ByVal f As Double, ByVal Werte As Func(Of Integer, Double, Double())) As IEnumerable(Of Double())
+        For N_ = 1 To n
+            For j = 0 To Proben - 1
+                Yield {((N_ - 1) * Proben + j) / (Proben * f), N_}.Concat(Werte(N_, 2 * Math.PI * j / Proben)).ToArray()
+            Next
+        Next
+    End Function
+
+End Module
+
+' 012 SELMEVO: the lab test evaluation window F_VA_main_, opened as F_AD_Main opens it, one test
+' per evaluation type with raw data made here, then the error paths.
+Public Class SelmevoTests
+
+    Sub New()
+        Einrichten()
+    End Sub
+
+    ' 10 Hz, 40 samples a cycle: F = 1500 + 1400 cos, s(h) in phase 0.35 and s(v) in phase 0.45
+    ' behind it (E = 5000 N/mm² in the indirect tensile test).
+    Private Shared Function Sinusversuch() As String
+        Return Messdatei("SZSV.TXT", Zyklen(110, 40, 10, Function(N, w) {20, 1500 + 1400 * Math.Cos(w), 0.001335 * (1 + Math.Cos(w - 0.35)), 0.001335 * (1 + Math.Cos(w - 0.35)), 0.02 + 0.01 * Math.Cos(w - 0.45), 0.02 + 0.01 * Math.Cos(w - 0.45)}))
+    End Function
+
+    ' The same with E(N) = 6000 (1 - 0.6 (N / 1000)³) over 1000 cycles: the energy ratio N·E(N)
+    ' is a quartic with its maximum at N = 1000 · 2.4^(-1/3) = 747.
+    Private Shared Function Ermuedungsversuch() As String
+        Return Messdatei("Erm.TXT", Zyklen(1000, 20, 10, Function(N, w)
+                                                             Dim s = 0.0011125 / (1 - 0.6 * (N / 1000.0) ^ 3) * (1 + Math.Cos(w - 0.35))
+                                                             Return {20, 1500 + 1400 * Math.Cos(w), s, s, 0.02 + 0.01 * Math.Cos(w - 0.45), 0.02 + 0.01 * Math.Cos(w - 0.45)}
+                                                         End Function))
+    End Function
+
+    ' Impulse load 1 Hz up to 1000 N, permanent deformation 0.1 N^0.3 (its zero 0.09 in the first
+    ' cycle) plus 0.1 mm elastic under full load.
+    Private Shared Function Impulsversuch() As String
+        Return Messdatei("zSEV.TXT", Zyklen(2500, 8, 1, Function(N, w)
+                                                           Dim F = Math.Max(5, 500 * (1 - Math.Cos(w)))
+                                                           Dim v = If(N = 1 And w > 0 And w < 1, 0.09, 0.1 * N ^ 0.3 + F / 10000)
+                                                           Return {50, F, 0, 0, v, v}
+                                                       End Function))
+    End Function
+
+    ' Cooling from 20 °C by 0.25 K/min, cryogenic stress 0.0005 (T - 20)² on 50 × 50 mm until the
+    ' failure at Tbruch, then 25 N left.
+    Private Shared Function Abkuehlversuch(ByVal Tbruch As Double) As String
+        Return Messdatei("TSRST" & Tbruch & ".TXT", Enumerable.Range(0, CInt((20 - Tbruch) * 4) + 12).Select(
+                         Function(i) New Double() {60 * i, 1, 20 - 0.25 * i, If(20 - 0.25 * i >= Tbruch, 0.0005 * (0.25 * i) ^ 2 * 2500, 25), 0, 0, 0, 0}))
+    End Function
+
+    ' Tensile test: F rises to beta · 2500 mm² in 100 steps, then falls to 0 in 5.
+    Private Shared Function Zugversuch(ByVal beta As Double) As String
+        Return Messdatei("UTST" & beta & ".TXT", Enumerable.Range(1, 105).Select(
+                         Function(i) New Double() {0.1 * (i - 1), 1, 20, beta * 2500 * If(i <= 100, i / 100, (105 - i) / 5), 0, 0, 0.01, 0.01}))
+    End Function
+
+    ''' <summary>Opens F_VA_main_ through SELMEVO_Start as F_AD_Main does, runs Schritte in it and
+    ''' closes it through its back button.</summary>
+    Private Sub Im_Fenster(ByVal Schritte As Action(Of Form))
+        Ausfuehren(Sub()
+                       Antwort("F_VA_main_", Sub(f)
+                                                 Try
+                                                     Schritte(f)
+                                                 Finally
+                                                     Klick(Feld(f, "PicBox_Back"))
+                                                 End Try
+                                             End Sub)
+                       SELMEVO.SELMEVO_main.SELMEVO_Start()
+                   End Sub)
+    End Sub
+
+    Private Shared Sub Neue_Serie(ByVal f As Form, ByVal Name As String, ByVal Auswahl As Integer)
+        Antwort("F_VA_AWG_TP_neu_", Sub(d)
+                                        CType(Feld(d, "VA_AWG_txt"), TextBox).Text = Name
+                                        CType(Feld(d, "VA_AWG_VAusw_combo"), ComboBox).SelectedIndex = Auswahl
+                                        Klick(Feld(d, "Button_speichern"))
+                                    End Sub)
+        Klick(Feld(f, "PicBox_New"))
+        Assert.Equal(Name, CStr(VA_AWG_config(0, 0)))
+    End Sub
+
+    ' A series made by an earlier version: its .AWC with method, test and geometry.
+    Private Shared Sub Serie_oeffnen(ByVal f As Form, ByVal Name As String, Optional ByVal Verf As Integer = 0, Optional ByVal Art As Integer = 0)
+        If Verf > 0 Then
+            Directory.CreateDirectory(Prog_Projekt_Pfad & "Versuche/" & Name)
+            Dim d = New String("-"c, 113)
+            File.WriteAllLines(Prog_Projekt_Pfad & "Versuche/" & Name & "/" & Name & ".AWC", {d, "Auswertungsserie: " & Name, d, "Versuchsauswahl :x", "Index :" & Verf,
+                               "Versuchsart :x", "Index :" & Art, "PK Geometrie :zylindrisch", "Index :1", "PM Konfiguration :Probe", "Index :1", d, "VA Status :0"})
+        End If
+        Antwort("F_VA_AWG_open_", Sub(d)
+                                      Dim g As DataGridView = Feld(d, "DataGrid_Datei")
+                                      Dim i = g.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = Name).Index
+                                      GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(g, {New DataGridViewCellEventArgs(4, i)})
+                                  End Sub)
+        Klick(Feld(f, "PicBox_open"))
+        Assert.Equal(Name, CStr(VA_AWG_config(0, 0)))
+    End Sub
+
+    ' Clicks Knopf, picks Datei in the file dialog and enters the specimen and test data, one value
+    ' per row of the data dialog (";"-separated, empty rows left as they are).
+    Private Shared Sub Einlesen(ByVal f As Form, ByVal Knopf As String, ByVal Datei As String, ByVal Werte As String, Optional ByVal Fertig As String = "Button_OK")
+        Antwort("DialogForm", Sub(d)
+                                  Alle(Of ComboBox)(d).First(Function(c) c.Visible And c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = Datei
+                                  Klick(Alle(Of Button)(d).First(Function(b) b.Visible And {"Open", "Öffnen"}.Contains(b.Text.Replace("&", ""))))
+                              End Sub)
+        Antwort("F_VA_MWD_Daten_aus_txt_", Sub(d)
+                                               Dim g As DataGridView = Feld(d, "DataGrid_MWD")
+                                               Dim w = Werte.Split(";"c)
+                                               For i = 0 To w.Length - 1
+                                                   If w(i) <> "" Then g.Rows(i).Cells(1).Value = w(i)
+                                               Next
+                                               Klick(Feld(d, Fertig))
+                                           End Sub)
+        Klick(Feld(f, Knopf))
+    End Sub
+
+    ' Read out, sine regression, evaluation: the steps after a file is read.
+    Private Shared Sub Auswerten(ByVal f As Form)
+        Klick(Feld(f, "StB_Button_DatenAuslesen"))
+        Antwort("F_VA_RegPara_", Sub(d) Klick(Feld(d, "Button_OK")))
+        Klick(Feld(f, "StB_Button_Regression"))
+        Klick(Feld(f, "StB_Button_Auswertung_VD"))
+    End Sub
+
+    ' the evaluation's view, and its values taken into the summary
+    Private Shared Sub Uebernehmen(ByVal f As Form)
+        Klick(Feld(f, "Button2"))
+        Klick(Feld(f, "StB_Button_Daten_uebernehmen"))
+    End Sub
+
+    Private Shared Function Alle(Of T As Control)(ByVal c As Control) As List(Of T)
+        Dim r = c.Controls.OfType(Of T).ToList()
+        For Each k As Control In c.Controls
+            r.AddRange(Alle(Of T)(k))
+        Next
+        Return r
+    End Function
+
+    Private Shared Function Zelle(ByVal f As Form, ByVal Tabelle As String, ByVal Zeile As Integer, Optional ByVal Spalte As Integer = 1) As Double
+        Return Func_2.Str2Val(CType(Feld(f, Tabelle), DataGridView).Rows(Zeile).Cells(Spalte).Value)
+    End Function
+
+    ' result list entry n (1-based) of the evaluation
+    Private Shared Function Erg(ByVal f As Form, ByVal n As Integer) As Double
+        Return Zelle(f, "VA_AWT_DataGrid_Erg", n - 1)
+    End Function
+
+    Private Shared Sub Drucken_pruefen(ByVal f As Form, ByVal Seiten As Integer)
+        Dim n = 0
+        Druck_zaehlen(Sub(x) n = x)
+        Klick(Feld(f, "PicBox_Print"))
+        Assert.Equal(Seiten, n)
+    End Sub
+
+    <Fact>
+    Public Sub Stiffness_series_gives_the_modulus_saves_reopens_and_prints()
+        Dim Datei = Sinusversuch()
+        Im_Fenster(Sub(f)
+                       Assert.Equal("Probe", CType(Feld(f, "Main_txt_PM"), TextBox).Text)
+                       Neue_Serie(f, "SZSV26", 1)
+                       Assert.Equal(1, CInt(VA_AWG_config(1, 2)))
+                       Einlesen(f, "StB_Button_DateiEinlesen", Datei, "PK1;;60;150;2,4;10;20;98;102")
+                       Assert.Equal(4400, CInt(VA_MWD_Rohdaten(0, 0)))
+                       Auswerten(f)
+                       Assert.Equal(200, CInt(VA_MWD_Daten(0, 0)))
+                       Assert.Equal(2800, Erg(f, 8), 0)
+                       Dim E = Erg(f, 19)
+                       Assert.InRange(E, 4950, 5050)
+                       Assert.Equal(0.35, Erg(f, 22), 2)
+                       Uebernehmen(f)
+                       Klick(Feld(f, "PicBox_Save"))
+                       Assert.Contains("PK1", File.ReadAllText(Prog_Projekt_Pfad & "Versuche/SZSV26/SZSV26.AZF"))
+                       VA_AWG_ZF_Erg = New Object(2, 2) {}
+                       Serie_oeffnen(f, "SZSV26")
+                       Assert.Equal(1, CInt(VA_AWG_ZF_Erg(0, 1)))
+                       Assert.Equal(E, Func_2.Str2Val(VA_AWG_ZF_Erg(3, 19)))
+                       Drucken_pruefen(f, 2)
+                   End Sub)
+    End Sub
+
+    ' the test machine configuration chosen in its dialog
+    Private Shared Sub Pruefmaschine(ByVal f As Form, ByVal Nr As Integer)
+        Antwort("F_VA_PMConfig_", Sub(d)
+                                      CType(Feld(d, "Combo_PM_Bez"), ComboBox).SelectedIndex = Nr
+                                      Klick(Feld(d, "Button_OK"))
+                                  End Sub)
+        Klick(Feld(f, "PicBox_PMConfig"))
+    End Sub
+
+    ' three TSRST specimens failing at -24, -25 and -26 °C
+    Private Shared Sub TSRST_Serie(ByVal f As Form, ByVal Name As String)
+        Neue_Serie(f, Name, 2)
+        For k = 1 To 3
+            Einlesen(f, "StB_Button_DatenEinlesen_AbkV", Abkuehlversuch(-23 - k), "T" & k & ";;160;50;50;2,4")
+            Assert.Equal(-23 - k, Zelle(f, "VA_DataGrid_AbkV_Erg", 7), 0)
+            Klick(Feld(f, "StB_Button_DatenUebernehmen_AbkV"))
+            Assert.True(File.Exists(Prog_Projekt_Pfad & "Versuche/" & Name & "/T" & k & ".EVD"))
+        Next
+        Assert.Equal(3, CInt(VA_AWG_ZF_Erg(0, 1)))
+    End Sub
+
+    <Fact>
+    Public Sub Fatigue_test_finds_the_macro_crack_at_the_maximum_of_the_energy_ratio()
+        Dim Datei = Ermuedungsversuch()
+        Im_Fenster(Sub(f)
+                       Neue_Serie(f, "SZSV24", 0)
+                       Einlesen(f, "StB_Button_DateiEinlesen", Datei, "E1;;60;150;2,4;10;20;98;102")
+                       Auswerten(f)
+                       Assert.InRange(Erg(f, 19), 5940, 6060)
+                       Assert.InRange(Erg(f, 23), 740, 754)
+                       Assert.True(File.Exists(Prog_Projekt_Pfad & "Versuche/SZSV24/E1_ER.txt"))
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Master_curve_of_the_summary_gives_the_sigmoid_it_was_made_from()
+        Im_Fenster(Sub(f)
+                       Neue_Serie(f, "SZSVHK", 1)
+                       ' twelve results as Daten übernehmen adds them: E(T, f) on a sigmoid of the reduced frequency
+                       Dim Daten = GetType(SELMEVO.SELMEVO_main).Assembly.GetType("SELMEVO.SELMEVO_Daten")
+                       For Each T In {-10, 0, 10, 20, 30, 40}
+                           For Each fr In {1.0, 10.0}
+                               Dim x = Math.Log10(fr) + 8000 * (1 / (T + 273.15) - 1 / 293.15) / Math.Log(10)
+                               Dim E = 30000 / (1 + Math.Exp(-1.1 * x + 0.3))
+                               Dim d(22) As Object
+                               d(0) = 22 : d(1) = "P" & T & "_" & fr : d(2) = CDbl(T) : d(3) = fr : d(7) = "98-102"
+                               d(18) = 0.1 : d(19) = Math.Round(E) : d(22) = 1.2 * (1 - E / 30000)
+                               Daten.GetMethod("VA_AWG_ZF_hinzufuegen").Invoke(Nothing, {d})
+                           Next
+                       Next
+                       Daten.GetMethod("VA_AWG_ZF_Ansicht").Invoke(Nothing, {0, -1, f})
+                       Klick(Feld(f, "Button4"))
+                       CType(Feld(f, "StB_Check_Tuf_TP"), CheckBox).Checked = False
+                       Klick(Feld(f, "StB_Button_GM_Daten"))
+                       Antwort("F_VA_GM_RegPara_", Sub(d) Klick(Feld(d, "Button_OK")))
+                       Klick(Feld(f, "StB_Button_GM_bestimmen"))
+                       Assert.InRange(Zelle(f, "VA_AWT_DataGrid_GrenzM_Para", 1), 29700, 30300)
+                       Klick(Feld(f, "Button5"))
+                       Klick(Feld(f, "StB_Button_HK_Daten"))
+                       Antwort("F_VA_HK_Para_", Sub(d) Klick(Feld(d, "Button_OK")))
+                       Klick(Feld(f, "StB_Button_HK_bestimmen"))
+                       Assert.Equal(8000, Zelle(f, "VA_AWT_DataGrid_MasterE_Para", 3), 0)
+                       Assert.Equal(-1.1, Zelle(f, "VA_AWT_DataGrid_MasterE_Para", 4), 2)
+                       Assert.Equal(0.3, Zelle(f, "VA_AWT_DataGrid_MasterE_Para", 5), 2)
+                       Assert.True(File.Exists(Prog_Projekt_Pfad & "Versuche/SZSVHK/SZSVHK.HKB"))
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TSRST_series_gives_failure_temperatures_and_the_cryogenic_stress_function()
+        Im_Fenster(Sub(f)
+                       TSRST_Serie(f, "TSRST1")
+                       Klick(Feld(f, "Button4"))
+                       Klick(Feld(f, "StB_Button_TSRST_Daten"))
+                       Antwort("F_VA_TSRST_RegPara_", Sub(d) Klick(Feld(d, "Button_OK")))
+                       Klick(Feld(f, "StB_Button_TSRST_Para_bestimmen"))
+                       ' sigma(T) = 0.0005 T² - 0.02 T + 0.2
+                       Assert.Equal(0.0005, Zelle(f, "VA_AWT_DataGrid_TSRST_Para", 2), 5)
+                       Assert.Equal(-0.02, Zelle(f, "VA_AWT_DataGrid_TSRST_Para", 3), 4)
+                       Assert.Equal(0.2, Zelle(f, "VA_AWT_DataGrid_TSRST_Para", 4), 2)
+                       Assert.True(File.Exists(Prog_Projekt_Pfad & "Versuche/TSRST1/TSRST1.AVP"))
+                       Klick(Feld(f, "PicBox_Save"))
+                       Drucken_pruefen(f, 2)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UTST_series_gives_tensile_strength_and_its_reserve_over_a_TSRST_series()
+        Im_Fenster(Sub(f)
+                       TSRST_Serie(f, "TSRST1")
+                       Klick(Feld(f, "PicBox_Save"))
+                       Neue_Serie(f, "UTST1", 3)
+                       For Each x In {(20, 1.5), (5, 3.0), (-10, 4.5), (-25, 5.0)}
+                           Einlesen(f, "StB_Button_DatenEinlesen_AbkV", Zugversuch(x.Item2), "Z;;160;50;50;2,4;" & x.Item1)
+                           Klick(Feld(f, "StB_Button_DatenUebernehmen_AbkV"))
+                       Next
+                       Assert.Equal(4, CInt(VA_AWG_ZF_Erg(0, 1)))
+                       Assert.Equal(3.0, Func_2.Str2Val(VA_AWG_ZF_Erg(4, 9)), 2)
+                       Klick(Feld(f, "Button3"))
+                       Klick(Feld(f, "StB_Button_TSRST_Daten"))
+                       Klick(Feld(f, "StB_Button_TSRST_Para_bestimmen"))
+                       Assert.True(File.Exists(Prog_Projekt_Pfad & "Versuche/UTST1/UTST1.ZFP"))
+                       Klick(Feld(f, "Button4"))
+                       Antwort("F_VA_AWG_open_", Sub(d)
+                                                     Dim g As DataGridView = Feld(d, "DataGrid_Datei")
+                                                     Dim i = g.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "TSRST1").Index
+                                                     GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(g, {New DataGridViewCellEventArgs(4, i)})
+                                                 End Sub)
+                       Klick(Feld(f, "StB_Button_UTST_ZugFR_AbkVladen"))
+                       Assert.Equal("TSRST1", CType(Feld(f, "StB_TextBox_UTST_ZugFR_AbkV"), TextBox).Text)
+                       Klick(Feld(f, "StB_Button_UTST_ZugFR_bestimmen"))
+                       Assert.InRange(Zelle(f, "VA_AWT_DataGrid_UTST_ZugFR", 0), 4.9, 5.1)
+                       Klick(Feld(f, "PicBox_Save"))
+                       Drucken_pruefen(f, 2)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Cyclic_shear_bond_evaluates_a_single_test_and_a_whole_series_file()
+        ' three blocks of 30 cycles at 20, 10 and 0 °C with ΔF 2000, 3000 and 4000 N
+        Dim Serie = Messdatei("ZSV.TXT", Enumerable.Range(0, 3).SelectMany(Function(b) Zyklen(30, 40, 10, Function(N, w) {20 - 10 * b, (1000 + 500 * b) * (1 + Math.Cos(w)), 0.001, 0.001, 0.02 + 0.01 * Math.Cos(w - 0.3), 0.02 + 0.01 * Math.Cos(w - 0.3), 10, 300}).
+                                             Select(Function(z) z.Select(Function(v, k) If(k = 0, v + 3 * b, If(k = 1, v + 30 * b, v))).ToArray())), "t N T F rad1 rad2 vert1 vert2 f p")
+        Dim Datei = Sinusversuch()
+        Im_Fenster(Sub(f)
+                       Serie_oeffnen(f, "ZSV1", 4, 5)
+                       Einlesen(f, "StB_Button_DateiEinlesen", Datei, "S1;;60;150;2,4;10;20;98;102")
+                       Auswerten(f)
+                       ' sigma = ΔF / A and S = sigma / Δs(v)
+                       Assert.Equal(2800 / 17671.46, Erg(f, 17), 3)
+                       Assert.Equal(2800 / 17671.46 / 0.02, Erg(f, 18), 1)
+                       Uebernehmen(f)
+                       Pruefmaschine(f, 1)
+                       Einlesen(f, "StB_Button_DateiEinlesen", Serie, "S2;;60;150;2,4;10;20;1;5", "Button_Serie")
+                       Assert.Equal(4, CInt(VA_AWG_ZF_Erg(0, 1)))
+                       Assert.Equal(3000, Func_2.Str2Val(VA_AWG_ZF_Erg(5, 8)), -1)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Dynamic_stamp_test_gives_the_permanent_deformation_and_prints()
+        Dim Datei = Impulsversuch()
+        Dim ET = 0.1 * 2500 ^ 0.3 + 0.0005 - 0.09
+        Im_Fenster(Sub(f)
+                       Neue_Serie(f, "ZSEV1", 5)
+                       Einlesen(f, "StB_Button_DateiEinlesen", Datei, "S1;;100;150;2,4;50;40;1;2500")
+                       Klick(Feld(f, "StB_Button_DatenAuslesen"))
+                       Assert.Equal(2500.0, VA_MWD_Daten_long(0, 0))
+                       Assert.Equal(ET, VA_MWD_Daten_long(2500, 4), 3)
+                       Klick(Feld(f, "StB_Button_Regression"))
+                       Klick(Feld(f, "StB_Button_Auswertung_VD"))
+                       Assert.Equal(ET, Erg(f, 13), 2)
+                       Uebernehmen(f)
+                       Assert.True(File.Exists(Prog_Projekt_Pfad & "Versuche/ZSEV1/S1.EVD"))
+                       Klick(Feld(f, "PicBox_Save"))
+                       Drucken_pruefen(f, 2)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Compression_test_prepares_strain_and_stress_per_cycle()
+        Dim Datei = Impulsversuch()
+        Im_Fenster(Sub(f)
+                       Neue_Serie(f, "DSV1", 6)
+                       Einlesen(f, "StB_Button_DateiEinlesen", Datei, "D1;;60;150;2,4;20;1;2500")
+                       Klick(Feld(f, "StB_Button_DatenAuslesen"))
+                       Assert.Equal(2500.0, VA_MWD_Daten_long(0, 0))
+                       ' strain = deformation / height in ‰, stress = F / A
+                       Assert.Equal(VA_MWD_Daten_long(1000, 10) / 60 * 1000, VA_MWD_Daten_long(1000, 4), 6)
+                       Assert.Equal(1000 / 17671.46, VA_MWD_Daten_long(1000, 7), 4)
+                       Assert.True(CType(Feld(f, "StB_Button_Auswertung_VD"), Button).Enabled)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Uniaxial_stiffness_is_stress_over_vertical_strain()
+        Dim Datei = Sinusversuch()
+        Im_Fenster(Sub(f)
+                       Serie_oeffnen(f, "UNI1", 2, 1)
+                       Einlesen(f, "StB_Button_DateiEinlesen", Datei, "U1;;60;150;;2,4;10;20;98;102")
+                       Auswerten(f)
+                       Assert.Equal(0.2, Erg(f, 19), 3)
+                       Assert.InRange(Erg(f, 22), 2800 / 17671.46 / 0.0002 - 5, 2800 / 17671.46 / 0.0002 + 5)
+                       Assert.Equal(0.45, Erg(f, 24), 2)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Four_point_bending_gives_the_stiffness_of_EN_12697_26_annex_B()
+        Dim Datei = Sinusversuch()
+        Im_Fenster(Sub(f)
+                       Neue_Serie(f, "PB1", 8)
+                       Einlesen(f, "StB_Button_DateiEinlesen", Datei, "B1;;400;50;50;2,4;2500;;;;;200;300;;10;20;98;102")
+                       Auswerten(f)
+                       Dim L = 420.0, A = 140.0, x = 210.0
+                       Dim Rx = 12 * L ^ 3 / (A * (3 * L * x - 3 * x ^ 2 - A ^ 2))
+                       Dim RA = 12 * L ^ 3 / (A * (3 * L * A - 3 * A ^ 2 - A ^ 2))
+                       Dim M = Rx / Math.PI ^ 4 * 2.5 + Rx / RA * 0.2 + 0.3
+                       Dim gam = 12 * L ^ 3 / (Rx * 50 * 50 ^ 3)
+                       Dim E1 = gam * (1400 / 0.01 * Math.Cos(0.45) + M * (20 * Math.PI) ^ 2 * 0.001), E2 = gam * 1400 / 0.01 * Math.Sin(0.45)
+                       Assert.Equal(Rx, Erg(f, 19), 3)
+                       Assert.InRange(Erg(f, 25) / Math.Sqrt(E1 ^ 2 + E2 ^ 2), 0.99, 1.01)
+                       Assert.Equal(3 * 1400 * 140 / (50 * 50 ^ 2), Erg(f, 28), 3)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Uniaxial_fatigue_gives_stress_stiffness_and_the_last_cycle()
+        Dim Datei = Ermuedungsversuch()
+        Im_Fenster(Sub(f)
+                       Neue_Serie(f, "UC1", 4)
+                       Einlesen(f, "StB_Button_DateiEinlesen", Datei, "C1;;160;50;50;2,4;10;20;98;102")
+                       Auswerten(f)
+                       Assert.Equal(2800 / 2500.0, Erg(f, 17), 3)
+                       Assert.InRange(Erg(f, 18), 5590, 5610)
+                       Assert.InRange(Erg(f, 20), 990, 1000)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub New_test_machine_configuration_is_stored_and_chosen()
+        Im_Fenster(Sub(f)
+                       Antwort("F_VA_PMConfig_", Sub(d)
+                                                     Antwort("F_VA_neu_", Sub(n)
+                                                                              CType(Feld(n, "TextBox_Bez"), TextBox).Text = "Probe3"
+                                                                              Klick(Feld(n, "Button_OK"))
+                                                                          End Sub)
+                                                     Antwort("F_VA_PMConfig_bearbeiten_", Sub(b)
+                                                                                              CType(Feld(b, "Combo_PM_local_global"), ComboBox).SelectedIndex = 0
+                                                                                              CType(Feld(b, "TextBox_PM_Bez"), TextBox).Text = "Probe3"
+                                                                                              CType(Feld(b, "VA_PM_TZei_combo"), ComboBox).SelectedIndex = 0
+                                                                                              CType(Feld(b, "VA_PM_DaZ_txt"), TextBox).Text = "2"
+                                                                                              CType(Feld(b, "VA_PM_ASp_txt"), TextBox).Text = "8"
+                                                                                              Klick(Feld(b, "Button_OK"))
+                                                                                          End Sub)
+                                                     Klick(Feld(d, "PicBox_PMCNew"))
+                                                     Dim c As ComboBox = Feld(d, "Combo_PM_Bez")
+                                                     c.SelectedIndex = c.Items.Count - 1
+                                                     Klick(Feld(d, "Button_OK"))
+                                                 End Sub)
+                       Klick(Feld(f, "PicBox_PMConfig"))
+                       Assert.Equal("Probe3", CType(Feld(f, "Main_txt_PM"), TextBox).Text)
+                   End Sub)
+        Dim t = File.ReadAllText(Basis & "appdata/PM_Konfiguration/VA_PM_config.CFG")
+        Assert.Contains("Anzahl Konfigurationen: 3", t)
+        Assert.Contains("Probe3", t)
+        Assert.Contains("Anzahl Konfigurationen: 3", File.ReadAllText(Basis & "appdata/PM_Konfiguration/VA_PM_config_Zuordnung.CFG"))
+    End Sub
+
+    <Fact>
+    Public Sub Load_cycle_range_of_a_frequency_is_changed_in_its_dialog()
+        Im_Fenster(Sub(f)
+                       Neue_Serie(f, "LW1", 1)
+                       Assert.Equal(6, CInt(VA_MWD_LW_Bereich(0, 0)))
+                       Antwort("F_VA_LWBereich_", Sub(d)
+                                                      Dim g As DataGridView = Feld(d, "VA_datagrid_LWBereich")
+                                                      Assert.Equal(98.0, Func_2.Str2Val(g.Rows(0).Cells(1).Value))
+                                                      g.Rows(0).Cells(1).Value = "90"
+                                                      Klick(Feld(d, "Button_OK"))
+                                                  End Sub)
+                       Klick(Feld(f, "LastwechselbereichToolStripMenuItem"))
+                       Assert.Equal(90.0, Func_2.Str2Val(VA_MWD_LW_Bereich(1, 2)))
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Empty_series_and_unfit_raw_data_are_refused()
+        Dim Falsch = Basis & "daten/falsch.TXT"
+        File.WriteAllLines(Falsch, {"t;N;F", "0,1;1;100", "0,2;1;200"})
+        Dim Datei = Sinusversuch()
+        Dim Meldung = ""
+        Dim Melden = Sub() Antwort("MessageBoxForm", Sub(d)
+                                                         Meldung = CStr(Feld(d, "msgbox_text"))
+                                                         d.Close()
+                                                     End Sub)
+        Im_Fenster(Sub(f)
+                       Neue_Serie(f, "FEHLER1", 1)
+                       ' no report without results; the empty series is stored and read back
+                       Dim Seiten = 0
+                       Druck_zaehlen(Sub(n) Seiten = n)
+                       Klick(Feld(f, "PicBox_Print"))
+                       Assert.Equal(0, Seiten)
+                       Klick(Feld(f, "PicBox_Save"))
+                       VA_AWG_ZF_Erg = New Object(2, 2) {}
+                       Serie_oeffnen(f, "FEHLER1")
+                       Assert.Equal(0, CInt(VA_AWG_ZF_Erg(0, 1)))
+                       Assert.Equal(22, CInt(VA_AWG_ZF_Erg(0, 2)))
+                       ' a file with other columns than the configuration
+                       Melden()
+                       Einlesen(f, "StB_Button_DateiEinlesen", Falsch, "X;;60;150;2,4;10;20;98;102")
+                       Assert.Contains("Spaltenanzahl", Meldung)
+                       Assert.False(CType(Feld(f, "StB_Button_DatenAuslesen"), Button).Enabled)
+                       ' a load cycle range the file does not have
+                       Einlesen(f, "StB_Button_DateiEinlesen", Datei, "PK1;;60;150;2,4;10;20;500;504")
+                       Melden()
+                       Klick(Feld(f, "StB_Button_DatenAuslesen"))
+                       Assert.Contains("Lastwechselbereich", Meldung)
+                       Assert.False(CType(Feld(f, "StB_Button_Regression"), Button).Enabled)
+                   End Sub)
+    End Sub
+
+End Class
