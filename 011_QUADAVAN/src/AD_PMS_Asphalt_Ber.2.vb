@@ -140,6 +140,19 @@ L1:
                     Prob_Mat_Diskr(s, 6) = 1
                     Prob_Mat_Diskr(s, 7) = PMS_KlAnz(2)
                     Prob_Mat_Diskr(s, 8) = 0.01
+                    ' Without measured data in the database only one class is possible (as F_RSO_Asphalt_Diskr_Mat_).
+                    For j = 1 To MDB_Daten_Steif(0, 0)
+                        If MDB_Daten_Steif(j, 1) = Prog_Aufbau(s, 2) Then
+                            If MDB_Daten_prob(j, If(MDB_Daten_Steif(0, 1) = 3, 4, 2)) = 0 Then
+                                Prob_Mat_Diskr(s, 4) = 1
+                                Prob_Mat_Diskr(s, 5) = 0
+                            End If
+                            If MDB_Daten_prob(j, If(MDB_Daten_Steif(0, 1) = 3, 8, 4)) = 0 Then
+                                Prob_Mat_Diskr(s, 7) = 1
+                                Prob_Mat_Diskr(s, 8) = 0
+                            End If
+                        End If
+                    Next j
                 Else
                     Prob_Mat_Diskr(s, 3) = 0
                     Prob_Mat_Diskr(s, 4) = 1

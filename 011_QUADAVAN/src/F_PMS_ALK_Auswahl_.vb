@@ -13,7 +13,7 @@ Public Class F_PMS_ALK_Auswahl_
         ' With no entry chosen, the dialog stays open and Prog_Abfrage stays unchanged.
         If ComboBox_ALK.SelectedIndex <> -1 Then
             Prog_Abfrage = 1
-            Me.Hide()
+            Me.Close()
         End If
 
     End Sub

@@ -11,7 +11,7 @@ Public Class F_PMS_Datei_oeffnen_
         If anz_col = 2 Then                              'Zeile zum auswählen für Datei-Aufruf
 
             Prog_Abfrage = anz_row
-            Me.Hide()
+            Me.Close()
         End If
     End Sub
 

@@ -18,11 +18,11 @@ Public Class F_PMS_ParaProb_
     Private Sub Button_OK_Click(sender As Object, e As EventArgs) Handles Button_OK.Click
         ' The caller reads the boxes after the dialog; Hide keeps them.
         Prog_Abfrage = 1
-        Hide()
+        Close()
     End Sub
 
     Private Sub Button_Abbrechen_Click(sender As Object, e As EventArgs) Handles Button_Abbrechen.Click
         Prog_Abfrage = 2
-        Hide()
+        Close()
     End Sub
 End Class

@@ -83,7 +83,7 @@ Public Class F_RDO_AF_harmonisiert_
         ' Without a selection the click is ignored and the dialog stays open.
         If (Combo_Aufbau.SelectedIndex + 1) > 0 Then
             Prog_Abfrage = 1
-            Me.Hide()
+            Me.Close()
         End If
     End Sub
 

@@ -31,7 +31,7 @@ Public Class F_RDO_Asphalt_SDicke_anpassen_
         ' Outside 1 to 100 the dialog stays open and shows no message.
         If myAlphaObj > 0 And myAlphaObj <= 100 Then
             Prog_Abfrage = 1
-            Me.Hide()
+            Me.Close()
 
         End If
 

@@ -71,7 +71,7 @@ Public Class F_RDO_RSO_Datei_oeffnen_
             temp_Cell(1) = row_index
             temp_Cell(2) = col_index
             Prog_Abfrage = 1
-            Me.Hide()
+            Me.Close()
 
         End If
 

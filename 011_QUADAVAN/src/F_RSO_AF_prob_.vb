@@ -120,7 +120,7 @@ Public Class F_RSO_AF_prob_
         If index_probvdf > 0 And BK > 0 And AusfW > 0 Then
 
             Prog_Abfrage = 1        'verdeckter Form-Unload
-            Me.Hide()               'verdeckter Form-Unload
+            Me.Close()               'verdeckter Form-Unload
         End If
 
     End Sub

@@ -38,7 +38,7 @@ Public Class F_RSO_Asphalt_Diskr_Mat_
         AD_0.Mod_0.Prog_Abfrage = 1
 
         ' Hide keeps the form and its grid entries in place for the caller to read.
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click

@@ -44,6 +44,6 @@ Public Class F_RSO_Asphalt_Diskr_SDicke_
 		' 1 tells the caller the user applied. Hide, unlike Close on cancel, leaves the form and
 		' its grid values in place.
 		AD_0.Mod_0.Prog_Abfrage = 1
-		Me.Hide()
+		Me.Close()
 	End Sub
 End Class

@@ -66,9 +66,9 @@ Public Class F_RSO_Diskr_Vorschau
 
     End Sub
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        ' Hide rather than Close, so the form instance and its drawn charts stay available to the
-        ' caller.
-        Me.Hide()
+        ' A modal dialog is only hidden by Close (not disposed), so the form instance and its drawn
+        ' charts stay available to the caller; Hide would leave the owner disabled under Mono.
+        Me.Close()
     End Sub
 
     ''' <summary>
@@ -428,7 +428,7 @@ Public Class F_RSO_Diskr_Vorschau
 Error1:
         Fehler = 1
         Prog_Error = 1
-        Me.Hide()
+        Me.Close()
     End Sub
 
     ''' <summary>
@@ -655,7 +655,7 @@ Error1:
         Exit Sub
 ' Hands the error code from the called routine to Prog_Error and hides the window.
 Error1: Prog_Error = Fehler
-        Me.Hide()
+        Me.Close()
 
     End Sub
 

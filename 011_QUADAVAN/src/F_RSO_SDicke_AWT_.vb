@@ -443,9 +443,9 @@ Public Class F_RSO_SDicke_AWT_
         '   Probabilstik-Daten übernehmen 
         '-------------------------------------------------------------------------
         Prog_Abfrage = 1
-        ' Hide leaves the form and its grid and text boxes in place for reading after the window
-        ' disappears, whereas the cancel path closes it.
-        Me.Hide()
+        ' Closing a modal dialog only hides it, so the form and its grid and text boxes stay in
+        ' place for reading after the window disappears (Hide would leave the owner disabled under Mono).
+        Me.Close()
     End Sub
 
     Private Sub Chart_SDicke_Click(sender As Object, e As EventArgs) Handles Chart_SDicke.Click

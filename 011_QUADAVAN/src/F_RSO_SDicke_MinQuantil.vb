@@ -22,6 +22,6 @@ Public Class F_RSO_SDicke_MinQuantil
     ''' </summary>
     Private Sub Prob_Button_OK_Click(sender As Object, e As EventArgs) Handles Prob_Button_OK.Click
         Prog_Abfrage = 1
-        Me.Hide()
+        Me.Close()
     End Sub
 End Class

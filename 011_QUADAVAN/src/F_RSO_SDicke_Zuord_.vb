@@ -32,7 +32,7 @@ Public Class F_RSO_SDicke_Zuord_
         If ComboBox1.SelectedIndex >= 0 Then
             Prog_Abfrage = 1
             ' Hide instead of Close, so the form and its ComboBox1 selection stay available.
-            Me.Hide()
+            Me.Close()
         End If
 
 

@@ -20,7 +20,7 @@ Public Class F_RStO_DTV_variabel_bearbeiten_
 
     Private Sub Button_OK_Click(sender As Object, e As EventArgs) Handles Button_OK.Click
         Prog_Abfrage = 1    ' Neuberechnung
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub Button_Abbruch_Click(sender As Object, e As EventArgs) Handles Button_Abbruch.Click
@@ -73,7 +73,7 @@ Public Class F_RStO_DTV_variabel_bearbeiten_
     Private Sub Button_Prog_uebernehmen_Click(sender As Object, e As EventArgs) Handles Button_Prog_uebernehmen.Click
         ' Code 2 tells the caller to take the forecast rate, 1 to recalculate, 0 to cancel.
         Prog_Abfrage = 2    '   Wert übernehmen 
-        Me.Hide()
+        Me.Close()
     End Sub
 
 #End Region

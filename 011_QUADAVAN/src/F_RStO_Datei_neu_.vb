@@ -33,11 +33,11 @@ Public Class F_RStO_Datei_neu_
         ' 1 means OK and 2 means Cancel. Hide keeps the instance, so the caller can still read the
         ' name and the method after the dialog returns.
         Prog_Abfrage = 1
-        Hide()
+        Close()
     End Sub
 
     Private Sub Button_Abbrechen_Click(sender As Object, e As EventArgs) Handles Button_Abbrechen.Click
         Prog_Abfrage = 2
-        Hide()
+        Close()
     End Sub
 End Class

@@ -22,7 +22,7 @@ Public Class F_RStO_Datei_oeffnen_
         If ComboBox1.SelectedIndex > -1 Then
             Prog_Abfrage = 1
             ' Hidden, not closed, so ComboBox1's selection stays readable.
-            Me.Hide()
+            Me.Close()
         End If
 
     End Sub

@@ -638,7 +638,7 @@ Fehlerroutine:
             ' subfolder has to be added in both places.
             My.Computer.FileSystem.CreateDirectory(Prog_Projekt_Pfad & "RDO")           'RDO-Daten
             My.Computer.FileSystem.CreateDirectory(Prog_Projekt_Pfad & "RDO-P")           'RDO-Daten
-            My.Computer.FileSystem.CreateDirectory(Prog_Projekt_Pfad & "RSTO")          'RStO-Daten
+            My.Computer.FileSystem.CreateDirectory(Prog_Projekt_Pfad & "RStO")          'RStO-Daten
             My.Computer.FileSystem.CreateDirectory(Prog_Projekt_Pfad & "Verkehr")       'Verkehrsdatem
             My.Computer.FileSystem.CreateDirectory(Prog_Projekt_Pfad & "Material")       'Materialdaten
             My.Computer.FileSystem.CreateDirectory(Prog_Projekt_Pfad & "Analyse")       'Analyse-Daten im Projekt
@@ -825,8 +825,8 @@ Fehlerroutine:
         temp_Pfad_Ziel = temp_Projekt_Ziel & "RDO-P\"
         My.Computer.FileSystem.CopyDirectory(temp_Pfad_Quelle, temp_Pfad_Ziel, True)
         Prog_Progress = 57
-        temp_Pfad_Quelle = temp_Projekt_Quelle & "RSTO\"
-        temp_Pfad_Ziel = temp_Projekt_Ziel & "RSTO\"
+        temp_Pfad_Quelle = temp_Projekt_Quelle & "RStO\"
+        temp_Pfad_Ziel = temp_Projekt_Ziel & "RStO\"
         My.Computer.FileSystem.CopyDirectory(temp_Pfad_Quelle, temp_Pfad_Ziel, True)
         Prog_Progress = 71
         temp_Pfad_Quelle = temp_Projekt_Quelle & "Versuche\"

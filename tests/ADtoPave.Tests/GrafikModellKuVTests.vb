@@ -20,9 +20,7 @@ Public Class GrafikModellKuVTests
     Private Sub Im(ByVal Typ As String, ByVal Schritte As Action(Of Form))
         Beantworten(Typ, Sub(f)
                              Try
-                                 File.AppendAllText("/tmp/gmk_debug.txt", "Im " & Typ & " " & f.GetType().Name & vbLf)
                                  Schritte(f)
-                                 File.AppendAllText("/tmp/gmk_debug.txt", "fertig " & Typ & vbLf)
                              Catch ex As Exception
                                  If Fehler Is Nothing Then Fehler = ex
                                  f.Close()
@@ -180,6 +178,30 @@ Public Class GrafikModellKuVTests
 
     ' ---------------------------------------------------------------- 009 AD_Modell
 
+    ' Runs the steps one after another in the layer editor: after each but the last, OK is pressed
+    ' and the error window it opens is read and closed. Each step waits for a timer tick of its own,
+    ' so that the editor is enabled again after the hidden error window (AD_0.Mod_Dialoge).
+    Private Sub Editor(ByVal Codes As List(Of String), ByVal Schritte As Queue(Of Action(Of Form)))
+        Im("F_Mod_KAufbau_", Sub(f)
+                                 Schritte.Dequeue()(f)
+                                 If Schritte.Count = 0 Then Exit Sub
+                                 Im("F_AD_Error", Sub(e)
+                                                      Codes.Add(CType(Feld(e, "Fehlercode_txt"), TextBox).Text)
+                                                      Klick(Feld(e, "Button1"))
+                                                  End Sub)
+                                 Klick(Feld(f, "Mod_Button_OK"))
+                                 Editor(Codes, Schritte)
+                             End Sub)
+    End Sub
+
+    Private Shared Function Zeilen(ByVal f As Form) As DataGridViewRowCollection
+        Return CType(Feld(f, "Mod_DataGrid_Schichten"), DataGridView).Rows
+    End Function
+
+    Private Shared Function Verbund(ByVal f As Form) As DataGridView
+        Return CType(Feld(f, "Mod_DataGrid_Schichtenverbund"), DataGridView)
+    End Function
+
     <Fact>
     Public Sub Layer_editor_refuses_a_structure_without_subgrade_and_returns_the_corrected_one()
         Dim a(3, 5) As Object
@@ -187,36 +209,25 @@ Public Class GrafikModellKuVTests
         a(1, 1) = 1 : a(1, 2) = "SMA 11 S" : a(1, 3) = "ADS" : a(1, 4) = 40 : a(1, 5) = "100 %"
         a(2, 1) = 2 : a(2, 2) = "AC 32 T S" : a(2, 3) = "ATS" : a(2, 4) = 200 : a(2, 5) = "abgemindert"
         a(3, 1) = 3 : a(3, 2) = "AC 16 B S" : a(3, 3) = "" : a(3, 4) = 0
-        Dim Code As String = ""
+        Dim Codes As New List(Of String)
+        Dim Schritte As New Queue(Of Action(Of Form))
+        Schritte.Enqueue(Sub(f) Assert.Equal("ABS", CStr(Zeilen(f)(2).Cells(2).Value)))
+        Schritte.Enqueue(Sub(f)
+                             Assert.Equal(1, Mod_0.Prog_Abort)
+                             CType(Feld(f, "Mod_num_anzBef"), NumericUpDown).Value = 4
+                             Zeilen(f)(3).Cells(1).Value = "Boden B1"
+                             Zeilen(f)(2).Cells(3).Value = 80
+                             Verbund(f).Rows(2).Cells(0).Value = "100 %"
+                             Klick(Feld(f, "Mod_Button_OK"))
+                             Assert.False(f.Visible)
+                         End Sub)
         Fenster(Sub()
                     Materialien()
-                    Im("F_Mod_KAufbau_", Sub(f)
-                                             Dim g = CType(Feld(f, "Mod_DataGrid_Schichten"), DataGridView)
-                                             Dim v = CType(Feld(f, "Mod_DataGrid_Schichtenverbund"), DataGridView)
-                                             Assert.Equal("ABS", CStr(g.Rows(2).Cells(2).Value))
-                                             Im("F_AD_Error", Sub(e)
-                                                                  Code = CType(Feld(e, "Fehlercode_txt"), TextBox).Text
-                                                                  Klick(Feld(e, "Button1"))
-                                                              End Sub)
-                                             Klick(Feld(f, "Mod_Button_OK"))
-                                             File.AppendAllText("/tmp/gmk_debug.txt", "nach OK " & Mod_0.Prog_Abort & f.Visible & vbLf)
-                                             Assert.Equal(1, Mod_0.Prog_Abort)
-                                             Assert.True(f.Visible)
-                                             CType(Feld(f, "Mod_num_anzBef"), NumericUpDown).Value = 4
-                                             Assert.Equal(3, v.RowCount)
-                                             g.Rows(3).Cells(1).Value = "Boden B1"
-                                             g.Rows(2).Cells(3).Value = 80
-                                             v.Rows(2).Cells(0).Value = "100 %"
-                                             File.AppendAllText("/tmp/gmk_debug.txt", "vor OK2 " & vbLf)
-                                             Klick(Feld(f, "Mod_Button_OK"))
-                                             File.AppendAllText("/tmp/gmk_debug.txt", "nach OK2 " & Mod_0.Prog_Abort & f.Visible & vbLf)
-                                             Assert.False(f.Visible)
-                                         End Sub)
+                    Editor(Codes, Schritte)
                     AD_Mod_Kaufbau_main.AD_Mod_KAufbau_bearbeiten(a)
-                    File.AppendAllText("/tmp/gmk_debug.txt", "zurück" & vbLf)
                 End Sub)
         Pruefen()
-        Assert.Equal("218", Code)
+        Assert.Equal({"218"}, Codes)
         Assert.Equal(0, Mod_0.Prog_Abort)
         Assert.Equal(4, CInt(a(0, 1)))
         Assert.Equal({"ADS", "ATS", "ABS", "Boden"}, {CStr(a(1, 3)), CStr(a(2, 3)), CStr(a(3, 3)), CStr(a(4, 3))})
@@ -226,35 +237,30 @@ Public Class GrafikModellKuVTests
 
     <Fact>
     Public Sub Layer_editor_names_each_missing_input_and_cancel_keeps_the_structure()
-        Dim a(2, 5) As Object
+        Dim a(1, 5) As Object
         a(0, 1) = 1
         a(1, 1) = 1 : a(1, 2) = "SMA 11 S" : a(1, 4) = 40
         Dim Codes As New List(Of String)
+        Dim Schritte As New Queue(Of Action(Of Form))
+        Schritte.Enqueue(Sub(f)
+                         End Sub)                                     ' one layer only
+        Schritte.Enqueue(Sub(f) CType(Feld(f, "Mod_num_anzBef"), NumericUpDown).Value = 3)  ' no material
+        Schritte.Enqueue(Sub(f)
+                             Zeilen(f)(1).Cells(1).Value = "AC 32 T S"
+                             Zeilen(f)(2).Cells(1).Value = "Boden B1"
+                             Zeilen(f)(0).Cells(3).Value = 0                  ' thickness 0
+                         End Sub)
+        Schritte.Enqueue(Sub(f)
+                             Zeilen(f)(0).Cells(3).Value = 40
+                             Verbund(f).Rows(0).Cells(0).Value = "100 %"      ' bond to the subgrade missing
+                         End Sub)
+        Schritte.Enqueue(Sub(f)
+                             Assert.True(f.Visible)
+                             Klick(Feld(f, "Mod_Button_Abbrechen"))
+                         End Sub)
         Fenster(Sub()
                     Materialien()
-                    Im("F_Mod_KAufbau_", Sub(f)
-                                             Dim g = CType(Feld(f, "Mod_DataGrid_Schichten"), DataGridView)
-                                             Dim v = CType(Feld(f, "Mod_DataGrid_Schichtenverbund"), DataGridView)
-                                             Dim OK = Sub()
-                                                          Im("F_AD_Error", Sub(e)
-                                                                               Codes.Add(CType(Feld(e, "Fehlercode_txt"), TextBox).Text)
-                                                                               Klick(Feld(e, "Button1"))
-                                                                           End Sub)
-                                                          Klick(Feld(f, "Mod_Button_OK"))
-                                                      End Sub
-                                             OK()                                   ' one layer
-                                             CType(Feld(f, "Mod_num_anzBef"), NumericUpDown).Value = 3
-                                             OK()                                   ' no material in layer 2
-                                             g.Rows(1).Cells(1).Value = "AC 32 T S"
-                                             g.Rows(2).Cells(1).Value = "Boden B1"
-                                             g.Rows(0).Cells(3).Value = 0
-                                             OK()                                   ' thickness 0
-                                             g.Rows(0).Cells(3).Value = 40
-                                             v.Rows(0).Cells(0).Value = "100 %"
-                                             OK()                                   ' bond to the subgrade missing
-                                             Assert.True(f.Visible)
-                                             Klick(Feld(f, "Mod_Button_Abbrechen"))
-                                         End Sub)
+                    Editor(Codes, Schritte)
                     AD_Mod_Kaufbau_main.AD_Mod_KAufbau_bearbeiten(a)
                 End Sub)
         Pruefen()

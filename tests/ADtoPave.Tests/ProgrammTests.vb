@@ -1,0 +1,361 @@
+Imports System.IO
+Imports System.IO.Compression
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports AD_0
+
+' What ProgrammTests and InstallerTests share: the program's Friend modules and default forms by
+' reflection, the start state behind the licence check, and answers to Mono's file and folder dialogs.
+Friend Module PV_Hilfe
+
+    Public ReadOnly Prog As Assembly = GetType(ADtoPave.F_AD_Main).Assembly
+
+    ''' <summary>The default instance My.Forms.&lt;Name&gt; of a program (My.Forms is Friend there).</summary>
+    Public Function Standardform(ByVal a As Assembly, ByVal Name As String) As Form
+        Dim Formen = a.GetTypes().First(Function(t) t.FullName.EndsWith(".My.MyProject")).GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
+        Return CType(Feld(Formen, Name), Form)
+    End Function
+
+    Public Function Haupt() As Form
+        Return Standardform(Prog, "F_AD_Main")
+    End Function
+
+    ''' <summary>Calls a routine of a Friend module (or a Private handler of a form) by name.</summary>
+    Public Function Rufe(ByVal Ziel As Object, ByVal Name As String, ParamArray Werte() As Object) As Object
+        Dim t = If(TypeOf Ziel Is String, Prog.GetType("ADtoPave." & CStr(Ziel)), Ziel.GetType())
+        Dim m = t.GetMethod(Name, BindingFlags.Static Or BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+        Try
+            Return m.Invoke(If(TypeOf Ziel Is String, Nothing, Ziel), Werte)
+        Catch ex As TargetInvocationException
+            Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex.InnerException).Throw()
+            Return Nothing
+        End Try
+    End Function
+
+    Public Function Txt(ByVal f As Object, ByVal Name As String) As Control
+        Return CType(Feld(f, Name), Control)
+    End Function
+
+    ''' <summary>Answers Mono's Open / Save As dialog with a file path.</summary>
+    Public Sub Datei_waehlen(ByVal f As Form, ByVal Pfad As String)
+        Dim Alle = New List(Of Control)
+        Dim Sammeln As Action(Of Control) = Sub(c)
+                                               Alle.Add(c)
+                                               For Each k As Control In c.Controls
+                                                   Sammeln(k)
+                                               Next
+                                           End Sub
+        Sammeln(f)
+        Alle.First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso Not c.Text.Contains("(*.")).Text = Pfad
+        CType(Alle.First(Function(c) TypeOf c Is Button AndAlso {"Open", "Save"}.Contains(c.Text.Replace("&", ""))), Button).PerformClick()
+    End Sub
+
+    ''' <summary>Answers Mono's Browse For Folder dialog with a folder.</summary>
+    Public Sub Ordner_waehlen(ByVal f As Form, ByVal Pfad As String)
+        CType(Feld(f, "owner"), FolderBrowserDialog).SelectedPath = Pfad
+        CType(f.AcceptButton, Button).PerformClick()
+    End Sub
+
+End Module
+
+' 013_ADtoPave: the start that ends at the refused licence, and the project jobs behind it, driven
+' through the main window's menu handlers and the routines they call.
+Public Class ProgrammTests
+    Implements IDisposable
+
+    Private ReadOnly Basis As String = Path.Combine(Path.GetTempPath(), "ADtoPave_PV_" & Guid.NewGuid().ToString("N")) & Path.DirectorySeparatorChar
+    Private ReadOnly Einst As String = Basis & "appdata/Einstellungen/"
+
+    ''' <summary>The state PV_Programm_load leaves behind a passed licence check, with the
+    ''' settings folder in the temp folder and no project open.</summary>
+    Public Sub New()
+        Directory.CreateDirectory(Einst)
+        Prog_AppDataPfad_global(1) = 1
+        Prog_AppDataPfad_global(2) = Basis & "appdata"
+        Prog_AppDataPfad_global(3) = Path.Combine(AppContext.BaseDirectory, "Vorlageprojekt") & Path.DirectorySeparatorChar
+        Prog_Status = 0
+        Fenster(Sub()
+                    Rufe("PV_Main", "PV_Programm_Einst_laden")
+                    AD_ModIcons_load()
+                    Rufe("PV_Main", "PV_Modul_Auswahl_laden")
+                    Rufe("PV_Main", "PV_Nutzermodus", Prog_Nutzer_Mod)
+                    Rufe("PV_Main", "PV_SPN_Menue")
+                End Sub)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Try
+            Directory.Delete(Basis, True)
+        Catch
+        End Try
+    End Sub
+
+    ''' <summary>A project made as a new one is (PV_speichern(1)): folders, templates and project file.</summary>
+    Private Function Projekt(ByVal Name As String) As String
+        Prog_Projekt_Pfad = Basis & Name & Path.DirectorySeparatorChar
+        Prog_Projekt_Name = Name
+        Prog_Projekt_Beschreibung = "Erste Zeile"
+        Fenster(Sub() Rufe("PV_Main", "PV_speichern", 1))
+        Return Prog_Projekt_Pfad
+    End Function
+
+    Private Sub Menue(ByVal Name As String)
+        Klick(Feld(Haupt(), Name))
+    End Sub
+
+    <Fact>
+    Public Sub Start_ends_at_the_refused_licence_check()
+        Dim Main As Form = Nothing
+        Prog_Status = 5
+        Fenster(Sub()
+                    Main = Haupt()
+                    Main.Show()
+                    Application.DoEvents()          ' takes the quit that Application.Exit posts
+                End Sub)
+        Assert.Equal(0, Prog_Liz_Status)
+        Assert.All(Prog_Liz_Modul, Sub(x) Assert.Equal(0, x))
+        Assert.True(Main.IsDisposed)
+        Assert.Empty(Application.OpenForms.Cast(Of Form))
+        ' nothing behind the check ran: no title from the licence, no start state
+        Assert.Equal("ADtoPave", Main.Text)
+        Assert.Equal(5, Prog_Status)
+    End Sub
+
+    <Fact>
+    Public Sub Terms_of_use_show_NB_txt_and_only_acceptance_keeps_the_program()
+        ' PV_Prog_NB reads NB.txt beside the running exe: here the test host, so it is laid there for the test
+        Dim NB = Path.Combine(Application.StartupPath, "Vorlageprojekt", "NB.txt")
+        Dim Gelegt = Not File.Exists(NB)
+        If Gelegt Then
+            Directory.CreateDirectory(Path.GetDirectoryName(NB))
+            File.Copy(Prog_AppDataPfad_global(3) & "NB.txt", NB)
+        End If
+        Try
+            Dim Text = ""
+            Dim Zeuge As Form = Nothing
+            Fenster(Sub()
+                        Beantworten("F_AD_NB", Sub(f)
+                                                   Text = Txt(f, "TextBox1").Text
+                                                   Klick(Feld(f, "Button_OK"))
+                                               End Sub)
+                        Rufe("PV_Main", "PV_Prog_NB")
+                        Assert.Equal(1, Prog_Abfrage)
+                        ' declining ends the program: every window closes
+                        Zeuge = New Form
+                        Zeuge.Show()
+                        Beantworten("F_AD_NB", Sub(f) Klick(Feld(f, "Button_Abbrechen")))
+                        Rufe("PV_Main", "PV_Prog_NB")
+                        Application.DoEvents()
+                    End Sub)
+            Assert.StartsWith("Nutzungsbedingungen", Text)
+            Assert.Equal(2, Prog_Abfrage)
+            Assert.True(Zeuge.IsDisposed)
+        Finally
+            If Gelegt Then Directory.Delete(Path.GetDirectoryName(NB), True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub New_project_creates_folders_templates_and_project_file()
+        Dim Ordner = Basis & "Neu" & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(Ordner)
+        Fenster(Sub()
+                    Beantworten("F_PV_anlegen", Sub(f)
+                                                    Txt(f, "PV_Name_txt").Text = "Strasse"
+                                                    Txt(f, "PV_Ordner_txt").Text = Ordner
+                                                    Txt(f, "PV_Beschr_txt").Text = "B 27"
+                                                    Klick(Feld(f, "Button_OK"))
+                                                End Sub)
+                    Menue("NeuToolStripMenuItem")
+                End Sub)
+        For Each d In {"Versuche", "RDO", "RDO-P", "RSTO", "Verkehr", "Material", "Analyse"}
+            Assert.True(Directory.Exists(Ordner & d), d)
+        Next
+        For Each d In {"Para_ncT.txt", "Para_Temp_RDO.txt", "Verteilung_ALK.HAL", "Verteilung_T_ncT.HNC", "Verteilung_T_RDO.HRD", "Kist-Zonen.asc"}
+            Assert.True(File.Exists(Ordner & "Verkehr/" & d), d)
+        Next
+        Assert.True(File.Exists(Ordner & "Material/Beispiel/Beispiel.MDB"))
+        Dim Zeilen = File.ReadAllLines(Ordner & "Strasse.ADP")
+        Assert.Equal(9, Zeilen.Length)
+        Assert.Equal({"ADtoPave-Version:2018.01.025", "Projektname:Strasse", "B 27"}, {Zeilen(3), Zeilen(5), Zeilen(7)})
+        Assert.Equal(1, Prog_Status)
+        Assert.Equal("Strasse", Txt(Haupt(), "Main_Label_PV_Name2").Text)
+    End Sub
+
+    <Fact>
+    Public Sub New_project_is_refused_in_a_folder_with_data_even_after_overwrite_is_confirmed()
+        Dim Ordner = Projekt("Strasse")
+        Dim Hinweise As New List(Of String)
+        Fenster(Sub()
+                    Dim Hinweis As Action(Of Form) = Nothing
+                    Hinweis = Sub(h)
+                                  Hinweise.Add(Txt(h, "TextBox").Text)
+                                  If Hinweise.Count = 1 Then Beantworten("F_AD_Hinweis_", Hinweis)
+                                  If Hinweise.Count = 2 Then Beantworten("F_PV_anlegen", Sub(f) Klick(Feld(f, "Button_Abbrechen")))
+                                  Klick(Feld(h, "Button_OK"))
+                              End Sub
+                    Beantworten("F_PV_anlegen", Sub(f)
+                                                    Txt(f, "PV_Name_txt").Text = "Strasse"
+                                                    Txt(f, "PV_Ordner_txt").Text = Ordner
+                                                    Txt(f, "PV_Beschr_txt").Text = "ueberschrieben"
+                                                    Beantworten("F_AD_Hinweis_", Hinweis)
+                                                    Klick(Feld(f, "Button_OK"))
+                                                End Sub)
+                    Menue("NeuToolStripMenuItem")
+                End Sub)
+        Assert.Contains("existiert bereits", Hinweise(0))
+        Assert.Contains("enthält bereits Daten", Hinweise(1))
+        Assert.Equal(0, Prog_Abfrage)
+        Assert.Equal("Erste Zeile", File.ReadAllLines(Ordner & "Strasse.ADP")(7))
+    End Sub
+
+    <Fact>
+    Public Sub Save_rewrites_the_description_in_the_project_file()
+        Dim Ordner = Projekt("Strasse")
+        Prog_Projekt_Beschreibung = "Zweite Fassung"
+        Fenster(Sub() Menue("SpeichernToolStripMenuItem"))
+        Dim Zeilen = File.ReadAllLines(Ordner & "Strasse.ADP")
+        Assert.Equal(9, Zeilen.Length)
+        Assert.Equal("Zweite Fassung", Zeilen(7))
+    End Sub
+
+    <Fact>
+    Public Sub Save_as_copies_the_project_and_switches_to_the_copy()
+        Projekt("Strasse")
+        Dim Ziel = Basis & "Kopie" & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(Ziel)
+        Fenster(Sub()
+                    Beantworten("DialogForm", Sub(f) Datei_waehlen(f, Ziel & "Kopie.ADP"))
+                    Menue("SpeichernUnterToolStripMenuItem")
+                End Sub)
+        For Each d In {"Versuche", "RDO", "RDO-P", "RSTO", "Verkehr", "Material", "Analyse"}
+            Assert.True(Directory.Exists(Ziel & d), d)
+        Next
+        Assert.True(File.Exists(Ziel & "Verkehr/Verteilung_ALK.HAL"))
+        Assert.True(File.Exists(Ziel & "Material/Beispiel/Beispiel.MDB"))
+        Assert.Equal("Projektname:Kopie", File.ReadAllLines(Ziel & "Kopie.ADP")(5))
+        Assert.Equal(Ziel, Prog_Projekt_Pfad)
+        Assert.Equal("Kopie", Prog_Projekt_Name)
+        Assert.Equal("Kopie", Txt(Haupt(), "Main_Label_PV_Name2").Text)
+    End Sub
+
+    <Fact>
+    Public Sub Backup_export_zips_the_project_folder()
+        Projekt("Strasse")
+        Dim Ziel = Basis & "Sicherung"
+        Directory.CreateDirectory(Ziel)
+        Fenster(Sub()
+                    Beantworten("DialogForm", Sub(f) Ordner_waehlen(f, Ziel))
+                    Menue("SpeichernToolStripMenuItem1")
+                End Sub)
+        Using z = ZipFile.OpenRead(Path.Combine(Ziel, "Strasse.zip"))
+            Dim Namen = z.Entries.Select(Function(e) e.FullName.Replace("\", "/")).ToList()
+            Assert.Contains("Strasse.ADP", Namen)
+            Assert.Contains("Verkehr/Para_ncT.txt", Namen)
+            Assert.Contains("Material/Beispiel/Beispiel.MDB", Namen)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Backup_import_empties_the_folder_extracts_and_opens_the_project()
+        Dim Quelle = Projekt("Strasse")
+        Dim Zip = Basis & "Strasse.zip"
+        ZipFile.CreateFromDirectory(Quelle, Zip)
+        Dim Ziel = Basis & "Import"
+        Directory.CreateDirectory(Ziel & "/alt")
+        File.WriteAllText(Ziel & "/alt.txt", "x")
+        Prog_Projekt_Name = ""
+        Prog_Status = 0
+        Fenster(Sub()
+                    Beantworten("DialogForm", Sub(f)
+                                                  Beantworten("F_AD_Hinweis_", Sub(h)
+                                                                                   Beantworten("DialogForm", Sub(g) Ordner_waehlen(g, Ziel))
+                                                                                   Klick(Feld(h, "Button_OK"))
+                                                                               End Sub)
+                                                  Datei_waehlen(f, Zip)
+                                              End Sub)
+                    Menue("ÖffnenToolStripMenuItem1")
+                    Application.DoEvents()          ' PV_oeffnen's Application.Exit
+                End Sub)
+        Assert.False(File.Exists(Ziel & "/alt.txt"))
+        Assert.False(Directory.Exists(Ziel & "/alt"))
+        Assert.True(File.Exists(Ziel & "/Verkehr/Para_ncT.txt"))
+        Assert.Equal("Strasse", Prog_Projekt_Name)
+        Assert.Equal(Ziel, Prog_Projekt_Pfad.TrimEnd("/"c, "\"c))
+        Assert.Equal(1, Prog_Status)
+    End Sub
+
+    <Fact>
+    Public Sub Open_reads_name_folder_version_and_description()
+        Dim Ordner = Projekt("Strasse")
+        Prog_Projekt_Name = ""
+        Prog_Projekt_Pfad = ""
+        Prog_Projekt_Beschreibung = ""
+        Prog_Status = 0
+        Fenster(Sub()
+                    Txt(Haupt(), "Main_Label_PV_Name2").Text = ""
+                    Rufe("PV_Main", "PV_oeffnen", 2, Ordner & "Strasse.ADP")
+                    Application.DoEvents()          ' PV_oeffnen's Application.Exit
+                End Sub)
+        Assert.Equal("Strasse", Prog_Projekt_Name)
+        Assert.Equal(Ordner, Prog_Projekt_Pfad)
+        Assert.Equal("Erste Zeile", Prog_Projekt_Beschreibung.TrimEnd())
+        Assert.Equal("2018.01.025", Prog_Projekt_ADtoPave_Version)
+        Assert.Equal(1, Prog_Status)
+        Assert.Equal("Strasse", Txt(Haupt(), "Main_Label_PV_Name2").Text)
+    End Sub
+
+    <Fact>
+    Public Sub Language_and_user_mode_change_the_texts_and_are_kept_in_the_settings()
+        Fenster(Sub()
+                    Menue("EnglishToolStripMenuItem")
+                    Assert.Equal("Project", CType(Feld(Haupt(), "ProjektToolStripMenuItem"), ToolStripItem).Text)
+                    Assert.Equal("General", Txt(Haupt(), "GroupBox_Allg").Text)
+                    Assert.Equal("Standard User", Txt(Haupt(), "Main_txt_BMod").Text)
+                    Menue("ExperteToolStripMenuItem")
+                    Assert.Equal("Expert", Txt(Haupt(), "Main_txt_BMod").Text)
+                    Prog_SPN_index = 1
+                    Prog_Nutzer_Mod = 1
+                    Rufe("PV_Main", "PV_Programm_Einst_laden")
+                    Assert.Equal({2, 2}, {Prog_SPN_index, Prog_Nutzer_Mod})
+                    Menue("DeutschToolStripMenuItem")
+                    Menue("StandardanwenderToolStripMenuItem")
+                    Assert.Equal("Projekt", CType(Feld(Haupt(), "ProjektToolStripMenuItem"), ToolStripItem).Text)
+                    Assert.Equal("Standardanwender", Txt(Haupt(), "Main_txt_BMod").Text)
+                    Rufe("PV_Main", "PV_Programm_Einst_laden")
+                    Assert.Equal({1, 1}, {Prog_SPN_index, Prog_Nutzer_Mod})
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub User_data_store_address_and_logo_and_read_them_back()
+        Dim Png = Basis & "logo.png"
+        Using b As New Drawing.Bitmap(20, 10)
+            b.Save(Png, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Dim Gelesen = ""
+        Dim Logo_gelesen = False
+        Fenster(Sub()
+                    Beantworten("F_PV_Nutzerdaten", Sub(f)
+                                                        Txt(f, "Text_Bearbeiter").Text = "Firma Muster" & vbCrLf & "Strasse 1"
+                                                        Beantworten("DialogForm", Sub(d) Datei_waehlen(d, Png))
+                                                        Klick(Feld(f, "PicBox_Add"))
+                                                        Klick(Feld(f, "Button_OK"))
+                                                    End Sub)
+                    Menue("NutzerdatenToolStripMenuItem")
+                    Assert.True(File.Exists(Einst & "Firmen_Logo.BLD"))
+                    Beantworten("F_PV_Nutzerdaten", Sub(f)
+                                                        Gelesen = Txt(f, "Text_Bearbeiter").Text
+                                                        Logo_gelesen = CType(Feld(f, "PicBox_Logo"), PictureBox).Image IsNot Nothing
+                                                        Klick(Feld(f, "PicBox_Del"))
+                                                        Klick(Feld(f, "Button_OK"))
+                                                    End Sub)
+                    Menue("NutzerdatenToolStripMenuItem")
+                End Sub)
+        Assert.Equal({"Firma Muster", "Strasse 1"}, File.ReadAllLines(Einst & "Firmen_Adresse.txt"))
+        Assert.Equal("Firma Muster" & vbCrLf & "Strasse 1", Gelesen.TrimEnd())
+        Assert.True(Logo_gelesen)
+        Assert.False(File.Exists(Einst & "Firmen_Logo.BLD"))
+    End Sub
+
+End Class
