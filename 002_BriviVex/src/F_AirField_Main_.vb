@@ -89,7 +89,7 @@ Partial Public Class F_AirField_Main_
             BriviVex_Visualisierung(Me)
         End If
     End Sub
-    Private Sub DarstellenToolStripMenuItem_Click_1(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DarstellenToolStripMenuItem_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles DarstellenToolStripMenuItem.Click
         ' Toggles between 0 and 1. Any other stored value becomes 0.
         If AirField_Skala_Optionen(5) = 0 Then
             AirField_Skala_Optionen(5) = 1
@@ -98,7 +98,7 @@ Partial Public Class F_AirField_Main_
         End If
         BriviVex_Visualisierung(Me)
     End Sub 'DarstellenToolStripMenuItem_Click_1
-    Private Sub InTabelleAusgebenToolStripMenuItem_Click_1(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub InTabelleAusgebenToolStripMenuItem_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles InTabelleAusgebenToolStripMenuItem.Click
         Dim TabErm(,) As Object
         ReDim TabErm(1, 6)
         Call BriviVex_maxErmStatus(2, TabErm)
@@ -193,15 +193,15 @@ Partial Public Class F_AirField_Main_
     Private Sub MitQuerverteilungToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MitQuerverteilungToolStripMenuItem1.Click
         AirField_Skala_Optionen(8) = 0
     End Sub
-    Private Sub OhneQuerverteilungToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OhneQuerverteilungToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OhneQuerverteilungToolStripMenuItem1.Click
         AirField_Skala_Optionen(8) = 1
     End Sub
-    Private Sub JahrFürErgebnisausgabeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub JahrFürErgebnisausgabeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles JahrFürErgebnisausgabeToolStripMenuItem.Click
         '
         Dim F_Aifi_JEA As New F_AirField_JahrErgDar_
         F_Aifi_JEA.ShowDialog()
     End Sub
-    Private Sub DataGrid_Aircraft_Traffic_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGrid_Aircraft_Traffic_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid_Aircraft_Traffic.CellContentClick
         Dim Spalte As Integer = DataGrid_Aircraft_Traffic.Columns(e.ColumnIndex).Index
         Dim Zeile As Integer = DataGrid_Aircraft_Traffic.Rows(e.RowIndex).Index
         Dim ac_type As Integer

@@ -2,8 +2,8 @@ Imports AD_0.Mod_0
 
 ''' <summary>
 ''' Neue Analyse: Bezeichnung (TextBox1), Berechnungsmethode (ComboBox1: 0 Mehrschichtentheorie, 1 FEM 3D)
-''' und Materialdatenbank (ComboBox_Mat). OK setzt Prog_Abfrage = 1 und blendet das Fenster aus, damit der
-''' Aufrufer die Eingaben noch lesen kann; fehlt eine Eingabe, bleibt das Fenster offen.
+''' und Materialdatenbank (ComboBox_Mat). OK setzt Prog_Abfrage = 1 und schliesst das Fenster; das modal gezeigte Formular bleibt für den
+''' Aufrufer lesbar; fehlt eine Eingabe, bleibt das Fenster offen.
 ''' </summary>
 Public Class F_ANA_Datei_neu_
 
@@ -35,7 +35,7 @@ Public Class F_ANA_Datei_neu_
     Private Sub Button_OK_Click(sender As Object, e As EventArgs) Handles Button_OK.Click
         If TextBox1.Text = "" Or ComboBox1.SelectedIndex = -1 Or ComboBox_Mat.SelectedIndex = -1 Then Exit Sub
         Prog_Abfrage = 1
-        Hide()
+        Close()
     End Sub
 
     Private Sub Button_Abbrechen_Click(sender As Object, e As EventArgs) Handles Button_Abbrechen.Click

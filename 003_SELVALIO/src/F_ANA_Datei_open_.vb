@@ -2,8 +2,8 @@ Imports AD_0.Mod_0
 
 ''' <summary>
 ''' Auswahl einer Analyse. Der Aufrufer füllt DataGrid_Datei (0 Name, 1 Berechnungsmethode, 2 Schaltfläche
-''' "öffnen"/"geöffnet"). Ein Klick auf die Schaltfläche in Zeile r setzt Prog_Abfrage = r + 1 und blendet das
-''' Fenster aus; Schliessen lässt Prog_Abfrage unverändert (der Aufrufer setzt es vorher auf 0 = Abbruch).
+''' "öffnen"/"geöffnet"). Ein Klick auf die Schaltfläche in Zeile r setzt Prog_Abfrage = r + 1 und schliesst das
+''' Fenster (ein modal gezeigtes Formular bleibt lesbar); Schliessen lässt Prog_Abfrage unverändert (der Aufrufer setzt es vorher auf 0 = Abbruch).
 ''' </summary>
 Public Class F_ANA_Datei_open_
 
@@ -20,7 +20,7 @@ Public Class F_ANA_Datei_open_
         If e.RowIndex < 0 Then Exit Sub
         If e.ColumnIndex = 2 Then
             Prog_Abfrage = e.RowIndex + 1
-            Me.Hide()
+            Me.Close()
         End If
     End Sub
 

@@ -3,7 +3,7 @@ Imports AD_0.Mod_0
 ''' <summary>
 ''' Auswahl einer Belastung (*.BLF). Der Aufrufer füllt DataGrid_Datei (0 Name, 1 Rastermass, 2 Breite x,
 ''' 3 Länge y, 4 Schaltfläche "öffnen"/"geöffnet"). Ein Klick auf die Schaltfläche in Zeile r setzt
-''' Prog_Abfrage = r + 1 und blendet das Fenster aus; Schliessen lässt Prog_Abfrage bei 0 (Abbruch).
+''' Prog_Abfrage = r + 1 und schliesst das Fenster (ein modal gezeigtes Formular bleibt lesbar); Schliessen lässt Prog_Abfrage bei 0 (Abbruch).
 ''' </summary>
 Public Class F_ANA_Gen_Belastung_open_
 
@@ -22,7 +22,7 @@ Public Class F_ANA_Gen_Belastung_open_
         If e.RowIndex < 0 Then Exit Sub
         If e.ColumnIndex = 4 Then
             Prog_Abfrage = e.RowIndex + 1
-            Me.Hide()
+            Me.Close()
         End If
     End Sub
 

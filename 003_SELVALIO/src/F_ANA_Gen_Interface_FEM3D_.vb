@@ -3,7 +3,7 @@ Imports AD_0.Mod_0
 ''' <summary>
 ''' Schichtenverbund des FEM3D-Modells. Der Aufrufer füllt ANA2_DataGrid_Gen_Interface mit einer Zeile je
 ''' Fuge (0 Schicht oben, 1 Material oben, 2 Schicht unten, 3 Material unten, 4 "starr"/"Interface",
-''' 5 phi, 6 S). OK setzt Prog_Abfrage = 1 und blendet das Fenster aus; der Aufrufer liest das Raster und
+''' 5 phi, 6 S). OK setzt Prog_Abfrage = 1 und schliesst das Fenster; der Aufrufer liest danach das Raster und
 ''' schliesst es. Abbrechen lässt Prog_Abfrage bei 0.
 ''' </summary>
 Public Class F_ANA_Gen_Interface_FEM3D_
@@ -41,7 +41,7 @@ Public Class F_ANA_Gen_Interface_FEM3D_
     Private Sub Button_OK_Click(sender As Object, e As EventArgs) Handles Button_OK.Click
         ANA2_DataGrid_Gen_Interface.EndEdit()
         Prog_Abfrage = 1
-        Hide()
+        Close()
     End Sub
 
     Private Sub Button_Abbrechen_Click(sender As Object, e As EventArgs) Handles Button_Abbrechen.Click

@@ -1453,7 +1453,7 @@ Fehler:
         Dim Pos_i As Integer
 
 
-        FilePath = Prog_Projekt_Pfad & "AirField\" & temp_Name & "\Aircraft\ACR_PARAM_FLEXIBLE.txt"
+        FilePath = Prog_Projekt_Pfad & "AirField\" & temp_Name & "\AirCraft\ACR_PARAM_FLEXIBLE.txt"
 
         temp_Error = 0
         OpenFileFI(FilePath, File_index, Line, temp_Error)

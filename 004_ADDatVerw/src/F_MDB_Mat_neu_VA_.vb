@@ -36,8 +36,8 @@ Public Class F_MDB_Mat_neu_VA_
     '*** Button_OK  *******************************************************************************'''
     Private Sub Button_OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_OK.Click
         Prog_Abfrage = 1
-        ' Unlike Close on a modeless form, Hide never disposes the form, so the entry chosen in
-        ' the public Combo_Mat_Auswahl stays readable after OK.
-        Me.Hide()
+        ' Close on a modal dialog does not dispose the form, so the entry chosen in the public
+        ' Combo_Mat_Auswahl stays readable after OK (Hide would leave the owner disabled on Mono).
+        Me.Close()
     End Sub
 End Class

@@ -772,9 +772,9 @@ Public Class F_MDB_Material_Para_
 
         AD_0.Mod_0.Prog_Abfrage = 1
 
-        ' Hide, not Close. Cancel closes the form and never sets Prog_Abfrage, so only OK leaves
-        ' it at 1.
-        Me.Hide()
+        ' Cancel closes the form too and never sets Prog_Abfrage, so only OK leaves it at 1. A
+        ' modal dialog is not disposed on Close (Hide would leave the owner disabled on Mono).
+        Me.Close()
 
     End Sub
 

@@ -383,9 +383,9 @@ Public Class F_MDB_Material_Para_Stuetzstellen_
                 ' Prog_Abfrage is left unchanged.
                 If Not (Me.DataGrid_Para.Rows.Item(0).Cells(1).Value = Nothing) Then
                     Prog_Abfrage = 1
-                    ' Hide keeps the form and its grids alive. The rounded values in DataGrid_Para
-                    ' are what remain on it.
-                    Me.Hide()
+                    ' Closing a modal dialog keeps the form and its grids alive. The rounded values
+                    ' in DataGrid_Para are what remain on it.
+                    Me.Close()
                 End If
             End If
         End If
@@ -393,7 +393,7 @@ Public Class F_MDB_Material_Para_Stuetzstellen_
             If (Me.DataGrid_Para.RowCount >= 3) Then
                 If Not (Me.DataGrid_Para.Rows.Item(0).Cells(1).Value = Nothing) Then
                     Prog_Abfrage = 1
-                    Me.Hide()
+                    Me.Close()
                 End If
             End If
         End If

@@ -15,6 +15,6 @@ Public Class F_MDB_Material_neu_
             Exit Sub
         End If
         Prog_Abfrage = 1
-        Me.Hide()
+        Me.Close()
     End Sub
 End Class

@@ -3,7 +3,7 @@ Imports AD_0.Mod_0
 ''' <summary>
 ''' Auswahl einer Materialdatenbank. Der Aufrufer füllt DataGrid_Datei (0 Name, 1 Typ, 2 Anzahl
 ''' Materialien, 3 Schaltfläche "öffnen"/"open"). Ein Klick auf die Schaltfläche in Zeile r setzt
-''' Prog_Abfrage = r + 1 und blendet das Fenster aus; Schliessen lässt Prog_Abfrage unverändert
+''' Prog_Abfrage = r + 1 und schliesst das Fenster; Schliessen lässt Prog_Abfrage unverändert
 ''' (der Aufrufer setzt es vorher auf 0 = Abbruch).
 ''' </summary>
 Public Class F_MDB_Open_
@@ -29,7 +29,7 @@ Public Class F_MDB_Open_
         If e.RowIndex < 0 Then Exit Sub
         If e.ColumnIndex = 3 Then
             Prog_Abfrage = e.RowIndex + 1
-            Me.Hide()
+            Me.Close()
         End If
     End Sub
 

@@ -30,13 +30,14 @@ Public Class F_MDB_Hinweis_SModul_
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         ' 1 accepts the calculated modulus; the correction box is neither read nor checked here.
         Prog_Abfrage = 1
-        ' Hiding instead of closing keeps the form's text boxes readable afterwards.
-        Me.Hide()
+        ' Closing a modal dialog keeps the form's text boxes readable afterwards (Hide would leave
+        ' the owner disabled on Mono).
+        Me.Close()
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         ' 2 selects the corrected modulus, whose text is not validated here.
         Prog_Abfrage = 2
-        Me.Hide()
+        Me.Close()
     End Sub
 End Class

@@ -2,7 +2,7 @@ Imports AD_0.Mod_0
 
 ''' <summary>
 ''' Name und Typ einer neuen Materialdatenbank (MDB_neu_anlegen). OK setzt Prog_Abfrage = 1 und
-''' blendet aus, Abbrechen setzt 0.
+''' schliesst, Abbrechen setzt 0.
 ''' </summary>
 Public Class F_MDB_neu_
 
@@ -28,7 +28,7 @@ Public Class F_MDB_neu_
             Exit Sub
         End If
         Prog_Abfrage = 1
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub Button_Abbrechen_Click(sender As Object, e As EventArgs) Handles Button_Abbrechen.Click

@@ -244,10 +244,11 @@ Public Class SelmevoTests
         Klick(Feld(f, "StB_Button_Auswertung_VD"))
     End Sub
 
-    ' the evaluation's view, and its values taken into the summary
+    ' the evaluation's view, its values taken into the summary, back to the test data
     Private Shared Sub Uebernehmen(ByVal f As Form)
         Klick(Feld(f, "Button2"))
         Klick(Feld(f, "StB_Button_Daten_uebernehmen"))
+        Klick(Feld(f, "Button1"))
     End Sub
 
     Private Shared Function Alle(Of T As Control)(ByVal c As Control) As List(Of T)
@@ -309,7 +310,7 @@ Public Class SelmevoTests
         Klick(Feld(f, "PicBox_PMConfig"))
     End Sub
 
-    ' three TSRST specimens failing at -24, -25 and -26 °C
+    ' three TSRST specimens failing at -24, -25 and -26 °C, and the fit of their cryogenic stress
     Private Shared Sub TSRST_Serie(ByVal f As Form, ByVal Name As String)
         Neue_Serie(f, Name, 2)
         For k = 1 To 3
@@ -319,6 +320,11 @@ Public Class SelmevoTests
             Assert.True(File.Exists(Prog_Projekt_Pfad & "Versuche/" & Name & "/T" & k & ".EVD"))
         Next
         Assert.Equal(3, CInt(VA_AWG_ZF_Erg(0, 1)))
+        Klick(Feld(f, "Button4"))
+        Klick(Feld(f, "StB_Button_TSRST_Daten"))
+        Antwort("F_VA_TSRST_RegPara_", Sub(d) Klick(Feld(d, "Button_OK")))
+        Klick(Feld(f, "StB_Button_TSRST_Para_bestimmen"))
+        Klick(Feld(f, "PicBox_Save"))
     End Sub
 
     <Fact>
@@ -372,16 +378,11 @@ Public Class SelmevoTests
     Public Sub TSRST_series_gives_failure_temperatures_and_the_cryogenic_stress_function()
         Im_Fenster(Sub(f)
                        TSRST_Serie(f, "TSRST1")
-                       Klick(Feld(f, "Button4"))
-                       Klick(Feld(f, "StB_Button_TSRST_Daten"))
-                       Antwort("F_VA_TSRST_RegPara_", Sub(d) Klick(Feld(d, "Button_OK")))
-                       Klick(Feld(f, "StB_Button_TSRST_Para_bestimmen"))
                        ' sigma(T) = 0.0005 T² - 0.02 T + 0.2
                        Assert.Equal(0.0005, Zelle(f, "VA_AWT_DataGrid_TSRST_Para", 2), 5)
                        Assert.Equal(-0.02, Zelle(f, "VA_AWT_DataGrid_TSRST_Para", 3), 4)
                        Assert.Equal(0.2, Zelle(f, "VA_AWT_DataGrid_TSRST_Para", 4), 2)
                        Assert.True(File.Exists(Prog_Projekt_Pfad & "Versuche/TSRST1/TSRST1.AVP"))
-                       Klick(Feld(f, "PicBox_Save"))
                        Drucken_pruefen(f, 2)
                    End Sub)
     End Sub
@@ -390,7 +391,6 @@ Public Class SelmevoTests
     Public Sub UTST_series_gives_tensile_strength_and_its_reserve_over_a_TSRST_series()
         Im_Fenster(Sub(f)
                        TSRST_Serie(f, "TSRST1")
-                       Klick(Feld(f, "PicBox_Save"))
                        Neue_Serie(f, "UTST1", 3)
                        For Each x In {(20, 1.5), (5, 3.0), (-10, 4.5), (-25, 5.0)}
                            Einlesen(f, "StB_Button_DatenEinlesen_AbkV", Zugversuch(x.Item2), "Z;;160;50;50;2,4;" & x.Item1)
@@ -434,7 +434,7 @@ Public Class SelmevoTests
                        Pruefmaschine(f, 1)
                        Einlesen(f, "StB_Button_DateiEinlesen", Serie, "S2;;60;150;2,4;10;20;1;5", "Button_Serie")
                        Assert.Equal(4, CInt(VA_AWG_ZF_Erg(0, 1)))
-                       Assert.Equal(3000, Func_2.Str2Val(VA_AWG_ZF_Erg(5, 8)), -1)
+                       Assert.InRange(Func_2.Str2Val(VA_AWG_ZF_Erg(5, 8)), 2990, 3010)
                    End Sub)
     End Sub
 
