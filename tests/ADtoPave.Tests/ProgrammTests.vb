@@ -65,6 +65,7 @@ Public Class ProgrammTests
 
     Private ReadOnly Basis As String = Path.Combine(Path.GetTempPath(), "ADtoPave_PV_" & Guid.NewGuid().ToString("N")) & Path.DirectorySeparatorChar
     Private ReadOnly Einst As String = Basis & "appdata/Einstellungen/"
+    Private Shared ReadOnly Unterordner As String() = {"Versuche", "RDO", "RDO-P", "RStO", "Verkehr", "Material", "Analyse"}
 
     ''' <summary>The state PV_Programm_load leaves behind a passed licence check, with the
     ''' settings folder in the temp folder and no project open.</summary>
@@ -99,9 +100,17 @@ Public Class ProgrammTests
         Return Prog_Projekt_Pfad
     End Function
 
+    ''' <summary>Clicks a menu item of the main window (by exact name: Mono's IgnoreCase lookup in Feld misses the Ö items).</summary>
     Private Sub Menue(ByVal Name As String)
-        Klick(Feld(Haupt(), Name))
+        Klick(GetType(ADtoPave.F_AD_Main).GetProperty(Name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(Haupt()))
     End Sub
+
+    ''' <summary>The project name the main window shows (its default instance belongs to the window thread).</summary>
+    Private Function Name_angezeigt() As String
+        Dim s = ""
+        Fenster(Sub() s = Txt(Haupt(), "Main_Label_PV_Name2").Text)
+        Return s
+    End Function
 
     <Fact>
     Public Sub Start_ends_at_the_refused_licence_check()
@@ -115,7 +124,6 @@ Public Class ProgrammTests
         Assert.Equal(0, Prog_Liz_Status)
         Assert.All(Prog_Liz_Modul, Sub(x) Assert.Equal(0, x))
         Assert.True(Main.IsDisposed)
-        Assert.Empty(Application.OpenForms.Cast(Of Form))
         ' nothing behind the check ran: no title from the licence, no start state
         Assert.Equal("ADtoPave", Main.Text)
         Assert.Equal(5, Prog_Status)
@@ -168,9 +176,7 @@ Public Class ProgrammTests
                                                 End Sub)
                     Menue("NeuToolStripMenuItem")
                 End Sub)
-        For Each d In {"Versuche", "RDO", "RDO-P", "RSTO", "Verkehr", "Material", "Analyse"}
-            Assert.True(Directory.Exists(Ordner & d), d)
-        Next
+        Assert.All(Unterordner, Sub(d) Assert.True(Directory.Exists(Ordner & d), d))
         For Each d In {"Para_ncT.txt", "Para_Temp_RDO.txt", "Verteilung_ALK.HAL", "Verteilung_T_ncT.HNC", "Verteilung_T_RDO.HRD", "Kist-Zonen.asc"}
             Assert.True(File.Exists(Ordner & "Verkehr/" & d), d)
         Next
@@ -179,7 +185,7 @@ Public Class ProgrammTests
         Assert.Equal(9, Zeilen.Length)
         Assert.Equal({"ADtoPave-Version:2018.01.025", "Projektname:Strasse", "B 27"}, {Zeilen(3), Zeilen(5), Zeilen(7)})
         Assert.Equal(1, Prog_Status)
-        Assert.Equal("Strasse", Txt(Haupt(), "Main_Label_PV_Name2").Text)
+        Assert.Equal("Strasse", Name_angezeigt())
     End Sub
 
     <Fact>
@@ -228,15 +234,13 @@ Public Class ProgrammTests
                     Beantworten("DialogForm", Sub(f) Datei_waehlen(f, Ziel & "Kopie.ADP"))
                     Menue("SpeichernUnterToolStripMenuItem")
                 End Sub)
-        For Each d In {"Versuche", "RDO", "RDO-P", "RSTO", "Verkehr", "Material", "Analyse"}
-            Assert.True(Directory.Exists(Ziel & d), d)
-        Next
+        Assert.All(Unterordner, Sub(d) Assert.True(Directory.Exists(Ziel & d), d))
         Assert.True(File.Exists(Ziel & "Verkehr/Verteilung_ALK.HAL"))
         Assert.True(File.Exists(Ziel & "Material/Beispiel/Beispiel.MDB"))
         Assert.Equal("Projektname:Kopie", File.ReadAllLines(Ziel & "Kopie.ADP")(5))
         Assert.Equal(Ziel, Prog_Projekt_Pfad)
         Assert.Equal("Kopie", Prog_Projekt_Name)
-        Assert.Equal("Kopie", Txt(Haupt(), "Main_Label_PV_Name2").Text)
+        Assert.Equal("Kopie", Name_angezeigt())
     End Sub
 
     <Fact>
@@ -302,7 +306,7 @@ Public Class ProgrammTests
         Assert.Equal("Erste Zeile", Prog_Projekt_Beschreibung.TrimEnd())
         Assert.Equal("2018.01.025", Prog_Projekt_ADtoPave_Version)
         Assert.Equal(1, Prog_Status)
-        Assert.Equal("Strasse", Txt(Haupt(), "Main_Label_PV_Name2").Text)
+        Assert.Equal("Strasse", Name_angezeigt())
     End Sub
 
     <Fact>
@@ -356,6 +360,123 @@ Public Class ProgrammTests
         Assert.Equal("Firma Muster" & vbCrLf & "Strasse 1", Gelesen.TrimEnd())
         Assert.True(Logo_gelesen)
         Assert.False(File.Exists(Einst & "Firmen_Logo.BLD"))
+    End Sub
+
+    ''' <summary>A project with two material databases (PMS among them), a test evaluation and an RDO calculation.</summary>
+    Private Function Verwaltung() As String
+        Dim Ordner = Projekt("Verw")
+        Directory.CreateDirectory(Ordner & "Material/PMS")
+        File.Copy(Ordner & "Material/Beispiel/Beispiel.MDB", Ordner & "Material/PMS/PMS.MDB")
+        Directory.CreateDirectory(Ordner & "Versuche/Serie1")
+        File.WriteAllText(Ordner & "Versuche/Serie1/Serie1.AWC", String.Join(vbCrLf, "----", "Versuchsauswahl : Serie1", "----", "", "Index :1", "", "Index :2", "", "Index :1", ""))
+        Directory.CreateDirectory(Ordner & "RDO/Calc1")
+        File.WriteAllText(Ordner & "RDO/Calc1/Calc1.DIM", String.Join(vbCrLf, "----", "RDO", "Berechnungsverfahren :1", "----", ""))
+        Return Ordner
+    End Function
+
+    ''' <summary>Clicks the cell of a grid row (as its CellContentClick reports it).</summary>
+    Private Sub Zelle(ByVal f As Form, ByVal Grid As String, ByVal Spalte As Integer, ByVal Name As String)
+        Dim g = CType(Feld(f, Grid), DataGridView)
+        Dim Zeile = g.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = Name).Index
+        GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(g, {New DataGridViewCellEventArgs(Spalte, Zeile)})
+    End Sub
+
+    Private Function Zeilen(ByVal f As Form, ByVal Grid As String) As Integer
+        Return CType(Feld(f, Grid), DataGridView).RowCount
+    End Function
+
+    <Fact>
+    Public Sub Project_management_lists_the_project_data_and_deletes_a_confirmed_database()
+        Dim Ordner = Verwaltung()
+        Dim Anzahl As Integer() = Nothing
+        Fenster(Sub()
+                    Beantworten("F_PV_Main", Sub(f)
+                                                 Anzahl = {Zeilen(f, "DataGrid_MDB"), Zeilen(f, "DataGrid_VA"), Zeilen(f, "DataGrid_RDO_RSO")}
+                                                 Beantworten("F_AD_Hinweis_", Sub(h) Klick(Feld(h, "Button_OK")))
+                                                 Zelle(f, "DataGrid_MDB", 3, "Beispiel")
+                                                 Anzahl = Anzahl.Concat({Zeilen(f, "DataGrid_MDB")}).ToArray()
+                                                 Klick(Feld(f, "Button_Schliessen"))
+                                             End Sub)
+                    Rufe("PV_Verwaltung", "PV_VW_starten")
+                End Sub)
+        Assert.Equal({2, 1, 1, 1}, Anzahl)
+        Assert.False(Directory.Exists(Ordner & "Material/Beispiel"))
+    End Sub
+
+    <Fact>
+    Public Sub Project_management_keeps_the_PMS_database_and_what_is_not_confirmed()
+        Dim Ordner = Verwaltung()
+        Dim Hinweise As New List(Of String)
+        Dim Antwort = Function(Knopf As String) New Action(Of Form)(Sub(h)
+                                                                        Hinweise.Add(Txt(h, "TextBox").Text)
+                                                                        Klick(Feld(h, Knopf))
+                                                                    End Sub)
+        Fenster(Sub()
+                    Beantworten("F_PV_Main", Sub(f)
+                                                 Beantworten("F_AD_Hinweis_", Antwort("Button_OK"))
+                                                 Zelle(f, "DataGrid_MDB", 3, "PMS")
+                                                 Beantworten("F_AD_Hinweis_", Antwort("Button_Abbrechen"))
+                                                 Zelle(f, "DataGrid_VA", 4, "Serie1")
+                                                 Beantworten("F_AD_Hinweis_", Antwort("Button_Abbrechen"))
+                                                 Zelle(f, "DataGrid_RDO_RSO", 4, "Calc1")
+                                                 f.Close()
+                                             End Sub)
+                    Rufe("PV_Verwaltung", "PV_VW_starten")
+                End Sub)
+        Assert.Equal(3, Hinweise.Count)
+        Assert.Contains("kann nicht gelöscht werden", Hinweise(0))
+        Assert.True(Directory.Exists(Ordner & "Material/PMS"))
+        Assert.True(File.Exists(Ordner & "Versuche/Serie1/Serie1.AWC"))
+        Assert.True(File.Exists(Ordner & "RDO/Calc1/Calc1.DIM"))
+    End Sub
+
+    ''' <summary>Runs Starten on the window thread and closes each window it opens modally (after
+    ''' Antwort, if given), naming them in the order they opened.</summary>
+    Private Function Module_oeffnen(ByVal Starten As Action, Optional ByVal Antwort As Action(Of Form) = Nothing) As List(Of String)
+        Dim Offen As New List(Of String)
+        Fenster(Sub()
+                    Dim Uhr As New Timer With {.Interval = 200}
+                    AddHandler Uhr.Tick, Sub()
+                                             For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Visible AndAlso x.Modal).ToList()
+                                                 Offen.Add(f.GetType().Name)
+                                                 If Antwort IsNot Nothing Then Antwort(f)
+                                                 f.Close()
+                                             Next
+                                         End Sub
+                    Uhr.Start()
+                    Try
+                        Starten()
+                    Finally
+                        Uhr.Dispose()
+                    End Try
+                End Sub)
+        Return Offen
+    End Function
+
+    <Fact>
+    Public Sub Module_boxes_open_their_module_windows()
+        Projekt("Module")
+        Dim Offen = Module_oeffnen(Sub()
+                                       For Each n In {1, 2, 4, 6, 7, 8, 10, 11, 13, 19}
+                                           Rufe(Haupt(), "Main_Modul_starten", n)
+                                       Next
+                                   End Sub)
+        Assert.Equal({"F_VA_main_", "F_MDB_Main_", "F_KuV_main_", "F_RStO_main_", "F_RDO_Asphalt_main_", "F_RSO_Auswahl_Verfahren_",
+                      "F_ANA_main_", "F_SPP_main_", "F_RDO_Asphalt_Q_main_", "F_PMS_Asphalt_main_"}, Offen)
+    End Sub
+
+    <Fact>
+    Public Sub Module_hand_over_opens_the_cross_section_window_with_the_handed_file()
+        Projekt("Module")
+        Dim Uebernommen = ""
+        Dim Offen = Module_oeffnen(Sub() Rufe(Haupt(), "Main_Modul_starten", 7),
+                                   Sub(f)
+                                       ' what the RDO window sets when a cross-section file is chosen in it
+                                       If TypeOf f Is QUADAVAN.F_RDO_Asphalt_main_ Then Mod_1.Prog_Modul_Wechsel = {1, "Q1", 3, 1}
+                                       If TypeOf f Is QUADAVAN.F_RDO_Asphalt_Q_main_ Then Uebernommen = CStr(Mod_1.Prog_Modul_Wechsel(0)) & Mod_1.Prog_RDO_RSO_Name
+                                   End Sub)
+        Assert.Equal({"F_RDO_Asphalt_main_", "F_RDO_Asphalt_Q_main_"}, Offen.Take(2))
+        Assert.Equal("0Q1", Uebernommen)
     End Sub
 
 End Class

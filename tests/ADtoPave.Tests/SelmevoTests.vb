@@ -33,12 +33,11 @@ Friend Module VA_Hilfe
         Dim Strich = New String("-"c, 113)
         Dim Kopf = Function(Art As String) String.Join(vbCrLf, {Strich, Art, Strich, "Anzahl Konfigurationen: 2", Strich, "Titel", Strich}) & vbCrLf
         File.WriteAllText(Basis & "appdata/PM_Konfiguration/VA_PM_config.CFG", Kopf("Konfigurationsdatei") &
-                          "Probe" & vbTab & "1" & vbTab & "2" & vbTab & "8" & vbTab & "2" & vbTab & "100" & vbTab & "2" & vbTab & "100" & vbTab & "0" & vbTab & "0" & vbTab & "0" & vbCrLf &
-                          "zyklSV" & vbTab & "1" & vbTab & "2" & vbTab & "10" & vbTab & "2" & vbTab & "100" & vbTab & "2" & vbTab & "100" & vbTab & "0" & vbTab & "0" & vbTab & "0" & vbCrLf)
-        Dim Eins = String.Join(vbTab, Enumerable.Repeat("1", 20)) & vbCrLf
+                          ("Probe 1 2 8 2 100 2 100 0 0 0" & vbCrLf & "zyklSV 1 2 10 2 100 2 100 0 0 0" & vbCrLf).Replace(" ", vbTab))
+        ' the source column of t, N, T, F, p, rad1..9, vert1..6, and the factors
+        Dim Eins = String.Join(" ", Enumerable.Repeat("1", 20)) & vbCrLf
         File.WriteAllText(Basis & "appdata/PM_Konfiguration/VA_PM_config_Zuordnung.CFG", Kopf("Zuordnungsdatei") &
-                          "1 2 3 4 0 5 6 0 0 0 0 0 0 0 7 8 0 0 0 0".Replace(" ", vbTab) & vbCrLf & Eins &
-                          "1 2 3 4 10 5 6 0 0 0 0 0 0 0 7 8 9 0 0 0".Replace(" ", vbTab) & vbCrLf & Eins)
+                          ("1 2 3 4 0 5 6 0 0 0 0 0 0 0 7 8 0 0 0 0" & vbCrLf & Eins & "1 2 3 4 10 5 6 0 0 0 0 0 0 0 7 8 9 0 0 0" & vbCrLf & Eins).Replace(" ", vbTab))
         ' AD_0.Mod_5 back to its first shapes, empty
         If Formen Is Nothing Then
             Formen = New Dictionary(Of FieldInfo, Integer())
@@ -64,6 +63,16 @@ Friend Module VA_Hilfe
                                  Offen.Remove(Uhr)
                                  Try
                                      Aktion(f)
+                                     ' a dialog that refuses the answer fails the test instead of hanging it
+                                     Dim Nach As New Timer With {.Interval = 1000}
+                                     Offen.Add(Nach)
+                                     AddHandler Nach.Tick, Sub()
+                                                               Nach.Stop()
+                                                               If Not f.Visible Then Return
+                                                               If Fehler Is Nothing Then Fehler = New Exception(Typ & " blieb nach der Antwort offen")
+                                                               f.Close()
+                                                           End Sub
+                                     Nach.Start()
                                  Catch ex As Exception
                                      If Fehler Is Nothing Then Fehler = If(TryCast(ex, TargetInvocationException)?.InnerException, ex)
                                      If f.Visible Then f.Close()
@@ -107,8 +116,24 @@ Friend Module VA_Hilfe
                                       End Sub)
     End Sub
 
+End Module
+
+' 012 SELMEVO: the lab test evaluation window F_VA_main_, opened as F_AD_Main opens it, one test
+' per evaluation type with raw data made here, then the error paths.
+Public Class SelmevoTests
+
+    Implements IDisposable
+
+    Sub New()
+        Einrichten()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Directory.Delete(Basis, True)
+    End Sub
+
     ''' <summary>A raw data file of the lab machine in the temp folder: a title line, then tab rows.</summary>
-    Public Function Messdatei(ByVal Name As String, ByVal Zeilen As IEnumerable(Of Double()), Optional ByVal Spalten As String = "t N T F rad1 rad2 vert1 vert2") As String
+    Private Shared Function Messdatei(ByVal Name As String, ByVal Zeilen As IEnumerable(Of Double()), Optional ByVal Spalten As String = "t N T F rad1 rad2 vert1 vert2") As String
         Dim Pfad = Basis & "daten/" & Name
         Using w As New StreamWriter(Pfad)
             w.WriteLine(Spalten.Replace(" ", vbTab))
@@ -120,7 +145,7 @@ Friend Module VA_Hilfe
     End Function
 
     ''' <summary>Load cycles 1..n of f Hz with Proben samples each: t, N, then Werte(N, phase).</summary>
-    Public Iterator Function Zyklen(ByVal n As Integer, ByVal Proben As Integer, ByVal f As Double, ByVal Werte As Func(Of Integer, Double, Double())) As IEnumerable(Of Double())
+    Private Shared Iterator Function Zyklen(ByVal n As Integer, ByVal Proben As Integer, ByVal f As Double, ByVal Werte As Func(Of Integer, Double, Double())) As IEnumerable(Of Double())
         For N_ = 1 To n
             For j = 0 To Proben - 1
                 Yield {((N_ - 1) * Proben + j) / (Proben * f), N_}.Concat(Werte(N_, 2 * Math.PI * j / Proben)).ToArray()
@@ -128,29 +153,17 @@ Friend Module VA_Hilfe
         Next
     End Function
 
-End Module
-
-' 012 SELMEVO: the lab test evaluation window F_VA_main_, opened as F_AD_Main opens it, one test
-' per evaluation type with raw data made here, then the error paths.
-Public Class SelmevoTests
-
-    Sub New()
-        Einrichten()
-    End Sub
-
-    ' 10 Hz, 40 samples a cycle: F = 1500 + 1400 cos, s(h) in phase 0.35 and s(v) in phase 0.45
-    ' behind it (E = 5000 N/mm² in the indirect tensile test).
-    Private Shared Function Sinusversuch() As String
-        Return Messdatei("SZSV.TXT", Zyklen(110, 40, 10, Function(N, w) {20, 1500 + 1400 * Math.Cos(w), 0.001335 * (1 + Math.Cos(w - 0.35)), 0.001335 * (1 + Math.Cos(w - 0.35)), 0.02 + 0.01 * Math.Cos(w - 0.45), 0.02 + 0.01 * Math.Cos(w - 0.45)}))
-    End Function
-
-    ' The same with E(N) = 6000 (1 - 0.6 (N / 1000)³) over 1000 cycles: the energy ratio N·E(N)
-    ' is a quartic with its maximum at N = 1000 · 2.4^(-1/3) = 747.
-    Private Shared Function Ermuedungsversuch() As String
-        Return Messdatei("Erm.TXT", Zyklen(1000, 20, 10, Function(N, w)
-                                                             Dim s = 0.0011125 / (1 - 0.6 * (N / 1000.0) ^ 3) * (1 + Math.Cos(w - 0.35))
-                                                             Return {20, 1500 + 1400 * Math.Cos(w), s, s, 0.02 + 0.01 * Math.Cos(w - 0.45), 0.02 + 0.01 * Math.Cos(w - 0.45)}
-                                                         End Function))
+    ' 10 Hz: F = 1500 + 1400 cos, s(h) in phase 0.35 and s(v) in phase 0.45 behind it. Stiffness:
+    ' 110 cycles of 40 samples, E = 5000 N/mm² in the indirect tensile test. Fatigue: 1000 cycles of
+    ' 20 with E(N) = 6000 (1 - 0.6 (N / 1000)³), so the energy ratio N·E(N) is a quartic with its
+    ' maximum at N = 1000 · 2.4^(-1/3) = 747.
+    Private Shared Function Sinusversuch(Optional ByVal Ermuedung As Boolean = False) As String
+        Return Messdatei(If(Ermuedung, "Erm.TXT", "SZSV.TXT"), Zyklen(If(Ermuedung, 1000, 110), If(Ermuedung, 20, 40), 10,
+                         Function(N, w)
+                             Dim s = If(Ermuedung, 0.0011125 / (1 - 0.6 * (N / 1000.0) ^ 3), 0.001335) * (1 + Math.Cos(w - 0.35))
+                             Dim v = 0.02 + 0.01 * Math.Cos(w - 0.45)
+                             Return {20, 1500 + 1400 * Math.Cos(w), s, s, v, v}
+                         End Function))
     End Function
 
     ' Impulse load 1 Hz up to 1000 N, permanent deformation 0.1 N^0.3 (its zero 0.09 in the first
@@ -329,7 +342,7 @@ Public Class SelmevoTests
 
     <Fact>
     Public Sub Fatigue_test_finds_the_macro_crack_at_the_maximum_of_the_energy_ratio()
-        Dim Datei = Ermuedungsversuch()
+        Dim Datei = Sinusversuch(True)
         Im_Fenster(Sub(f)
                        Neue_Serie(f, "SZSV24", 0)
                        Einlesen(f, "StB_Button_DateiEinlesen", Datei, "E1;;60;150;2,4;10;20;98;102")
@@ -507,7 +520,7 @@ Public Class SelmevoTests
 
     <Fact>
     Public Sub Uniaxial_fatigue_gives_stress_stiffness_and_the_last_cycle()
-        Dim Datei = Ermuedungsversuch()
+        Dim Datei = Sinusversuch(True)
         Im_Fenster(Sub(f)
                        Neue_Serie(f, "UC1", 4)
                        Einlesen(f, "StB_Button_DateiEinlesen", Datei, "C1;;160;50;50;2,4;10;20;98;102")
@@ -532,6 +545,8 @@ Public Class SelmevoTests
                                                                                               CType(Feld(b, "VA_PM_TZei_combo"), ComboBox).SelectedIndex = 0
                                                                                               CType(Feld(b, "VA_PM_DaZ_txt"), TextBox).Text = "2"
                                                                                               CType(Feld(b, "VA_PM_ASp_txt"), TextBox).Text = "8"
+                                                                                              CType(Feld(b, "VA_PM_horiz_combo"), ComboBox).SelectedIndex = 1
+                                                                                              CType(Feld(b, "VA_PM_horiz_txt"), TextBox).Text = "100"
                                                                                               Klick(Feld(b, "Button_OK"))
                                                                                           End Sub)
                                                      Klick(Feld(d, "PicBox_PMCNew"))

@@ -1,0 +1,84 @@
+Imports System.IO
+Imports AD_0
+Imports AD_0.Mod_1
+Imports AD_0.Mod_4
+Imports AD_Print
+
+' 010 AD_Print: each report from its data as its module leaves them, through the settings dialog
+' and the preview; the pages are counted until HasMorePages ends.
+Public Class PrintTests
+
+    Implements IDisposable
+
+    Sub New()
+        Einrichten()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Directory.Delete(Basis, True)
+    End Sub
+
+    Private Shared Function Seiten(ByVal Druck As Action) As Integer
+        Dim n = 0
+        Ausfuehren(Sub()
+                       Druck_zaehlen(Sub(x) n = x)
+                       Druck()
+                   End Sub)
+        Return n
+    End Function
+
+    ' A summary table: n rows named Name1.. with Spalten values, row 0 the count and Kopf.
+    Private Shared Function Tabelle(ByVal n As Integer, ByVal Spalten As Integer, ByVal Kopf As Object, Optional ByVal Name As String = "PK") As Object(,)
+        Dim t(n, Spalten) As Object
+        t(0, 0) = n : t(0, 1) = Kopf
+        For i = 1 To n
+            t(i, 1) = Name & i
+            For k = 2 To Spalten
+                t(i, k) = Math.Round(i + k / 10, 2)
+            Next
+        Next
+        Return t
+    End Function
+
+    <Fact>
+    Public Sub Specimen_data_report_puts_35_specimens_on_a_page_after_the_cover()
+        ZALDETEC_VA_VD = Tabelle(40, 21, 0)
+        Assert.Equal(3, Seiten(AddressOf P_Dok_Print.Dok_Print_PKDaten))
+    End Sub
+
+    <Fact>
+    Public Sub Indirect_tensile_report_puts_40_specimens_on_a_page_after_the_cover()
+        ZALDETEC_VA_VD = Tabelle(50, 25, "SZSV24")
+        Assert.Equal(3, Seiten(Sub() P_Dok_Print.Dok_Print_SZSV(2)))
+    End Sub
+
+    <Fact>
+    Public Sub Compression_report_gives_cover_and_result_page_of_its_specimens()
+        ' the creep curve parameters of two specimens, as the DSV evaluation stores them
+        Directory.CreateDirectory(Prog_Projekt_Pfad & "Versuche/DSVD")
+        For i = 1 To 2
+            Dim Daten(100, 5) As Double
+            Daten(0, 0) = 100
+            For n = 1 To 100
+                Daten(n, 1) = n * 100 : Daten(n, 4) = 0.5 * (n * 100) ^ 0.25 * i : Daten(n, 5) = 10 / n
+            Next
+            AD_DatVerw.SELMEVO_DatV.VA_AWG_DSV_ErgE_speichern("DSVD", "D" & i, Daten, {Nothing, "D" & i, 2.4, 60, 150, 0}, {0, 0.5 * i, 0.25, 0, 0, 0, 0.99})
+        Next
+        ZALDETEC_VA_VD = Tabelle(2, 13, "DSVD", "D")
+        Assert.Equal(2, Seiten(AddressOf P_Dok_Print.Dok_Print_DSV))
+    End Sub
+
+    <Fact>
+    Public Sub Probabilistic_RSO_report_gives_cover_and_failure_probabilities()
+        Prog_RDO_RSO_Name = "RSO1"
+        ZALDETEC_RDO_Mat = New Object(3, 3) {}
+        ZALDETEC_RDO_Mat(0, 0) = 3
+        For i = 1 To 3
+            ZALDETEC_RDO_Mat(i, 1) = i : ZALDETEC_RDO_Mat(i, 2) = "Schicht " & i : ZALDETEC_RDO_Mat(i, 3) = "AC"
+        Next
+        Prog_Para_RDO_RSO(7) = 10
+        Prob_AusfWGes = Enumerable.Range(0, 31).Select(Function(i) If(i = 0, 30, 0.005 * i)).ToArray()
+        Assert.Equal(2, Seiten(AddressOf P_Dok_Print.Dok_Print_RDO_RSO_Prob))
+    End Sub
+
+End Class
