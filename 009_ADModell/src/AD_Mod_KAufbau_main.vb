@@ -205,7 +205,7 @@ Public Class AD_Mod_Kaufbau_main
                     Modell_SubSchichten(zschicht_sub, 1) = zschicht_sub
                     Modell_SubSchichten(zschicht_sub, 4) = temp_Modell_Para_SubSchichten(2)
                     If zschicht_sub = 1 Then
-                        Modell_SubSchichten(zschicht_sub, 5) = temp_Modell_Para_SubSchichten(1)
+                        Modell_SubSchichten(zschicht_sub, 5) = temp_Modell_Para_SubSchichten(2)
                     Else
                         Modell_SubSchichten(zschicht_sub, 5) = Modell_SubSchichten(zschicht_sub - 1, 5) + Modell_SubSchichten(zschicht_sub, 4)
                     End If
@@ -270,7 +270,7 @@ Public Class AD_Mod_Kaufbau_main
                     Modell_SubSchichten(zschicht_sub, 1) = zschicht_sub
                     Modell_SubSchichten(zschicht_sub, 4) = temp_Modell_Para_SubSchichten(3)
                     If zschicht_sub = 1 Then
-                        Modell_SubSchichten(zschicht_sub, 5) = temp_Modell_Para_SubSchichten(1)
+                        Modell_SubSchichten(zschicht_sub, 5) = temp_Modell_Para_SubSchichten(3)
                     Else
                         Modell_SubSchichten(zschicht_sub, 5) = Modell_SubSchichten(zschicht_sub - 1, 5) + Modell_SubSchichten(zschicht_sub, 4)
                     End If

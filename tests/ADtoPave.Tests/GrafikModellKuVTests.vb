@@ -308,6 +308,13 @@ Public Class GrafikModellKuVTests
         AD_Mod_Kaufbau_main.AD_Mod_SubSModell_generieren(b, s, p)
         Assert.Equal({1, 10, 10, 20}, p.Take(4).Select(Function(x) CInt(x)).ToArray())
         Assert.Equal(6, CInt(s(0, 0)))
+        ' a split binder or base layer on top: the first slice ends at its own slice thickness
+        Dim t(2, 7) As Object
+        t(0, 0) = 2
+        t(1, 3) = "ATS" : t(1, 4) = 50
+        t(2, 3) = "Boden" : t(2, 4) = 0
+        AD_Mod_Kaufbau_main.AD_Mod_SubSModell_generieren(t, s, New Object() {1, 10, 10, 25, 0, 0, 0})
+        Assert.Equal({25.0, 50}, {CDbl(s(1, 5)), CDbl(s(2, 5))})
     End Sub
 
     ' ---------------------------------------------------------------- 006 AD_KuV
