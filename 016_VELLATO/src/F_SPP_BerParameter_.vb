@@ -204,4 +204,20 @@ Public Class F_SPP_BerParameter_
         End If
 
     End Sub
+    ''' <summary>
+    ''' Setzt die Felder auf die Vorgaben einer neuen Datei (VELLATO_GUI_loeschen); gespeichert wird erst mit OK.
+    ''' </summary>
+    Private Sub Button_Standardwerte_Click(sender As Object, e As EventArgs) Handles Button_Standardwerte.Click
+        Radio_Rkonstant.Checked = True
+        TextBox_R.Text = "150"
+        TextBox_Sig.Text = "0,8"
+        Combo_QDZ.SelectedIndex = 1
+        Check_Ber_Frequ_Asp.Checked = False
+        TextBox_Frequenz.Text = "10"
+        Check_SModul_ToB.Checked = True
+        Check_kryo.Checked = False
+        check_g.Checked = False
+        TextBox_g.Text = "9,81"
+        CheckBox_AusglHDehnung.Checked = False
+    End Sub
 End Class

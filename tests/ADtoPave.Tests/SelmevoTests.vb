@@ -222,13 +222,18 @@ Public Class SelmevoTests
             File.WriteAllLines(Prog_Projekt_Pfad & "Versuche/" & Name & "/" & Name & ".AWC", {d, "Auswertungsserie: " & Name, d, "Versuchsauswahl :x", "Index :" & Verf,
                                "Versuchsart :x", "Index :" & Art, "PK Geometrie :zylindrisch", "Index :1", "PM Konfiguration :Probe", "Index :1", d, "VA Status :0"})
         End If
+        Serie_waehlen(Name)
+        Klick(Feld(f, "PicBox_open"))
+        Assert.Equal(Name, CStr(VA_AWG_config(0, 0)))
+    End Sub
+
+    ' the series list's open button in the row of Name
+    Private Shared Sub Serie_waehlen(ByVal Name As String)
         Antwort("F_VA_AWG_open_", Sub(d)
                                       Dim g As DataGridView = Feld(d, "DataGrid_Datei")
                                       Dim i = g.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = Name).Index
                                       GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(g, {New DataGridViewCellEventArgs(4, i)})
                                   End Sub)
-        Klick(Feld(f, "PicBox_open"))
-        Assert.Equal(Name, CStr(VA_AWG_config(0, 0)))
     End Sub
 
     ' Clicks Knopf, picks Datei in the file dialog and enters the specimen and test data, one value
@@ -288,32 +293,6 @@ Public Class SelmevoTests
         Assert.Equal(Seiten, n)
     End Sub
 
-    <Fact>
-    Public Sub Stiffness_series_gives_the_modulus_saves_reopens_and_prints()
-        Dim Datei = Sinusversuch()
-        Im_Fenster(Sub(f)
-                       Assert.Equal("Probe", CType(Feld(f, "Main_txt_PM"), TextBox).Text)
-                       Neue_Serie(f, "SZSV26", 1)
-                       Assert.Equal(1, CInt(VA_AWG_config(1, 2)))
-                       Einlesen(f, "StB_Button_DateiEinlesen", Datei, "PK1;;60;150;2,4;10;20;98;102")
-                       Assert.Equal(4400, CInt(VA_MWD_Rohdaten(0, 0)))
-                       Auswerten(f)
-                       Assert.Equal(200, CInt(VA_MWD_Daten(0, 0)))
-                       Assert.Equal(2800, Erg(f, 8), 0)
-                       Dim E = Erg(f, 19)
-                       Assert.InRange(E, 4950, 5050)
-                       Assert.Equal(0.35, Erg(f, 22), 2)
-                       Uebernehmen(f)
-                       Klick(Feld(f, "PicBox_Save"))
-                       Assert.Contains("PK1", File.ReadAllText(Prog_Projekt_Pfad & "Versuche/SZSV26/SZSV26.AZF"))
-                       VA_AWG_ZF_Erg = New Object(2, 2) {}
-                       Serie_oeffnen(f, "SZSV26")
-                       Assert.Equal(1, CInt(VA_AWG_ZF_Erg(0, 1)))
-                       Assert.Equal(E, Func_2.Str2Val(VA_AWG_ZF_Erg(3, 19)))
-                       Drucken_pruefen(f, 2)
-                   End Sub)
-    End Sub
-
     ' the test machine configuration chosen in its dialog
     Private Shared Sub Pruefmaschine(ByVal f As Form, ByVal Nr As Integer)
         Antwort("F_VA_PMConfig_", Sub(d)
@@ -338,6 +317,32 @@ Public Class SelmevoTests
         Antwort("F_VA_TSRST_RegPara_", Sub(d) Klick(Feld(d, "Button_OK")))
         Klick(Feld(f, "StB_Button_TSRST_Para_bestimmen"))
         Klick(Feld(f, "PicBox_Save"))
+    End Sub
+
+    <Fact>
+    Public Sub Stiffness_series_gives_the_modulus_saves_reopens_and_prints()
+        Dim Datei = Sinusversuch()
+        Im_Fenster(Sub(f)
+                       Assert.Equal("Probe", CType(Feld(f, "Main_txt_PM"), TextBox).Text)
+                       Neue_Serie(f, "SZSV26", 1)
+                       Assert.Equal(1, CInt(VA_AWG_config(1, 2)))
+                       Einlesen(f, "StB_Button_DateiEinlesen", Datei, "PK1;;60;150;2,4;10;20;98;102")
+                       Assert.Equal(4400, CInt(VA_MWD_Rohdaten(0, 0)))
+                       Auswerten(f)
+                       Assert.Equal(200, CInt(VA_MWD_Daten(0, 0)))
+                       Assert.Equal(2800, Erg(f, 8), 0)
+                       Dim E = Erg(f, 19)
+                       Assert.InRange(E, 4950, 5050)
+                       Assert.Equal(0.35, Erg(f, 22), 2)
+                       Uebernehmen(f)
+                       Klick(Feld(f, "PicBox_Save"))
+                       Assert.Contains("PK1", File.ReadAllText(Prog_Projekt_Pfad & "Versuche/SZSV26/SZSV26.AZF"))
+                       VA_AWG_ZF_Erg = New Object(2, 2) {}   ' so what is opened comes from the file
+                       Serie_oeffnen(f, "SZSV26")
+                       Assert.Equal(1, CInt(VA_AWG_ZF_Erg(0, 1)))
+                       Assert.Equal(E, Func_2.Str2Val(VA_AWG_ZF_Erg(3, 19)))
+                       Drucken_pruefen(f, 2)
+                   End Sub)
     End Sub
 
     <Fact>
@@ -416,11 +421,7 @@ Public Class SelmevoTests
                        Klick(Feld(f, "StB_Button_TSRST_Para_bestimmen"))
                        Assert.True(File.Exists(Prog_Projekt_Pfad & "Versuche/UTST1/UTST1.ZFP"))
                        Klick(Feld(f, "Button4"))
-                       Antwort("F_VA_AWG_open_", Sub(d)
-                                                     Dim g As DataGridView = Feld(d, "DataGrid_Datei")
-                                                     Dim i = g.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "TSRST1").Index
-                                                     GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(g, {New DataGridViewCellEventArgs(4, i)})
-                                                 End Sub)
+                       Serie_waehlen("TSRST1")
                        Klick(Feld(f, "StB_Button_UTST_ZugFR_AbkVladen"))
                        Assert.Equal("TSRST1", CType(Feld(f, "StB_TextBox_UTST_ZugFR_AbkV"), TextBox).Text)
                        Klick(Feld(f, "StB_Button_UTST_ZugFR_bestimmen"))
@@ -444,6 +445,7 @@ Public Class SelmevoTests
                        Assert.Equal(2800 / 17671.46, Erg(f, 17), 3)
                        Assert.Equal(2800 / 17671.46 / 0.02, Erg(f, 18), 1)
                        Uebernehmen(f)
+                       ' in the configuration with frequency and pressure the series button evaluates each block
                        Pruefmaschine(f, 1)
                        Einlesen(f, "StB_Button_DateiEinlesen", Serie, "S2;;60;150;2,4;10;20;1;5", "Button_Serie")
                        Assert.Equal(4, CInt(VA_AWG_ZF_Erg(0, 1)))
@@ -564,18 +566,24 @@ Public Class SelmevoTests
     End Sub
 
     <Fact>
-    Public Sub Load_cycle_range_of_a_frequency_is_changed_in_its_dialog()
+    Public Sub Load_cycle_range_of_the_test_frequency_comes_from_its_table()
+        Dim Datei = Sinusversuch()
         Im_Fenster(Sub(f)
                        Neue_Serie(f, "LW1", 1)
                        Assert.Equal(6, CInt(VA_MWD_LW_Bereich(0, 0)))
                        Antwort("F_VA_LWBereich_", Sub(d)
                                                       Dim g As DataGridView = Feld(d, "VA_datagrid_LWBereich")
-                                                      Assert.Equal(98.0, Func_2.Str2Val(g.Rows(0).Cells(1).Value))
+                                                      Assert.Equal({10.0, 98, 102}, {0, 1, 2}.Select(Function(k) Func_2.Str2Val(g.Rows(0).Cells(k).Value)))
                                                       g.Rows(0).Cells(1).Value = "90"
                                                       Klick(Feld(d, "Button_OK"))
                                                   End Sub)
                        Klick(Feld(f, "LastwechselbereichToolStripMenuItem"))
-                       Assert.Equal(90.0, Func_2.Str2Val(VA_MWD_LW_Bereich(1, 2)))
+                       ' a 10 Hz test read out without an own range: cycles 90 to 102 of 40 samples
+                       Einlesen(f, "StB_Button_DateiEinlesen", Datei, "PK1;;60;150;2,4;10;20;98;102")
+                       CType(Feld(f, "StB_CheckLWBereich"), CheckBox).Checked = True
+                       CType(Feld(f, "StB_TextBox_LW1"), TextBox).Text = ""
+                       Klick(Feld(f, "StB_Button_DatenAuslesen"))
+                       Assert.Equal(13 * 40, CInt(VA_MWD_Daten(0, 0)))
                    End Sub)
     End Sub
 
