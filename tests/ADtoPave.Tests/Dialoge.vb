@@ -35,7 +35,19 @@ Friend Module Dialoge
                               Fertig.Set()
                           End Try
                       End Sub)
-        Fertig.Wait()
+        If Not Fertig.Wait(TimeSpan.FromSeconds(120)) Then
+            ' a window still waits: close them all on the window thread, so the next test can run
+            For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                f.BeginInvoke(New Action(Sub()
+                                             For Each g As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                                 g.Close()
+                                             Next
+                                         End Sub))
+                Exit For
+            Next
+            Fertig.Wait(TimeSpan.FromSeconds(30))
+            Throw New TimeoutException("the window steps did not end within two minutes")
+        End If
         If Fehler IsNot Nothing Then ExceptionDispatchInfo.Capture(Fehler).Throw()
     End Sub
 

@@ -1,0 +1,283 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Runtime.ExceptionServices
+Imports System.Windows.Forms
+Imports AD_0.Mod_0
+Imports AD_0.Mod_7
+
+' What the SPP and AirField tests share: a project in the temp folder made from the template
+' project (material database Beispiel, one axle-load class of 10 t, rut parameters of the
+' asphalt AC11_DS), and a module window run through its starter, its dialogs answered.
+Friend Class Modulprojekt
+    Implements IDisposable
+
+    Public ReadOnly Ordner As String
+    Private ReadOnly Uhren As New List(Of Timer)
+    Private Fehler As Exception
+
+    Sub New()
+        Ordner = Path.Combine(Path.GetTempPath(), "ADtoPave_M_" & Guid.NewGuid().ToString("N")) & Path.DirectorySeparatorChar
+        Dim Vorlage = Path.Combine(AppContext.BaseDirectory, "Vorlageprojekt")
+        For Each d In Directory.GetFiles(Vorlage, "*", SearchOption.AllDirectories).Where(Function(x) Not x.EndsWith(".asc"))
+            Dim Ziel = Ordner & d.Substring(Vorlage.Length + 1)
+            Directory.CreateDirectory(Path.GetDirectoryName(Ziel))
+            File.Copy(d, Ziel)
+        Next
+        Dim Strich = New String("-"c, 100)
+        File.WriteAllLines(Ordner & "Verkehr/Verteilung_ALK.HAL", {Strich, "Häufigkeitsverteilung der Achslastkollektive", "Anzahl: 1",
+                           "max. Anzahl AL-Klassen: 1", Strich, "H_ALK_Nr.: 1", "Bezeichnung: Test", "Anzahl ALK: 1", "ALK [t]" & vbTab & "10" & vbTab, "HVT" & vbTab & "1" & vbTab, Strich})
+        File.WriteAllLines(Ordner & "Material/Beispiel/AC11_DS_IMK.MAP", {"x", "x", "Typ IMK: 1", "x", "x", "x", "x", String.Join(vbTab, "0,02", "0,001", "0,3", "0,01")})
+        Prog_Projekt_Pfad = Ordner
+        Prog_SPN_index = 1
+        Prog_Nutzer_Mod = 2
+        ' no file open yet, as at the program's start
+        SPP_Name = ""
+        AD_0.Mod_8.AirField_Name = ""
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Directory.Delete(Ordner, True)
+    End Sub
+
+    ''' <summary>Answers the window or dialog Typ once it is shown; a failing step closes it and fails the test.</summary>
+    Public Sub Im(ByVal Typ As String, ByVal Schritte As Action(Of Form))
+        Dim Uhr As New Timer With {.Interval = 50}
+        Uhren.Add(Uhr)
+        AddHandler Uhr.Tick, Sub()
+                                 Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().Name = Typ)
+                                 If f Is Nothing Then Return
+                                 Uhr.Stop()
+                                 Try
+                                     Schritte(f)
+                                 Catch ex As Exception
+                                     If Fehler Is Nothing Then Fehler = If(TryCast(ex, TargetInvocationException)?.InnerException, ex)
+                                     If f.Visible Then f.Close()
+                                 End Try
+                             End Sub
+        Uhr.Start()
+    End Sub
+
+    ''' <summary>Opens the module window Typ through Starter, runs Schritte in it and leaves it through its
+    ''' back button; a progress window a calculation left open is closed too.</summary>
+    Public Sub Im_Fenster(ByVal Typ As String, ByVal Starter As Action, ByVal Schritte As Action(Of Form))
+        Fehler = Nothing
+        Fenster(Sub()
+                    Im(Typ, Sub(f)
+                                Try
+                                    Schritte(f)
+                                Finally
+                                    For Each p In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType().Name = "F_AD_Progress_mitText_").ToList()
+                                        p.Close()
+                                    Next
+                                    f.Enabled = True
+                                    Klick(Feld(f, "PicBox_Back"))
+                                End Try
+                            End Sub)
+                    Try
+                        Starter()
+                    Finally
+                        For Each u In Uhren : u.Stop() : u.Dispose() : Next
+                        Uhren.Clear()
+                    End Try
+                End Sub)
+        If Fehler IsNot Nothing Then ExceptionDispatchInfo.Capture(Fehler).Throw()
+    End Sub
+
+    ''' <summary>Datei > Neu with the name and the database Beispiel.</summary>
+    Public Sub Neu(ByVal f As Form, ByVal Name As String)
+        Im("F_RDO_RSO_Datei_neu_", Sub(d)
+                                       CType(Feld(d, "TextBox_Name"), TextBox).Text = Name
+                                       CType(Feld(d, "ComboBox_Mat"), ComboBox).SelectedItem = "Beispiel"
+                                       Klick(Feld(d, "Button_OK"))
+                                   End Sub)
+        Klick(Feld(f, "PicBox_New"))
+    End Sub
+
+    ''' <summary>40 mm AC11_DS (ADS) over soil Boden_1 in full bond, entered in the layer editor; the
+    ''' frost-proof structure 4 cm.</summary>
+    Public Sub Aufbau(ByVal f As Form)
+        CType(Feld(f, "TextBox_Dicke_OBB"), TextBox).Text = "4"
+        Im("F_Mod_KAufbau_", Sub(k)
+                                 CType(Feld(k, "Mod_num_anzBef"), NumericUpDown).Value = 2
+                                 Dim g = CType(Feld(k, "Mod_DataGrid_Schichten"), DataGridView)
+                                 g.Rows(0).Cells(1).Value = "AC11_DS" : g.Rows(0).Cells(2).Value = "ADS" : g.Rows(0).Cells(3).Value = "40"
+                                 g.Rows(1).Cells(1).Value = "Boden_1" : g.Rows(1).Cells(2).Value = "Boden"
+                                 CType(Feld(k, "Mod_DataGrid_Schichtenverbund"), DataGridView).Rows(0).Cells(0).Value = "100 %"
+                                 Klick(Feld(k, "Mod_Button_OK"))
+                             End Sub)
+        Klick(Feld(f, "Button_KAufbau_Bearbeiten"))
+    End Sub
+
+    ''' <summary>Clicks the calculation and returns the codes of the error windows it showed.</summary>
+    Public Function Fehlercodes(ByVal f As Form, ByVal Anzahl As Integer) As List(Of String)
+        Dim Codes As New List(Of String)
+        For i = 1 To Anzahl
+            Im("F_AD_Error", Sub(d)
+                                 Codes.Add(CType(Feld(d, "Fehlercode_txt"), TextBox).Text)
+                                 Klick(Feld(d, "Button1"))
+                             End Sub)
+        Next
+        Klick(Feld(f, "PicBox_Calc"))
+        Return Codes
+    End Function
+
+    Public Shared Function Txt(ByVal f As Form, ByVal Name As String) As TextBox
+        Return CType(Feld(f, Name), TextBox)
+    End Function
+
+    Public Shared Function Cmb(ByVal f As Form, ByVal Name As String) As ComboBox
+        Return CType(Feld(f, Name), ComboBox)
+    End Function
+
+    Public Shared Function Grid(ByVal f As Form, ByVal Name As String) As DataGridView
+        Return CType(Feld(f, Name), DataGridView)
+    End Function
+
+End Class
+
+' 016 VELLATO: the rut prognosis window (F_SPP_main_), opened through its starter as F_AD_Main's
+' SPP box opens it.
+Public Class SpurrinnenTests
+    Implements IDisposable
+
+    Private ReadOnly P As New Modulprojekt
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        P.Dispose()
+    End Sub
+
+    Private Sub Im_SPP(ByVal Schritte As Action(Of Form))
+        P.Im_Fenster("F_SPP_main_", AddressOf VELLATO.VELLATO_main.SPP_Starten, Schritte)
+    End Sub
+
+    ' Climate and traffic: the axle-load class, RDO 09 temperatures, DTV(SV) 1000, fA 0,5,
+    ' growth 2 %, one year; each surface temperature in one season only, packets of any size.
+    Private Shared Sub Klima_und_Verkehr(ByVal f As Form)
+        Modulprojekt.Cmb(f, "Combo_H_ALK").SelectedIndex = 0
+        Modulprojekt.Cmb(f, "Combo_ncT_RDO").SelectedIndex = 0
+        Modulprojekt.Cmb(f, "Combo_H_TOF").SelectedIndex = 0
+        For Each w In {"DTVSV 1000", "fA 0,5", "f1 1", "f2 1", "f3 1", "fz 0,02", "ND 1", "JdVerkF 2025", "maxPaket 1000000000"}
+            Modulprojekt.Txt(f, "TextBox_" & w.Split(" "c)(0)).Text = w.Split(" "c)(1)
+        Next
+        Dim J = Modulprojekt.Grid(f, "DataGrid_Jahreszeiten")
+        For i = 0 To 3
+            For k = 1 To 13
+                J.Rows(i).Cells(k).Value = If(i = 0, 100, 0)
+            Next
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub SPP_window_opens_from_its_starter_on_the_layer_page()
+        Dim Titel = ""
+        Im_SPP(Sub(f)
+                   Titel = f.Text
+                   Assert.Equal(11, Prog_Tool_Status)
+                   Assert.True(CType(Feld(f, "Panel_1_KAufbau"), Panel).Visible)
+                   Assert.Equal(1, Modulprojekt.Cmb(f, "Combo_H_ALK").Items.Count)
+               End Sub)
+        Assert.Equal("Prognose Spurrinnenbildung", Titel)
+    End Sub
+
+    <Fact>
+    Public Sub New_file_creates_its_folder_and_SPP_file_with_the_chosen_database()
+        Im_SPP(Sub(f)
+                   P.Neu(f, "T1")
+                   Assert.Equal("T1", SPP_Name)
+                   Assert.True(File.Exists(P.Ordner & "Spurrinne/T1/T1.SPP"))
+                   Assert.Equal("Beispiel", Modulprojekt.Txt(f, "Main_txt_MDB").Text)
+                   ' the asphalt's rut parameters come from its MAP file
+                   Dim Zeile = Enumerable.Range(1, CInt(AD_0.Mod_3.MDB_Daten_SPP(0, 0))).First(Function(i) CStr(AD_0.Mod_3.MDB_Daten_SPP(i, 1)) = "AC11_DS")
+                   Assert.Equal({1.0, 0.02, 0.001, 0.3, 0.01}, Enumerable.Range(3, 5).Select(Function(k) CDbl(AD_0.Mod_3.MDB_Daten_SPP(Zeile, k))))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Layer_editor_gives_the_structure_and_its_sublayers()
+        Im_SPP(Sub(f)
+                   P.Neu(f, "T1")
+                   P.Aufbau(f)
+                   Dim K = Modulprojekt.Grid(f, "DataGrid_KAufbau")
+                   Assert.Equal(2, K.RowCount)
+                   Assert.Equal("AC11_DS", CStr(K.Rows(0).Cells(1).Value))
+                   ' the sublayers of 10 mm over the soil
+                   Dim S = Modulprojekt.Grid(f, "DataGrid_Subschichten")
+                   Assert.Equal(CInt(SPP_Aufbau(0, 0)), S.RowCount)
+                   Assert.Equal(5, S.RowCount)
+                   Assert.Equal("Boden", CStr(SPP_Aufbau(5, 3)))
+                   Assert.Equal(40.0, Enumerable.Range(1, 4).Sum(Function(i) AD_0.Func_2.Str2Val(SPP_Aufbau(i, 4))))
+                   Assert.NotNull(CType(Feld(f, "Picbox_Vorschau"), PictureBox).Image)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Saved_file_opens_again_with_structure_climate_and_traffic()
+        Im_SPP(Sub(f)
+                   P.Neu(f, "T1")
+                   P.Aufbau(f)
+                   Klima_und_Verkehr(f)
+                   Klick(Feld(f, "PicBox_Save"))
+                   Assert.Contains("gespeichert", Modulprojekt.Txt(f, "Statusbox").Text)
+                   ' the page is cleared and filled from the file
+                   P.Im("F_SPP_Datei_oeffnen_", Sub(d)
+                                                    Dim g = Modulprojekt.Grid(d, "DataGrid_Datei")
+                                                    Assert.Equal("T1", CStr(g.Rows(0).Cells(0).Value))
+                                                    GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(g, {New DataGridViewCellEventArgs(2, 0)})
+                                                End Sub)
+                   Modulprojekt.Txt(f, "TextBox_DTVSV").Text = ""
+                   Klick(Feld(f, "PicBox_open"))
+                   Assert.Equal("T1", SPP_Name)
+                   Assert.Equal(2, Modulprojekt.Grid(f, "DataGrid_KAufbau").RowCount)
+                   Assert.Equal(5, Modulprojekt.Grid(f, "DataGrid_Subschichten").RowCount)
+                   Assert.Equal("Test", Modulprojekt.Cmb(f, "Combo_H_ALK").Text)
+                   Assert.Equal("RDO Asphalt 09", Modulprojekt.Cmb(f, "Combo_ncT_RDO").Text)
+                   Assert.Equal(0, Modulprojekt.Cmb(f, "Combo_H_TOF").SelectedIndex)
+                   Assert.Equal({"1000", "0,5", "0,02", "1", "2025"}, {"DTVSV", "fA", "fz", "ND", "JdVerkF"}.Select(Function(n) Modulprojekt.Txt(f, "TextBox_" & n).Text))
+                   Assert.Equal("100", CStr(Modulprojekt.Grid(f, "DataGrid_Jahreszeiten").Rows(0).Cells(5).Value))
+                   Assert.Equal("0", CStr(Modulprojekt.Grid(f, "DataGrid_Jahreszeiten").Rows(2).Cells(5).Value))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Rut_prognosis_gives_a_growing_rut_depth_and_writes_its_result_files()
+        Im_SPP(Sub(f)
+                   P.Neu(f, "T1")
+                   P.Aufbau(f)
+                   Klima_und_Verkehr(f)
+                   Modulprojekt.Txt(f, "TextBox_ND").Text = "2"
+                   Dim t0 = DateTime.Now
+                   Dim U As New Timer With {.Interval = 2000}
+                   AddHandler U.Tick, Sub()
+                                          Dim pf = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.GetType().Name = "F_AD_Progress_mitText_")
+                                          If pf IsNot Nothing Then Console.WriteLine((DateTime.Now - t0).TotalSeconds & ": " & CType(Feld(pf, "TextBox_Status"), TextBox).Text.Replace(vbNewLine, " | "))
+                                      End Sub
+                   U.Start()
+                   Klick(Feld(f, "PicBox_Calc"))
+                   Console.WriteLine("SPP calc " & (DateTime.Now - t0).TotalSeconds)
+                   Dim Tiefe1 = CDbl(SPP_Daten_Verschiebung_plastisch_Kn(0, 1, 2))
+                   Dim Tiefe2 = CDbl(SPP_Daten_Verschiebung_plastisch_Kn(0, 2, 2))
+                   Assert.True(Tiefe1 > 0, "rut depth year 1: " & Tiefe1)
+                   Assert.True(Tiefe2 > Tiefe1, "year 2: " & Tiefe2)
+                   Assert.Equal(Math.Round(Tiefe2, 2), AD_0.Func_2.Str2Val(Modulprojekt.Txt(f, "TextBox_Erg_ProgSpurrinne").Text))
+                   Assert.Equal(2, CType(Feld(f, "Chart_maxSpR"), DataVisualization.Charting.Chart).Series(0).Points.Count)
+                   Assert.NotNull(CType(Feld(f, "PicBox_SPP"), PictureBox).Image)
+                   For Each e In {"_Beansp.SPK", "_EpsPl_Knoten.SPK", "_VerschPl_Knoten.SPK"}
+                       Assert.True(File.Exists(P.Ordner & "Spurrinne/T1/T1" & e), e)
+                   Next
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Calculation_refuses_no_file_and_fewer_than_two_layers()
+        Dim Codes As New List(Of String)
+        Im_SPP(Sub(f)
+                   Codes.AddRange(P.Fehlercodes(f, 1))
+                   P.Neu(f, "T1")
+                   Klima_und_Verkehr(f)
+                   Codes.AddRange(P.Fehlercodes(f, 1))
+                   Assert.Equal(0, CInt(SPP_KoordKn(0, 0)))
+               End Sub)
+        Assert.Equal({"210", "211"}, Codes)
+    End Sub
+
+End Class
