@@ -191,7 +191,7 @@ Module BriviVex_KAufbau
 			Else
 				temp1_String = Prog_Projekt_Pfad + "AirField\" + AirField_Name + "\" + AirField_Name + ".bmp"
 
-				bm.Save(temp1_String)
+				bm.Save(temp1_String.Replace("\", "/"))
 				F_AirField_Main.Picbox_Vorschau.Image = bm
 
 			End If

@@ -191,7 +191,7 @@ Module VELLATO_KAufbau
 			Else
 				temp1_String = Prog_Projekt_Pfad + "Spurrinne\" + SPP_Name + "\" + SPP_Name + ".bmp"
 
-				bm.Save(temp1_String)
+				bm.Save(temp1_String.Replace("\", "/"))
 				F_SPP_main.Picbox_Vorschau.Image = bm
 
 			End If

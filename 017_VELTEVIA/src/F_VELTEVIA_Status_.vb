@@ -14,6 +14,12 @@ Public Class F_VELTEVIA_Status_
         End Select
     End Sub
 
+    ' Mono disables a form that is shown while a modal dialog runs, and keeps it disabled when it is
+    ' later shown modally as the report (VELTEVIA_start); the window must take input once visible.
+    Private Sub F_VELTEVIA_Status__VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
+        If Visible Then Enabled = True
+    End Sub
+
     Private Sub Button_OK_Click(sender As Object, e As EventArgs) Handles Button_OK.Click
         Mod_0.Prog_Abfrage = 1
         Me.Close()

@@ -5,7 +5,8 @@ Imports System.Windows.Forms
 Imports AD_0
 
 ' What ProgrammTests and InstallerTests share: the program's Friend modules and default forms by
-' reflection, the start state behind the licence check, and answers to Mono's file and folder dialogs.
+' reflection (My.Forms' default instances belong to the thread that asks: ask on the window thread),
+' and answers to Mono's file and folder dialogs.
 Friend Module PV_Hilfe
 
     Public ReadOnly Prog As Assembly = GetType(ADtoPave.F_AD_Main).Assembly
@@ -127,6 +128,7 @@ Public Class ProgrammTests
         ' nothing behind the check ran: no title from the licence, no start state
         Assert.Equal("ADtoPave", Main.Text)
         Assert.Equal(5, Prog_Status)
+        Prog_Status = 0
     End Sub
 
     <Fact>
@@ -357,7 +359,7 @@ Public Class ProgrammTests
                     Menue("NutzerdatenToolStripMenuItem")
                 End Sub)
         Assert.Equal({"Firma Muster", "Strasse 1"}, File.ReadAllLines(Einst & "Firmen_Adresse.txt"))
-        Assert.Equal("Firma Muster" & vbCrLf & "Strasse 1", Gelesen.TrimEnd())
+        Assert.Equal("Firma Muster" & vbCrLf & "Strasse 1" & vbCrLf, Gelesen)   ' read from the file: each line ends with a break
         Assert.True(Logo_gelesen)
         Assert.False(File.Exists(Einst & "Firmen_Logo.BLD"))
     End Sub
@@ -381,7 +383,7 @@ Public Class ProgrammTests
         GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(g, {New DataGridViewCellEventArgs(Spalte, Zeile)})
     End Sub
 
-    Private Function Zeilen(ByVal f As Form, ByVal Grid As String) As Integer
+    Private Function Reihen(ByVal f As Form, ByVal Grid As String) As Integer
         Return CType(Feld(f, Grid), DataGridView).RowCount
     End Function
 
@@ -391,10 +393,10 @@ Public Class ProgrammTests
         Dim Anzahl As Integer() = Nothing
         Fenster(Sub()
                     Beantworten("F_PV_Main", Sub(f)
-                                                 Anzahl = {Zeilen(f, "DataGrid_MDB"), Zeilen(f, "DataGrid_VA"), Zeilen(f, "DataGrid_RDO_RSO")}
+                                                 Anzahl = {Reihen(f, "DataGrid_MDB"), Reihen(f, "DataGrid_VA"), Reihen(f, "DataGrid_RDO_RSO")}
                                                  Beantworten("F_AD_Hinweis_", Sub(h) Klick(Feld(h, "Button_OK")))
                                                  Zelle(f, "DataGrid_MDB", 3, "Beispiel")
-                                                 Anzahl = Anzahl.Concat({Zeilen(f, "DataGrid_MDB")}).ToArray()
+                                                 Anzahl = Anzahl.Concat({Reihen(f, "DataGrid_MDB")}).ToArray()
                                                  Klick(Feld(f, "Button_Schliessen"))
                                              End Sub)
                     Rufe("PV_Verwaltung", "PV_VW_starten")

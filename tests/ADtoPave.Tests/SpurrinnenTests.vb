@@ -26,6 +26,10 @@ Friend Class Modulprojekt
         Dim Strich = New String("-"c, 100)
         File.WriteAllLines(Ordner & "Verkehr/Verteilung_ALK.HAL", {Strich, "Häufigkeitsverteilung der Achslastkollektive", "Anzahl: 1",
                            "max. Anzahl AL-Klassen: 1", Strich, "H_ALK_Nr.: 1", "Bezeichnung: Test", "Anzahl ALK: 1", "ALK [t]" & vbTab & "10" & vbTab, "HVT" & vbTab & "1" & vbTab, Strich})
+        ' ncT distribution "Test": all of the year in class ncT1 at 27,5 °C
+        File.WriteAllLines(Ordner & "Verkehr/Verteilung_T_ncT.HNC", {Strich, "Häufigkeitsverteilung der Temperaturen nach ncT", Strich, "Anzahl ncT's: 1",
+                           "max.Anzahl TOF:  13", Strich, "Nr.:  1", "Bezeichnung: Test", "Anzahl TOF:  13", Strich, "TOF[°C]"}.Concat(
+                           Enumerable.Range(0, 13).Select(Function(i) String.Join(vbTab, {AD_0.Func_2.Str2ValStr_Komma(-12.5 + 5 * i), If(i = 8, "100", "0")}.Concat(Enumerable.Repeat("0", 11))))))
         File.WriteAllLines(Ordner & "Material/Beispiel/AC11_DS_IMK.MAP", {"x", "x", "Typ IMK: 1", "x", "x", "x", "x", String.Join(vbTab, "0,02", "0,001", "0,3", "0,01")})
         Prog_Projekt_Pfad = Ordner
         Prog_SPN_index = 1
@@ -70,7 +74,7 @@ Friend Class Modulprojekt
                                         p.Close()
                                     Next
                                     f.Enabled = True
-                                    Klick(Feld(f, "PicBox_Back"))
+                                    Druecken(Feld(f, "PicBox_Back"))
                                 End Try
                             End Sub)
                     Try
@@ -88,9 +92,9 @@ Friend Class Modulprojekt
         Im("F_RDO_RSO_Datei_neu_", Sub(d)
                                        CType(Feld(d, "TextBox_Name"), TextBox).Text = Name
                                        CType(Feld(d, "ComboBox_Mat"), ComboBox).SelectedItem = "Beispiel"
-                                       Klick(Feld(d, "Button_OK"))
+                                       Druecken(Feld(d, "Button_OK"))
                                    End Sub)
-        Klick(Feld(f, "PicBox_New"))
+        Druecken(Feld(f, "PicBox_New"))
     End Sub
 
     ''' <summary>40 mm AC11_DS (ADS) over soil Boden_1 in full bond, entered in the layer editor; the
@@ -103,37 +107,68 @@ Friend Class Modulprojekt
                                  g.Rows(0).Cells(1).Value = "AC11_DS" : g.Rows(0).Cells(2).Value = "ADS" : g.Rows(0).Cells(3).Value = "40"
                                  g.Rows(1).Cells(1).Value = "Boden_1" : g.Rows(1).Cells(2).Value = "Boden"
                                  CType(Feld(k, "Mod_DataGrid_Schichtenverbund"), DataGridView).Rows(0).Cells(0).Value = "100 %"
-                                 Klick(Feld(k, "Mod_Button_OK"))
+                                 Druecken(Feld(k, "Mod_Button_OK"))
                              End Sub)
-        Klick(Feld(f, "Button_KAufbau_Bearbeiten"))
+        Druecken(Feld(f, "Button_KAufbau_Bearbeiten"))
     End Sub
 
-    ''' <summary>Clicks the calculation and returns the codes of the error windows it showed.</summary>
-    Public Function Fehlercodes(ByVal f As Form, ByVal Anzahl As Integer) As List(Of String)
-        Dim Codes As New List(Of String)
-        For i = 1 To Anzahl
-            Im("F_AD_Error", Sub(d)
-                                 Codes.Add(CType(Feld(d, "Fehlercode_txt"), TextBox).Text)
-                                 Klick(Feld(d, "Button1"))
-                             End Sub)
-        Next
-        Klick(Feld(f, "PicBox_Calc"))
-        Return Codes
-    End Function
+    ''' <summary>The sublayer editor with its parameters: asphalt sublayers of at most Max_ADS mm, generated anew.</summary>
+    Public Sub Subschichten(ByVal f As Form, ByVal Max_ADS As Integer)
+        Im("F_Mod_SubSModell_", Sub(s)
+                                    Im("F_Mod_Para_Subschichten_", Sub(d)
+                                                                       TB(d, "TextBox1").Text = CStr(Max_ADS)
+                                                                       Druecken(Feld(d, "Button_OK"))
+                                                                   End Sub)
+                                    Druecken(Feld(s, "Button_Para_Subschichten"))
+                                    Druecken(Feld(s, "Button_SubAuto"))
+                                    Druecken(Feld(s, "Button_OK"))
+                                End Sub)
+        Druecken(Feld(f, "Button_SubBearbeiten"))
+    End Sub
 
-    Public Shared Function Txt(ByVal f As Form, ByVal Name As String) As TextBox
-        Return CType(Feld(f, Name), TextBox)
-    End Function
-
-    Public Shared Function Cmb(ByVal f As Form, ByVal Name As String) As ComboBox
-        Return CType(Feld(f, Name), ComboBox)
-    End Function
-
-    Public Shared Function Grid(ByVal f As Form, ByVal Name As String) As DataGridView
-        Return CType(Feld(f, Name), DataGridView)
+    ''' <summary>Clicks the calculation and returns the code of the error window it showed.</summary>
+    Public Function Fehlercode(ByVal f As Form) As String
+        Dim Code = ""
+        Im("F_AD_Error", Sub(d)
+                             Code = TB(d, "Fehlercode_txt").Text
+                             Druecken(Feld(d, "Button1"))
+                         End Sub)
+        Druecken(Feld(f, "PicBox_Calc"))
+        Return Code
     End Function
 
 End Class
+
+' The controls of a window by name, and clicks on them.
+Friend Module Modulhilfen
+
+    ''' <summary>Clicks a button or picture box as the user would; also while Mono still keeps the window
+    ''' disabled after a dialog that ended hidden (AD_0.Mod_Dialoge gives it back only when idle).</summary>
+    Public Sub Druecken(ByVal o As Object)
+        Try
+            GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(o, {EventArgs.Empty})
+        Catch ex As TargetInvocationException
+            ExceptionDispatchInfo.Capture(ex.InnerException).Throw()
+        End Try
+    End Sub
+
+    Public Sub Zellklick(ByVal g As DataGridView, ByVal Spalte As Integer, ByVal Zeile As Integer)
+        GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(g, {New DataGridViewCellEventArgs(Spalte, Zeile)})
+    End Sub
+
+    Public Function TB(ByVal f As Form, ByVal Name As String) As TextBox
+        Return CType(Feld(f, Name), TextBox)
+    End Function
+
+    Public Function CB(ByVal f As Form, ByVal Name As String) As ComboBox
+        Return CType(Feld(f, Name), ComboBox)
+    End Function
+
+    Public Function DG(ByVal f As Form, ByVal Name As String) As DataGridView
+        Return CType(Feld(f, Name), DataGridView)
+    End Function
+
+End Module
 
 ' 016 VELLATO: the rut prognosis window (F_SPP_main_), opened through its starter as F_AD_Main's
 ' SPP box opens it.
@@ -150,16 +185,16 @@ Public Class SpurrinnenTests
         P.Im_Fenster("F_SPP_main_", AddressOf VELLATO.VELLATO_main.SPP_Starten, Schritte)
     End Sub
 
-    ' Climate and traffic: the axle-load class, RDO 09 temperatures, DTV(SV) 1000, fA 0,5,
-    ' growth 2 %, one year; each surface temperature in one season only, packets of any size.
+    ' Climate and traffic: the axle-load class, the ncT distribution, DTV(SV) 1000, fA 0,5,
+    ' growth 2 %, one year; each surface temperature in season I only, packets of any size.
     Private Shared Sub Klima_und_Verkehr(ByVal f As Form)
-        Modulprojekt.Cmb(f, "Combo_H_ALK").SelectedIndex = 0
-        Modulprojekt.Cmb(f, "Combo_ncT_RDO").SelectedIndex = 0
-        Modulprojekt.Cmb(f, "Combo_H_TOF").SelectedIndex = 0
+        CB(f, "Combo_H_ALK").SelectedIndex = 0
+        CB(f, "Combo_ncT_RDO").SelectedIndex = 1
+        CB(f, "Combo_H_TOF").SelectedIndex = 0
         For Each w In {"DTVSV 1000", "fA 0,5", "f1 1", "f2 1", "f3 1", "fz 0,02", "ND 1", "JdVerkF 2025", "maxPaket 1000000000"}
-            Modulprojekt.Txt(f, "TextBox_" & w.Split(" "c)(0)).Text = w.Split(" "c)(1)
+            TB(f, "TextBox_" & w.Split(" "c)(0)).Text = w.Split(" "c)(1)
         Next
-        Dim J = Modulprojekt.Grid(f, "DataGrid_Jahreszeiten")
+        Dim J = DG(f, "DataGrid_Jahreszeiten")
         For i = 0 To 3
             For k = 1 To 13
                 J.Rows(i).Cells(k).Value = If(i = 0, 100, 0)
@@ -174,7 +209,7 @@ Public Class SpurrinnenTests
                    Titel = f.Text
                    Assert.Equal(11, Prog_Tool_Status)
                    Assert.True(CType(Feld(f, "Panel_1_KAufbau"), Panel).Visible)
-                   Assert.Equal(1, Modulprojekt.Cmb(f, "Combo_H_ALK").Items.Count)
+                   Assert.Equal(1, CB(f, "Combo_H_ALK").Items.Count)
                End Sub)
         Assert.Equal("Prognose Spurrinnenbildung", Titel)
     End Sub
@@ -185,7 +220,7 @@ Public Class SpurrinnenTests
                    P.Neu(f, "T1")
                    Assert.Equal("T1", SPP_Name)
                    Assert.True(File.Exists(P.Ordner & "Spurrinne/T1/T1.SPP"))
-                   Assert.Equal("Beispiel", Modulprojekt.Txt(f, "Main_txt_MDB").Text)
+                   Assert.Equal("Beispiel", TB(f, "Main_txt_MDB").Text)
                    ' the asphalt's rut parameters come from its MAP file
                    Dim Zeile = Enumerable.Range(1, CInt(AD_0.Mod_3.MDB_Daten_SPP(0, 0))).First(Function(i) CStr(AD_0.Mod_3.MDB_Daten_SPP(i, 1)) = "AC11_DS")
                    Assert.Equal({1.0, 0.02, 0.001, 0.3, 0.01}, Enumerable.Range(3, 5).Select(Function(k) CDbl(AD_0.Mod_3.MDB_Daten_SPP(Zeile, k))))
@@ -193,20 +228,24 @@ Public Class SpurrinnenTests
     End Sub
 
     <Fact>
-    Public Sub Layer_editor_gives_the_structure_and_its_sublayers()
+    Public Sub Layer_editor_gives_the_structure_and_the_sublayer_editor_coarser_sublayers()
         Im_SPP(Sub(f)
                    P.Neu(f, "T1")
                    P.Aufbau(f)
-                   Dim K = Modulprojekt.Grid(f, "DataGrid_KAufbau")
+                   Dim K = DG(f, "DataGrid_KAufbau")
                    Assert.Equal(2, K.RowCount)
-                   Assert.Equal("AC11_DS", CStr(K.Rows(0).Cells(1).Value))
-                   ' the sublayers of 10 mm over the soil
-                   Dim S = Modulprojekt.Grid(f, "DataGrid_Subschichten")
-                   Assert.Equal(CInt(SPP_Aufbau(0, 0)), S.RowCount)
-                   Assert.Equal(5, S.RowCount)
-                   Assert.Equal("Boden", CStr(SPP_Aufbau(5, 3)))
-                   Assert.Equal(40.0, Enumerable.Range(1, 4).Sum(Function(i) AD_0.Func_2.Str2Val(SPP_Aufbau(i, 4))))
+                   Assert.Equal({"AC11_DS", "ADS", "40"}, {1, 2, 3}.Select(Function(c) CStr(K.Rows(0).Cells(c).Value)))
                    Assert.NotNull(CType(Feld(f, "Picbox_Vorschau"), PictureBox).Image)
+                   ' sublayers of 10 mm over the soil
+                   Dim S = DG(f, "DataGrid_Subschichten")
+                   Assert.Equal({"10", "10", "10", "10", ""}, Enumerable.Range(0, S.RowCount).Select(Function(r) CStr(S.Rows(r).Cells(3).Value)))
+                   Assert.Equal(5, CInt(SPP_Aufbau(0, 0)))
+                   ' at most 40 mm: the asphalt stays whole
+                   P.Subschichten(f, 40)
+                   Assert.Equal(2, S.RowCount)
+                   Assert.Equal({"AC11_DS", "40"}, {1, 3}.Select(Function(c) CStr(S.Rows(0).Cells(c).Value)))
+                   Assert.Equal(2, CInt(SPP_Aufbau(0, 0)))
+                   Assert.Equal(40.0, AD_0.Func_2.Str2Val(SPP_Aufbau(1, 4)))
                End Sub)
     End Sub
 
@@ -215,26 +254,28 @@ Public Class SpurrinnenTests
         Im_SPP(Sub(f)
                    P.Neu(f, "T1")
                    P.Aufbau(f)
+                   P.Subschichten(f, 40)
                    Klima_und_Verkehr(f)
-                   Klick(Feld(f, "PicBox_Save"))
-                   Assert.Contains("gespeichert", Modulprojekt.Txt(f, "Statusbox").Text)
-                   ' the page is cleared and filled from the file
+                   Druecken(Feld(f, "PicBox_Save"))
+                   Assert.Contains("gespeichert", TB(f, "Statusbox").Text)
+                   ' the page is filled from the file
                    P.Im("F_SPP_Datei_oeffnen_", Sub(d)
-                                                    Dim g = Modulprojekt.Grid(d, "DataGrid_Datei")
+                                                    Dim g = DG(d, "DataGrid_Datei")
                                                     Assert.Equal("T1", CStr(g.Rows(0).Cells(0).Value))
-                                                    GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(g, {New DataGridViewCellEventArgs(2, 0)})
+                                                    Zellklick(g, 2, 0)
                                                 End Sub)
-                   Modulprojekt.Txt(f, "TextBox_DTVSV").Text = ""
-                   Klick(Feld(f, "PicBox_open"))
+                   TB(f, "TextBox_DTVSV").Text = ""
+                   Druecken(Feld(f, "PicBox_open"))
                    Assert.Equal("T1", SPP_Name)
-                   Assert.Equal(2, Modulprojekt.Grid(f, "DataGrid_KAufbau").RowCount)
-                   Assert.Equal(5, Modulprojekt.Grid(f, "DataGrid_Subschichten").RowCount)
-                   Assert.Equal("Test", Modulprojekt.Cmb(f, "Combo_H_ALK").Text)
-                   Assert.Equal("RDO Asphalt 09", Modulprojekt.Cmb(f, "Combo_ncT_RDO").Text)
-                   Assert.Equal(0, Modulprojekt.Cmb(f, "Combo_H_TOF").SelectedIndex)
-                   Assert.Equal({"1000", "0,5", "0,02", "1", "2025"}, {"DTVSV", "fA", "fz", "ND", "JdVerkF"}.Select(Function(n) Modulprojekt.Txt(f, "TextBox_" & n).Text))
-                   Assert.Equal("100", CStr(Modulprojekt.Grid(f, "DataGrid_Jahreszeiten").Rows(0).Cells(5).Value))
-                   Assert.Equal("0", CStr(Modulprojekt.Grid(f, "DataGrid_Jahreszeiten").Rows(2).Cells(5).Value))
+                   Assert.Equal(2, DG(f, "DataGrid_KAufbau").RowCount)
+                   Assert.Equal(2, DG(f, "DataGrid_Subschichten").RowCount)
+                   Assert.Equal(2, CInt(SPP_Aufbau(0, 0)))
+                   Assert.Equal("Test", CB(f, "Combo_H_ALK").Text)
+                   Assert.Equal("RDO (ncT's)", CB(f, "Combo_ncT_RDO").Text)
+                   Assert.Equal("Test", CB(f, "Combo_H_TOF").Text)
+                   Assert.Equal({"1000", "0,5", "0,02", "1", "2025"}, {"DTVSV", "fA", "fz", "ND", "JdVerkF"}.Select(Function(n) TB(f, "TextBox_" & n).Text))
+                   Assert.Equal("100", CStr(DG(f, "DataGrid_Jahreszeiten").Rows(0).Cells(5).Value))
+                   Assert.Equal("0", CStr(DG(f, "DataGrid_Jahreszeiten").Rows(2).Cells(5).Value))
                End Sub)
     End Sub
 
@@ -243,27 +284,25 @@ Public Class SpurrinnenTests
         Im_SPP(Sub(f)
                    P.Neu(f, "T1")
                    P.Aufbau(f)
+                   P.Subschichten(f, 40)
                    Klima_und_Verkehr(f)
-                   Modulprojekt.Txt(f, "TextBox_ND").Text = "2"
-                   Dim t0 = DateTime.Now
-                   Dim U As New Timer With {.Interval = 2000}
-                   AddHandler U.Tick, Sub()
-                                          Dim pf = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.GetType().Name = "F_AD_Progress_mitText_")
-                                          If pf IsNot Nothing Then Console.WriteLine((DateTime.Now - t0).TotalSeconds & ": " & CType(Feld(pf, "TextBox_Status"), TextBox).Text.Replace(vbNewLine, " | "))
-                                      End Sub
-                   U.Start()
-                   Klick(Feld(f, "PicBox_Calc"))
-                   Console.WriteLine("SPP calc " & (DateTime.Now - t0).TotalSeconds)
+                   TB(f, "TextBox_ND").Text = "2"
+                   Druecken(Feld(f, "PicBox_Calc"))
                    Dim Tiefe1 = CDbl(SPP_Daten_Verschiebung_plastisch_Kn(0, 1, 2))
                    Dim Tiefe2 = CDbl(SPP_Daten_Verschiebung_plastisch_Kn(0, 2, 2))
                    Assert.True(Tiefe1 > 0, "rut depth year 1: " & Tiefe1)
                    Assert.True(Tiefe2 > Tiefe1, "year 2: " & Tiefe2)
-                   Assert.Equal(Math.Round(Tiefe2, 2), AD_0.Func_2.Str2Val(Modulprojekt.Txt(f, "TextBox_Erg_ProgSpurrinne").Text))
+                   Assert.Equal(Math.Round(Tiefe2, 2), AD_0.Func_2.Str2Val(TB(f, "TextBox_Erg_ProgSpurrinne").Text))
                    Assert.Equal(2, CType(Feld(f, "Chart_maxSpR"), DataVisualization.Charting.Chart).Series(0).Points.Count)
                    Assert.NotNull(CType(Feld(f, "PicBox_SPP"), PictureBox).Image)
                    For Each e In {"_Beansp.SPK", "_EpsPl_Knoten.SPK", "_VerschPl_Knoten.SPK"}
                        Assert.True(File.Exists(P.Ordner & "Spurrinne/T1/T1" & e), e)
                    Next
+                   ' the displacements read back as the window's Open reads them
+                   Dim Gelesen(,,) As Object = Nothing, Fehler As Integer
+                   AD_DatVerw.VELLATO_DatV.VELLATO_VerschPlastisch_KnotenListe_einlesen("T1", SPP_KoordKn, Gelesen, 2, Fehler)
+                   Assert.Equal(0, Fehler)
+                   Assert.Equal(Tiefe2, CDbl(Gelesen(0, 2, 2)), 3)
                End Sub)
     End Sub
 
@@ -271,10 +310,10 @@ Public Class SpurrinnenTests
     Public Sub Calculation_refuses_no_file_and_fewer_than_two_layers()
         Dim Codes As New List(Of String)
         Im_SPP(Sub(f)
-                   Codes.AddRange(P.Fehlercodes(f, 1))
+                   Codes.Add(P.Fehlercode(f))
                    P.Neu(f, "T1")
                    Klima_und_Verkehr(f)
-                   Codes.AddRange(P.Fehlercodes(f, 1))
+                   Codes.Add(P.Fehlercode(f))
                    Assert.Equal(0, CInt(SPP_KoordKn(0, 0)))
                End Sub)
         Assert.Equal({"210", "211"}, Codes)
