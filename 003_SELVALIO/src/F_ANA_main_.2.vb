@@ -645,6 +645,8 @@ Partial Public Class F_ANA_main_
             ' The database name is stored in slot 5 so that the save below writes it into the
             ' project.
             ANA_Para_BerOpt(5) = MDB_Name
+            'Berechnungsfrequenz wie beim Öffnen (SELVALIO_GUI_Fuellen)
+            ANA_Para_BerOpt(8) = 10
 
             'MDB aktualisieren
             Call MDB_oeffnen(1, MDB_Name, MDB_Daten_Steif, MDB_Daten_Ermued, MDB_Daten_Kaelte, MDB_Daten_Kosten, MDB_Daten_prob, Anz)

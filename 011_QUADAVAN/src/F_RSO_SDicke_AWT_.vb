@@ -149,10 +149,9 @@ Public Class F_RSO_SDicke_AWT_
             Next
             SDicke_txt_MittelW.Text = Erg(3)
             SDicke_txt_StandAbw.Text = Erg(4)
-            ' Here Erg(5) fills the thickness box and Erg(6) the percent box, the order the save
-            ' routine writes them.
-            txt_SDicke_MinQuantil.Text = Erg(5)
-            txt_Quantil.Text = Erg(6)
+            ' The read returns the percent in Erg(5) and the thickness in Erg(6), as in Load.
+            txt_Quantil.Text = Erg(5)
+            txt_SDicke_MinQuantil.Text = Erg(6)
             SDicke_txt_Anzah_ErfP.Text = Erg(2)
             SDicke_txt_Datei.Text = RSO_Datei
 

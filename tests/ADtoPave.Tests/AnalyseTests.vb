@@ -224,4 +224,325 @@ Public Class AnalyseTests
         Assert.Equal(-0.7, KpMin(3), 3)
     End Sub
 
+    ''' <summary>Mouse down, up and click at x, y on a picture, as the user's click.</summary>
+    Private Shared Sub Maus(ByVal c As Control, ByVal x As Integer, ByVal y As Integer, Optional ByVal Taste As MouseButtons = MouseButtons.Left)
+        Dim a As New MouseEventArgs(Taste, 1, x, y, 0)
+        For Each n In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
+            GetType(Control).GetMethod(n, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {a})
+        Next
+    End Sub
+
+    Private Shared Function Bx(ByVal f As Form, ByVal Name As String) As ComboBox
+        Return CType(Ctl(f, Name), ComboBox)
+    End Function
+
+    Private Shared Function Statisch(ByVal Modul As String, ByVal Name As String, ParamArray Args() As Object) As Object
+        Return GetType(F_ANA_main_).Assembly.GetType("SELVALIO." & Modul, True).
+            GetMethod(Name, BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic).Invoke(Nothing, Args)
+    End Function
+
+    ''' <summary>A new analysis Saeule: 200 mm asphalt in two sublayers of 100 mm on the subgrade, at 20 °C.</summary>
+    Private Shared Sub Aufbau(ByVal f As F_ANA_main_)
+        NeuBeantworten("Saeule")
+        Klick(Feld(f, "PicBox_New"))
+        Dim A(2, 5) As Object
+        A(0, 1) = 2
+        A(1, 1) = 1 : A(1, 2) = "AC11_DS" : A(1, 3) = "ADS" : A(1, 4) = 200 : A(1, 5) = "100 %"
+        A(2, 1) = 2 : A(2, 2) = "Boden_1" : A(2, 3) = "Boden" : A(2, 4) = 0
+        CType(Feld(f, "TextBox_Dicke_OBB"), TextBox).Text = "20"
+        Statisch("SELVALIO_KAufbau", "SELVALIO_Konstruktion_fertig", A, f)
+        Dim g = CType(Feld(f, "DataGrid_Subschichten"), DataGridView)
+        g.RowCount = 3
+        Dim Zeilen = {New Object() {1, "AC11_DS", "ADS", 100, 100, 0, 0.25}, New Object() {2, "AC11_DS", "ADS", 100, 200, 0, 0.25},
+                      New Object() {3, "Boden_1", "Boden", "", 200, 0, 0.49}}
+        For r = 0 To 2
+            For c = 0 To 6 : g.Rows(r).Cells(c).Value = Zeilen(r)(c) : Next
+        Next
+        Statisch("SELVALIO_KAufbau", "SELVALIO_SubSModell_uebernehmen", f)
+        Klick(Feld(f, "Button3"))
+        CType(Feld(f, "Combo_TProfil"), ComboBox).SelectedIndex = 2
+        CType(Feld(f, "TextBox_TOF"), TextBox).Text = "20"
+        Klick(Feld(f, "Button_TProfil_aktualisieren"))
+    End Sub
+
+    ''' <summary>The column of the FEM tests, made through the window's dialogs: 200 mm asphalt in two
+    ''' sublayers of 100 mm on 1 m x 1 m (grid 50 cm), sides on rollers (R1 u_x, R3 u_y), bottom R5 u_z
+    ''' held; a load pattern of p_z = -0,5 N/mm² in each of its four cells placed over the whole top.
+    ''' Ends with the model generated (Modell generieren, rigid interface).</summary>
+    Private Shared Sub Saeule(ByVal f As F_ANA_main_)
+        Aufbau(f)
+        Antwort("F_ANA_Gen_Modell_Para_FEM3D_", Sub(d)
+                                                    Ctl(d, "ANA2_txt_xMass").Text = "1"
+                                                    Ctl(d, "ANA2_txt_yMass").Text = "1"
+                                                    Bx(d, "ANA2_combo_GradVerm").SelectedIndex = 0
+                                                    Bx(d, "ANA2_combo_Raster").SelectedItem = "50"
+                                                    Dim Typ = {0, 3, 0, 3, 0, 3, 0}
+                                                    For r = 1 To 6 : Bx(d, If(r = 2, "ANA2_combo_R2", "ANA2_Combo_R" & r)).SelectedIndex = Typ(r) : Next
+                                                    Ctl(d, "ANA2_txt_R1_x").Text = "0" : Ctl(d, "ANA2_txt_R1_y").Text = "" : Ctl(d, "ANA2_txt_R1_z").Text = ""
+                                                    Ctl(d, "ANA2_txt_R3_x").Text = "" : Ctl(d, "ANA2_txt_R3_y").Text = "0" : Ctl(d, "ANA2_txt_R3_z").Text = ""
+                                                    Ctl(d, "ANA2_txt_R5_x").Text = "" : Ctl(d, "ANA2_txt_R5_y").Text = "" : Ctl(d, "ANA2_txt_R5_z").Text = "0"
+                                                    Klick(Ctl(d, "Button1"))
+                                                End Sub)
+        Klick(Feld(f, "ModellparameterToolStripMenuItem"))
+        Antwort("F_ANA_Gen_Belastung_FEM3D_", Sub(b)
+                                                  Antwort("F_ANA_Gen_Belastung_neu_", Sub(d)
+                                                                                          Ctl(d, "ANA2_txt_Bez").Text = "Flaeche"
+                                                                                          Ctl(d, "ANA2_txt_xBreite").Text = "100"
+                                                                                          Ctl(d, "ANA2_txt_yLaenge").Text = "100"
+                                                                                          Bx(d, "ANA2_combo_Raster").SelectedItem = "50"
+                                                                                          Bx(d, "ANA2_Combo_Gew").SelectedIndex = 0
+                                                                                          Klick(Ctl(d, "Button1"))
+                                                                                      End Sub)
+                                                  Klick(Feld(b, "BelastungNeuToolStripMenuItem"))
+                                                  ' each cell of the pattern at its place in the picture (as the dialog draws it)
+                                                  Dim pb = Ctl(b, "PicBox")
+                                                  Dim Fak As Integer = 0.8 * Math.Min(pb.Width, pb.Height)
+                                                  For k = 1 To 4
+                                                      Antwort("F_ANA_Gen_Belastung_Eingabe_", Sub(d)
+                                                                                                  Bx(d, "ANA_ComboBelAusw").SelectedIndex = 0
+                                                                                                  Ctl(d, "ANA_txt_xWert").Text = "0"
+                                                                                                  Ctl(d, "ANA_txt_yWert").Text = "0"
+                                                                                                  Ctl(d, "ANA_txt_zWert").Text = "-0,5"
+                                                                                                  Klick(Ctl(d, "Button_OK"))
+                                                                                              End Sub)
+                                                      Maus(pb, CInt((ANA_Raster_Bel_Koord(k, 1, 1) + 0.25) * Fak) + (pb.Width - Fak) \ 2,
+                                                           pb.Height - CInt((ANA_Raster_Bel_Koord(k, 1, 2) + 0.25) * Fak) - (pb.Height - Fak) \ 2)
+                                                  Next
+                                                  Klick(Feld(b, "BelastungSpeichernToolStripMenuItem"))
+                                                  Klick(Feld(b, "PictureBox1"))
+                                              End Sub)
+        Klick(Feld(f, "BelastungGenerierenToolStripMenuItem"))
+        Antwort("F_ANA_Gen_OBF_Modell_FEM3D_", Sub(d)
+                                                   Dim pb = Ctl(d, "PicBox_OBF")
+                                                   Dim Mp As Integer = 0.8 * Math.Min(pb.Width, pb.Height)
+                                                   Maus(pb, CInt(0.25 * Mp) + (pb.Width - Mp) \ 2, pb.Height - CInt(0.25 * Mp) - (pb.Height - Mp) \ 2)
+                                                   Klick(Ctl(d, "Button_OK"))
+                                               End Sub)
+        Klick(Feld(f, "BelastungEinfügenToolStripMenuItem"))
+        Klick(Feld(f, "PicBox_Save"))
+        Antwort("F_ANA_Gen_Interface_FEM3D_", Sub(d) Klick(Ctl(d, "Button_OK")))
+        Klick(Feld(f, "ModellGenerierenToolStripMenuItem"))
+    End Sub
+
+    <Fact>
+    Public Sub FEM_model_of_a_column_is_generated_through_the_dialogs()
+        Dim p = Projekt()
+        ImFenster(Sub(f)
+                      Saeule(f)
+                      Dim d = p & "Analyse/Saeule/Saeule_VELTEVIA/"
+                      ' 2 x 2 cells, two sublayers: 8 hexahedra of 20 nodes, 27 corner and 54 mid-side nodes
+                      Dim Zeilen = Function(Datei As String) File.ReadAllLines(d & Datei).Skip(2).Where(Function(l) l.StartsWith("|")).Select(Function(l) l.Split("|"c)).ToList()
+                      Assert.Equal(81, Zeilen("Saeule00.KGD").Count)
+                      Dim El = Zeilen("Saeule00.ZOD")
+                      Assert.Equal(8, El.Count)
+                      Assert.All(El, Sub(z) Assert.Equal("22", z(2).Trim()))
+                      Dim Zk = Zeilen("Saeule00.KGD").Select(Function(k) Double.Parse(k(4), Globalization.CultureInfo.InvariantCulture)).ToList()
+                      Assert.Equal({-0.2, 0}, {Zk.Min(), Zk.Max()})
+                      ' the nodal loads of the pattern add up to p A = 0,5 N/mm² x 1 m² = 500 kN, downwards
+                      Assert.Equal(-500, Zeilen("Saeule00.KLD").Sum(Function(z) Double.Parse(z(6), Globalization.CultureInfo.InvariantCulture)), 3)
+                      Assert.True(CType(Feld(f, "Panel_5a_Modell_FEM3D"), Panel).Visible)
+                      Assert.NotNull(CType(Feld(f, "PicBox_FEM3D"), PictureBox).Image)
+                  End Sub)
+    End Sub
+
+    ''' <summary>The column generated and solved through the calculate button; the solver's report
+    ''' window is closed with OK and its text returned.</summary>
+    Private Shared Function Gerechnet(ByVal f As F_ANA_main_) As String
+        Saeule(f)
+        Dim Bericht = ""
+        Antwort("F_VELTEVIA_Status_", Sub(d)
+                                          Bericht = Ctl(d, "TextBox1").Text
+                                          Klick(Ctl(d, "Button_OK"))
+                                      End Sub)
+        Klick(Feld(f, "PicBox_Calc"))
+        Return Bericht
+    End Function
+
+    ''' <summary>Runs Schritte in the 3D result window, opened through the menu 3D-Ausgabe, then goes back.</summary>
+    Private Shared Sub Ergebnisfenster(ByVal f As F_ANA_main_, ByVal Schritte As Action(Of Form))
+        Antwort("F_ANA_3D_ErgVisual_", Sub(v)
+                                           Schritte(v)
+                                           Klick(Feld(v, "PicBox_Back"))
+                                       End Sub)
+        Klick(Feld(f, "DAusgabeToolStripMenuItem"))
+    End Sub
+
+    <Fact>
+    Public Sub VELTEVIA_solves_the_column_through_the_calculate_button()
+        Projekt()
+        ImFenster(Sub(f)
+                      Assert.Contains("4- Berechnung der Spannungen", Gerechnet(f))
+                      Assert.Empty(Application.OpenForms.Cast(Of Form).Where(Function(x) TypeOf x Is VELTEVIA.F_VELTEVIA_Status_ AndAlso x.Visible))
+                      ' read back as the result view does; uniaxial column: u_z = -p (z + H) / E, u_x = nu p x / E
+                      Dim Kp(3), Kl(3) As Double
+                      Statisch("SELVALIO_FEM3D", "ANA_FEM3D_oeffnen", 0, -101, Kp, Kl)
+                      Dim E = MELSADEX.Mod_1.MaPar(1, 1), KK = MELSADEX.Mod_1.KnKLS
+                      Assert.Equal(1000 * CDbl(CType(Feld(f, "ANA_DataGrid_TProfil"), DataGridView).Rows(0).Cells(4).Value), E)
+                      Dim n = 0
+                      For k = 1 To MELSADEX.Mod_1.Pa(4)
+                          Dim x = KK(1, k, 1), z = KK(1, k, 3)
+                          If x * 2 <> Math.Round(x * 2) OrElse KK(1, k, 2) * 2 <> Math.Round(KK(1, k, 2) * 2) OrElse z * 10 <> Math.Round(z * 10) Then Continue For
+                          Assert.Equal(-500 * (z + 0.2) / E, ANA_V_XYZ(k, 3), 7)
+                          Assert.Equal(0.25 * 500 * x / E, ANA_V_XYZ(k, 1), 7)
+                          n += 1
+                      Next
+                      Assert.Equal(27, n)
+                  End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Result_view_and_its_cut_perspective_scale_layer_and_displacement_dialogs()
+        Projekt()
+        ImFenster(Sub(f)
+                      Gerechnet(f)
+                      Ergebnisfenster(f, Sub(v)
+                                             Dim pb = CType(Ctl(v, "PicBox"), PictureBox)
+                                             Klick(Feld(v, "DDarstellungToolStripMenuItem"))
+                                             Assert.NotNull(pb.Image)
+                                             Klick(Feld(v, "Sig3ToolStripMenuItem"))
+                                             Assert.Equal(-0.5, ANA_Kompo(1), 3)
+                                             Assert.Equal(-0.5, ANA_Kompo(2), 3)
+                                             Antwort("F_ANA_3D_Schnitttiefe_", Sub(d)
+                                                                                  Bx(d, "ANA2_Combo_Schnittebene").SelectedIndex = 0
+                                                                                  Bx(d, "ANA2_Combo_BlickR").SelectedIndex = 0
+                                                                                  Ctl(d, "ANA2_Text_Schnitttiefe").Text = "10"
+                                                                                  Klick(Ctl(d, "Button2"))
+                                                                              End Sub)
+                                             Klick(Feld(v, "SchnittiefeToolStripMenuItem"))
+                                             Assert.Equal(1, CInt(ANA_Schnitt_Optionen(1)))
+                                             Assert.Equal(0.1, CDbl(ANA_Schnitt_Optionen(3)), 6)
+                                             Antwort("F_ANA_3D_Perspektive_", Sub(d)
+                                                                                 Ctl(d, "ANA2_txt_DrehX").Text = "100"
+                                                                                 Klick(Ctl(d, "Button2"))
+                                                                             End Sub)
+                                             Klick(Feld(v, "PerspektiveToolStripMenuItem"))
+                                             Assert.Equal(100, CInt(ANA_AWinkel(1)))
+                                             Antwort("F_ANA_3D_FSkala_", Sub(d)
+                                                                            Bx(d, "ANA2_Combo_Farbe").SelectedIndex = 1
+                                                                            Klick(Ctl(d, "Button1"))
+                                                                        End Sub)
+                                             Klick(Feld(v, "SkalaUndFarbgebungToolStripMenuItem"))
+                                             Assert.Equal(2, CInt(ANA_Skala_Optionen(1)))
+                                             Antwort("F_ANA_3D_Schichten_", Sub(d)
+                                                                               Dim g = CType(Ctl(d, "ANA2_DataGrid_Schichten"), DataGridView)
+                                                                               Assert.Equal(2, g.RowCount)
+                                                                               g.Rows(1).Cells(2).Value = False
+                                                                               Klick(Ctl(d, "ANA2_Button_OK"))
+                                                                           End Sub)
+                                             Klick(Feld(v, "DarzustellendeSchichtenToolStripMenuItem"))
+                                             Assert.Equal({1, 0}, {CInt(ANA_Auswahl_Schicht(1)), CInt(ANA_Auswahl_Schicht(2))})
+                                             Antwort("F_ANA_3D_Verschiebung_", Sub(d)
+                                                                                  Ctl(d, "TextBox_vert").Text = "5"
+                                                                                  Ctl(d, "TextBox_horiz").Text = "7"
+                                                                                  Klick(Ctl(d, "Button_OK"))
+                                                                              End Sub)
+                                             Klick(Feld(v, "VerschiebungAllgemeinToolStripMenuItem"))
+                                             Assert.Equal({7, 5}, {CInt(ANA_AOptionen(3)), CInt(ANA_AOptionen(4))})
+                                             Assert.NotNull(pb.Image)
+                                         End Sub)
+                  End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Element_results_and_diagram_of_a_clicked_element()
+        Projekt()
+        Dim dg As Form = Nothing
+        ImFenster(Sub(f)
+                      Gerechnet(f)
+                      Ergebnisfenster(f, Sub(v)
+                                             Dim pb = CType(Ctl(v, "PicBox"), PictureBox)
+                                             Klick(Feld(v, "DDarstellungToolStripMenuItem"))
+                                             ' a click on the element in the middle of the picture: its sigma_z
+                                             Dim Erg As String() = Nothing
+                                             Antwort("F_ANA_3D_ErgAus_", Sub(d)
+                                                                            Bx(d, "ComboBox_Komponente").SelectedIndex = 2
+                                                                            Erg = {Ctl(d, "TextBox_ElTyp").Text, Ctl(d, "TextBox_MinWert").Text, Ctl(d, "TextBox_MaxWert").Text}
+                                                                            d.Close()
+                                                                        End Sub)
+                                             ANA_Ele_Auswahl_index = 0
+                                             Maus(pb, pb.Width \ 2, pb.Height \ 2)
+                                             Assert.Equal({"22", "-0,500000", "-0,500000"}, Erg)
+                                             ' the diagram: pick the element, right click builds it; along the face's y axis at x_min
+                                             Antwort("F_ANA_3D_Diagramm_", Sub(d) Klick(Ctl(d, "ANA2_Button_ElA")))
+                                             Klick(Feld(v, "DiagrammdarstellungToolStripMenuItem"))
+                                             Maus(pb, pb.Width \ 2, pb.Height \ 2)
+                                             Maus(pb, pb.Width \ 2, pb.Height \ 2, MouseButtons.Right)
+                                             dg = CType(Feld(v, "F_ANA_3D_Diagramm"), Form)
+                                             Assert.Equal(1, CType(Ctl(dg, "ANA2_DataGrid"), DataGridView).RowCount)
+                                             Bx(dg, "ANA2_Combo_DEbene").SelectedItem = "y-Achse"
+                                             Bx(dg, "ANA2_Combo_AW1").SelectedItem = "x_min"
+                                             Bx(dg, "ANA2_Combo_Kompo").SelectedIndex = 2
+                                             Dim Punkte = CType(CObj(Ctl(dg, "ANA2_Chart")).Series(0).Points, IEnumerable).Cast(Of Object).ToList()
+                                             Assert.Equal({0, 0.25, 0.5}, Punkte.Select(Function(q) CDbl(q.XValue)))
+                                             Assert.All(Punkte, Sub(q) Assert.Equal(-0.5, CDbl(q.YValues(0)), 3))
+                                             dg.Close()
+                                             ANA_Ele_Auswahl_index = 0
+                                         End Sub)
+                      ' the diagram only hides when closed; it goes with the window
+                      dg.Dispose()
+                  End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Results_are_exported_as_VTK_text_and_picture()
+        Dim p = Projekt()
+        Dim Bild = p & "Analyse/Saeule/Bild.bmp"
+        Dim Groesse As Size
+        ImFenster(Sub(f)
+                      Gerechnet(f)
+                      Ergebnisfenster(f, Sub(v)
+                                             Klick(Feld(v, "DDarstellungToolStripMenuItem"))
+                                             Antwort("MessageBoxForm", Sub(d) d.Close())
+                                             Klick(Feld(v, "ErgebnisseInVTKDateiExportierenToolStripMenuItem"))
+                                             Antwort("MessageBoxForm", Sub(d) d.Close())
+                                             Klick(Feld(v, "ErgebnisseInTXTDateiExportierenToolStripMenuItem"))
+                                             ' the save dialog: file name, then Save
+                                             Antwort("DialogForm", Sub(d)
+                                                                      d.Controls.OfType(Of ComboBox).Single(Function(c) c.Text = "").Text = Bild
+                                                                      Klick(d.Controls.OfType(Of Button).Single(Function(c) c.Text = "Save"))
+                                                                  End Sub)
+                                             Klick(Feld(v, "DarstellungAlsBildSpeichernToolStripMenuItem"))
+                                             Groesse = Ctl(v, "PicBox").Size
+                                         End Sub)
+                  End Sub)
+        ' the mesh: 81 nodes, 8 hexahedra (VTK type 12) of the element's corner nodes, counted from 0
+        Dim vtk = File.ReadAllLines(p & "Analyse/Saeule/Saeule_EXP.vtk")
+        Assert.Contains("POINTS 81 float", vtk)
+        Dim i = Array.IndexOf(vtk, "CELLS 8 72")
+        Dim El = MELSADEX.Mod_1.ElPar
+        For e = 1 To 8
+            Assert.Equal("8 " & String.Join(" ", Enumerable.Range(4, 8).Select(Function(k) El(e, k) - 1)), vtk(i + e).Trim())
+        Next
+        Assert.Equal(8, vtk.Count(Function(l) l = "12"))
+        ' the text: number, sublayer and coordinates of each node
+        Dim txt = File.ReadAllLines(p & "Analyse/Saeule/Saeule_EXP.txt")
+        Dim KK = MELSADEX.Mod_1.KnKLS
+        Dim Kn = txt.Where(Function(l) l.Split(ControlChars.Tab).Length = 5).ToList()
+        Assert.Equal(81, Kn.Count)
+        Assert.Equal(String.Join(ControlChars.Tab, {"81", "2", CStr(KK(1, 81, 1)), CStr(KK(1, 81, 2)), CStr(KK(1, 81, 3))}), Kn(80))
+        Using b = Image.FromFile(Bild)
+            Assert.Equal(Groesse, b.Size)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub A_new_analysis_gets_the_asphalt_stiffness_it_has_when_opened_again()
+        Projekt()
+        ANA_Para_BerOpt = New Object(15) {}
+        ImFenster(Sub(f)
+                      Dim E = Function() CDbl(CType(Feld(f, "ANA_DataGrid_TProfil"), DataGridView).Rows(0).Cells(4).Value)
+                      Aufbau(f)
+                      Dim Neu = E()
+                      Klick(Feld(f, "PicBox_Save"))
+                      Antwort("F_ANA_Datei_open_", Sub(d)
+                                                           GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.Instance Or BindingFlags.NonPublic).
+                                                               Invoke(Ctl(d, "DataGrid_Datei"), {New DataGridViewCellEventArgs(2, 0)})
+                                                       End Sub)
+                      Klick(Feld(f, "PicBox_open"))
+                      Assert.Equal(E(), Neu)
+                      ' above E_min (50) of the sample asphalt: the master curve at 10 Hz
+                      Assert.True(Neu > 1000, Neu.ToString())
+                  End Sub)
+    End Sub
+
 End Class

@@ -319,4 +319,114 @@ Public Class SpurrinnenTests
         Assert.Equal({"210", "211"}, Codes)
     End Sub
 
+    ' A rut prognosis over two years of the 40 mm asphalt over soil in asphalt sublayers of at most
+    ' Max_ADS mm (the mesh has one layer for each), as the window's calculation runs it.
+    Private Sub Prognose(ByVal f As Form, ByVal Max_ADS As Integer)
+        P.Neu(f, "T1")
+        P.Aufbau(f)
+        P.Subschichten(f, Max_ADS)
+        Klima_und_Verkehr(f)
+        TB(f, "TextBox_ND").Text = "2"
+        Druecken(Feld(f, "PicBox_Calc"))
+    End Sub
+
+    Private Shared Function Punkte(ByVal f As Form, ByVal Chart As String) As Double()
+        Return CType(Feld(f, Chart), DataVisualization.Charting.Chart).Series(0).Points.Select(Function(x) x.YValues(0)).ToArray()
+    End Function
+
+    ' The drawn height of the mesh in the picture's column 700, above its scale bar.
+    Private Shared Function Hoehe(ByVal b As Bitmap) As Integer
+        Return Enumerable.Range(100, 130).Count(Function(y) b.GetPixel(700, y).A > 0 AndAlso b.GetPixel(700, y).ToArgb() <> Color.White.ToArgb())
+    End Function
+
+    <Fact>
+    Public Sub Perspective_window_rescales_the_picture_on_OK_and_leaves_it_on_cancel()
+        Im_SPP(Sub(f)
+                   Prognose(f, 40)
+                   Dim Bild = CType(Feld(f, "PicBox_SPP"), PictureBox)
+                   Dim Bild1 = CType(Bild.Image, Bitmap)
+                   Dim Skal1 = CDbl(SPP_AOptionen(3))
+                   Assert.True(Skal1 > 0)
+                   P.Im("F_SPP_Perspektive_", Sub(d)
+                                                  Assert.Equal(CStr(Skal1), TB(d, "SPP_txt_Skal").Text)
+                                                  Assert.Equal("", TB(d, "SPP_txt_GrenzWLeg").Text)
+                                                  TB(d, "SPP_txt_Skal").Text = AD_0.Func_2.Str2ValStr_Komma(Skal1 * 2)
+                                                  TB(d, "SPP_txt_GrenzWLeg").Text = "0,5"
+                                                  Druecken(Feld(d, "Button2"))
+                                              End Sub)
+                   Klick(Feld(f, "PerspektiveToolStripMenuItem"))
+                   Assert.Equal(Skal1 * 2, CDbl(SPP_AOptionen(3)), 6)
+                   Assert.Equal(0.5, CDbl(SPP_Skala_Optionen(4)))
+                   ' the mesh is drawn twice as deep
+                   Dim Bild2 = CType(Bild.Image, Bitmap)
+                   Dim H1 = Hoehe(Bild1)
+                   Assert.True(H1 > 10, "mesh height " & H1)
+                   Assert.InRange(Hoehe(Bild2), 2 * H1 - 2, 2 * H1 + 2)
+                   ' cancel changes nothing and draws nothing anew
+                   P.Im("F_SPP_Perspektive_", Sub(d)
+                                                  TB(d, "SPP_txt_Skal").Text = "1"
+                                                  Druecken(Feld(d, "Button1"))
+                                              End Sub)
+                   Klick(Feld(f, "PerspektiveToolStripMenuItem"))
+                   Assert.Same(Bild2, Bild.Image)
+                   Assert.Equal(Skal1 * 2, CDbl(SPP_AOptionen(3)), 6)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Result_charts_follow_the_chosen_layer_and_year()
+        Im_SPP(Sub(f)
+                   Prognose(f, 20)
+                   ' the maximum rut depth per year
+                   Assert.Equal({1, 2}.Select(Function(j) CDbl(SPP_Daten_Verschiebung_plastisch_Kn(0, j, 2))), Punkte(f, "Chart_maxSpR"))
+                   Assert.Equal({1, 2}, CB(f, "ComboBox_Erg1").Items.Cast(Of Integer))
+                   Assert.Equal(2, CInt(CB(f, "ComboBox_Erg_ND").SelectedItem))
+                   Dim Dehnung2 = Punkte(f, "Chart1"), Versch2 = Punkte(f, "Chart2")
+                   Assert.NotEmpty(Dehnung2)
+                   ' year 1: less strain and displacement, and the rut depth of year 1
+                   CB(f, "ComboBox_Erg_ND").SelectedIndex = 0
+                   Dim Dehnung1 = Punkte(f, "Chart1"), Versch1 = Punkte(f, "Chart2")
+                   Assert.Equal(Dehnung2.Length, Dehnung1.Length)
+                   Assert.True(Dehnung1.Max() < Dehnung2.Max(), Dehnung1.Max() & " / " & Dehnung2.Max())
+                   Assert.True(Versch1.Max() < Versch2.Max(), Versch1.Max() & " / " & Versch2.Max())
+                   Assert.Equal(Math.Round(CDbl(SPP_Daten_Verschiebung_plastisch_Kn(0, 1, 2)), 2), AD_0.Func_2.Str2Val(TB(f, "TextBox_Erg_ProgSpurrinne").Text))
+                   ' the lower asphalt sublayer: the nodes on its upper edge
+                   CB(f, "ComboBox_Erg1").SelectedIndex = 1
+                   CB(f, "ComboBox_Erg2").SelectedIndex = 1
+                   Assert.NotEqual(Dehnung1, Punkte(f, "Chart1"))
+                   Assert.NotEqual(Versch1, Punkte(f, "Chart2"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DTV_and_factor_buttons_take_the_RStO_dialogs_values_into_the_prognosis_input()
+        Im_SPP(Sub(f)
+                   P.Neu(f, "T1")
+                   P.Im("F_RStO_DTV_", Sub(d)
+                                           TB(d, "TextBox_DTV").Text = "12000"
+                                           TB(d, "TextBox_SV").Text = "8"
+                                           Druecken(Feld(d, "Button1"))
+                                       End Sub)
+                   Druecken(Feld(f, "Button_DTV"))
+                   P.Im("F_RStO_fA_", Sub(d)
+                                          CType(Feld(d, "RadioButton3"), RadioButton).Checked = True
+                                          Druecken(Feld(d, "Button1"))
+                                      End Sub)
+                   Druecken(Feld(f, "Button_fa"))
+                   P.Im("F_RStO_f1_", Sub(d)
+                                          CType(Feld(d, "RadioButton9"), RadioButton).Checked = True
+                                          Druecken(Feld(d, "Button1"))
+                                      End Sub)
+                   Druecken(Feld(f, "Button_f1"))
+                   P.Im("F_RStO_p_", Sub(d)
+                                         CType(Feld(d, "RadioButton3"), RadioButton).Checked = True
+                                         Druecken(Feld(d, "Button1"))
+                                     End Sub)
+                   Druecken(Feld(f, "Button_fz"))
+                   Assert.Equal({"960", "3,3", "0,85", "0,01"}, {"DTVSV", "fA", "f1", "fz"}.Select(Function(n) TB(f, "TextBox_" & n).Text))
+                   Druecken(Feld(f, "PicBox_Save"))
+                   Assert.Equal({960.0, 3.3, 0.85, 0.01}, {1, 2, 3, 6}.Select(Function(k) CDbl(SPP_Para_VB(k))))
+               End Sub)
+    End Sub
+
 End Class
