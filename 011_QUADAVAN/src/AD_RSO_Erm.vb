@@ -576,7 +576,7 @@ Fehlerbehandlung:
 
         ''Bestimmung der Mat.-Nr. des Starters
         Mat_Nr_Starter = temp_Prob_ErmStatus(1, 0, 0)
-        Anzahl_Diskr_Erm = temp_Prob_Mat_Diskr(Mat_Nr_Starter, 7)
+        Anzahl_Diskr_Erm = temp_Prob_ErmStatus(0, 0, 1)
         Anz_Erm_Kl_Prg = temp_Prog_Para_RDO_RSO(6)
 
         ReDim temp_Prob_AusfW(Anz_Erm_Kl_Prg, Anz_ID_KAufbau, Anzahl_Diskr_Erm)

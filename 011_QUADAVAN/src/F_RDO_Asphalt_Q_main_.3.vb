@@ -77,6 +77,12 @@ Partial Public Class F_RDO_Asphalt_Q_main_
         For e = 1 To 9
             Prog_RDO_Pruef(e) = 0
         Next
+        ' The layer structure and its grids are cleared, as in the RDO window.
+        DataGrid_KAufbau.RowCount = 0
+        DataGrid_Schichtenverbund.RowCount = 0
+        Picbox_Vorschau.Image = Nothing
+        ReDim Prog_Aufbau(1, 7)
+        Prog_Aufbau(0, 0) = 0
 
     End Sub
 

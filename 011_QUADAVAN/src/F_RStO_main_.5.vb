@@ -98,7 +98,7 @@ Partial Public Class F_RStO_main_
                 ZALDETEC_RStO_BZahl(10) = Main_txt_ErgB.Text
                 strTest3 = Main_txt_ErgBk.Text
                 ZALDETEC_RStO_BZahl(11) = strTest3
-                ZALDETEC_RStO_BZahl(12) = TextBox_JdVerkF.Text
+                ZALDETEC_RStO_BZahl(12) = Str2Val(TextBox_JdVerkF.Text)
 
                 Call AD_RStO_BZahl.AD_RStO_BZahl_M12(ZALDETEC_RStO_BZahl, ZALDETEC_BZahl)
 

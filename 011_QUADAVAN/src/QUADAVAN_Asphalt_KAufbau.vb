@@ -237,7 +237,7 @@ Module QUADAVAN_Asphalt_KAufbau
         End If
         ' Save does not create folders. RDO\<name>\ must already exist, or GDI+ throws an
         ' ExternalException.
-        bm.Save(S_PfadOrdner)
+        bm.Save(S_PfadOrdner.Replace("\", "/"))
         F_RDO_Asphalt_main.Picbox_Vorschau.Image = bm
     End Sub
 
@@ -693,7 +693,7 @@ Module QUADAVAN_Asphalt_KAufbau
         Else
             S_PfadOrdner = Prog_Projekt_Pfad & "RDO\" & Prog_RDO_RSO_Name & "\" & Prog_RDO_RSO_Name & ".bmp"
         End If
-        bm.Save(S_PfadOrdner)
+        bm.Save(S_PfadOrdner.Replace("\", "/"))
         F_RDO_Asphalt_main.Picbox_Vorschau.Image = bm
     End Sub
 

@@ -21,9 +21,9 @@ Friend Module PV_Hilfe
         Return Standardform(Prog, "F_AD_Main")
     End Function
 
-    ''' <summary>Calls a routine of a Friend module (or a Private handler of a form) by name.</summary>
+    ''' <summary>Calls a routine of a Friend module (the program's by name, another part's by its type) or a Private handler of a form.</summary>
     Public Function Rufe(ByVal Ziel As Object, ByVal Name As String, ParamArray Werte() As Object) As Object
-        Dim t = If(TypeOf Ziel Is String, Prog.GetType("ADtoPave." & CStr(Ziel)), Ziel.GetType())
+        Dim t = If(TypeOf Ziel Is Type, CType(Ziel, Type), If(TypeOf Ziel Is String, Prog.GetType("ADtoPave." & CStr(Ziel)), Ziel.GetType()))
         Dim m = t.GetMethod(Name, BindingFlags.Static Or BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
         Try
             Return m.Invoke(If(TypeOf Ziel Is String, Nothing, Ziel), Werte)
