@@ -317,9 +317,9 @@ Partial Public Class QUADAVAN_DV
         Dim parametrierung_EinDaten_speicher As Integer
         Dim temp_Text As String
 
-        ' Row 0, column 0 holds the number of records. 25 header lines are followed by one line
+        ' Row 0, column 0 holds the number of records. 28 header lines are followed by one line
         ' per record.
-        ReDim temp_PMS_EinDaten_speicher(25 + temp_PMS_EinDaten(0, 0)) '  Um Text am Anfang der Datei auszugeben
+        ReDim temp_PMS_EinDaten_speicher(28 + temp_PMS_EinDaten(0, 0)) '  Um Text am Anfang der Datei auszugeben
 
         ' ------- Schreiben der Arbeitsdatei ------------------------------------------------------------------------------------
 
@@ -347,19 +347,22 @@ Partial Public Class QUADAVAN_DV
         temp_PMS_EinDaten_speicher(22) = "Schichtnummer für Nachweispunkt" & vbCrLf
         temp_PMS_EinDaten_speicher(23) = "Jahr der Zustandserfassung" & vbCrLf
         temp_PMS_EinDaten_speicher(24) = "AF für Berechnung, wenn manuelle Vorgabe erfolgen soll" & vbCrLf
-        temp_PMS_EinDaten_speicher(25) = "----------------------------------------------------------------------------------------------------------------" & vbCrLf
+        temp_PMS_EinDaten_speicher(25) = "Klassenbreite Querverteilung (RDO Querschnitt)" & vbCrLf
+        temp_PMS_EinDaten_speicher(26) = "Standardabweichung Querverteilung (RDO Querschnitt)" & vbCrLf
+        temp_PMS_EinDaten_speicher(27) = "Unterschreitungswahrscheinlichkeit Querverteilung (RDO Querschnitt)" & vbCrLf
+        temp_PMS_EinDaten_speicher(28) = "----------------------------------------------------------------------------------------------------------------" & vbCrLf
 
-        el = 25
+        el = 28
         For j = 1 To temp_PMS_EinDaten(0, 0)
             el = el + 1
             temp_Text = temp_PMS_EinDaten(j, 1)
-            ' Columns 1 to 51 are written tab-separated. If the layer block repeats for 12 layers,
-            ' that is 12 leading fields + 12 × 3 layer fields + 3 trailing fields = 51. Column 51
+            ' Columns 1 to 54 are written tab-separated. If the layer block repeats for 12 layers,
+            ' that is 12 leading fields + 12 × 3 layer fields + 6 trailing fields = 54. Column 54
             ' is written separately only to append the line break.
-            For i = 2 To 50
+            For i = 2 To 53
                 temp_Text = temp_Text & vbTab & temp_PMS_EinDaten(j, i)
             Next i
-            temp_Text = temp_Text & vbTab & temp_PMS_EinDaten(j, 51) & vbCrLf
+            temp_Text = temp_Text & vbTab & temp_PMS_EinDaten(j, 54) & vbCrLf
             temp_PMS_EinDaten_speicher(el) = temp_Text
         Next j
 

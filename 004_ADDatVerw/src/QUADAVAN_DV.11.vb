@@ -48,12 +48,12 @@ Partial Public Class QUADAVAN_DV
         ' there raises an error, which jumps to Fehler_ and sets temp_Error to 1.
         AnzDat = Mid(fileNameAktStr(4), 20, 10)
         ' Row 0 holds only the record count in column 0. Records occupy rows 1 to AnzDat and
-        ' columns 1 to 51.
-        ReDim temp_PMS_EinDaten(AnzDat, 51)
+        ' columns 1 to 54.
+        ReDim temp_PMS_EinDaten(AnzDat, 54)
         temp_PMS_EinDaten(0, 0) = AnzDat
 
-        ' Data rows start at entry 26 of the read lines; entries up to 25 belong to the header.
-        Zeile1 = 25
+        ' Data rows start at entry 29 of the read lines; entries up to 28 belong to the header.
+        Zeile1 = 28
         ' The loop bound is read from (0, 0), not from AnzDat, because AnzDat is reused below as a
         ' scratch value for each field.
         For n = 1 To temp_PMS_EinDaten(0, 0)
@@ -61,7 +61,7 @@ Partial Public Class QUADAVAN_DV
             Zeile = ""
             m = 1
             ' Each field is read by stepping one character at a time up to its closing tab. Every
-            ' field up to and including column 50 must therefore end with a tab.
+            ' field up to and including column 53 must therefore end with a tab.
             Do While Zeile <> Chr(9)
                 Zeile = (Mid(fileNameAktStr(Zeile1), m, 1))
                 m = m + 1
@@ -259,12 +259,30 @@ Partial Public Class QUADAVAN_DV
             temp_PMS_EinDaten(n, 50) = AnzDat
 
             ' Pfad 
-            AnzDat = Str2Val(Mid(fileNameAktStr(Zeile1), m, 10))
+            i = m
+            Zeile = ""
+            Do While Zeile <> Chr(9)
+                Zeile = (Mid(fileNameAktStr(Zeile1), m, 1))
+                m = m + 1
+            Loop
+            AnzDat = Str2Val(Mid(fileNameAktStr(Zeile1), i, m - i - 1))
             If AnzDat > 0 Then
                 temp_PMS_EinDaten(n, 51) = AnzDat
             Else
                 temp_PMS_EinDaten(n, 51) = Nothing
             End If
+
+            ' Querverteilung RDO Querschnitt: Klassenbreite, Standardabweichung, Unterschreitungswahrscheinlichkeit
+            For k = 52 To 53
+                i = m
+                Zeile = ""
+                Do While Zeile <> Chr(9)
+                    Zeile = (Mid(fileNameAktStr(Zeile1), m, 1))
+                    m = m + 1
+                Loop
+                temp_PMS_EinDaten(n, k) = Str2Val(Mid(fileNameAktStr(Zeile1), i, m - i - 1))
+            Next k
+            temp_PMS_EinDaten(n, 54) = Str2Val(Mid(fileNameAktStr(Zeile1), m, 20))
 
         Next n
 

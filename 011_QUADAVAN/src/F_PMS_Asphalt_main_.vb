@@ -13,9 +13,10 @@ Public Class F_PMS_Asphalt_main_
                                                     "RND [Jahre]", "KIST-Zone", "AF"}
 
     Private Sub F_PMS_Asphalt_main__Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' 51 input columns: 12 head fields, 12 layers (name, thickness, year built), NP layer,
-        ' year of the condition survey and a manual AF.
-        DataGrid_EinDaten_PMS.ColumnCount = 51
+        ' 54 input columns: 12 head fields, 12 layers (name, thickness, year built), NP layer,
+        ' year of the condition survey, a manual AF and the lateral distribution of the
+        ' cross-section method (class width, standard deviation, lower probability).
+        DataGrid_EinDaten_PMS.ColumnCount = 54
         For i = 1 To 51
             If i <= 12 Then
                 DataGrid_EinDaten_PMS.Columns(i - 1).HeaderText = PMS_Spalten_Ein(i - 1)
@@ -26,6 +27,9 @@ Public Class F_PMS_Asphalt_main_
         DataGrid_EinDaten_PMS.Columns(48).HeaderText = "Schicht-Nr. NP"
         DataGrid_EinDaten_PMS.Columns(49).HeaderText = "Jahr Zustandserf."
         DataGrid_EinDaten_PMS.Columns(50).HeaderText = "AF"
+        DataGrid_EinDaten_PMS.Columns(51).HeaderText = "QV Klassenbreite [cm]"
+        DataGrid_EinDaten_PMS.Columns(52).HeaderText = "QV Standardabw. [cm]"
+        DataGrid_EinDaten_PMS.Columns(53).HeaderText = "QV Unterschreitungswahr."
         PMS_Ergebnisspalten(10)
         PMS_Name = ""
         Main_txt_Proj_akt.Text = "-keine PMS Datei geladen-"
@@ -60,13 +64,13 @@ Public Class F_PMS_Asphalt_main_
         For Each temp_Zeile As DataGridViewRow In DataGrid_EinDaten_PMS.Rows
             If Not temp_Zeile.IsNewRow AndAlso CStr(temp_Zeile.Cells(0).Value) <> "" Then n += 1
         Next
-        ReDim PMS_EinDaten(n, 51)
+        ReDim PMS_EinDaten(n, 54)
         PMS_EinDaten(0, 0) = n
         n = 0
         For Each temp_Zeile As DataGridViewRow In DataGrid_EinDaten_PMS.Rows
             If Not temp_Zeile.IsNewRow AndAlso CStr(temp_Zeile.Cells(0).Value) <> "" Then
                 n += 1
-                For j = 1 To 51
+                For j = 1 To 54
                     Dim temp_Wert As Object = temp_Zeile.Cells(j - 1).Value
                     ' Layer names and the KIST zone are text, every other field a number.
                     If j = 4 Or (j >= 13 And j <= 48 And (j - 13) Mod 3 = 0) Then
@@ -82,8 +86,8 @@ Public Class F_PMS_Asphalt_main_
     Private Sub PMS_EinDaten_anzeigen()
         DataGrid_EinDaten_PMS.Rows.Clear()
         For i = 1 To PMS_EinDaten(0, 0)
-            Dim temp_Werte(50) As Object
-            For j = 1 To 51
+            Dim temp_Werte(53) As Object
+            For j = 1 To 54
                 temp_Werte(j - 1) = PMS_EinDaten(i, j)
             Next
             DataGrid_EinDaten_PMS.Rows.Add(temp_Werte)

@@ -32,6 +32,10 @@ Friend Module Dialoge
                           Catch ex As Exception
                               Fehler = ex
                           Finally
+                              ' libgdiplus frees fonts unsafely when the finalizer does it while this thread
+                              ' draws: the test's garbage is collected here, while no window works
+                              GC.Collect()
+                              GC.WaitForPendingFinalizers()
                               Fertig.Set()
                           End Try
                       End Sub)

@@ -97,6 +97,8 @@ Public Class ProgrammTests
         Prog_Projekt_Pfad = Basis & Name & Path.DirectorySeparatorChar
         Prog_Projekt_Name = Name
         Prog_Projekt_Beschreibung = "Erste Zeile"
+        ' a new project has no material database open
+        AD_0.Mod_3.MDB_Name = ""
         Fenster(Sub() Rufe("PV_Main", "PV_speichern", 1))
         Return Prog_Projekt_Pfad
     End Function
