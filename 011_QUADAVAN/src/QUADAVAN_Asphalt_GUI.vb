@@ -2,10 +2,10 @@ Imports System.Windows.Forms.DataVisualization.Charting
 Imports AD_0
 
 ''' <summary>
-''' Input handlers that the RDO, RDO cross-section, RSO det and RSO prob windows share. Each window
-''' passes its own controls, so one routine serves all four.
+''' Input handlers that the RDO, RDO cross-section, RSO det and RSO prob windows share (the factor
+''' dialogs also SPP's). Each window passes its own controls, so one routine serves all.
 ''' </summary>
-Module QUADAVAN_Asphalt_GUI
+Public Module QUADAVAN_Asphalt_GUI
 
     ''' <summary>
     ''' Button_DTV: fixed DTV(SV) from F_RStO_DTV_ into Prog_Para_VB(1). Only while the fixed input is

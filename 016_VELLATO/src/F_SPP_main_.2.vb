@@ -247,27 +247,12 @@ Partial Public Class F_SPP_main_
     End Sub
 
     ''' <summary>
-    ''' Die Faktordialoge des RStO (011) schreiben Prog_Para_VB: 2 fA, 3 f1, 4 f2, 5 f3, 6 fz; bei OK steht der
-    ''' Wert im Feld, aus dem VELLATO_Eingangsdaten SPP_Para_VB liest. Ein fA von 0 lässt das Feld stehen.
+    ''' Die Faktordialoge des RStO (011) wie in RDO: bei OK steht der Wert im Feld, aus dem
+    ''' VELLATO_Eingangsdaten SPP_Para_VB liest.
     ''' </summary>
     Private Sub Button_fa_Click(sender As Object, e As EventArgs) Handles Button_fa.Click, Button_f1.Click, Button_f2.Click, Button_f3.Click, Button_fz.Click
-        Dim Fo As Form
-        Dim temp_index As Integer
-        Dim temp_TextBox As TextBox
-        If sender Is Button_fa Then
-            Fo = New QUADAVAN.F_RStO_fA_ : temp_index = 2 : temp_TextBox = TextBox_fA
-        ElseIf sender Is Button_f1 Then
-            Fo = New QUADAVAN.F_RStO_f1_ : temp_index = 3 : temp_TextBox = TextBox_f1
-        ElseIf sender Is Button_f2 Then
-            Fo = New QUADAVAN.F_RStO_f2_ : temp_index = 4 : temp_TextBox = TextBox_f2
-        ElseIf sender Is Button_f3 Then
-            Fo = New QUADAVAN.F_RStO_f3_ : temp_index = 5 : temp_TextBox = TextBox_f3
-        Else
-            Fo = New QUADAVAN.F_RStO_p_ : temp_index = 6 : temp_TextBox = TextBox_fz
-        End If
-        Prog_Abfrage = 0
-        Fo.ShowDialog()
-        If Prog_Abfrage = 1 And (temp_index <> 2 Or Prog_Para_VB(2) <> 0) Then temp_TextBox.Text = Prog_Para_VB(temp_index)
+        Dim temp_index As Integer = Array.IndexOf({Button_fa, Button_f1, Button_f2, Button_f3, Button_fz}, sender)
+        QUADAVAN.QUADAVAN_Asphalt_GUI.QUADAVAN_GUI_Faktor(temp_index + 2, {TextBox_fA, TextBox_f1, TextBox_f2, TextBox_f3, TextBox_fz}(temp_index))
     End Sub
 
     Private Sub Picbox_Vorschau_Click(sender As Object, e As EventArgs) Handles Picbox_Vorschau.Click
