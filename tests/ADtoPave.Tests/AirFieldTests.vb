@@ -44,10 +44,10 @@ Public Class AirFieldTests
     ' The traffic dialog: each aircraft picked in the selection dialog, then its movements and the
     ' standard deviation of its lateral wander [mm].
     Private Sub Verkehr(ByVal f As Form, ParamArray Flugzeuge() As String)
-        P.Im("F_AirField_Flugbewegungen_", Sub(fb)
+        Im("F_AirField_Flugbewegungen_", Sub(fb)
                                                For Each a In Flugzeuge
                                                    Dim Name = a.Split(" "c)(0)
-                                                   P.Im("F_AirField_AirCraft_Auswahl_", Sub(d)
+                                                   Im("F_AirField_AirCraft_Auswahl_", Sub(d)
                                                                                             Dim g = DG(d, "DataGrid_AirCraft")
                                                                                             Zellklick(g, 2, Enumerable.Range(0, g.RowCount).First(Function(r) CStr(g.Rows(r).Cells(0).Value) = Name))
                                                                                         End Sub)
@@ -137,7 +137,7 @@ Public Class AirFieldTests
                         Assert.True(File.Exists(P.Ordner & "AirField/A1/A1.ACT"))
                         ' the page is filled from the files
                         TB(f, "TextBox_ND").Text = ""
-                        P.Im("F_AirField_AirCraft_Auswahl_", Sub(d)
+                        Im("F_AirField_AirCraft_Auswahl_", Sub(d)
                                                                  Assert.Equal("A1", CStr(DG(d, "DataGrid_AirCraft").Rows(0).Cells(0).Value))
                                                                  Zellklick(DG(d, "DataGrid_AirCraft"), 2, 0)
                                                              End Sub)
@@ -178,7 +178,7 @@ Public Class AirFieldTests
                         Assert.Equal(Max, Enumerable.Range(1, AirField_KoordKn(0, 0)).Max(Function(k) Gelesen(2, k, 2)), 4)
                         ' the largest fatigue of each sublayer
                         Dim Zeilen As New List(Of String)
-                        P.Im("F_AirField_max_ErmStatus_", Sub(d)
+                        Im("F_AirField_max_ErmStatus_", Sub(d)
                                                               Dim g = DG(d, "DataGridView_Erg")
                                                               For r = 0 To g.RowCount - 1 : Zeilen.Add(CStr(g.Rows(r).Cells(6).Value)) : Next
                                                               d.Close()
@@ -187,7 +187,7 @@ Public Class AirFieldTests
                         Assert.Equal(2, Zeilen.Count)
                         Assert.Equal(Math.Round(Max, 4), Zeilen.Max(Function(z) AD_0.Func_2.Str2Val(z)), 4)
                         ' decisive point in subgrade category B: the aircraft's share of it
-                        P.Im("F_AirField_SubCat_NP_", Sub(d)
+                        Im("F_AirField_SubCat_NP_", Sub(d)
                                                           CB(d, "ComboBox_SubCat").SelectedIndex = 1
                                                           CB(d, "ComboBox_mNP").SelectedIndex = 0
                                                           Druecken(Feld(d, "Button_OK"))
@@ -204,7 +204,7 @@ Public Class AirFieldTests
                         Assert.Equal({"Test_S", "23000", "7"}, {0, 4, 5}.Select(Function(k) CStr(ACR.Rows(0).Cells(k).Value)))
                         ' lateral wander σ = 300 mm in classes of the element width 100 mm
                         Dim QV = ("", "")
-                        P.Im("F_AirField_QV_Vorschau_", Sub(d)
+                        Im("F_AirField_QV_Vorschau_", Sub(d)
                                                             QV = (TB(d, "RDO_Q_Vorschau_QV_txt_AnzKl").Text, TB(d, "RDO_Q_Vorschau_QV_txt_Abst1Kl").Text)
                                                             d.Close()
                                                         End Sub)

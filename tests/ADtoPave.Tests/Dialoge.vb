@@ -8,6 +8,8 @@ Friend Module Dialoge
 
     Private ReadOnly Auftraege As New Concurrent.BlockingCollection(Of Action)
     Private Faden As Threading.Thread
+    Private ReadOnly Uhren As New List(Of Timer)
+    Private Fehler As Exception
 
     ''' <summary>Runs a test's steps on the one window thread, as the program's start has set it up.</summary>
     Public Sub Fenster(ByVal Auftrag As Action)
@@ -73,6 +75,50 @@ Friend Module Dialoge
 
     Public Sub Beantworten(Of T As Form)(ByVal Antwort As Action(Of T))
         Beantworten(GetType(T).Name, Sub(f) Antwort(DirectCast(f, T)))
+    End Sub
+
+    ''' <summary>Answers the window or dialog whose type name ends with Typ once it is shown; a failing step
+    ''' closes it and fails the test that Starten runs.</summary>
+    Public Sub Im(ByVal Typ As String, ByVal Schritte As Action(Of Form))
+        Dim Uhr As New Timer With {.Interval = 100}
+        Uhren.Add(Uhr)
+        AddHandler Uhr.Tick, Sub()
+                                 Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().Name.EndsWith(Typ))
+                                 If f Is Nothing Then Return
+                                 Uhr.Stop()
+                                 Try
+                                     Schritte(f)
+                                 Catch ex As Exception
+                                     If Fehler Is Nothing Then Fehler = If(TryCast(ex, TargetInvocationException)?.InnerException, ex)
+                                     If f.Visible Then f.Close()
+                                 End Try
+                             End Sub
+        Uhr.Start()
+    End Sub
+
+    ''' <summary>Runs Starter on the window thread (it opens the windows). A job still waiting after 60 s on a
+    ''' window no step answers fails with the windows open and where it waits; they are closed.</summary>
+    Public Sub Starten(ByVal Starter As Action)
+        Fehler = Nothing
+        Fenster(Sub()
+                    Dim Wache As New Timer With {.Interval = 60000}
+                    Uhren.Add(Wache)
+                    AddHandler Wache.Tick, Sub()
+                                               Wache.Stop()
+                                               Dim Offen = Application.OpenForms.Cast(Of Form).ToList()
+                                               Dim Namen = Offen.Select(Function(x) If(x.GetType().Name = "MessageBoxForm", "MessageBox " & CStr(Feld(x, "msgbox_text")), x.GetType().Name))
+                                               Fehler = New TimeoutException("still open: " & String.Join(", ", Namen) & vbLf & Environment.StackTrace, Fehler)
+                                               For Each x In Enumerable.Reverse(Offen) : x.Close() : Next
+                                           End Sub
+                    Wache.Start()
+                    Try
+                        Starter()
+                    Finally
+                        For Each u In Uhren : u.Stop() : u.Dispose() : Next
+                        Uhren.Clear()
+                    End Try
+                End Sub)
+        If Fehler IsNot Nothing Then ExceptionDispatchInfo.Capture(Fehler).Throw()
     End Sub
 
     ''' <summary>A member (control, field or property) of an object by its name, also where it is Friend or Private.</summary>

@@ -15,8 +15,6 @@ Public Class MaterialdatenbankTests
     Implements IDisposable
 
     Private ReadOnly Ordner As String
-    Private ReadOnly Uhren As New List(Of Timer)
-    Private Fehler As Exception
 
     Sub New()
         Ordner = Path.Combine(Path.GetTempPath(), "ADtoPave_MDB_" & Guid.NewGuid().ToString("N")) & Path.DirectorySeparatorChar
@@ -36,45 +34,12 @@ Public Class MaterialdatenbankTests
         Directory.Delete(Ordner, True)
     End Sub
 
-    ' Answers the window or dialog Typ once it is shown; a failing step closes it and fails the test.
-    Private Sub Im(ByVal Typ As String, ByVal Schritte As Action(Of Form))
-        Dim Uhr As New Timer With {.Interval = 100}
-        Uhren.Add(Uhr)
-        AddHandler Uhr.Tick, Sub()
-                                 Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().Name.EndsWith(Typ))
-                                 If f Is Nothing Then Return
-                                 Uhr.Stop()
-                                 Try
-                                     Schritte(f)
-                                 Catch ex As Exception
-                                     If Fehler Is Nothing Then Fehler = If(TryCast(ex, TargetInvocationException)?.InnerException, ex)
-                                     If f.Visible Then f.Close()
-                                 End Try
-                             End Sub
-        Uhr.Start()
-    End Sub
-
-    ' Runs Starter on the window thread with the answers Vorher set up; after 30 s all is closed.
-    Private Sub Laufen(ByVal Vorher As Action, ByVal Starter As Action)
-        Fehler = Nothing
-        Fenster(Sub()
+    ' Runs Starter on the window thread with the answers Vorher set up.
+    Private Shared Sub Laufen(ByVal Vorher As Action, ByVal Starter As Action)
+        Starten(Sub()
                     Vorher()
-                    Dim Wache As New Timer With {.Interval = 30000}
-                    Uhren.Add(Wache)
-                    AddHandler Wache.Tick, Sub()
-                                               Wache.Stop()
-                                               Fehler = New TimeoutException("still open: " & String.Join(", ", Application.OpenForms.Cast(Of Form).Select(Function(x) x.GetType().Name)))
-                                               For Each x In Application.OpenForms.Cast(Of Form).Reverse().ToList() : x.Close() : Next
-                                           End Sub
-                    Wache.Start()
-                    Try
-                        Starter()
-                    Finally
-                        For Each u In Uhren : u.Stop() : u.Dispose() : Next
-                        Uhren.Clear()
-                    End Try
+                    Starter()
                 End Sub)
-        If Fehler IsNot Nothing Then ExceptionDispatchInfo.Capture(Fehler).Throw()
     End Sub
 
     ' Opens the MDB window, runs Schritte in it and closes it.

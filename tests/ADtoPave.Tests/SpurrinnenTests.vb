@@ -12,8 +12,6 @@ Friend Class Modulprojekt
     Implements IDisposable
 
     Public ReadOnly Ordner As String
-    Private ReadOnly Uhren As New List(Of Timer)
-    Private Fehler As Exception
 
     Sub New()
         Ordner = Path.Combine(Path.GetTempPath(), "ADtoPave_M_" & Guid.NewGuid().ToString("N")) & Path.DirectorySeparatorChar
@@ -43,29 +41,10 @@ Friend Class Modulprojekt
         Directory.Delete(Ordner, True)
     End Sub
 
-    ''' <summary>Answers the window or dialog Typ once it is shown; a failing step closes it and fails the test.</summary>
-    Public Sub Im(ByVal Typ As String, ByVal Schritte As Action(Of Form))
-        Dim Uhr As New Timer With {.Interval = 50}
-        Uhren.Add(Uhr)
-        AddHandler Uhr.Tick, Sub()
-                                 Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().Name = Typ)
-                                 If f Is Nothing Then Return
-                                 Uhr.Stop()
-                                 Try
-                                     Schritte(f)
-                                 Catch ex As Exception
-                                     If Fehler Is Nothing Then Fehler = If(TryCast(ex, TargetInvocationException)?.InnerException, ex)
-                                     If f.Visible Then f.Close()
-                                 End Try
-                             End Sub
-        Uhr.Start()
-    End Sub
-
     ''' <summary>Opens the module window Typ through Starter, runs Schritte in it and leaves it through its
     ''' back button; a progress window a calculation left open is closed too.</summary>
     Public Sub Im_Fenster(ByVal Typ As String, ByVal Starter As Action, ByVal Schritte As Action(Of Form))
-        Fehler = Nothing
-        Fenster(Sub()
+        Starten(Sub()
                     Im(Typ, Sub(f)
                                 Try
                                     Schritte(f)
@@ -77,14 +56,8 @@ Friend Class Modulprojekt
                                     Druecken(Feld(f, "PicBox_Back"))
                                 End Try
                             End Sub)
-                    Try
-                        Starter()
-                    Finally
-                        For Each u In Uhren : u.Stop() : u.Dispose() : Next
-                        Uhren.Clear()
-                    End Try
+                    Starter()
                 End Sub)
-        If Fehler IsNot Nothing Then ExceptionDispatchInfo.Capture(Fehler).Throw()
     End Sub
 
     ''' <summary>Datei > Neu with the name and the database Beispiel.</summary>
@@ -259,7 +232,7 @@ Public Class SpurrinnenTests
                    Druecken(Feld(f, "PicBox_Save"))
                    Assert.Contains("gespeichert", TB(f, "Statusbox").Text)
                    ' the page is filled from the file
-                   P.Im("F_SPP_Datei_oeffnen_", Sub(d)
+                   Im("F_SPP_Datei_oeffnen_", Sub(d)
                                                     Dim g = DG(d, "DataGrid_Datei")
                                                     Assert.Equal("T1", CStr(g.Rows(0).Cells(0).Value))
                                                     Zellklick(g, 2, 0)
@@ -347,7 +320,7 @@ Public Class SpurrinnenTests
                    Dim Bild1 = CType(Bild.Image, Bitmap)
                    Dim Skal1 = CDbl(SPP_AOptionen(3))
                    Assert.True(Skal1 > 0)
-                   P.Im("F_SPP_Perspektive_", Sub(d)
+                   Im("F_SPP_Perspektive_", Sub(d)
                                                   Assert.Equal(CStr(Skal1), TB(d, "SPP_txt_Skal").Text)
                                                   Assert.Equal("", TB(d, "SPP_txt_GrenzWLeg").Text)
                                                   TB(d, "SPP_txt_Skal").Text = AD_0.Func_2.Str2ValStr_Komma(Skal1 * 2)
@@ -363,7 +336,7 @@ Public Class SpurrinnenTests
                    Assert.True(H1 > 10, "mesh height " & H1)
                    Assert.InRange(Hoehe(Bild2), 2 * H1 - 2, 2 * H1 + 2)
                    ' cancel changes nothing and draws nothing anew
-                   P.Im("F_SPP_Perspektive_", Sub(d)
+                   Im("F_SPP_Perspektive_", Sub(d)
                                                   TB(d, "SPP_txt_Skal").Text = "1"
                                                   Druecken(Feld(d, "Button1"))
                                               End Sub)
@@ -402,23 +375,23 @@ Public Class SpurrinnenTests
     Public Sub DTV_and_factor_buttons_take_the_RStO_dialogs_values_into_the_prognosis_input()
         Im_SPP(Sub(f)
                    P.Neu(f, "T1")
-                   P.Im("F_RStO_DTV_", Sub(d)
+                   Im("F_RStO_DTV_", Sub(d)
                                            TB(d, "TextBox_DTV").Text = "12000"
                                            TB(d, "TextBox_SV").Text = "8"
                                            Druecken(Feld(d, "Button1"))
                                        End Sub)
                    Druecken(Feld(f, "Button_DTV"))
-                   P.Im("F_RStO_fA_", Sub(d)
+                   Im("F_RStO_fA_", Sub(d)
                                           CType(Feld(d, "RadioButton3"), RadioButton).Checked = True
                                           Druecken(Feld(d, "Button1"))
                                       End Sub)
                    Druecken(Feld(f, "Button_fa"))
-                   P.Im("F_RStO_f1_", Sub(d)
+                   Im("F_RStO_f1_", Sub(d)
                                           CType(Feld(d, "RadioButton9"), RadioButton).Checked = True
                                           Druecken(Feld(d, "Button1"))
                                       End Sub)
                    Druecken(Feld(f, "Button_f1"))
-                   P.Im("F_RStO_p_", Sub(d)
+                   Im("F_RStO_p_", Sub(d)
                                          CType(Feld(d, "RadioButton3"), RadioButton).Checked = True
                                          Druecken(Feld(d, "Button1"))
                                      End Sub)
