@@ -712,7 +712,7 @@ Fehler:
     ''' <summary>
     ''' Lists the .ACD files of one project as (row, 1) = aircraft name from the "AirCraft
     ''' Bezeichnung: " line, which is 22 characters long, and (row, 2) = the WTC text. (0, 0) counts
-    ''' every file in the folder, not only .ACD files, so rows past the last .ACD file stay empty.
+    ''' the .ACD files.
     ''' </summary>
     Public Shared Sub BriviVex_AirCraft_Auswahl(ByVal temp_Name As String, ByRef temp_AirField_AirCraft_Auswahl(,) As Object)
         Dim Line(1) As String
@@ -727,7 +727,7 @@ Fehler:
             Exit Sub
         End If
 
-        Dim files As String() = System.IO.Directory.GetFiles(Path)
+        Dim files As String() = System.IO.Directory.GetFiles(Path, "*.ACD")
         Dim dirs As String() = System.IO.Directory.GetDirectories(Path)
         Dim File_index As Long
         Dim i As Integer

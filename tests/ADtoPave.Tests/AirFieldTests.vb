@@ -105,6 +105,36 @@ Public Class AirFieldTests
                     End Sub)
     End Sub
 
+    ' Flugzeugmuster bearbeiten and the traffic dialog's aircraft selection list the template's
+    ' aircraft files, not its ACR parameter file beside them.
+    <Fact>
+    Public Sub Aircraft_pattern_editor_and_selection_list_the_template_aircraft()
+        Im_AirField(Sub(f)
+                        P.Neu(f, "A1")
+                        Dim Namen As New List(Of String)
+                        Im("F_AirField_Flugzeugmuster_", Sub(d)
+                                                               Namen.AddRange(CB(d, "ComboBox_AircraftName").Items.Cast(Of String))
+                                                               CB(d, "ComboBox_AircraftName").SelectedItem = "Muster_M"
+                                                               Namen.Add(CStr(DG(d, "DataGridView_AllgFlugzDaten").Rows(0).Cells(1).Value))
+                                                               d.Close()
+                                                           End Sub)
+                        Klick(Feld(f, "FlugzeugmusterBearbeitenToolStripMenuItem"))
+                        Assert.Equal({"Muster_L", "Muster_M", "Medium (M)"}, Namen.Take(2).OrderBy(Function(n) n, StringComparer.Ordinal).Concat(Namen.Skip(2)))
+                        Dim Auswahl As New List(Of String)
+                        Im("F_AirField_Flugbewegungen_", Sub(fb)
+                                                               Im("F_AirField_AirCraft_Auswahl_", Sub(d)
+                                                                                                        Dim g = DG(d, "DataGrid_AirCraft")
+                                                                                                        For r = 0 To g.RowCount - 1 : Auswahl.Add(CStr(g.Rows(r).Cells(0).Value)) : Next
+                                                                                                        d.Close()
+                                                                                                    End Sub)
+                                                               Druecken(Feld(fb, "PicBox_AircraftNew"))
+                                                               fb.Close()
+                                                           End Sub)
+                        Druecken(Feld(f, "Button_AircraftTraffic_bearbeiten"))
+                        Assert.Equal({"Muster_L", "Muster_M"}, Auswahl.OrderBy(Function(n) n, StringComparer.Ordinal))
+                    End Sub)
+    End Sub
+
     <Fact>
     Public Sub Layers_sublayers_and_the_traffic_mix_are_taken_from_their_dialogs()
         Im_AirField(Sub(f)
