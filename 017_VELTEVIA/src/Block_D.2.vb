@@ -222,8 +222,8 @@ Partial Module Block_D
                                    Next i
                                    If f(y) > 0 Then
                                      iot = 1
-                                     ' Element stiffness of the 20-node brick at position y (row Pa(64) + y of H_ST_d)
-                                     If Math.Abs(ElPar(f(y), 1)) = 22 Then Call D011(f(y), Pa(64) + y)
+                                     ' Element stiffness of the 20-node brick that D021_par assembles y-th (SNE(y)), in row Pa(64) + y of H_ST_d
+                                     If Math.Abs(ElPar(SNE(y), 1)) = 22 Then Call D011(SNE(y), Pa(64) + y)
                                      If Pa(5) = 1 Then
                                        c = f(y) * 361 + 1
                                        Call Dat_Verw(iot, c, Ko, ff)

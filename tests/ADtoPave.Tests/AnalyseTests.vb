@@ -241,8 +241,8 @@ Public Class AnalyseTests
             GetMethod(Name, BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic).Invoke(Nothing, Args)
     End Function
 
-    ''' <summary>A new analysis Saeule: 200 mm asphalt in two sublayers of 100 mm on the subgrade, at 20 °C.</summary>
-    Private Shared Sub Aufbau(ByVal f As F_ANA_main_)
+    ''' <summary>A new analysis Saeule: 200 mm asphalt in two sublayers (the upper Oben mm) on the subgrade, at 20 °C.</summary>
+    Private Shared Sub Aufbau(ByVal f As F_ANA_main_, Optional ByVal Oben As Integer = 100)
         NeuBeantworten("Saeule")
         Klick(Feld(f, "PicBox_New"))
         Dim A(2, 5) As Object
@@ -253,7 +253,7 @@ Public Class AnalyseTests
         Statisch("SELVALIO_KAufbau", "SELVALIO_Konstruktion_fertig", A, f)
         Dim g = CType(Feld(f, "DataGrid_Subschichten"), DataGridView)
         g.RowCount = 3
-        Dim Zeilen = {New Object() {1, "AC11_DS", "ADS", 100, 100, 0, 0.25}, New Object() {2, "AC11_DS", "ADS", 100, 200, 0, 0.25},
+        Dim Zeilen = {New Object() {1, "AC11_DS", "ADS", Oben, Oben, 0, 0.25}, New Object() {2, "AC11_DS", "ADS", 200 - Oben, 200, 0, 0.25},
                       New Object() {3, "Boden_1", "Boden", "", 200, 0, 0.49}}
         For r = 0 To 2
             For c = 0 To 6 : g.Rows(r).Cells(c).Value = Zeilen(r)(c) : Next
@@ -266,11 +266,11 @@ Public Class AnalyseTests
     End Sub
 
     ''' <summary>The column of the FEM tests, made through the window's dialogs: 200 mm asphalt in two
-    ''' sublayers of 100 mm on 1 m x 1 m (grid 50 cm), sides on rollers (R1 u_x, R3 u_y), bottom R5 u_z
-    ''' held; a load pattern of p_z = -0,5 N/mm² in each of its four cells placed over the whole top.
+    ''' sublayers (the upper Oben mm) on 1 m x 1 m (grid 50 cm), sides on rollers (R1 u_x, R3 u_y), bottom
+    ''' R5 u_z held; a load pattern of p_z = Last N/mm² in each of its four cells placed over the whole top.
     ''' Ends with the model generated (Modell generieren, rigid interface).</summary>
-    Private Shared Sub Saeule(ByVal f As F_ANA_main_)
-        Aufbau(f)
+    Private Shared Sub Saeule(ByVal f As F_ANA_main_, Optional ByVal Oben As Integer = 100, Optional ByVal Last As String = "-0,5")
+        Aufbau(f, Oben)
         Antwort("F_ANA_Gen_Modell_Para_FEM3D_", Sub(d)
                                                     Ctl(d, "ANA2_txt_xMass").Text = "1"
                                                     Ctl(d, "ANA2_txt_yMass").Text = "1"
@@ -302,7 +302,7 @@ Public Class AnalyseTests
                                                                                                   Bx(d, "ANA_ComboBelAusw").SelectedIndex = 0
                                                                                                   Ctl(d, "ANA_txt_xWert").Text = "0"
                                                                                                   Ctl(d, "ANA_txt_yWert").Text = "0"
-                                                                                                  Ctl(d, "ANA_txt_zWert").Text = "-0,5"
+                                                                                                  Ctl(d, "ANA_txt_zWert").Text = Last
                                                                                                   Klick(Ctl(d, "Button_OK"))
                                                                                               End Sub)
                                                       Maus(pb, CInt((ANA_Raster_Bel_Koord(k, 1, 1) + 0.25) * Fak) + (pb.Width - Fak) \ 2,
@@ -347,8 +347,8 @@ Public Class AnalyseTests
 
     ''' <summary>The column generated and solved through the calculate button; the solver's report
     ''' window is closed with OK and its text returned.</summary>
-    Private Shared Function Gerechnet(ByVal f As F_ANA_main_) As String
-        Saeule(f)
+    Private Shared Function Gerechnet(ByVal f As F_ANA_main_, Optional ByVal Oben As Integer = 100, Optional ByVal Last As String = "-0,5") As String
+        Saeule(f, Oben, Last)
         Dim Bericht = ""
         Antwort("F_VELTEVIA_Status_", Sub(d)
                                           Bericht = Ctl(d, "TextBox1").Text
@@ -387,6 +387,28 @@ Public Class AnalyseTests
                           n += 1
                       Next
                       Assert.Equal(27, n)
+                  End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Sublayers_of_different_heights_give_the_same_column_as_equal_ones()
+        Projekt()
+        ImFenster(Sub(f)
+                      ' 80 + 120 mm under p_z = -0,7 N/mm²: sigma_z = -0,7 everywhere, u_z at the top -p H / E as with 100 + 100
+                      Gerechnet(f, 80, "-0,7")
+                      Dim Kp(3), Kl(3) As Double
+                      Statisch("SELVALIO_FEM3D", "ANA_FEM3D_oeffnen", 0, -3, Kp, Kl)
+                      Assert.InRange(CDbl(ANA_Kompo(1)), -0.7035, -0.6965)
+                      Assert.InRange(CDbl(ANA_Kompo(2)), -0.7035, -0.6965)
+                      Statisch("SELVALIO_FEM3D", "ANA_FEM3D_oeffnen", 0, -101, Kp, Kl)
+                      Dim E = MELSADEX.Mod_1.MaPar(1, 1), KK = MELSADEX.Mod_1.KnKLS
+                      Dim n = 0
+                      For k = 1 To MELSADEX.Mod_1.Pa(4)
+                          If KK(1, k, 3) <> 0 OrElse KK(1, k, 1) * 2 <> Math.Round(KK(1, k, 1) * 2) OrElse KK(1, k, 2) * 2 <> Math.Round(KK(1, k, 2) * 2) Then Continue For
+                          Assert.Equal(-700 * 0.2 / E, ANA_V_XYZ(k, 3), 8)
+                          n += 1
+                      Next
+                      Assert.Equal(9, n)
                   End Sub)
     End Sub
 
