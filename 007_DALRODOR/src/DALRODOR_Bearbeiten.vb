@@ -316,10 +316,10 @@ L0:
             steif_n_T_O_c = MDB_Daten_Steif(mat_aktuell, 4)
             steif_E_c_unendl_c = MDB_Daten_Steif(mat_aktuell, 5)
             steif_dotN_c = MDB_Daten_Steif(mat_aktuell, 6)
-            T_ref_H = MDB_Daten_Steif(mat_aktuell, 8)
+            T_ref_H = MDB_Daten_Steif(mat_aktuell, 7)
 
-            ' Here ΔE is column 3 / column 6, and T_ref comes from column 8.
-            Steif_Delta_E_c = steif_E_T_O_c / steif_dotN_c
+            ' As in the mastercurve, type 1 reads T_ref from column 7 and ΔE from column 8.
+            Steif_Delta_E_c = MDB_Daten_Steif(mat_aktuell, 8)
 
 
             ' 46 steps of 2 give -30 to 60 °C. The polynomial branch starts at -22 and covers -20

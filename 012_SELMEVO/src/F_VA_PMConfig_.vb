@@ -776,9 +776,9 @@ Public Class F_VA_PMConfig_
         Dim temp_Erg As Integer = 0
         VA_PM_Config_loeschen(temp_Erg)
         If temp_Erg = 0 Then
-            temp_w(1) = VA_PM_config(0, 1)
+            temp_w(1) = temp_n_old
             Combo_PM_local_global.SelectedIndex = -1
-            Combo_PM_local_global.SelectedIndex = temp_w(1)
+            Combo_PM_local_global.SelectedIndex = temp_w(1) - 1
             ' After the reload, (0,0) is the number of configurations left; with none, the grid is
             ' emptied.
             If VA_PM_config(0, 0) > 0 Then

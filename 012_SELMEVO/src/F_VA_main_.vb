@@ -992,6 +992,7 @@ Partial Public Class F_VA_main_
                 VA_4PB_ErmF_bestimmen(Me, temp_Error)
                 If temp_Error = 0 Then VA_4PB_ErmF_speichern(Me)
         End Select
+        If temp_Error = 0 Then StB_Button_ErmF_Para_uebernehmen.Enabled = True
     End Sub
 
     Private Sub StB_Button_ErmF_Para_uebernehmen_Click(sender As Object, e As EventArgs) Handles StB_Button_ErmF_Para_uebernehmen.Click

@@ -334,16 +334,24 @@ Public Class MaterialdatenbankTests
     End Sub
 
     <Fact>
-    Public Sub Asphalt_tools_give_modulus_and_allowed_load_cycles()
-        Dim E As String = "", N As String = ""
+    Public Sub Asphalt_tools_give_modulus_its_temperature_curve_and_allowed_load_cycles()
+        Dim E As String = "", N As String = "", Kurve As DataVisualization.Charting.DataPointCollection = Nothing
         Im_Fenster(Sub(f)
                        Oeffnen(f)
+                       ' AC11_DS with the shift factor m = 20000 K instead of 1
+                       CType(Feld(f, "MDB_combo_MatA"), ComboBox).SelectedItem = "AC11_DS"
+                       Im("F_MDB_Material_Para_", Sub(p)
+                                                      Grid(p, "MDB_DataGrid_Steif").Rows(5).Cells(1).Value = "20000"
+                                                      Klick(Feld(p, "Button_OK"))
+                                                  End Sub)
+                       Klick(Feld(f, "PicBox_MatEdit"))
                        Im("F_MDB_Tools_ASP_", Sub(t)
                                                   CType(Feld(t, "MDB_Combo_Mat_MGA"), ComboBox).SelectedIndex = 0
                                                   CType(Feld(t, "MDB_ASP_txt_T"), TextBox).Text = "20"
                                                   CType(Feld(t, "MDB_ASP_txt_f"), TextBox).Text = "10"
                                                   Klick(Feld(t, "MDB_Button_akt"))
                                                   E = CType(Feld(t, "MDB_ASP_txt_E"), TextBox).Text
+                                                  Kurve = CType(Feld(t, "MDB_Chart2_ASP"), DataVisualization.Charting.Chart).Series(0).Points
                                                   CType(Feld(t, "TabControl1"), TabControl).SelectedIndex = 1
                                                   CType(Feld(t, "MDB_ASP_txt_Erm_elAnfD"), TextBox).Text = "0,1"
                                                   Klick(Feld(t, "MDB_Button_akt_Erm"))
@@ -352,8 +360,13 @@ Public Class MaterialdatenbankTests
                                               End Sub)
                        Klick(Feld(f, "ToolsFürAsphaltToolStripMenuItem"))
                    End Sub)
-        ' AC11_DS: E = 34950 / (1 + exp(-1,5 + 0,7)) + 50 at log10(10 Hz) = 1; N = 10^2 * 0,1^-4
+        ' AC11_DS: E = 34950 / (1 + exp(-1,5 x + 0,7)) + 50 with x = log10(10 Hz) + 20000 (1/(T + 273,15) - 1/293,15) / ln 10,
+        ' so x = 1 at 20 °C; N = 10^2 * 0,1^-4
         Assert.Equal("24.165", E)
+        Dim Bei = Function(T As Double) Kurve.First(Function(p) p.XValue = T).YValues(0)
+        Assert.Equal(E, Bei(20).ToString("n0"))
+        Assert.InRange(Bei(-30), 34900, 35000)
+        Assert.InRange(Bei(60), 400, 440)
         Assert.Equal(1000000.0, Func_2.Str2Val(N))
     End Sub
 

@@ -566,6 +566,74 @@ Public Class SelmevoTests
     End Sub
 
     <Fact>
+    Public Sub Deleted_test_machine_configuration_leaves_its_source_and_the_rest_of_it_to_choose()
+        Im_Fenster(Sub(f)
+                       Antwort("F_VA_PMConfig_", Sub(d)
+                                                     Dim Quelle As ComboBox = Feld(d, "Combo_PM_local_global"), c As ComboBox = Feld(d, "Combo_PM_Bez")
+                                                     Dim Loeschen = Sub(Name As String)
+                                                                        c.SelectedItem = Name
+                                                                        Antwort("F_VA_Hinweis_", Sub(h) Klick(Feld(h, "Button_OK")))
+                                                                        Klick(Feld(d, "PicBox_PMCDelete"))
+                                                                        Assert.Equal(0, Quelle.SelectedIndex)
+                                                                    End Sub
+                                                     ' from the source of the chosen configuration
+                                                     Loeschen("zyklSV")
+                                                     Assert.Equal({"Probe"}, c.Items.Cast(Of String))
+                                                     Assert.Equal(0, c.SelectedIndex)
+                                                     ' and after the source was chosen anew in the dialog, which clears the confirmed choice
+                                                     Quelle.SelectedIndex = 1
+                                                     Quelle.SelectedIndex = 0
+                                                     Loeschen("Probe")
+                                                     Assert.Empty(c.Items)
+                                                     d.Close()
+                                                 End Sub)
+                       Klick(Feld(f, "PicBox_PMConfig"))
+                   End Sub)
+        Assert.Contains("Anzahl Konfigurationen: 0", File.ReadAllText(Basis & "appdata/PM_Konfiguration/VA_PM_config.CFG"))
+    End Sub
+
+    <Fact>
+    Public Sub Fatigue_function_parameters_are_taken_into_the_material_database()
+        Dim Material = Path.Combine(AppContext.BaseDirectory, "Vorlageprojekt", "Material", "Beispiel")
+        Directory.CreateDirectory(Prog_Projekt_Pfad & "Material/Beispiel")
+        For Each d In Directory.GetFiles(Material)
+            File.Copy(d, Prog_Projekt_Pfad & "Material/Beispiel/" & Path.GetFileName(d))
+        Next
+        Im_Fenster(Sub(f)
+                       Neue_Serie(f, "SZSVE", 0)
+                       ' four results as Daten übernehmen adds them: N_Makro = 100 · ε(h)^-4
+                       Dim Daten = GetType(SELMEVO.SELMEVO_main).Assembly.GetType("SELMEVO.SELMEVO_Daten")
+                       For Each eps In {0.05, 0.1, 0.2, 0.4}
+                           Dim d(25) As Object
+                           d(0) = 25 : d(1) = "E" & eps : d(2) = 20.0 : d(3) = 10.0 : d(7) = "98-102"
+                           d(18) = eps : d(19) = 6000.0 : d(23) = Math.Round(100 * eps ^ -4)
+                           Daten.GetMethod("VA_AWG_ZF_hinzufuegen").Invoke(Nothing, {d})
+                       Next
+                       Daten.GetMethod("VA_AWG_ZF_Ansicht").Invoke(Nothing, {0, -1, f})
+                       Klick(Feld(f, "Button4"))
+                       CType(Feld(f, "StB_TextBox_ErmF_T"), TextBox).Text = "20"
+                       CType(Feld(f, "StB_TextBox_ErmF_f"), TextBox).Text = "10"
+                       Klick(Feld(f, "StB_Button_ErmF_Daten"))
+                       Klick(Feld(f, "StB_Button_ErmF_bestimmen"))
+                       Assert.Equal(100, Zelle(f, "VA_AWT_DataGrid_Erm_Para", 0), 1)
+                       Assert.Equal(-4, Zelle(f, "VA_AWT_DataGrid_Erm_Para", 1), 3)
+                       Assert.True(CType(Feld(f, "StB_Button_ErmF_Para_uebernehmen"), Button).Enabled)
+                       ' the only database taking fatigue data is taken without asking; its material AC11_DS
+                       Antwort("F_MDB_Mat_neu_VA_", Sub(d)
+                                                        CType(Feld(d, "Combo_Mat_Auswahl"), ComboBox).SelectedIndex = 1
+                                                        Klick(Feld(d, "Button_OK"))
+                                                    End Sub)
+                       Antwort("F_MDB_Material_Para_", Sub(d) Klick(Feld(d, "Button_OK")))
+                       Klick(Feld(f, "StB_Button_ErmF_Para_uebernehmen"))
+                   End Sub)
+        Dim Steif(,) As Object = Nothing, Erm(,) As Object = Nothing, Kaelte(,) As Object = Nothing, Kosten(,) As Object = Nothing, Prob(,) As Object = Nothing, Fe As Integer
+        AD_DatVerw.DALRODOR_DatV.MDB_oeffnen(1, "Beispiel", Steif, Erm, Kaelte, Kosten, Prob, Fe)
+        Assert.Equal("AC11_DS", Erm(1, 1))
+        Assert.Equal({100.0, -4.0}, {Math.Round(Func_2.Str2Val(Erm(1, 3)), 1), Math.Round(Func_2.Str2Val(Erm(1, 4)), 3)})
+        Assert.True(File.Exists(Prog_Projekt_Pfad & "Material/Beispiel/Beispiel_AC11_DS_ErmF.AZF"))
+    End Sub
+
+    <Fact>
     Public Sub Load_cycle_range_of_the_test_frequency_comes_from_its_table()
         Dim Datei = Sinusversuch()
         Im_Fenster(Sub(f)
