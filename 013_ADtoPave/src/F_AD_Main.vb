@@ -199,10 +199,12 @@ Public Class F_AD_Main
     End Sub
 
     ''' <summary>
-    ''' AirField has no starter of its own; F_AD_Main.AirField.vb opens its window. It comes into the
-    ''' build once BriviVex builds F_AirField_Main_ (until then the box opens nothing).
+    ''' AirField has no starter of its own: its window opens here.
     ''' </summary>
-    Partial Private Sub Main_AirField_starten()
+    Private Sub Main_AirField_starten()
+        Dim fm_AirField As New BriviVex.F_AirField_Main_
+        Prog_Tool_Status = 23
+        fm_AirField.ShowDialog()
     End Sub
 
 End Class

@@ -104,7 +104,7 @@ Public Class AnalyseTests
                       Assert.Equal("Saeule", ANA_Name)
                       Assert.Equal(2, CInt(ANA_Ber_Methode))
                       Assert.Equal("Beispiel", CType(Feld(f, "Main_txt_MDB"), TextBox).Text)
-                      Assert.Equal(2, CInt(MDB_Daten_Steif(0, 0)))
+                      Assert.Equal(7, CInt(MDB_Daten_Steif(0, 0)))
                       ' the layer dialog's result: 200 mm asphalt on the subgrade
                       Dim A(2, 5) As Object
                       A(0, 1) = 2

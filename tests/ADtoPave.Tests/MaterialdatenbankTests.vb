@@ -10,7 +10,8 @@ Imports DALRODOR
 
 ' 007 DALRODOR: the material database window, opened through MDB_Starten as F_AD_Main opens it,
 ' in a project made in the temp folder with the template's database Beispiel (type 1: AC11_DS
-' (ADS) and Boden_1); and 004's database and design file readers and writers.
+' (ADS), Boden_1, AC16_BS (ABS), AC32_TS (ATS), Boden_15, Boden_45, Boden_80); and 004's
+' database and design file readers and writers.
 Public Class MaterialdatenbankTests
     Implements IDisposable
 
@@ -101,11 +102,11 @@ Public Class MaterialdatenbankTests
         Im_Fenster(Sub(f)
                        Oeffnen(f)
                        Assert.Equal("Beispiel", MDB_Name)
-                       Assert.Equal(2, CInt(MDB_Daten_Steif(0, 0)))
+                       Assert.Equal(7, CInt(MDB_Daten_Steif(0, 0)))
                        Assert.Equal(1, CInt(MDB_Daten_Steif(0, 1)))
                        Assert.Equal("AC11_DS", MDB_Daten_Steif(1, 1))
                        Assert.Equal(35000.0, CDbl(MDB_Daten_Steif(1, 4)))
-                       Assert.Equal(2, Grid(f, "MDB_DataGrid").RowCount)
+                       Assert.Equal(7, Grid(f, "MDB_DataGrid").RowCount)
                        Assert.Equal("Boden_1", Grid(f, "MDB_DataGrid").Rows(1).Cells(1).Value)
                    End Sub)
     End Sub
@@ -145,8 +146,8 @@ Public Class MaterialdatenbankTests
         Im_Fenster(Sub(f)
                        Oeffnen(f)
                        Dim Auswahl = CType(Feld(f, "MDB_combo_MatA"), ComboBox)
-                       ' add AC16_BS (ABS) with its master curve
-                       Name_geben("AC16_BS")
+                       ' add AC22_BS (ABS) with its master curve
+                       Name_geben("AC22_BS")
                        Im("F_MDB_Material_Para_", Sub(p)
                                                       CType(Feld(p, "MDB_combo_MatK"), ComboBox).SelectedItem = "ABS"
                                                       Dim w = {"60", "30000", "-1,4", "0,8", "20", "1"}
@@ -154,34 +155,35 @@ Public Class MaterialdatenbankTests
                                                       Klick(Feld(p, "Button_OK"))
                                                   End Sub)
                        Klick(Feld(f, "PicBox_MatNew"))
-                       Assert.Equal(3, CInt(MDB_Daten_Steif(0, 0)))
-                       Assert.Equal({"AC16_BS", "ABS"}, {MDB_Daten_Steif(3, 1), MDB_Daten_Steif(3, 2)})
-                       Assert.Equal(-1.4, CDbl(MDB_Daten_Steif(3, 5)))
-                       Assert.Equal(3, Grid(f, "MDB_DataGrid").RowCount)
+                       Assert.Equal(8, CInt(MDB_Daten_Steif(0, 0)))
+                       Assert.Equal({"AC22_BS", "ABS"}, {MDB_Daten_Steif(8, 1), MDB_Daten_Steif(8, 2)})
+                       Assert.Equal(-1.4, CDbl(MDB_Daten_Steif(8, 5)))
+                       Assert.Equal(8, Grid(f, "MDB_DataGrid").RowCount)
                        ' edit: E_max 32000
-                       Auswahl.SelectedItem = "AC16_BS"
+                       Auswahl.SelectedItem = "AC22_BS"
                        Im("F_MDB_Material_Para_", Sub(p)
                                                       Grid(p, "MDB_DataGrid_Steif").Rows(1).Cells(1).Value = "32000"
                                                       Klick(Feld(p, "Button_OK"))
                                                   End Sub)
                        Klick(Feld(f, "PicBox_MatEdit"))
-                       Assert.Equal(32000.0, CDbl(MDB_Daten_Steif(3, 4)))
+                       Assert.Equal(32000.0, CDbl(MDB_Daten_Steif(8, 4)))
                        ' copy AC11_DS, then delete the copy
                        Auswahl.SelectedItem = "AC11_DS"
                        Name_geben("AC11_Kopie")
                        Im("F_MDB_Material_Para_", Sub(p) Klick(Feld(p, "Button_OK")))
                        Klick(Feld(f, "PicBox_MatCopy"))
-                       Assert.Equal(4, CInt(MDB_Daten_Steif(0, 0)))
-                       Assert.Equal({"AC11_Kopie", "ADS", "35000"}, {MDB_Daten_Steif(4, 1), MDB_Daten_Steif(4, 2), CStr(MDB_Daten_Steif(4, 4))})
+                       Assert.Equal(9, CInt(MDB_Daten_Steif(0, 0)))
+                       Assert.Equal({"AC11_Kopie", "ADS", "35000"}, {MDB_Daten_Steif(9, 1), MDB_Daten_Steif(9, 2), CStr(MDB_Daten_Steif(9, 4))})
                        Auswahl.SelectedItem = "AC11_Kopie"
                        Im("F_MDB_Mat_Hinweis_", Sub(h) Klick(Feld(h, "Button_OK")))
                        Klick(Feld(f, "PicBox_MatDelete"))
-                       Assert.Equal(3, CInt(MDB_Daten_Steif(0, 0)))
+                       Assert.Equal(8, CInt(MDB_Daten_Steif(0, 0)))
                        Assert.DoesNotContain("AC11_Kopie", Auswahl.Items.Cast(Of String))
                        ' sort: asphalt from the top down, then soil
                        Klick(Feld(f, "PicBox_MatSort"))
-                       Assert.Equal({"AC11_DS", "AC16_BS", "Boden_1"}, {MDB_Daten_Steif(1, 1), MDB_Daten_Steif(2, 1), MDB_Daten_Steif(3, 1)})
-                       Assert.Equal("AC16_BS", Grid(f, "MDB_DataGrid").Rows(1).Cells(1).Value)
+                       Assert.Equal({"AC11_DS", "AC16_BS", "AC22_BS", "AC32_TS", "Boden_1", "Boden_15", "Boden_45", "Boden_80"},
+                                    Enumerable.Range(1, 8).Select(Function(i) MDB_Daten_Steif(i, 1)))
+                       Assert.Equal("AC22_BS", Grid(f, "MDB_DataGrid").Rows(2).Cells(1).Value)
                    End Sub)
     End Sub
 
@@ -316,12 +318,12 @@ Public Class MaterialdatenbankTests
                                                Klick(Feld(i, "MDB_Button_beenden"))
                                            End Sub)
                        Klick(Feld(f, "PicBox_MatImport"))
-                       Assert.Equal(3, CInt(MDB_Daten_Steif(0, 0)))
-                       Assert.Equal({"AC11_DS_1", "35000"}, {MDB_Daten_Steif(3, 1), CStr(MDB_Daten_Steif(3, 4))})
-                       ' both asphalts compared: the same master curve twice
+                       Assert.Equal(8, CInt(MDB_Daten_Steif(0, 0)))
+                       Assert.Equal({"AC11_DS_1", "35000"}, {MDB_Daten_Steif(8, 1), CStr(MDB_Daten_Steif(8, 4))})
+                       ' both compared (the first and fourth asphalt): the same master curve twice
                        Im("F_MDB_MatVerg_ASP_", Sub(v)
                                                     Dim g = Grid(v, "DataGrid_MatAuswahl")
-                                                    g.Rows(0).Cells(1).Value = True : g.Rows(1).Cells(1).Value = True
+                                                    g.Rows(0).Cells(1).Value = True : g.Rows(3).Cells(1).Value = True
                                                     Klick(Feld(v, "Button_Aktualisieren"))
                                                     Kurven = CType(Feld(v, "MDB_Chart1_ASP"), DataVisualization.Charting.Chart).Series
                                                     v.Close()

@@ -461,12 +461,12 @@ Public Class ProgrammTests
     Public Sub Module_boxes_open_their_module_windows()
         Projekt("Module")
         Dim Offen = Module_oeffnen(Sub()
-                                       For Each n In {1, 2, 4, 6, 7, 8, 10, 11, 13, 19}
+                                       For Each n In {1, 2, 4, 6, 7, 8, 10, 11, 13, 19, 23}
                                            Rufe(Haupt(), "Main_Modul_starten", n)
                                        Next
                                    End Sub)
         Assert.Equal({"F_VA_main_", "F_MDB_Main_", "F_KuV_main_", "F_RStO_main_", "F_RDO_Asphalt_main_", "F_RSO_Auswahl_Verfahren_",
-                      "F_ANA_main_", "F_SPP_main_", "F_RDO_Asphalt_Q_main_", "F_PMS_Asphalt_main_"}, Offen)
+                      "F_ANA_main_", "F_SPP_main_", "F_RDO_Asphalt_Q_main_", "F_PMS_Asphalt_main_", "F_AirField_Main_"}, Offen)
     End Sub
 
     <Fact>

@@ -68,4 +68,35 @@ Public Class QuadavanPMSTests
         Assert.Equal(9, CInt(QV(0, 0)))
     End Sub
 
+    ' The template's database Beispiel as a new project gets it: two sections of 40 mm AC11_DS, 80 mm
+    ' AC16_BS and 120 mm AC32_TS, which the batch sets on its soil Boden_45, with DTV(SV) 100 and
+    ' 300; RSO det with the first axle-load distribution. The base course fatigues, the more so and
+    ' the sooner under the heavier traffic.
+    <Fact>
+    Public Sub PMS_det_fatigues_the_template_materials_with_the_sections_traffic()
+        Dim Lebensdauer As New List(Of Double), Ermuedung As New List(Of Double)
+        Im_Fenster("F_PMS_Asphalt_main_", AddressOf QUADAVAN.AD_PMS_Asphalt_main.PMS_Asphalt_Starten,
+                   Sub(f)
+                       Neu(f, "P2", Meldung:=False, Verf:=0, Datenbank:="Beispiel")
+                       For Each Abschnitt In {({"1", "100"}), ({"2", "300"})}
+                           Dim Zeile = (Abschnitt(0) & " 5600000 3500000 Zone " & Abschnitt(1) & " 2 0,5 1 1 4,5 100 3 AC11_DS 40 2010 AC16_BS 80 2010 AC32_TS 120 2000").Split(" "c).
+                                        Concat(Enumerable.Repeat(Of String)(Nothing, 27)).Concat({"3", "2024", ""}).Cast(Of Object).ToArray()
+                           Zeile(3) = "Beispiel ncT 1"
+                           CType(Feld(f, "DataGrid_EinDaten_PMS"), DataGridView).Rows.Add(Zeile)
+                       Next
+                       Im("F_PMS_ALK_Auswahl_", Sub(d)
+                                                    CB(d, "ComboBox_ALK").SelectedIndex = 0
+                                                    Klick(Feld(d, "Button_OK"))
+                                                End Sub)
+                       Klick(Feld(f, "BerechnungDurchführenToolStripMenuItem"))
+                       ' per section the service life [years] and the fatigue after 100 years [%]
+                       For r = 0 To 1
+                           Lebensdauer.Add(Str2Val(Zelle(f, "DataGrid_ErgDaten_PMS", r, 3)))
+                           Ermuedung.Add(Str2Val(Zelle(f, "DataGrid_ErgDaten_PMS", r, 4)))
+                       Next
+                   End Sub)
+        Assert.True(Ermuedung(0) > 0 AndAlso Ermuedung(1) > Ermuedung(0), "fatigue " & String.Join(" / ", Ermuedung))
+        Assert.True(Lebensdauer(0) < 100 AndAlso Lebensdauer(1) < Lebensdauer(0), "service life " & String.Join(" / ", Lebensdauer))
+    End Sub
+
 End Class

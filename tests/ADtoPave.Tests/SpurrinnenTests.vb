@@ -6,8 +6,8 @@ Imports AD_0.Mod_0
 Imports AD_0.Mod_7
 
 ' What the SPP and AirField tests share: a project in the temp folder made from the template
-' project (material database Beispiel, one axle-load class of 10 t, rut parameters of the
-' asphalt AC11_DS), and a module window run through its starter, its dialogs answered.
+' project (material database Beispiel with the rut parameters of its asphalts, one axle-load
+' class of 10 t), and a module window run through its starter, its dialogs answered.
 Friend Class Modulprojekt
     Implements IDisposable
 
@@ -28,7 +28,6 @@ Friend Class Modulprojekt
         File.WriteAllLines(Ordner & "Verkehr/Verteilung_T_ncT.HNC", {Strich, "Häufigkeitsverteilung der Temperaturen nach ncT", Strich, "Anzahl ncT's: 1",
                            "max.Anzahl TOF:  13", Strich, "Nr.:  1", "Bezeichnung: Test", "Anzahl TOF:  13", Strich, "TOF[°C]"}.Concat(
                            Enumerable.Range(0, 13).Select(Function(i) String.Join(vbTab, {AD_0.Func_2.Str2ValStr_Komma(-12.5 + 5 * i), If(i = 8, "100", "0")}.Concat(Enumerable.Repeat("0", 11))))))
-        File.WriteAllLines(Ordner & "Material/Beispiel/AC11_DS_IMK.MAP", {"x", "x", "Typ IMK: 1", "x", "x", "x", "x", String.Join(vbTab, "0,02", "0,001", "0,3", "0,01")})
         Prog_Projekt_Pfad = Ordner
         Prog_SPN_index = 1
         Prog_Nutzer_Mod = 2
@@ -73,23 +72,32 @@ Friend Class Modulprojekt
     ''' <summary>40 mm AC11_DS (ADS) over soil Boden_1 in full bond, entered in the layer editor; the
     ''' frost-proof structure 4 cm.</summary>
     Public Sub Aufbau(ByVal f As Form)
-        CType(Feld(f, "TextBox_Dicke_OBB"), TextBox).Text = "4"
+        Aufbau(f, "AC11_DS ADS 40", "Boden_1 Boden")
+    End Sub
+
+    ''' <summary>The layers (material, type, thickness [mm]) in full bond, entered in the layer editor;
+    ''' the frost-proof structure as thick as they are.</summary>
+    Public Sub Aufbau(ByVal f As Form, ParamArray Schichten() As String)
+        Dim w = Schichten.Select(Function(x) x.Split(" "c)).ToArray()
+        CType(Feld(f, "TextBox_Dicke_OBB"), TextBox).Text = CStr(w.Where(Function(x) x.Length > 2).Sum(Function(x) CInt(x(2))) \ 10)
         Im("F_Mod_KAufbau_", Sub(k)
-                                 CType(Feld(k, "Mod_num_anzBef"), NumericUpDown).Value = 2
+                                 CType(Feld(k, "Mod_num_anzBef"), NumericUpDown).Value = w.Length
                                  Dim g = CType(Feld(k, "Mod_DataGrid_Schichten"), DataGridView)
-                                 g.Rows(0).Cells(1).Value = "AC11_DS" : g.Rows(0).Cells(2).Value = "ADS" : g.Rows(0).Cells(3).Value = "40"
-                                 g.Rows(1).Cells(1).Value = "Boden_1" : g.Rows(1).Cells(2).Value = "Boden"
-                                 CType(Feld(k, "Mod_DataGrid_Schichtenverbund"), DataGridView).Rows(0).Cells(0).Value = "100 %"
+                                 For i = 0 To w.Length - 1
+                                     For c = 1 To w(i).Length : g.Rows(i).Cells(c).Value = w(i)(c - 1) : Next
+                                     If i > 0 Then CType(Feld(k, "Mod_DataGrid_Schichtenverbund"), DataGridView).Rows(i - 1).Cells(0).Value = "100 %"
+                                 Next
                                  Druecken(Feld(k, "Mod_Button_OK"))
                              End Sub)
         Druecken(Feld(f, "Button_KAufbau_Bearbeiten"))
     End Sub
 
-    ''' <summary>The sublayer editor with its parameters: asphalt sublayers of at most Max_ADS mm, generated anew.</summary>
-    Public Sub Subschichten(ByVal f As Form, ByVal Max_ADS As Integer)
+    ''' <summary>The sublayer editor with its parameters: sublayers of at most Max_mm(0) mm in the surface
+    ''' course (and Max_mm(1), (2) in the binder and base course, where given), generated anew.</summary>
+    Public Sub Subschichten(ByVal f As Form, ParamArray Max_mm() As Integer)
         Im("F_Mod_SubSModell_", Sub(s)
                                     Im("F_Mod_Para_Subschichten_", Sub(d)
-                                                                       TB(d, "TextBox1").Text = CStr(Max_ADS)
+                                                                       For i = 0 To Max_mm.Length - 1 : TB(d, "TextBox" & (i + 1)).Text = CStr(Max_mm(i)) : Next
                                                                        Druecken(Feld(d, "Button_OK"))
                                                                    End Sub)
                                     Druecken(Feld(s, "Button_Para_Subschichten"))
@@ -194,9 +202,9 @@ Public Class SpurrinnenTests
                    Assert.Equal("T1", SPP_Name)
                    Assert.True(File.Exists(P.Ordner & "Spurrinne/T1/T1.SPP"))
                    Assert.Equal("Beispiel", TB(f, "Main_txt_MDB").Text)
-                   ' the asphalt's rut parameters come from its MAP file
+                   ' the asphalt's rut parameters come from the template's MAP file
                    Dim Zeile = Enumerable.Range(1, CInt(AD_0.Mod_3.MDB_Daten_SPP(0, 0))).First(Function(i) CStr(AD_0.Mod_3.MDB_Daten_SPP(i, 1)) = "AC11_DS")
-                   Assert.Equal({1.0, 0.02, 0.001, 0.3, 0.01}, Enumerable.Range(3, 5).Select(Function(k) CDbl(AD_0.Mod_3.MDB_Daten_SPP(Zeile, k))))
+                   Assert.Equal({1.0, 25, 0, 0.9, 0}, Enumerable.Range(3, 5).Select(Function(k) CDbl(AD_0.Mod_3.MDB_Daten_SPP(Zeile, k))))
                End Sub)
     End Sub
 
@@ -277,6 +285,32 @@ Public Class SpurrinnenTests
                    Assert.Equal(0, Fehler)
                    Assert.Equal(Tiefe2, CDbl(Gelesen(0, 2, 2)), 3)
                End Sub)
+    End Sub
+
+    ' The template's asphalts as a new project gets them: 40 mm AC11_DS, 80 mm AC16_BS and 120 mm
+    ' AC32_TS over Boden_45, each course one sublayer, two years. The rut depth grows, and each
+    ' course (layers 1 to 3 of the result page) deforms by the rut parameters of its own MAP file.
+    <Fact>
+    Public Sub Rut_prognosis_deforms_each_asphalt_course_of_the_template_materials()
+        Dim Tiefe1, Tiefe2 As Double, Dehnung As New List(Of Double)
+        Im_SPP(Sub(f)
+                   P.Neu(f, "T1")
+                   P.Aufbau(f, "AC11_DS ADS 40", "AC16_BS ABS 80", "AC32_TS ATS 120", "Boden_45 Boden")
+                   P.Subschichten(f, 40, 80, 120)
+                   Klima_und_Verkehr(f)
+                   TB(f, "TextBox_ND").Text = "2"
+                   Druecken(Feld(f, "PicBox_Calc"))
+                   Tiefe1 = CDbl(SPP_Daten_Verschiebung_plastisch_Kn(0, 1, 2))
+                   Tiefe2 = CDbl(SPP_Daten_Verschiebung_plastisch_Kn(0, 2, 2))
+                   Assert.Equal(3, CB(f, "ComboBox_Erg1").Items.Count)
+                   For l = 0 To 2
+                       CB(f, "ComboBox_Erg1").SelectedIndex = l
+                       Dehnung.Add(Punkte(f, "Chart1").Max())
+                   Next
+               End Sub)
+        Assert.True(Tiefe1 > 0, "rut depth year 1: " & Tiefe1)
+        Assert.True(Tiefe2 > Tiefe1, "year 2: " & Tiefe2)
+        Assert.True(Dehnung.All(Function(d) d > 0), "plastic strain per course: " & String.Join(" / ", Dehnung))
     End Sub
 
     <Fact>
