@@ -25,8 +25,7 @@ Public Class AD_RSO_Asphalt_main
                 F_RSO_Asphalt_det.Text = "ADtoPave - RSO Asphalt (Deterministik)"
                 F_RSO_Asphalt_det.PicBox_Modul.Image = Prog_Modul_Pic(8, 2)
                 F_RSO_Asphalt_det.ShowDialog()
-            End If
-            If Prog_Abfrage = 2 Then
+            ElseIf Prog_Abfrage = 2 Then
                 ' RSO Asphalt prob
                 Dim F_RSO_Asphalt_prob As New F_RSO_Asphalt_prob_
                 Prog_Tool_Status = 3

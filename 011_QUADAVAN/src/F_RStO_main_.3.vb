@@ -205,9 +205,9 @@ Raus:
         'Varialbe Belastungswerte---------------------------------
         Blatt_ND = Num_ND.Value 'Anzahl of ND
         ReDim temp_Prog_DTV_variabel(Blatt_ND, 6)
-        ' The array is only filled when the grid has ND + 1 rows. Otherwise it stays freshly
-        ' ReDim'd with every entry empty, including (0, 0).
-        If DataGrid_B.RowCount = Blatt_ND + 1 Then
+        ' The array is only filled when the grid has one row per year (ND rows). Otherwise it
+        ' stays freshly ReDim'd with every entry empty, including (0, 0).
+        If DataGrid_B.RowCount = Blatt_ND Then
             For i = 1 To Blatt_ND
                 ' Grid row i - 1 holds analysis year i.
                 temp_Prog_DTV_variabel(i, 1) = Str2Val(DataGrid_B.Rows(i - 1).Cells(2).Value) ' initial average daily vehicle DTVSV

@@ -95,6 +95,13 @@ Module QUADAVAN_Asphalt_Ber
 
         Prog_Error = Local_Error
 
+        ' geschätzte Kosten des Aufbaus je Nachweispunkt (wie im Variantenvergleich)
+        If Local_Error = 0 Then
+            For i = 1 To Prog_BerPunkte(0, 0)
+                Func_KAufbau_Kosten(Prog_Aufbau, Prog_RDO_Erg(0, i, 3), Local_Error, MDB_Daten_Kosten, MDB_Daten_Steif)
+            Next
+        End If
+
     End Sub
 
     Public Sub QUADAVAN_Asphalt_Schichtdickenanpassung_manuell()

@@ -299,6 +299,7 @@ Ende:
                 DataGrid_Erg_Eingangsdaten.Rows(1).Cells(1).Style.BackColor = Color.LightPink
             End If
             DataGrid_Erg_Eingangsdaten.Rows(2).Cells(1).Value = Prog_RDO_Erg(0, temp_NP, 1).ToString("n2") & " [Jahre]"
+            DataGrid_Erg_Eingangsdaten.Rows(3).Cells(1).Value = Prog_RDO_Erg(0, temp_NP, 3).ToString("n2") & " [€/m²]"
             DataGrid_Erg_Eingangsdaten.Rows(4).Cells(1).Value = Prog_Para_BerOpt(3)
             DataGrid_Erg_Eingangsdaten.Rows(5).Cells(1).Value = Prog_Para_BerOpt(5)
         End If
