@@ -11,7 +11,8 @@ Module QUADAVAN_Asphalt_Eingabe
     ''' <summary>
     ''' Takes the traffic, service-life and factor inputs into Prog_Para_VB and Prog_Para_RDO_RSO.
     ''' Variable traffic (Prog_Para_VB(1) = -1) keeps its marker and takes the service life from
-    ''' Prog_DTV_variabel(0, 0). The distributions and the RDO version are set by their combos.
+    ''' Prog_DTV_variabel(0, 0); fixed traffic switches a table left by another file or window off.
+    ''' The distributions and the RDO version are set by their combos.
     ''' </summary>
     Public Sub QUADAVAN_Asphalt_Eingangsdaten_lesen(ByVal TextBox_DTVSV As TextBox, ByVal TextBox_fA As TextBox, ByVal TextBox_f1 As TextBox,
                                                     ByVal TextBox_f2 As TextBox, ByVal TextBox_f3 As TextBox, ByVal TextBox_fz As TextBox,
@@ -28,6 +29,7 @@ Module QUADAVAN_Asphalt_Eingabe
             Prog_Para_VB(5) = Str2Val(TextBox_f3.Text)
             Prog_Para_VB(6) = Str2Val(TextBox_fz.Text)
             Prog_Para_RDO_RSO(6) = CInt(Str2Val(TextBox_ND.Text))
+            Prog_DTV_variabel(0, 0) = 0
         End If
         If TextBox_JdVerkF.Text <> "" Then
             Prog_Para_VB(9) = CInt(Str2Val(TextBox_JdVerkF.Text))
