@@ -152,6 +152,10 @@ Partial Public Class F_RDO_Asphalt_Q_main_
             Prog_Ber_Methode(2) = temp_para(2)
 
             Call QUADAVAN_Asphalt_Q_GUI_loeschen()
+            ' A new file starts with the presets of the PMS cross-section: principal strains, ADS/ABS 1100.
+            RDO_Q_ComboBox_Beanspr.SelectedIndex = 1
+            TextBox_ADS_AF.Text = 1100
+            TextBox_ABS_AF.Text = 1100
             MDB_Name = mat_name
             Prog_Para_RDO_RSO(8) = MDB_Name
             Call MDB_oeffnen(1, mat_name, MDB_Daten_Steif, MDB_Daten_Ermued, MDB_Daten_Kaelte, MDB_Daten_Kosten, MDB_Daten_prob, temp_int)

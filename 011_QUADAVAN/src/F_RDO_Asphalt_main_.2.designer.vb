@@ -1553,13 +1553,13 @@ Partial Class F_RDO_Asphalt_main_
         Series3.ChartArea = "ChartArea1"
         Series3.Legend = "Legend1"
         Series3.Name = "Series1"
-        Chart_H_ALK.ChartAreas.Add(ChartArea3)
+        Chart_H_ALK.ChartAreas.Add(ChartArea2)
         Chart_H_ALK.Cursor = System.Windows.Forms.Cursors.Hand
         Chart_H_ALK.Dock = System.Windows.Forms.DockStyle.Fill
-        Chart_H_ALK.Legends.Add(Legend3)
+        Chart_H_ALK.Legends.Add(Legend2)
         Chart_H_ALK.Location = New System.Drawing.Point(3, 19)
         Chart_H_ALK.Name = "Chart_H_ALK"
-        Chart_H_ALK.Series.Add(Series3)
+        Chart_H_ALK.Series.Add(Series2)
         Chart_H_ALK.Size = New System.Drawing.Size(652, 313)
         Chart_H_ALK.TabIndex = 4
         Chart_H_ALK.Text = "Chart1"

@@ -1497,13 +1497,13 @@ Partial Class F_RSO_Asphalt_det_
         Series2.ChartArea = "ChartArea1"
         Series2.Legend = "Legend1"
         Series2.Name = "Series1"
-        Chart_H_ALK.ChartAreas.Add(ChartArea1)
+        Chart_H_ALK.ChartAreas.Add(ChartArea2)
         Chart_H_ALK.Cursor = System.Windows.Forms.Cursors.Hand
         Chart_H_ALK.Dock = System.Windows.Forms.DockStyle.Fill
-        Chart_H_ALK.Legends.Add(Legend1)
+        Chart_H_ALK.Legends.Add(Legend2)
         Chart_H_ALK.Location = New System.Drawing.Point(3, 19)
         Chart_H_ALK.Name = "Chart_H_ALK"
-        Chart_H_ALK.Series.Add(Series1)
+        Chart_H_ALK.Series.Add(Series2)
         Chart_H_ALK.Size = New System.Drawing.Size(652, 313)
         Chart_H_ALK.TabIndex = 4
         Chart_H_ALK.Text = "Chart1"

@@ -193,7 +193,7 @@ Public Module QUADAVAN_Asphalt_GUI
 
         If temp_index = 0 Then Exit Sub
         If temp_index <= 5 And Prog_Para_RDO_RSO(9) <> 1 Then
-            QUADAVAN_RSO_AF.QUADAVAN_RSO_AF_harmonisiert(temp_AF, Prog_Ber_Methode(0), Prog_Ber_Methode(1))
+            QUADAVAN_RSO_AF.QUADAVAN_RSO_AF_harmonisiert(temp_AF, If(Prog_Ber_Methode(0) = 3, 1, Prog_Ber_Methode(0)), Prog_Ber_Methode(1))
             TextBox_ASP_AF.Text = temp_AF(temp_index)
             TextBox_ASP_AF.ReadOnly = True
         Else

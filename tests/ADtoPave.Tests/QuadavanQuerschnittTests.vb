@@ -31,13 +31,13 @@ Public Class QuadavanQuerschnittTests
         Quadavan_Schritte.Im_Fenster("F_RDO_Asphalt_Q_main_", AddressOf QUADAVAN.QUADAVAN_Asphalt_Q_main.RDO_Asphalt_Q_Starten, Schritte)
     End Sub
 
-    ' A new file Q1 with the structure 160 mm ATS on soil and the traffic of QuadavanTests, the
-    ' lateral distribution of class width KlBreite [cm] (standard deviation 15 cm, 1 %), calculated
-    ' from the menu (full calculation); then Schritte.
-    Private Sub Berechnet(ByVal KlBreite As String, ByVal Schritte As Action(Of Form))
+    ' A new file Q1 with the structure Schichten (else 160 mm ATS on soil) and the traffic of
+    ' QuadavanTests, the lateral distribution of class width KlBreite [cm] (standard deviation
+    ' 15 cm, 1 %), calculated from the menu (full calculation); then Schritte.
+    Private Sub Berechnet(ByVal KlBreite As String, ByVal Schritte As Action(Of Form), ParamArray Schichten() As String)
         Im_Fenster(Sub(f)
                        Neu(f, "Q1")
-                       Aufbau(f)
+                       Aufbau(f, Schichten)
                        For Each w In {"DTVSV 1500", "fA 4,5", "f1 0,5", "f2 1", "f3 1", "fz 0,02", "ND 30"}
                            TB(f, "TextBox_" & w.Split(" "c)(0)).Text = w.Split(" "c)(1)
                        Next
@@ -46,8 +46,7 @@ Public Class QuadavanQuerschnittTests
                        CB(f, "Combo_H_TOF").SelectedIndex = 0
                        Querverteilung(f, KlBreite, "15")
                        Klick(Feld(f, "RDO_Q_QV_Button_uebernehmen"))
-                       ' governed by the principal strains; the ATS factor stays at its 1100
-                       CB(f, "RDO_Q_ComboBox_Beanspr").SelectedIndex = 1
+                       ' the new file's presets: governed by the principal strains, all factors 1100
                        Im("F_AD_Ber_Abfrage_", Sub(d) Klick(Feld(d, "Button1")))
                        Klick(Feld(f, "BerechnungDurchführenToolStripMenuItem"))
                        Assert.Equal(1, Prog_RDO_Pruef(8))
@@ -55,16 +54,12 @@ Public Class QuadavanQuerschnittTests
                    End Sub)
     End Sub
 
-    ' 160 mm ATS on soil as the layer editor hands it over, taken by the window's Konstruktion_fertig;
-    ' the layers as they are, no sublayers (the model parameters go back after the test): a small
-    ' model (2 · 152 nodes).
-    Private Shared Sub Aufbau(ByVal f As Form)
-        Dim K(2, 5) As Object
-        K(0, 1) = 2
-        K(1, 1) = 1 : K(1, 2) = "AC32_TS" : K(1, 3) = "ATS" : K(1, 4) = 160 : K(1, 5) = "100 %"
-        K(2, 1) = 2 : K(2, 2) = "Boden_45" : K(2, 3) = "Boden" : K(2, 4) = 0 : K(2, 5) = ""
+    ' Schichten (else 160 mm ATS on soil) as the layer editor hands them over, taken by the window's
+    ' Konstruktion_fertig; the layers as they are, no sublayers (the model parameters go back after
+    ' the test): a small model (152 nodes per layer).
+    Private Shared Sub Aufbau(ByVal f As Form, ParamArray Schichten() As String)
         Prog_Modell_Para_SubSchichten = {1, 0, 0, 0, 0, 0, 0}
-        Rufe(QUADAVAN_Typ("QUADAVAN_Asphalt_Q_KAufbau"), "QUADAVAN_Asphalt_Q_Konstruktion_fertig", K, f)
+        Quadavan_Schritte.Aufbau(f, "QUADAVAN_Asphalt_Q_Konstruktion_fertig", If(Schichten.Length > 0, Schichten, {"AC32_TS ATS 160", "Boden_45 Boden 0"}))
     End Sub
 
     ' The page of the lateral distribution: own values, class width [cm], standard deviation [cm], 1 %.
@@ -182,6 +177,30 @@ Public Class QuadavanQuerschnittTests
         Using b As New Bitmap(Bild)
             Assert.Equal(Groesse, b.Size)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub Cross_section_new_file_gives_surface_and_binder_course_their_factors_and_fatigue()
+        Berechnet("0", Sub(f)
+                           Assert.Equal({2, 1100, 1100}, RDO_Q_AF.Take(3))
+                           ' surface and binder course fatigue, each somewhere in its layer
+                           For Each Schicht In {1, 2}
+                               Assert.InRange(Enumerable.Range(1, RDO_Q_KoordKn(0, 0)).Where(Function(n) RDO_Q_KoordKn(n, 3) = Schicht).Max(Function(n) Prog_RDO_Erg(30, n, 2)), 0.001, 1000.0)
+                           Next
+                       End Sub, "AC11_DS ADS 40", "AC16_BS ABS 80", "AC32_TS ATS 100", "Boden_45 Boden 0")
+    End Sub
+
+    <Fact>
+    Public Sub Cross_section_construction_type_gives_the_RDO_adjustment_factor()
+        Dim Faktoren As New List(Of String)
+        Im_Fenster(Sub(f)
+                       Neu(f, "Q1")
+                       For i = 0 To 4
+                           CB(f, "Combo_ASP_Bauweise").SelectedIndex = i
+                           Faktoren.Add(TB(f, "TextBox_ASP_AF").Text)
+                       Next
+                   End Sub)
+        Assert.Equal({"1100", "4500", "1500", "3000", "100"}, Faktoren)
     End Sub
 
     <Fact>
