@@ -238,7 +238,7 @@ Module QUADAVAN_Asphalt_Q_KAufbau
             Else
                 ' The file path is <project>\RDO\<name>\<name>.bmp.
                 Pfad = AD_0.Mod_0.Prog_Projekt_Pfad & "RDO\" & AD_0.Mod_1.Prog_RDO_RSO_Name & "\" & AD_0.Mod_1.Prog_RDO_RSO_Name & ".bmp"
-                myBitmap.Save(Pfad)
+                myBitmap.Save(Pfad.Replace("\", "/"))
                 F_RDO_Asphalt_Q_main.Picbox_Vorschau.Image = myBitmap
             End If
         End If

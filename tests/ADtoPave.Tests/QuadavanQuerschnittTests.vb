@@ -183,6 +183,8 @@ Public Class QuadavanQuerschnittTests
     Public Sub Cross_section_new_file_gives_surface_and_binder_course_their_factors_and_fatigue()
         Berechnet("0", Sub(f)
                            Assert.Equal({2, 1100, 1100}, RDO_Q_AF.Take(3))
+                           ' the structure's picture in the design's folder
+                           Assert.True(File.Exists(Prog_Projekt_Pfad & "RDO/Q1/Q1.bmp"))
                            ' surface and binder course fatigue, each somewhere in its layer
                            For Each Schicht In {1, 2}
                                Assert.InRange(Enumerable.Range(1, RDO_Q_KoordKn(0, 0)).Where(Function(n) RDO_Q_KoordKn(n, 3) = Schicht).Max(Function(n) Prog_RDO_Erg(30, n, 2)), 0.001, 1000.0)
