@@ -340,7 +340,7 @@ Public Class MaterialdatenbankTests
         Dim E As String = "", N As String = "", Kurve As DataVisualization.Charting.DataPointCollection = Nothing
         Im_Fenster(Sub(f)
                        Oeffnen(f)
-                       ' AC11_DS with the shift factor m = 20000 K instead of 1
+                       ' AC11_DS with the shift factor m = 20000 K instead of the template's 22000
                        CType(Feld(f, "MDB_combo_MatA"), ComboBox).SelectedItem = "AC11_DS"
                        Im("F_MDB_Material_Para_", Sub(p)
                                                       Grid(p, "MDB_DataGrid_Steif").Rows(5).Cells(1).Value = "20000"
