@@ -38,12 +38,7 @@ Public Class QuadavanQuerschnittTests
         Im_Fenster(Sub(f)
                        Neu(f, "Q1")
                        Aufbau(f, Schichten)
-                       For Each w In {"DTVSV 1500", "fA 4,5", "f1 0,5", "f2 1", "f3 1", "fz 0,02", "ND 30"}
-                           TB(f, "TextBox_" & w.Split(" "c)(0)).Text = w.Split(" "c)(1)
-                       Next
-                       CB(f, "Combo_H_ALK").SelectedIndex = 0
-                       CB(f, "Combo_ncT_RDO").SelectedIndex = 0
-                       CB(f, "Combo_H_TOF").SelectedIndex = 0
+                       Verkehr(f, 0)
                        Querverteilung(f, KlBreite, "15")
                        Klick(Feld(f, "RDO_Q_QV_Button_uebernehmen"))
                        ' the new file's presets: governed by the principal strains, all factors 1100
