@@ -56,6 +56,7 @@ Public Class VELTEVIA
             Fortschritt.Time_Dauer.Refresh()
             If Prog_Abfrage = 2 Then
                 Prog_Abfrage = 0
+                Fortschritt.TextBox1.Text = ADFEM_txt_statusbox
                 Date_Ende = Date.Now
                 Fortschritt.Time_Ende.Text = Date.Now.ToShortTimeString
                 Fortschritt.Time_Dauer.Text = DateDiff(DateInterval.Minute, Date_Begin, Date_Ende).ToString
