@@ -78,7 +78,7 @@ Friend Module Dialoge
     End Sub
 
     ''' <summary>Answers the window or dialog whose type name ends with Typ once it is shown; a failing step
-    ''' closes it and fails the test that Starten runs.</summary>
+    ''' closes it and fails the test that Starten runs, and so does a dialog still open a second after its steps.</summary>
     Public Sub Im(ByVal Typ As String, ByVal Schritte As Action(Of Form))
         Dim Uhr As New Timer With {.Interval = 100}
         Uhren.Add(Uhr)
@@ -88,6 +88,16 @@ Friend Module Dialoge
                                  Uhr.Stop()
                                  Try
                                      Schritte(f)
+                                     ' a dialog that refuses the answer fails the test instead of hanging it
+                                     Dim Nach As New Timer With {.Interval = 1000}
+                                     Uhren.Add(Nach)
+                                     AddHandler Nach.Tick, Sub()
+                                                               Nach.Stop()
+                                                               If Not f.Visible Then Return
+                                                               If Fehler Is Nothing Then Fehler = New Exception(Typ & " blieb nach der Antwort offen")
+                                                               f.Close()
+                                                           End Sub
+                                     Nach.Start()
                                  Catch ex As Exception
                                      If Fehler Is Nothing Then Fehler = If(TryCast(ex, TargetInvocationException)?.InnerException, ex)
                                      If f.Visible Then f.Close()

@@ -20,7 +20,7 @@ Public Class PrintTests
 
     Private Shared Function Seiten(ByVal Druck As Action) As Integer
         Dim n = 0
-        Ausfuehren(Sub()
+        Starten(Sub()
                        Druck_zaehlen(Sub(x) n = x)
                        Druck()
                    End Sub)

@@ -2,18 +2,15 @@ Imports System.Drawing.Printing
 Imports System.Globalization
 Imports System.IO
 Imports System.Reflection
-Imports System.Runtime.ExceptionServices
 Imports System.Windows.Forms
 Imports AD_0
 Imports AD_0.Mod_5
 
 ' What SelmevoTests and PrintTests share: a project and an app data folder in the temp folder as
-' the program's start leaves them, the lab machine's raw data files, and answers to the dialogs.
+' the program's start leaves them, the lab machine's raw data files, and the printing of a report.
 Friend Module VA_Hilfe
 
     Public Basis As String
-    Private ReadOnly Offen As New List(Of Timer)
-    Private Fehler As Exception
     Private Formen As Dictionary(Of FieldInfo, Integer())
 
     ''' <summary>A fresh project with the global test machine configurations "Probe" (8 columns)
@@ -51,55 +48,11 @@ Friend Module VA_Hilfe
         Next
     End Sub
 
-    ''' <summary>Like Beantworten, but a fault in Aktion closes the dialog and fails the test, and an
-    ''' answer still waiting when the test ends is dropped.</summary>
-    Public Sub Antwort(ByVal Typ As String, ByVal Aktion As Action(Of Form))
-        Dim Uhr As New Timer With {.Interval = 100}
-        Offen.Add(Uhr)
-        AddHandler Uhr.Tick, Sub()
-                                 Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().Name.EndsWith(Typ))
-                                 If f Is Nothing Then Return
-                                 Uhr.Stop()
-                                 Offen.Remove(Uhr)
-                                 Try
-                                     Aktion(f)
-                                     ' a dialog that refuses the answer fails the test instead of hanging it
-                                     Dim Nach As New Timer With {.Interval = 1000}
-                                     Offen.Add(Nach)
-                                     AddHandler Nach.Tick, Sub()
-                                                               Nach.Stop()
-                                                               If Not f.Visible Then Return
-                                                               If Fehler Is Nothing Then Fehler = New Exception(Typ & " blieb nach der Antwort offen")
-                                                               f.Close()
-                                                           End Sub
-                                     Nach.Start()
-                                 Catch ex As Exception
-                                     If Fehler Is Nothing Then Fehler = If(TryCast(ex, TargetInvocationException)?.InnerException, ex)
-                                     If f.Visible Then f.Close()
-                                 End Try
-                             End Sub
-        Uhr.Start()
-    End Sub
-
-    ''' <summary>Runs Schritte on the window thread and fails the test with the first fault.</summary>
-    Public Sub Ausfuehren(ByVal Schritte As Action)
-        Fehler = Nothing
-        Fenster(Sub()
-                    Try
-                        Schritte()
-                    Finally
-                        For Each u In Offen : u.Stop() : Next
-                        Offen.Clear()
-                    End Try
-                End Sub)
-        If Fehler IsNot Nothing Then ExceptionDispatchInfo.Capture(Fehler).Throw()
-    End Sub
-
     ''' <summary>Answers the settings dialog with OK and the preview by printing its document through a
     ''' PreviewPrintController: the pages printed until HasMorePages ends (-1 if it never ends).</summary>
     Public Sub Druck_zaehlen(ByVal Ergebnis As Action(Of Integer))
-        Antwort("F_Print_Main", Sub(d) Klick(Feld(d, "Button_OK")))
-        Antwort("PrintPreviewDialog", Sub(d)
+        Im("F_Print_Main", Sub(d) Klick(Feld(d, "Button_OK")))
+        Im("PrintPreviewDialog", Sub(d)
                                           Dim n = 0, Ende = False
                                           Dim Dok = CType(d, PrintPreviewDialog).Document
                                           AddHandler Dok.PrintPage, Sub(s, e)
@@ -192,8 +145,8 @@ Public Class SelmevoTests
     ''' <summary>Opens F_VA_main_ through SELMEVO_Start as F_AD_Main does, runs Schritte in it and
     ''' closes it through its back button.</summary>
     Private Sub Im_Fenster(ByVal Schritte As Action(Of Form))
-        Ausfuehren(Sub()
-                       Antwort("F_VA_main_", Sub(f)
+        Starten(Sub()
+                       Im("F_VA_main_", Sub(f)
                                                  Try
                                                      Schritte(f)
                                                  Finally
@@ -205,7 +158,7 @@ Public Class SelmevoTests
     End Sub
 
     Private Shared Sub Neue_Serie(ByVal f As Form, ByVal Name As String, ByVal Auswahl As Integer)
-        Antwort("F_VA_AWG_TP_neu_", Sub(d)
+        Im("F_VA_AWG_TP_neu_", Sub(d)
                                         CType(Feld(d, "VA_AWG_txt"), TextBox).Text = Name
                                         CType(Feld(d, "VA_AWG_VAusw_combo"), ComboBox).SelectedIndex = Auswahl
                                         Klick(Feld(d, "Button_speichern"))
@@ -229,7 +182,7 @@ Public Class SelmevoTests
 
     ' the series list's open button in the row of Name
     Private Shared Sub Serie_waehlen(ByVal Name As String)
-        Antwort("F_VA_AWG_open_", Sub(d)
+        Im("F_VA_AWG_open_", Sub(d)
                                       Dim g As DataGridView = Feld(d, "DataGrid_Datei")
                                       Dim i = g.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = Name).Index
                                       GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(g, {New DataGridViewCellEventArgs(4, i)})
@@ -239,11 +192,11 @@ Public Class SelmevoTests
     ' Clicks Knopf, picks Datei in the file dialog and enters the specimen and test data, one value
     ' per row of the data dialog (";"-separated, empty rows left as they are).
     Private Shared Sub Einlesen(ByVal f As Form, ByVal Knopf As String, ByVal Datei As String, ByVal Werte As String, Optional ByVal Fertig As String = "Button_OK")
-        Antwort("DialogForm", Sub(d)
+        Im("DialogForm", Sub(d)
                                   Alle(Of ComboBox)(d).First(Function(c) c.Visible And c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = Datei
                                   Klick(Alle(Of Button)(d).First(Function(b) b.Visible And {"Open", "Öffnen"}.Contains(b.Text.Replace("&", ""))))
                               End Sub)
-        Antwort("F_VA_MWD_Daten_aus_txt_", Sub(d)
+        Im("F_VA_MWD_Daten_aus_txt_", Sub(d)
                                                Dim g As DataGridView = Feld(d, "DataGrid_MWD")
                                                Dim w = Werte.Split(";"c)
                                                For i = 0 To w.Length - 1
@@ -257,7 +210,7 @@ Public Class SelmevoTests
     ' Read out, sine regression, evaluation: the steps after a file is read.
     Private Shared Sub Auswerten(ByVal f As Form)
         Klick(Feld(f, "StB_Button_DatenAuslesen"))
-        Antwort("F_VA_RegPara_", Sub(d) Klick(Feld(d, "Button_OK")))
+        Im("F_VA_RegPara_", Sub(d) Klick(Feld(d, "Button_OK")))
         Klick(Feld(f, "StB_Button_Regression"))
         Klick(Feld(f, "StB_Button_Auswertung_VD"))
     End Sub
@@ -295,7 +248,7 @@ Public Class SelmevoTests
 
     ' the test machine configuration chosen in its dialog
     Private Shared Sub Pruefmaschine(ByVal f As Form, ByVal Nr As Integer)
-        Antwort("F_VA_PMConfig_", Sub(d)
+        Im("F_VA_PMConfig_", Sub(d)
                                       CType(Feld(d, "Combo_PM_Bez"), ComboBox).SelectedIndex = Nr
                                       Klick(Feld(d, "Button_OK"))
                                   End Sub)
@@ -314,7 +267,7 @@ Public Class SelmevoTests
         Assert.Equal(3, CInt(VA_AWG_ZF_Erg(0, 1)))
         Klick(Feld(f, "Button4"))
         Klick(Feld(f, "StB_Button_TSRST_Daten"))
-        Antwort("F_VA_TSRST_RegPara_", Sub(d) Klick(Feld(d, "Button_OK")))
+        Im("F_VA_TSRST_RegPara_", Sub(d) Klick(Feld(d, "Button_OK")))
         Klick(Feld(f, "StB_Button_TSRST_Para_bestimmen"))
         Klick(Feld(f, "PicBox_Save"))
     End Sub
@@ -378,12 +331,12 @@ Public Class SelmevoTests
                        Klick(Feld(f, "Button4"))
                        CType(Feld(f, "StB_Check_Tuf_TP"), CheckBox).Checked = False
                        Klick(Feld(f, "StB_Button_GM_Daten"))
-                       Antwort("F_VA_GM_RegPara_", Sub(d) Klick(Feld(d, "Button_OK")))
+                       Im("F_VA_GM_RegPara_", Sub(d) Klick(Feld(d, "Button_OK")))
                        Klick(Feld(f, "StB_Button_GM_bestimmen"))
                        Assert.InRange(Zelle(f, "VA_AWT_DataGrid_GrenzM_Para", 1), 29700, 30300)
                        Klick(Feld(f, "Button5"))
                        Klick(Feld(f, "StB_Button_HK_Daten"))
-                       Antwort("F_VA_HK_Para_", Sub(d) Klick(Feld(d, "Button_OK")))
+                       Im("F_VA_HK_Para_", Sub(d) Klick(Feld(d, "Button_OK")))
                        Klick(Feld(f, "StB_Button_HK_bestimmen"))
                        Assert.Equal(8000, Zelle(f, "VA_AWT_DataGrid_MasterE_Para", 3), 0)
                        Assert.Equal(-1.1, Zelle(f, "VA_AWT_DataGrid_MasterE_Para", 4), 2)
@@ -536,12 +489,12 @@ Public Class SelmevoTests
     <Fact>
     Public Sub New_test_machine_configuration_is_stored_and_chosen()
         Im_Fenster(Sub(f)
-                       Antwort("F_VA_PMConfig_", Sub(d)
-                                                     Antwort("F_VA_neu_", Sub(n)
+                       Im("F_VA_PMConfig_", Sub(d)
+                                                     Im("F_VA_neu_", Sub(n)
                                                                               CType(Feld(n, "TextBox_Bez"), TextBox).Text = "Probe3"
                                                                               Klick(Feld(n, "Button_OK"))
                                                                           End Sub)
-                                                     Antwort("F_VA_PMConfig_bearbeiten_", Sub(b)
+                                                     Im("F_VA_PMConfig_bearbeiten_", Sub(b)
                                                                                               CType(Feld(b, "Combo_PM_local_global"), ComboBox).SelectedIndex = 0
                                                                                               CType(Feld(b, "TextBox_PM_Bez"), TextBox).Text = "Probe3"
                                                                                               CType(Feld(b, "VA_PM_TZei_combo"), ComboBox).SelectedIndex = 0
@@ -568,11 +521,11 @@ Public Class SelmevoTests
     <Fact>
     Public Sub Deleted_test_machine_configuration_leaves_its_source_and_the_rest_of_it_to_choose()
         Im_Fenster(Sub(f)
-                       Antwort("F_VA_PMConfig_", Sub(d)
+                       Im("F_VA_PMConfig_", Sub(d)
                                                      Dim Quelle As ComboBox = Feld(d, "Combo_PM_local_global"), c As ComboBox = Feld(d, "Combo_PM_Bez")
                                                      Dim Loeschen = Sub(Name As String)
                                                                         c.SelectedItem = Name
-                                                                        Antwort("F_VA_Hinweis_", Sub(h) Klick(Feld(h, "Button_OK")))
+                                                                        Im("F_VA_Hinweis_", Sub(h) Klick(Feld(h, "Button_OK")))
                                                                         Klick(Feld(d, "PicBox_PMCDelete"))
                                                                         Assert.Equal(0, Quelle.SelectedIndex)
                                                                     End Sub
@@ -619,11 +572,11 @@ Public Class SelmevoTests
                        Assert.Equal(-4, Zelle(f, "VA_AWT_DataGrid_Erm_Para", 1), 3)
                        Assert.True(CType(Feld(f, "StB_Button_ErmF_Para_uebernehmen"), Button).Enabled)
                        ' the only database taking fatigue data is taken without asking; its material AC11_DS
-                       Antwort("F_MDB_Mat_neu_VA_", Sub(d)
+                       Im("F_MDB_Mat_neu_VA_", Sub(d)
                                                         CType(Feld(d, "Combo_Mat_Auswahl"), ComboBox).SelectedIndex = 1
                                                         Klick(Feld(d, "Button_OK"))
                                                     End Sub)
-                       Antwort("F_MDB_Material_Para_", Sub(d) Klick(Feld(d, "Button_OK")))
+                       Im("F_MDB_Material_Para_", Sub(d) Klick(Feld(d, "Button_OK")))
                        Klick(Feld(f, "StB_Button_ErmF_Para_uebernehmen"))
                    End Sub)
         Dim Steif(,) As Object = Nothing, Erm(,) As Object = Nothing, Kaelte(,) As Object = Nothing, Kosten(,) As Object = Nothing, Prob(,) As Object = Nothing, Fe As Integer
@@ -639,7 +592,7 @@ Public Class SelmevoTests
         Im_Fenster(Sub(f)
                        Neue_Serie(f, "LW1", 1)
                        Assert.Equal(6, CInt(VA_MWD_LW_Bereich(0, 0)))
-                       Antwort("F_VA_LWBereich_", Sub(d)
+                       Im("F_VA_LWBereich_", Sub(d)
                                                       Dim g As DataGridView = Feld(d, "VA_datagrid_LWBereich")
                                                       Assert.Equal({10.0, 98, 102}, {0, 1, 2}.Select(Function(k) Func_2.Str2Val(g.Rows(0).Cells(k).Value)))
                                                       g.Rows(0).Cells(1).Value = "90"
@@ -661,7 +614,7 @@ Public Class SelmevoTests
         File.WriteAllLines(Falsch, {"t;N;F", "0,1;1;100", "0,2;1;200"})
         Dim Datei = Sinusversuch()
         Dim Meldung = ""
-        Dim Melden = Sub() Antwort("MessageBoxForm", Sub(d)
+        Dim Melden = Sub() Im("MessageBoxForm", Sub(d)
                                                          Meldung = CStr(Feld(d, "msgbox_text"))
                                                          d.Close()
                                                      End Sub)
