@@ -216,6 +216,7 @@ Partial Class F_MDB_Tools_ASP_
         Me.MDB_ASP_DataGrid_kryo.ColumnHeadersVisible = False
         Me.MDB_ASP_DataGrid_kryo.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn27, Me.DataGridViewTextBoxColumn28, Me.DataGridViewTextBoxColumn29})
         Me.MDB_ASP_DataGrid_kryo.Location = New System.Drawing.Point(14, 432)
+        Me.MDB_ASP_DataGrid_kryo.AllowUserToAddRows = False
         Me.MDB_ASP_DataGrid_kryo.Name = "MDB_ASP_DataGrid_kryo"
         Me.MDB_ASP_DataGrid_kryo.RowHeadersVisible = False
         Me.MDB_ASP_DataGrid_kryo.Size = New System.Drawing.Size(262, 170)
@@ -251,6 +252,7 @@ Partial Class F_MDB_Tools_ASP_
         Me.MDB_ASP_DataGrid_Erm.ColumnHeadersVisible = False
         Me.MDB_ASP_DataGrid_Erm.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn15, Me.DataGridViewTextBoxColumn16, Me.DataGridViewTextBoxColumn17})
         Me.MDB_ASP_DataGrid_Erm.Location = New System.Drawing.Point(12, 337)
+        Me.MDB_ASP_DataGrid_Erm.AllowUserToAddRows = False
         Me.MDB_ASP_DataGrid_Erm.Name = "MDB_ASP_DataGrid_Erm"
         Me.MDB_ASP_DataGrid_Erm.RowHeadersVisible = False
         Me.MDB_ASP_DataGrid_Erm.Size = New System.Drawing.Size(262, 72)
@@ -286,6 +288,7 @@ Partial Class F_MDB_Tools_ASP_
         Me.MDB_ASP_DataGrid_Steif.ColumnHeadersVisible = False
         Me.MDB_ASP_DataGrid_Steif.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column6, Me.Column7, Me.Column8})
         Me.MDB_ASP_DataGrid_Steif.Location = New System.Drawing.Point(12, 147)
+        Me.MDB_ASP_DataGrid_Steif.AllowUserToAddRows = False
         Me.MDB_ASP_DataGrid_Steif.Name = "MDB_ASP_DataGrid_Steif"
         Me.MDB_ASP_DataGrid_Steif.RowHeadersVisible = False
         Me.MDB_ASP_DataGrid_Steif.Size = New System.Drawing.Size(262, 168)

@@ -180,6 +180,7 @@ Public Class F_RDO_Asphalt_Variantenvergleich_
             DataG_RDO_Vgl(Vgl).Location = New Point(7, 395)
             DataG_RDO_Vgl(Vgl).Size = New Size(286, 200)
             DataG_RDO_Vgl(Vgl).ColumnCount = 2
+            DataG_RDO_Vgl(Vgl).AllowUserToAddRows = False
             ' The seven rows match infotext(1) to infotext(7).
             DataG_RDO_Vgl(Vgl).RowCount = 7
             DataG_RDO_Vgl(Vgl).ColumnHeadersVisible = False

@@ -2318,6 +2318,7 @@ Partial Class F_RSO_Asphalt_det_
         DataGrid_Erg_Eingangsdaten.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.AutoSize
         DataGrid_Erg_Eingangsdaten.ColumnHeadersVisible = False
         DataGrid_Erg_Eingangsdaten.Location = New Point(403, 327)
+        DataGrid_Erg_Eingangsdaten.AllowUserToAddRows = False
         DataGrid_Erg_Eingangsdaten.Name = "DataGrid_Erg_Eingangsdaten"
         DataGrid_Erg_Eingangsdaten.RowHeadersVisible = False
         DataGrid_Erg_Eingangsdaten.Size = New Size(405, 192)

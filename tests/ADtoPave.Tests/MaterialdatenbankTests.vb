@@ -337,7 +337,7 @@ Public Class MaterialdatenbankTests
 
     <Fact>
     Public Sub Asphalt_tools_give_modulus_its_temperature_curve_and_allowed_load_cycles()
-        Dim E As String = "", N As String = "", Kurve As DataVisualization.Charting.DataPointCollection = Nothing
+        Dim E As String = "", N As String = "", m As Object = Nothing, Kurve As DataVisualization.Charting.DataPointCollection = Nothing
         Im_Fenster(Sub(f)
                        Oeffnen(f)
                        ' AC11_DS with the shift factor m = 20000 K instead of the template's 22000
@@ -349,6 +349,7 @@ Public Class MaterialdatenbankTests
                        Klick(Feld(f, "PicBox_MatEdit"))
                        Im("F_MDB_Tools_ASP_", Sub(t)
                                                   CType(Feld(t, "MDB_Combo_Mat_MGA"), ComboBox).SelectedIndex = 0
+                                                  m = Grid(t, "MDB_ASP_DataGrid_Steif").Rows(5).Cells(1).Value
                                                   CType(Feld(t, "MDB_ASP_txt_T"), TextBox).Text = "20"
                                                   CType(Feld(t, "MDB_ASP_txt_f"), TextBox).Text = "10"
                                                   Klick(Feld(t, "MDB_Button_akt"))
@@ -364,6 +365,7 @@ Public Class MaterialdatenbankTests
                    End Sub)
         ' AC11_DS: E = 34950 / (1 + exp(-1,5 x + 0,7)) + 50 with x = log10(10 Hz) + 20000 (1/(T + 273,15) - 1/293,15) / ln 10,
         ' so x = 1 at 20 °C; N = 10^2 * 0,1^-4
+        Assert.Equal(20000.0, m)
         Assert.Equal("24.165", E)
         Dim Bei = Function(T As Double) Kurve.First(Function(p) p.XValue = T).YValues(0)
         Assert.Equal(E, Bei(20).ToString("n0"))

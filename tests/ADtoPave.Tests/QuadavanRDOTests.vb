@@ -131,7 +131,7 @@ Public Class QuadavanRDOTests
                                                               For Each r As DataGridViewRow In G.Rows : r.Cells(1).Value = True : Next
                                                               Klick(Feld(d, "PicBox_Refresh"))
                                                               For Each Gruppe As Control In CType(Feld(d, "Panel_Darstellung"), Panel).Controls
-                                                                  Dim Werte = Gruppe.Controls.OfType(Of DataGridView).Single().Rows.Cast(Of DataGridViewRow).Take(6).Select(Function(r) CStr(r.Cells(1).Value) & If(r.Index = 1, " " & r.Cells(1).Style.BackColor.Name, ""))
+                                                                  Dim Werte = Gruppe.Controls.OfType(Of DataGridView).Single().Rows.Cast(Of DataGridViewRow).Take(7).Select(Function(r) CStr(r.Cells(1).Value) & If(r.Index = 1, " " & r.Cells(1).Style.BackColor.Name, ""))
                                                                   Assert.NotNull(Gruppe.Controls.OfType(Of PictureBox).Single().Image)
                                                                   Spalten.Add({Gruppe.Controls(1).Text}.Concat(Werte).ToArray())
                                                               Next
@@ -140,8 +140,8 @@ Public Class QuadavanRDOTests
                    Klick(Feld(f, "VariantenvergleichToolStripMenuItem"))
                End Sub)
         ' costs: 2,5 t/m³ · (0,04 · 100 + 0,08 · 80 + ATS · 50) €/t + 2 t/m³ · FSS · 10 €/t + 3 €/m² soil
-        Assert.Equal({"V1", "25.578.217", "195,38 [%] LightPink", "17,54 [Jahre]", "53,1 [€/m²]", "Beispiel ncT 1", "Beispiel 1"}, Spalten.Single(Function(s) s(0) = "V1"))
-        Assert.Equal({"V2", "66.783.422", "74,83 [%] LightGreen", "37,09 [Jahre]", "57,3 [€/m²]", "Beispiel ncT 1", "Beispiel 1"}, Spalten.Single(Function(s) s(0) = "V2"))
+        Assert.Equal({"V1", "25.578.217", "195,38 [%] LightPink", "17,54 [Jahre]", "53,1 [€/m²]", "Beispiel ncT 1", "Beispiel 1", "[-] Mio"}, Spalten.Single(Function(s) s(0) = "V1"))
+        Assert.Equal({"V2", "66.783.422", "74,83 [%] LightGreen", "37,09 [Jahre]", "57,3 [€/m²]", "Beispiel ncT 1", "Beispiel 1", "[-] Mio"}, Spalten.Single(Function(s) s(0) = "V2"))
     End Sub
 
     ' Picks a factor dialog's radio button RadioButtonN and confirms with Button1.
