@@ -329,9 +329,9 @@ Module SELMEVO_PMConfig
 			End If
 		Next
 		VA_PM_config(0, 1) = VA_PM_Config_temp(0, 1)
-		' Header columns 2 and 3 are kept only while column 3 does not exceed the new count;
-		' otherwise both are cleared.
-		If VA_PM_config(0, 3) > VA_PM_config(0, 0) Then
+		' Header columns 2 and 3 are kept only while the old column 3 does not exceed the new
+		' count; otherwise both are cleared.
+		If VA_PM_Config_temp(0, 3) > VA_PM_config(0, 0) Then
 			VA_PM_config(0, 2) = Nothing
 			VA_PM_config(0, 3) = Nothing
 		Else

@@ -546,6 +546,29 @@ Public Class SelmevoTests
     End Sub
 
     <Fact>
+    Public Sub Deleting_the_configuration_before_the_chosen_one_clears_the_choice_and_the_dialog_opens_again()
+        Im_Fenster(Sub(f)
+                       Pruefmaschine(f, 1)
+                       Im("F_VA_PMConfig_", Sub(d)
+                                                     CType(Feld(d, "Combo_PM_Bez"), ComboBox).SelectedItem = "Probe"
+                                                     Im("F_VA_Hinweis_", Sub(h) Klick(Feld(h, "Button_OK")))
+                                                     Klick(Feld(d, "PicBox_PMCDelete"))
+                                                     d.Close()
+                                                 End Sub)
+                       Klick(Feld(f, "PicBox_PMConfig"))
+                       Assert.Equal("", CType(Feld(f, "Main_txt_PM"), TextBox).Text)
+                       ' with no choice stored, the dialog opens with no source chosen
+                       Im("F_VA_PMConfig_", Sub(d)
+                                                     CType(Feld(d, "Combo_PM_local_global"), ComboBox).SelectedIndex = 0
+                                                     CType(Feld(d, "Combo_PM_Bez"), ComboBox).SelectedIndex = 0
+                                                     Klick(Feld(d, "Button_OK"))
+                                                 End Sub)
+                       Klick(Feld(f, "PicBox_PMConfig"))
+                       Assert.Equal("zyklSV", CType(Feld(f, "Main_txt_PM"), TextBox).Text)
+                   End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Fatigue_function_parameters_are_taken_into_the_material_database()
         Dim Material = Path.Combine(AppContext.BaseDirectory, "Vorlageprojekt", "Material", "Beispiel")
         Directory.CreateDirectory(Prog_Projekt_Pfad & "Material/Beispiel")
