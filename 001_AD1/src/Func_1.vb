@@ -213,15 +213,17 @@ Public Class Func_1
 
     ''' <summary>
     ''' Parameters of the impulse creep curve eps_pl = k1 · lg(N + 1)^k2 (Func_3.func_ImKK) for the
-    ''' load temp_Wert, from the material's SPP columns: k1 = A · |load| + A0 with temp_Sigma =
-    ''' (A, A0) (columns 4, 5), k2 = B + B1 · |load| with temp_MC = (B, B1) (columns 6, 7). The lab
-    ''' fit gives A and B only (A0 = B1 = 0): k1 grows linearly with the strain, k2 stays.
+    ''' load temp_Wert, from the material's SPP columns: k1 = sign(load) · (A · |load| + A0) with
+    ''' temp_Sigma = (A, A0) (columns 4, 5), k2 = B + B1 · |load| with temp_MC = (B, B1) (columns 6,
+    ''' 7). The lab fit gives A and B only (A0 = B1 = 0): k1 grows linearly with the strain, k2 stays.
+    ''' The plastic strain thus takes the sign of its load, as the SPP prognosis expects when it adds
+    ''' up the strains of both directions.
     ''' </summary>
     Public Shared Sub Func_Para_ImKK(ByVal temp_Sigma() As Double, ByVal temp_MC() As Double, ByVal temp_Wert As Double, ByRef temp_Para() As Double)
 
         If temp_Para Is Nothing OrElse temp_Para.GetUpperBound(0) < 2 Then ReDim Preserve temp_Para(2)
         Dim x As Double = Math.Abs(temp_Wert)
-        temp_Para(1) = temp_Sigma(1) * x + temp_Sigma(2)
+        temp_Para(1) = Math.Sign(temp_Wert) * (temp_Sigma(1) * x + temp_Sigma(2))
         temp_Para(2) = temp_MC(1) + temp_MC(2) * x
 
     End Sub

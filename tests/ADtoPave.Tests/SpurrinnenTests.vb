@@ -313,6 +313,37 @@ Public Class SpurrinnenTests
         Assert.True(Dehnung.All(Function(d) d > 0), "plastic strain per course: " & String.Join(" / ", Dehnung))
     End Sub
 
+    ' The 40 mm asphalt over soil under the RDO Asphalt 09 temperatures, one packet a year at
+    ' -12,5 °C (season I) and one at 47,5 °C (season II), three years. The vertical strain of the
+    ' surface node at x = 300 is positive in the cold and over twice as large negative in the heat:
+    ' its plastic strain takes the sign of the larger load and hardens, instead of adding a fresh
+    ' virgin curve at each change of direction and growing linearly.
+    <Fact>
+    Public Sub Rut_prognosis_hardens_a_node_whose_strain_changes_sign_in_the_sign_of_its_larger_load()
+        Dim Eps As Double() = Nothing, Tiefe As Double() = Nothing
+        Im_SPP(Sub(f)
+                   P.Neu(f, "T1")
+                   P.Aufbau(f)
+                   P.Subschichten(f, 40)
+                   Klima_und_Verkehr(f)
+                   CB(f, "Combo_ncT_RDO").SelectedIndex = 0
+                   CB(f, "Combo_H_TOF").SelectedIndex = 0
+                   Dim J = DG(f, "DataGrid_Jahreszeiten")
+                   For k = 2 To 13 : J.Rows(0).Cells(k).Value = 0 : Next
+                   J.Rows(1).Cells(13).Value = 100
+                   TB(f, "TextBox_ND").Text = "3"
+                   Druecken(Feld(f, "PicBox_Calc"))
+                   Dim Kn = Enumerable.Range(1, SPP_KoordKn(0, 0)).First(Function(k) SPP_KoordKn(k, 1) = 300 And SPP_KoordKn(k, 2) = 0)
+                   Assert.True(CDbl(SPP_Daten_Ber_10t(Kn, 1, 12)) > 0 And CDbl(SPP_Daten_Ber_10t(Kn, 13, 12)) < -2 * CDbl(SPP_Daten_Ber_10t(Kn, 1, 12)))
+                   Eps = {1, 2, 3}.Select(Function(n) CDbl(SPP_Daten_eps_plastisch_Kn(Kn, n, 2))).ToArray()
+                   Tiefe = {1, 2, 3}.Select(Function(n) CDbl(SPP_Daten_Verschiebung_plastisch_Kn(0, n, 2))).ToArray()
+               End Sub)
+        Dim Werte = "plastic strain " & String.Join(" / ", Eps)
+        Assert.True(Eps(2) < 0, Werte)
+        Assert.True(Math.Abs(Eps(2) - Eps(1)) < Math.Abs(Eps(1) - Eps(0)) / 2, Werte)
+        Assert.True(Tiefe(0) > 0 And Tiefe(1) > Tiefe(0) And Tiefe(2) > Tiefe(1), "rut depth " & String.Join(" / ", Tiefe))
+    End Sub
+
     <Fact>
     Public Sub Calculation_refuses_no_file_and_fewer_than_two_layers()
         Dim Codes As New List(Of String)
