@@ -8,8 +8,10 @@ Public Class Func_2
     ''' </summary>
     Public Shared Function Prob_StandardNormInv(ByVal p As Double) As Double
 
-        Dim Chart1 As New Chart
-        Dim Ergebnis As Double = Chart1.DataManipulator.Statistics.InverseNormalDistribution(p)
+        Dim Ergebnis As Double
+        Using Chart1 As New Chart
+            Ergebnis = Chart1.DataManipulator.Statistics.InverseNormalDistribution(p)
+        End Using
 
         Return Ergebnis
 
@@ -100,8 +102,10 @@ Public Class Func_2
 
     Public Shared Function Prob_StandardNormVert(ByVal q As Double) As Double
 
-        Dim Chart1 As New Chart
-        Dim Ergebnis As Double = Chart1.DataManipulator.Statistics.NormalDistribution(q)
+        Dim Ergebnis As Double
+        Using Chart1 As New Chart
+            Ergebnis = Chart1.DataManipulator.Statistics.NormalDistribution(q)
+        End Using
 
         Return Ergebnis
 
@@ -109,8 +113,10 @@ Public Class Func_2
 
     Public Shared Function Prob_FNormInv(ByVal p As Double, ByVal n As Integer, ByVal j As Integer) As Double
 
-        Dim Chart1 As New Chart
-        Dim Ergebnis As Double = Chart1.DataManipulator.Statistics.InverseFDistribution(p, n, j)
+        Dim Ergebnis As Double
+        Using Chart1 As New Chart
+            Ergebnis = Chart1.DataManipulator.Statistics.InverseFDistribution(p, n, j)
+        End Using
 
         Return Ergebnis
 
