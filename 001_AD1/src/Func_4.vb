@@ -128,9 +128,8 @@ Public Class Func_4
         Dim a23 As Double
         Dim i As Integer
 
-        ' When all three normal stresses are 0, the result is three zeros and the shear entries
-        ' are not read.
-        If ((Sp_Tensor(1, 1) = 0) And (Sp_Tensor(2, 2) = 0) And (Sp_Tensor(3, 3) = 0)) Then
+        ' When all normal and shear stresses are 0, the result is three zeros.
+        If ((Sp_Tensor(1, 1) = 0) And (Sp_Tensor(2, 2) = 0) And (Sp_Tensor(3, 3) = 0) And (Sp_Tensor(1, 2) = 0) And (Sp_Tensor(1, 3) = 0) And (Sp_Tensor(2, 3) = 0)) Then
             HSp(1) = 0
             HSp(2) = 0
             HSp(3) = 0
