@@ -94,10 +94,10 @@ Public Class F_AirField_Flugbewegungen_
         F_AirField_AirCraft_Auswahl.ShowDialog()
         ' Prog_Abfrage is how the selection dialog reports back. 0 means no aircraft was picked;
         ' otherwise it holds the 1-based row of the pick, hence the "- 1" below.
-        If Prog_Abfrage = 0 Then Exit Sub
+        If Prog_Abfrage = 0 Then F_AirField_AirCraft_Auswahl.Dispose() : Exit Sub
         ' Abfrage des gewählten Flugzeugs 
         TextStr = F_AirField_AirCraft_Auswahl.DataGrid_AirCraft.Rows(Prog_Abfrage - 1).Cells(0).Value
-        If TextStr = "" Then Exit Sub
+        If TextStr = "" Then F_AirField_AirCraft_Auswahl.Dispose() : Exit Sub
         F_AirField_AirCraft_Auswahl.Close()
 
         ' Vorhandensein des Flugzeugs in der Projektliste abfragen **********
@@ -180,7 +180,7 @@ Public Class F_AirField_Flugbewegungen_
         index_aktiv = 0
         ' TabTemp is used 1-based and index 0 stays empty. Example: with 4 rows and row 2
         ' selected, rows 1, 3 and 4 go to TabTemp(1..3) and the grid is rebuilt with 3 rows.
-        ReDim TabTemp(Anz_Flugzeuge - 1, Anz_Spalten)
+        ReDim TabTemp(Anz_Flugzeuge, Anz_Spalten)
         For ii = 1 To Anz_Flugzeuge          'Schleife über Zeilen 
             If ii <> Aktive_Zeile Then       'Zeile nicht löschen
                 index_aktiv = index_aktiv + 1
@@ -190,14 +190,18 @@ Public Class F_AirField_Flugbewegungen_
             End If
         Next ii
 
-        ' Clearing all rows first drops the old cell styles, so the class colours are set again
-        ' below.
+        ' Clearing all rows first drops the old cell styles and read-only flags, so they and the
+        ' class colours are set again below.
         DataGrid_Aircraft_Traffic.RowCount = 0
         DataGrid_Aircraft_Traffic.RowCount = index_aktiv
         For ii = 1 To index_aktiv
             For jj = 1 To Anz_Spalten
                 DataGrid_Aircraft_Traffic.Rows(ii - 1).Cells(jj - 1).Value = TabTemp(ii, jj)
             Next jj
+            For jj = 1 To 4
+                DataGrid_Aircraft_Traffic.Rows(ii - 1).Cells(jj - 1).ReadOnly = True
+            Next jj
+            DataGrid_Aircraft_Traffic.Rows(ii - 1).Cells(0).Style.BackColor = Color.LightGray
             b3 = Color.LightGray
             If DataGrid_Aircraft_Traffic.Rows(ii - 1).Cells(2).Value = "Heavy (H)" Then
                 b3 = Color.LightPink
