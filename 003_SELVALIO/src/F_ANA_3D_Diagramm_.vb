@@ -58,8 +58,10 @@ Public Class F_ANA_3D_Diagramm_
     Private Sub F_ANA_3D_Diagramm_FormClosed(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         ' Cancelling the close keeps this instance alive, so the grid, chart and combo state are
         ' still there when the window is shown again.
-        e.Cancel = True
-        Me.Hide()
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Hide()
+        End If
     End Sub
 
     Private Sub ANA2_Button_ElA_Click(sender As Object, e As EventArgs) Handles ANA2_Button_ElA.Click
