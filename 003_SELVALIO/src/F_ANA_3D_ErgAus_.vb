@@ -90,10 +90,14 @@ Public Class F_ANA_3D_ErgAus_
 
         Dim temp_uko As Integer
 
-        ' Blank or whitespace-only input ends here. Non-numeric text makes CInt throw.
+        ' Blank or whitespace-only input ends here. Non-numeric text ends here too.
         If Me.TextBox_ElNr.Text.Trim() = "" Then Exit Sub 'Wenn keine Elementnummer eingegeben
 
-        ElNr = CInt(Me.TextBox_ElNr.Text)
+        Try
+            ElNr = CInt(Me.TextBox_ElNr.Text)
+        Catch ex As InvalidCastException
+            Exit Sub
+        End Try
 
         If ElNr = 0 Then Exit Sub 'Wenn keine Elementnummer eingegeben
 
@@ -140,9 +144,9 @@ Public Class F_ANA_3D_ErgAus_
             Me.DataGrid_KnKoord.RowCount = 20
 
             For i = 1 To 20
-                ErgWerte(i, 1) = KnKLS(1, ElPar(ElNr, (3 + i)), 1)
-                ErgWerte(i, 2) = KnKLS(1, ElPar(ElNr, (3 + i)), 2)
-                ErgWerte(i, 3) = KnKLS(1, ElPar(ElNr, (3 + i)), 3)
+                ErgWerte(i, 1) = KnKLS(1, System.Math.Abs(ElPar(ElNr, (3 + i))), 1)
+                ErgWerte(i, 2) = KnKLS(1, System.Math.Abs(ElPar(ElNr, (3 + i))), 2)
+                ErgWerte(i, 3) = KnKLS(1, System.Math.Abs(ElPar(ElNr, (3 + i))), 3)
             Next i
 
             For i = 1 To 20
