@@ -232,6 +232,7 @@ Public Class F_ANA_3D_ErgVisual_
         If Prog_Abfrage = 1 Then
             SELVALIO_3D_Darstellung_akt(0, Me)
         End If
+        F_ANA_3D_Schnitttiefe.Dispose()
     End Sub
 
     Private Sub PerspektiveToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles PerspektiveToolStripMenuItem.Click
@@ -256,6 +257,7 @@ Public Class F_ANA_3D_ErgVisual_
         If Prog_Abfrage = 1 Then
             SELVALIO_3D_Darstellung_akt(0, Me)
         End If
+        F_ANA_3D_Perspektive.Dispose()
     End Sub
 
     Private Sub SkalaUndFarbgebungToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles SkalaUndFarbgebungToolStripMenuItem.Click
@@ -270,6 +272,7 @@ Public Class F_ANA_3D_ErgVisual_
         If Prog_Abfrage = 1 Then
             SELVALIO_3D_Darstellung_akt(0, Me)
         End If
+        F_ANA_3D_FSkala.Dispose()
     End Sub
 
     Private Sub DarzustellendeSchichtenToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles DarzustellendeSchichtenToolStripMenuItem.Click
@@ -302,6 +305,7 @@ Public Class F_ANA_3D_ErgVisual_
         If Prog_Abfrage = 1 Then
             SELVALIO_3D_Darstellung_akt(0, Me)
         End If
+        F_ANA_3D_Schichten.Dispose()
     End Sub
 
     Private Sub DarstellungAktualisierenToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles DarstellungAktualisierenToolStripMenuItem.Click
@@ -427,6 +431,7 @@ Public Class F_ANA_3D_ErgVisual_
         End If
         ' This runs whether or not the dialog was confirmed.
         F_ANA_3D_Verschiebung.Close()
+        F_ANA_3D_Verschiebung.Dispose()
     End Sub
 
     Private Sub DiagrammdarstellungToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles DiagrammdarstellungToolStripMenuItem.Click
@@ -447,6 +452,9 @@ Public Class F_ANA_3D_ErgVisual_
         F_ANA_3D_Diagramm.ANA2_Button_loeschen.Enabled = False
         F_ANA_3D_Diagramm.ANA2_Button_ElA.Enabled = True
 
+        If F_ANA_3D_Diagramm.Visible Then
+            F_ANA_3D_Diagramm.Hide()
+        End If
         F_ANA_3D_Diagramm.ShowDialog()
     End Sub
 
