@@ -35,7 +35,13 @@ Public Class F_ANA_3D_FSkala_
         option1(3) = ANA2_Combo_Interpol.SelectedIndex + 1
 
         ' An empty text box counts as a limit of 0.
-        grenzW = If(ANA2_txt_GrenzW.Text <> Nothing, CDbl(ANA2_txt_GrenzW.Text), 0)
+        Try
+            grenzW = If(ANA2_txt_GrenzW.Text <> Nothing, CDbl(ANA2_txt_GrenzW.Text), 0)
+        Catch ex As InvalidCastException
+            ANA2_txt_GrenzW.Focus()
+            ANA2_txt_GrenzW.SelectAll()
+            Exit Sub
+        End Try
 
         For i = 1 To 3
 
