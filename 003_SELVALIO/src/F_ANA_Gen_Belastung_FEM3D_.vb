@@ -16,6 +16,7 @@ Public Class F_ANA_Gen_Belastung_FEM3D_
         ' load.
         Prog_Abfrage = 0
         F_ANA_Gen_Belastung_neu.ShowDialog()
+        F_ANA_Gen_Belastung_neu.Dispose()
         If Prog_Abfrage = 1 Then
             SELVALIO_Gen_Modell_FEM3D.SELVALIO_Gen_Belastung_FEM_erstellen(Me, ANA_Raster_Bel(0, 2), ANA_Raster_Bel(0, 3), ANA_Raster_Bel(0, 4), 0)
             AD_DatVerw.SELVALIO_DatV.SELVALIO_Gen_Belastung_FEM3D_speichern(ANA_Raster_Bel_Name, ANA_Raster_Bel, ANA_Raster_Bel_Koord)
@@ -84,6 +85,7 @@ Public Class F_ANA_Gen_Belastung_FEM3D_
                 End If
             End If
         End If
+        F_ANA_Gen_Belastung_open.Dispose()
     End Sub
     Private Sub Pic_Box_Mouse_Up(sender As Object, e As MouseEventArgs) Handles PicBox.MouseUp
         Dim X_Pos As Integer = e.X
