@@ -98,6 +98,7 @@ Public Class F_ANA_Gen_Belastung_neu_
                     End Select
 
                     NewD.ShowDialog()
+                    NewD.Dispose()
                     If Prog_Abfrage <> 1 Then Exit Sub
                 End If
 
