@@ -31,9 +31,9 @@ Public Class F_ANA_Gen_Modell_Para_FEM3D_
     Public Sub SELVALIO_Modell_Para_setzen()
         ' Modellgeometrie
         If ANA_Modell_Para(1) <> 0 Then ANA2_txt_xMass.Text = ANA_Modell_Para(1)
-        ' The z extent, index 3, is not restored, so its box starts empty. The OK check requires z
-        ' > 0, so z must be typed in again each time.
+        ' The z extent is stored at index 3. The OK check requires z > 0.
         If ANA_Modell_Para(2) <> 0 Then ANA2_txt_yMass.Text = ANA_Modell_Para(2)
+        If ANA_Modell_Para(3) <> 0 Then ANA2_txt_zMass.Text = ANA_Modell_Para(3)
         ' Grad der Vermaschung
         If ANA_Modell_Para(4) <> 0 Then ANA2_combo_GradVerm.SelectedIndex = ANA_Modell_Para(4) - 1
         ' Bezeichnung OBF
