@@ -584,6 +584,10 @@ Partial Public Class F_ANA_main_
 
             Next
 
+            If Directory.Exists(projektverz$ & String_für_Titel$) Then
+                replace = 1
+            End If
+
             'Warnung shift to delete
             If replace = 1 Then
                 ' Reset so that only an explicit OK in the notice dialog (1) lets the overwrite
@@ -650,6 +654,7 @@ Partial Public Class F_ANA_main_
 
             'MDB aktualisieren
             Call MDB_oeffnen(1, MDB_Name, MDB_Daten_Steif, MDB_Daten_Ermued, MDB_Daten_Kaelte, MDB_Daten_Kosten, MDB_Daten_prob, Anz)
+            If Anz <> 0 Then Exit Sub
 
             MDB_Name = ANA_Para_BerOpt(5)
             Main_txt_MDB.Text = MDB_Name
