@@ -373,6 +373,7 @@ Module SELVALIO_MLT
 
         F_VELTEVIA_Status.Show()
 
+        Try
         Do While True
 
             ' Prog_Progress must lie within the bar's Minimum..Maximum; otherwise setting Value
@@ -408,6 +409,9 @@ Module SELVALIO_MLT
             End If
 
         Loop
+        Finally
+            F_VELTEVIA_Status.Dispose()
+        End Try
 
 
     End Sub
