@@ -159,9 +159,9 @@ Partial Module SELVALIO_3D_Visualisierung
                 If ANA_AOptionen(5) = 0 Then
                     For i_Min = 1 To 8
 
-                        PoE(i_Min, 1) = KnKLS(1, ElPar(PQ_No(0), 3 + i_Min), 1)
-                        PoE(i_Min, 2) = KnKLS(1, ElPar(PQ_No(0), 3 + i_Min), 2)
-                        PoE(i_Min, 3) = KnKLS(1, ElPar(PQ_No(0), 3 + i_Min), 3)
+                        PoE(i_Min, 1) = KnKLS(1, Abs(ElPar(PQ_No(0), 3 + i_Min)), 1)
+                        PoE(i_Min, 2) = KnKLS(1, Abs(ElPar(PQ_No(0), 3 + i_Min)), 2)
+                        PoE(i_Min, 3) = KnKLS(1, Abs(ElPar(PQ_No(0), 3 + i_Min)), 3)
                     Next
 
                 End If
@@ -169,9 +169,9 @@ Partial Module SELVALIO_3D_Visualisierung
                     For i_Min = 1 To 8
                         Dim KNR As Integer
                         KNR = Abs(ElPar(PQ_No(0), 3 + i_Min))
-                        PoE(i_Min, 1) = KnKLS(1, ElPar(PQ_No(0), 3 + i_Min), 1) + (ANA_V_XYZ(KNR, 1) * ANA_AOptionen(5))
-                        PoE(i_Min, 2) = KnKLS(1, ElPar(PQ_No(0), 3 + i_Min), 2) + (ANA_V_XYZ(KNR, 2) * ANA_AOptionen(5))
-                        PoE(i_Min, 3) = KnKLS(1, ElPar(PQ_No(0), 3 + i_Min), 3) + (ANA_V_XYZ(KNR, 3) * ANA_AOptionen(5))
+                        PoE(i_Min, 1) = KnKLS(1, KNR, 1) + (ANA_V_XYZ(KNR, 1) * ANA_AOptionen(5))
+                        PoE(i_Min, 2) = KnKLS(1, KNR, 2) + (ANA_V_XYZ(KNR, 2) * ANA_AOptionen(5))
+                        PoE(i_Min, 3) = KnKLS(1, KNR, 3) + (ANA_V_XYZ(KNR, 3) * ANA_AOptionen(5))
                     Next
 
                 End If
@@ -501,8 +501,10 @@ NotThisEle:
         ANA_temp_PicBox.Image = Bild
         ' Both picture boxes and the caller share the same Bitmap object.
         ANA_temp_PicBox_2.Image = Bild
-        ' Only the Graphics is disposed; the bitmap stays in use by the picture boxes.
+        ' The Graphics, pen and brush are disposed; the bitmap stays in use by the picture boxes.
         Gx.Dispose()
+        pe.Dispose()
+        br.Dispose()
         Return Bild
 
     End Function
