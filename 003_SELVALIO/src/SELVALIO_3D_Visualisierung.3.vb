@@ -14,6 +14,7 @@ Partial Module SELVALIO_3D_Visualisierung
 
         ' The result is kept in the module field ANA_temp_b as well as returned. Callers draw
         ' ANA_temp_b, so they must call this first.
+        If ANA_temp_b IsNot Nothing Then ANA_temp_b.Dispose()
         ANA_temp_b = New Bitmap(temp_x, temp_y)
 
         Dim g As Graphics = Graphics.FromImage(ANA_temp_b)
@@ -73,6 +74,11 @@ Partial Module SELVALIO_3D_Visualisierung
         g.DrawLine(temp_Pen, temp_Point3, temp_Point2)
         temp_Point4 = New Point(temp_points(9).X, temp_points(9).Y)
         g.DrawLine(temp_Pen, temp_Point4, temp_Point2)
+
+        g.Dispose()
+        textFont.Dispose()
+        temp_Pen.Dispose()
+        SolidBrush.Dispose()
 
         Return ANA_temp_b
 
@@ -434,7 +440,6 @@ Partial Module SELVALIO_3D_Visualisierung
             End If
         End If
 
-        temp_b_REF = New Bitmap(temp_x, temp_y)
         temp_b_REF = SELVALIO_Gen_FEM3D_Darstellung_FENetz(temp_x, temp_y, temp_kp, temp_kl, temp_KompoNr, 2, 1)
 
         g.DrawImage(temp_b_REF, 1, 1)
@@ -460,6 +465,8 @@ Partial Module SELVALIO_3D_Visualisierung
         '---------------------- Ende Programm-------------------------
 
 Ende:   '-------------------------- Programm beenden-----------------------
+
+        g.Dispose()
 
         Try
             Prog_Abort = 1
