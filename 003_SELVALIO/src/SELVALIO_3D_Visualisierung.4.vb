@@ -235,6 +235,12 @@ Partial Module SELVALIO_3D_Visualisierung
         gr.DrawString("0", Font, b_textbrush, 210, 65)
         gr.DrawString(max.ToString("n4"), Font, b_textbrush, 380, 65)
 
+        gr.Dispose()
+        b_text_bild.Dispose()
+        Font.Dispose()
+        b_textbrush.Dispose()
+        b_Pen.Dispose()
+
         Return ANA_temp_b
 
     End Function
@@ -256,6 +262,7 @@ Partial Module SELVALIO_3D_Visualisierung
         Dim t As New Threading.Thread(AddressOf SELVALIO_3D_Status)
         t.IsBackground = True
         t.Start()
+        Try
 
 
         PicbWidth = F_ANA_3D_ErgVisual.PicBox.Width
@@ -296,14 +303,13 @@ Partial Module SELVALIO_3D_Visualisierung
             '
             '    FE-Netz darstellen
             '
-            bmp1 = New Bitmap(PicbWidth, PicbHeight)
             bmp1 = SELVALIO_Gen_FEM3D_Darstellung_FENetz(PicbWidth, PicbHeight, KpMin, KpMax, Kompo, temp_Dar_Opt, 1)
             g.DrawImage(bmp1, 1, 1)
         End If
         ' -1 redraws the picture already in the PictureBox without reading results again; only the
         ' overlays and text fields are refreshed.
         If temp_Dar_Opt = -1 Then
-            g.DrawImage(F_ANA_3D_ErgVisual.PicBox.Image, 1, 1)
+            If F_ANA_3D_ErgVisual.PicBox.Image IsNot Nothing Then g.DrawImage(F_ANA_3D_ErgVisual.PicBox.Image, 0, 0)
         End If
 
         SELVALIO_Koord_Kreuz_darstellen()
@@ -312,6 +318,7 @@ Partial Module SELVALIO_3D_Visualisierung
         g.DrawImage(ANA_temp_b, 200, PicbHeight - 100)
         SELVALIO_Legende_darstellen()
         g.DrawImage(ANA_temp_b, 350, PicbHeight - 100)
+        g.Dispose()
         '
         F_ANA_3D_ErgVisual.PicBox.Image = bmp
 
@@ -324,12 +331,14 @@ Partial Module SELVALIO_3D_Visualisierung
 
         ' The status thread is told to stop through Prog_Abort, given 100 ms to end, and only then
         ' aborted; any exception from the abort is ignored.
+        Finally
         Try
             Prog_Abort = 1
             Thread.Sleep(100)
             If t.IsAlive Then t.Abort()
         Catch ex As Exception
 
+        End Try
         End Try
         '
     End Sub
