@@ -515,6 +515,7 @@ NextD:
         ' A new dialog instance is made on each call, and ShowDialog blocks until it closes.
         F_ANA_3D_ErgAus.TextBox_ElNr.Text = temp_ElNr
         F_ANA_3D_ErgAus.ShowDialog()
+        F_ANA_3D_ErgAus.Dispose()
     End Sub
 
 End Module
