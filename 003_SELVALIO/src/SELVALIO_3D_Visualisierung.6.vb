@@ -107,9 +107,9 @@ Partial Module SELVALIO_3D_Visualisierung
 
                     If Mod_6.ANA_AOptionen(5) = 0 Then
                         For i_temp = 1 To 8
-                            X3D(i_temp, 1) = MELSADEX.Mod_1.KnKLS(1, MELSADEX.Mod_1.ElPar(temp_e, 3 + i_temp), 1)
-                            X3D(i_temp, 2) = MELSADEX.Mod_1.KnKLS(1, MELSADEX.Mod_1.ElPar(temp_e, 3 + i_temp), 2)
-                            X3D(i_temp, 3) = MELSADEX.Mod_1.KnKLS(1, MELSADEX.Mod_1.ElPar(temp_e, 3 + i_temp), 3)
+                            X3D(i_temp, 1) = MELSADEX.Mod_1.KnKLS(1, Math.Abs(MELSADEX.Mod_1.ElPar(temp_e, 3 + i_temp)), 1)
+                            X3D(i_temp, 2) = MELSADEX.Mod_1.KnKLS(1, Math.Abs(MELSADEX.Mod_1.ElPar(temp_e, 3 + i_temp)), 2)
+                            X3D(i_temp, 3) = MELSADEX.Mod_1.KnKLS(1, Math.Abs(MELSADEX.Mod_1.ElPar(temp_e, 3 + i_temp)), 3)
                         Next
                     End If
 
@@ -119,9 +119,9 @@ Partial Module SELVALIO_3D_Visualisierung
                     If Mod_6.ANA_AOptionen(5) <> 0 Then
                         For i_temp = 1 To 8
                             Kn_Nr = Math.Abs(MELSADEX.Mod_1.ElPar(temp_e, 3 + i_temp))
-                            X3D(i_temp, 1) = MELSADEX.Mod_1.KnKLS(1, MELSADEX.Mod_1.ElPar(temp_e, 3 + i_temp), 1) + Mod_6.ANA_V_XYZ(Kn_Nr, 1) * Mod_6.ANA_AOptionen(5)
-                            X3D(i_temp, 2) = MELSADEX.Mod_1.KnKLS(1, MELSADEX.Mod_1.ElPar(temp_e, 3 + i_temp), 2) + Mod_6.ANA_V_XYZ(Kn_Nr, 2) * Mod_6.ANA_AOptionen(5)
-                            X3D(i_temp, 3) = MELSADEX.Mod_1.KnKLS(1, MELSADEX.Mod_1.ElPar(temp_e, 3 + i_temp), 3) + Mod_6.ANA_V_XYZ(Kn_Nr, 3) * Mod_6.ANA_AOptionen(5)
+                            X3D(i_temp, 1) = MELSADEX.Mod_1.KnKLS(1, Kn_Nr, 1) + Mod_6.ANA_V_XYZ(Kn_Nr, 1) * Mod_6.ANA_AOptionen(5)
+                            X3D(i_temp, 2) = MELSADEX.Mod_1.KnKLS(1, Kn_Nr, 2) + Mod_6.ANA_V_XYZ(Kn_Nr, 2) * Mod_6.ANA_AOptionen(5)
+                            X3D(i_temp, 3) = MELSADEX.Mod_1.KnKLS(1, Kn_Nr, 3) + Mod_6.ANA_V_XYZ(Kn_Nr, 3) * Mod_6.ANA_AOptionen(5)
                         Next
                     End If
 
@@ -291,10 +291,14 @@ Aussprung:
             If Mod_6.ANA_Ele_Auswahl_index = 1 Then
                 PicBox_Erg3D.Image = ANA_temp_PicBox_2.Image
             End If
+            bm_flg.Dispose()
 
         End If
 
         gf_flg.Dispose()
+        Stift_4.Dispose()
+        Stift_6.Dispose()
+        Pinsel_2.Dispose()
 
         F_ProgressBar.Close()
 
@@ -388,6 +392,8 @@ Aussprung:
         'Die beiden auswählbaren Ebenen
         Dim temp_el_Nr As Integer
         Dim temp_FlNr As Integer
+
+        F_ANA_3D_Diagramm.ANA2_Combo_DEbene.Items.Clear()
 
         ' Only the first grid row is read, so the grid must already hold at least one row or
         ' Rows(0) throws. Only element type 22, of either sign, gets axis choices.
