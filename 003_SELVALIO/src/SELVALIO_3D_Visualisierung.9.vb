@@ -247,7 +247,9 @@ Partial Module SELVALIO_3D_Visualisierung
             grDest.CompositingQuality = CompositingQuality.HighQuality
             grDest.SmoothingMode = SmoothingMode.HighQuality
             F_ANA_3D_ErgVisual.PicBox.DrawToBitmap(myImage, New Rectangle(0, 0, ImageWidth, ImageHeight))
-            myImage.Save(Res)
+            myImage.Save(Res, ImageFormat.Bmp)
+            grDest.Dispose()
+            myImage.Dispose()
         End If
     End Sub
 
@@ -313,7 +315,6 @@ Partial Module SELVALIO_3D_Visualisierung
                     Next
                     ANA_Auswahl_Schicht(0) = 1
 
-                    Bild1 = New Bitmap(W, H)
                     Bild1 = SELVALIO_Gen_FEM3D_Darstellung_FENetz(W, H, ay1, awd, UK_AWi, 2, 0)
 
                     grDest.DrawImage(Bild1, 1, 1)
@@ -324,11 +325,14 @@ Partial Module SELVALIO_3D_Visualisierung
 
                     ' The picture box receives the image only after all three loads have
                     ' succeeded.
+                    Dim Bild_alt As Image = PicBox.Image
                     PicBox.Image = Bild
+                    If Bild_alt IsNot Nothing Then Bild_alt.Dispose()
 
                 End If
             End If
         End If
+        grDest.Dispose()
 
 
     End Sub
@@ -433,12 +437,12 @@ Partial Module SELVALIO_3D_Visualisierung
         vdu.Write(outstring)
 
         ' Every SCALARS line must be followed by a LOOKUP_TABLE line. The component count (3 here,
-        ' 6 for strain and stress) must match the numbers written per line.
-        outstring = "SCALARS Verschiebung float 3" + Chr(13) + Chr(10)
-        vdu.Write(outstring)
-        outstring = "LOOKUP_TABLE default" + Chr(13) + Chr(10)
-        vdu.Write(outstring)
+        ' 6 for strain and stress in the FIELD block) must match the numbers written per line.
         If ANA_Ber_Methode = 1 Then 'MLT
+            outstring = "SCALARS Verschiebung float 3" + Chr(13) + Chr(10)
+            vdu.Write(outstring)
+            outstring = "LOOKUP_TABLE default" + Chr(13) + Chr(10)
+            vdu.Write(outstring)
             Kompo = -101
             ANA_Kompo(0) = Kompo
             ' The loop below reads MLT_KV, so the read with code -101 has to come directly before
@@ -450,11 +454,11 @@ Partial Module SELVALIO_3D_Visualisierung
             Next Knoi
         End If
 
-        outstring = "SCALARS Dehnung float 6" + Chr(13) + Chr(10)
-        vdu.Write(outstring)
-        outstring = "LOOKUP_TABLE default" + Chr(13) + Chr(10)
-        vdu.Write(outstring)
         If ANA_Ber_Methode = 1 Then 'MLT
+            outstring = "FIELD Ergebnisse 2" + Chr(13) + Chr(10)
+            vdu.Write(outstring)
+            outstring = "Dehnung 6 " + laye.ToString + " float" + Chr(13) + Chr(10)
+            vdu.Write(outstring)
             Kompo = -51
             ANA_Kompo(0) = Kompo
             Call SELVALIO_MLT_Ergebnisse_einlesen(1, Kompo, ax, awd, MKNo)
@@ -465,11 +469,9 @@ Partial Module SELVALIO_3D_Visualisierung
             Next Knoi
         End If
 
-        outstring = "SCALARS Spannung float 6" + Chr(13) + Chr(10)
-        vdu.Write(outstring)
-        outstring = "LOOKUP_TABLE default" + Chr(13) + Chr(10)
-        vdu.Write(outstring)
         If ANA_Ber_Methode = 1 Then 'MLT
+            outstring = "Spannung 6 " + laye.ToString + " float" + Chr(13) + Chr(10)
+            vdu.Write(outstring)
             Kompo = -1
             ANA_Kompo(0) = Kompo
             Call SELVALIO_MLT_Ergebnisse_einlesen(1, Kompo, ax, awd, MKNo)
