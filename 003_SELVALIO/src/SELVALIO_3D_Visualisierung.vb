@@ -64,7 +64,6 @@ Partial Module SELVALIO_3D_Visualisierung
             Next i
             Mod_6.ANA_Auswahl_Schicht(0) = 1
 
-            Bi_Darstellung = New Bitmap(w, h)
             Bi_Darstellung = SELVALIO_Gen_FEM3D_Darstellung_FENetz(w, h, x_feld, y_feld, Zoom, 2, 0)       'darstellung vom FE-Netz 
 
             G_Doppel_PB.DrawImage(Bi_Darstellung, 1, 1)
@@ -73,8 +72,14 @@ Partial Module SELVALIO_3D_Visualisierung
             ' Drawn after the mesh so the coordinate cross overlays it, 100 pixels above the
             ' bottom edge.
             G_Doppel_PB.DrawImage(ANA_temp_b, 200, h - 100)
+            G_Doppel_PB.Dispose()
+            Dim Bi_Alt As Image = PicBox.Image
             PicBox.Image = Bi_Doppel_PB
+            If Bi_Alt IsNot Nothing Then Bi_Alt.Dispose()
 
+        Else
+            G_Doppel_PB.Dispose()
+            Bi_Doppel_PB.Dispose()
         End If
 
     End Sub
