@@ -487,6 +487,7 @@ Ende:
         ' ShowDialog is modal, so the call only returns after the 3D window is closed. Each call
         ' opens a new instance.
         F_ANA_3D_Ergvisual.ShowDialog()
+        F_ANA_3D_Ergvisual.Dispose()
     End Sub
 
 End Module
