@@ -344,8 +344,18 @@ weiter1:
 
         ' Clean up.
         Grafik.Dispose()
+        Rahmen_Pen.Dispose()
+        Pen_Grau.Dispose()
+        Pfeil_Pen.Dispose()
+        BrushNeu.Dispose()
+        BrushBel.Dispose()
+        BrushPUF.Dispose()
+        beschriftungs_Font.Dispose()
+        beschriftungs_Brush.Dispose()
 
+        Dim altes_Bild As Image = PicBox_OBF.Image
         PicBox_OBF.Image = BitMap1
+        If (altes_Bild IsNot Nothing) Then altes_Bild.Dispose()
 
     End Sub
 
@@ -530,7 +540,7 @@ weiter1:
             'Modell neu aufbauen
 
             Dim num_Bel_Mod As Integer = ANA_Mod_Bel(0, 0)
-            num_Ele = ANA_Raster_Mod_Koord(0, 0, 1) + num_neu * num_Bel_Mod
+            num_Ele = ANA_Raster_Mod_Koord(0, 0, 1) + num_neu
 
             ' ReDim without Preserve wipes the whole array, header cells (0, 0, 0) and (0, 0, 1)
             ' included. The old elements must therefore already sit in ANA_Raster_Mod_Koord_alt
@@ -538,7 +548,7 @@ weiter1:
             ReDim ANA_Raster_Mod_Koord(num_Ele, 4, 2)
 
             Dim zaehler As Integer = 0
-            num_Ele = num_neu * num_Bel_Mod
+            num_Ele = num_neu
 
             For i_Bel = 1 To 1
                 For i = 1 To num_neu
@@ -565,7 +575,7 @@ weiter1:
                     ' size, so that new cells land on old corners.
                     If (Round(ANA_Raster_Mod_Koord_alt(i, 1, 1), 4) = Round(ANA_Raster_Mod_Koord(j, 1, 1), 4) AndAlso _
                         Round(ANA_Raster_Mod_Koord_alt(i, 1, 2), 4) = Round(ANA_Raster_Mod_Koord(j, 1, 2), 4)) Then
-                        vorhanden = 1
+                        vorhanden = j
                     End If
                 Next j
 
@@ -575,6 +585,8 @@ weiter1:
                         ANA_Raster_Mod_Koord(zaehler, k, 1) = Round(ANA_Raster_Mod_Koord_alt(i, k, 1), 4)
                         ANA_Raster_Mod_Koord(zaehler, k, 2) = Round(ANA_Raster_Mod_Koord_alt(i, k, 2), 4)
                     Next k
+                    vorhanden = zaehler
+                End If
 
                     'Punktbelastung auf das Element uebertragen
 
@@ -582,16 +594,16 @@ weiter1:
                         For d_Bel = 1 To ANA_Raster_Mod_Bel(0, 0)
                             If (temp_Raster_Mod_Bel(d_Bel, 0) = i) Then
                                 num_Mod_Bel += 1
-                                ANA_Raster_Mod_Bel(num_Mod_Bel, 0) = zaehler
+                                ANA_Raster_Mod_Bel(num_Mod_Bel, 0) = vorhanden
                                 For k = 1 To 3
                                     ANA_Raster_Mod_Bel(num_Mod_Bel, k) = temp_Raster_Mod_Bel(d_Bel, k)
                                 Next k
                             End If
                         Next d_Bel
                     End If
-                End If
             Next i
 
+            ANA_Raster_Mod_Bel(0, 0) = num_Mod_Bel
             ANA_Raster_Mod_Koord(0, 0, 1) = zaehler
             ANA_Raster_Mod_Koord(0, 0, 0) = Raster_Mass
 
