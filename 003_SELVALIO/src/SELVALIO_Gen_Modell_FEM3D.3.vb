@@ -58,10 +58,10 @@ Partial Module SELVALIO_Gen_Modell_FEM3D
                 anzrast = ANA_Raster_Mod_Koord(0, 0, 1)
                 temp_Raster_akt = 0
                 For i = 1 To anzrast
-                    ' The pick treats each cell as an axis-aligned box: x comes from corners 1 and
-                    ' 4, y from corners 1 and 2. Corner 1 is bottom-left, 2 top-left and 4
-                    ' bottom-right. For the slanted pieces of T2 and T3 this box is larger than
-                    ' the piece, so boxes can overlap.
+                    ' XL to YR give the cell's axis-aligned box: x comes from corners 1 and 4, y
+                    ' from corners 1 and 2. Corner 1 is bottom-left, 2 top-left and 4
+                    ' bottom-right. The hit itself is tested on the polygon of all four corners,
+                    ' because the slanted pieces of T2 and T3 do not match this box.
                     Dim XL As Integer = CInt(ANA_Raster_Mod_Koord(i, 1, 1) * scale) + offSetX
                     Dim XR As Integer = CInt(ANA_Raster_Mod_Koord(i, 4, 1) * scale) + offSetX
                     ' Model y grows upward and screen y downward, so y is mirrored against the box
@@ -72,7 +72,16 @@ Partial Module SELVALIO_Gen_Modell_FEM3D
                     ' The first hit wins, so a click on a shared edge or an overlap selects the
                     ' lower index. If no cell is hit, temp_Raster_akt stays 0 and nothing is
                     ' highlighted or split.
-                    If (temp_M_PosX >= XL And temp_M_PosX <= XR) AndAlso (temp_M_PosY >= YR And temp_M_PosY <= YL) Then
+                    Dim cellPts(3) As Point
+                    For k = 1 To 4
+                        cellPts(k - 1) = New Point(CInt(ANA_Raster_Mod_Koord(i, k, 1) * scale) + offSetX, PicBox_OBF.Height - CInt(ANA_Raster_Mod_Koord(i, k, 2) * scale) - offSetY)
+                    Next
+                    Dim cellHit As Boolean
+                    Using cellPath As New GraphicsPath()
+                        cellPath.AddPolygon(cellPts)
+                        cellHit = cellPath.IsVisible(temp_M_PosX, temp_M_PosY) OrElse cellPath.IsOutlineVisible(temp_M_PosX, temp_M_PosY, graySPen)
+                    End Using
+                    If cellHit Then
                         temp_Raster_akt = i
                         Exit For
                     End If
@@ -136,7 +145,7 @@ Partial Module SELVALIO_Gen_Modell_FEM3D
                         Next
                     End If
 
-                    If temp_Gen_index = 3 Then
+                    If temp_Gen_index = 3 AndAlso temp_Raster_anz_akt > 0 Then
                         anzrast = ANA_Raster_Mod_Koord(0, 0, 1)
                         Dim temp_offS_akt As Double = ANA_Raster_Mod_Koord(0, 0, 0)
                         ' The ReDim without Preserve below clears ANA_Raster_Mod_Koord, so all
@@ -231,6 +240,8 @@ Partial Module SELVALIO_Gen_Modell_FEM3D
 
         ' The finished bitmap is handed to the picture box, so the image persists across repaints.
         g.Dispose()
+        blackPen.Dispose() : graySPen.Dispose() : blackPens2.Dispose() : greenBrush.Dispose()
+        pinkBrush.Dispose() : redBrush.Dispose() : myFont1.Dispose() : blackBrush.Dispose()
         PicBox_OBF.Image = bm
     End Sub
 
