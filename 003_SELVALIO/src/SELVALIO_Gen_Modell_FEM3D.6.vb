@@ -230,6 +230,7 @@ Partial Module SELVALIO_Gen_Modell_FEM3D
         ADFEM_3D_Gen("A02", 2)
 
         For i = 1 To imax - 1 'Es wird für jede Schicht jeweils ein Materialblock nach Pasternak erstellt
+            iBlock = ANA_Modell_3D_BlockNr(i)
             ADFEM_3D_Gen("G00_7", iBlock)
         Next
 
