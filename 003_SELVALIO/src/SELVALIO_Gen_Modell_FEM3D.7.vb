@@ -46,6 +46,7 @@ Partial Module SELVALIO_Gen_Modell_FEM3D
             If jj = 0 Then iBlock = j : temp_EL_Block(j) = 1 : ANA_Modell_3D_BlockNr(temp_SubSchicht_act) = iBlock : Exit Do
             j = j + 1
         Loop Until j > 99
+        If j > 99 Then Exit Sub
 
         Par_Block = 1
         Par_Block_Anz = Len(DFile)
@@ -185,12 +186,21 @@ Partial Module SELVALIO_Gen_Modell_FEM3D
 
         Call SELVALIO_Gen_3D_Knoten_Num()
         Prozess(1) = 2 : GoTo G08_Zaehler_End
-' Both error labels fall through to the clean-up and then to G08_Zaehler_End, so supports, springs
-' and loads are still generated for the sublayer after a failed allocation, with BListe(iBlock, 0)
-' and Prozess(1) reset to 0.
+' After a failed allocation the element and node slots taken so far are freed, BListe(iBlock, 0)
+' and Prozess(1) are reset to 0, and no supports, springs or loads are generated.
 G08_Error_3: Debugger.Break()
+        For jj = 1 To ZoNum
+            If BEi(jj) <> 0 Then BZo(BEi(jj), 1) = 0 : BZo(BEi(jj), 2) = 0 : Pa(1) = Pa(1) - 1
+        Next jj
+        ZoNum = 0
 G08_Error_1: Debugger.Break()
+        For jj = 1 To KgNum
+            If BKi(jj) <> 0 Then Call G09_1(BKi(jj))
+        Next jj
+        KgNum = 0
         BListe(iBlock, 0) = 0 : Prozess(1) = 0
+        ADFEM_3D_Gen("A02", 3) : ADFEM_3D_Gen("A01", 3)
+        Exit Sub
 G08_Zaehler_End:
         Call SELVALIO_Gen_3D_Modell_Rand_V_Schicht(temp_SubSchicht_act)
         Call SELVALIO_Gen_3D_Modell_Rand_F_Schicht(temp_SubSchicht_act)
@@ -364,8 +374,8 @@ Koppeln_Weiter:
         Knr = 0
         For j0 = 1 To 99999
             If BKn(j0, 1) <> 0 Then
-                Knr = Knr + 1 : NoList(Knr) = BKn(j0, 1)
-                kn1x = KnKLS(1, BKn(j0, 1), 1) : kn1y = KnKLS(1, BKn(j0, 1), 2) : kn1z = KnKLS(1, BKn(j0, 1), 3)
+                Knr = Knr + 1 : NoList(Knr) = j0
+                kn1x = KnKLS(1, j0, 1) : kn1y = KnKLS(1, j0, 2) : kn1z = KnKLS(1, j0, 3)
                 KnKL(Knr, 1) = kn1x : KnKL(Knr, 2) = kn1y : KnKL(Knr, 3) = kn1z
                 For i0 = -23 To +12
                     KnPar1(Knr, i0 + 23) = KnPar(j0, i0 + 23)
