@@ -184,21 +184,21 @@ Partial Module SELVALIO_Gen_Modell_FEM3D
 			XPos = temp_Raster_ElNr_ZuOrd(ANA_Raster_Mod_Bel(XP, 0))
 
 			If ANA_Raster_Mod_Bel(0, 1) = 1 Then '1..ANA-Faktor
-				If Math.Abs(ANA_Raster_Mod_Bel(XP, 1)) <> 0.0000001 Then
+				If Math.Abs(ANA_Raster_Mod_Bel(XP, 1)) > 0.0000001 Then
 					BLL(6 + XP, 1) = ANA_Raster_Mod_Bel(XP, 1)
 					BLZ(6 + XP, 1) = 0
 				Else
 					BLL(6 + XP, 1) = 0
 					BLZ(6 + XP, 1) = 1
 				End If
-				If Math.Abs(ANA_Raster_Mod_Bel(XP, 2)) <> 0.0000001 Then
+				If Math.Abs(ANA_Raster_Mod_Bel(XP, 2)) > 0.0000001 Then
 					BLL(6 + XP, 2) = ANA_Raster_Mod_Bel(XP, 2)
 					BLZ(6 + XP, 2) = 0
 				Else
 					BLL(6 + XP, 2) = 0
 					BLZ(6 + XP, 2) = 1
 				End If
-				If Math.Abs(ANA_Raster_Mod_Bel(XP, 3)) <> 0.0000001 Then
+				If Math.Abs(ANA_Raster_Mod_Bel(XP, 3)) > 0.0000001 Then
 					BLL(6 + XP, 3) = ANA_Raster_Mod_Bel(XP, 3)
 					BLZ(6 + XP, 3) = 0
 				Else
