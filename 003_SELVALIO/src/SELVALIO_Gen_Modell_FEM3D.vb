@@ -263,7 +263,11 @@ Partial Module SELVALIO_Gen_Modell_FEM3D
             End If
         Next iCounter
         ' Clicks in the margin select nothing and open no dialog.
-        If R_Nummer = 0 Then Exit Sub   ' kein Raster-Element getroffen
+        If R_Nummer = 0 Then   ' kein Raster-Element getroffen
+            GHP.Dispose()
+            F_ANA_Gen_Belastung_Eiangabe.Dispose()
+            Exit Sub
+        End If
 
         '(7) Anzeige 
         Dim ptss() As Point = {New Point(CInt(ANA_Raster_Bel_Koord(R_Nummer, 1, 1) * temp_Fak) + temp_Abst_x, temp_PicBox_y - CInt(ANA_Raster_Bel_Koord(R_Nummer, 1, 2) * temp_Fak) - temp_Abst_y),
@@ -350,6 +354,7 @@ Partial Module SELVALIO_Gen_Modell_FEM3D
         ' Cleared before the modal dialog; nothing after it in this procedure reads the result.
         Prog_Abfrage = 0    ' Wichtung ist nicht eingegeben worden
         F_ANA_Gen_Belastung_Eiangabe.ShowDialog()  ' Wichtung aus Dialog
+        F_ANA_Gen_Belastung_Eiangabe.Dispose()
 
         '-------------------------------------------------------------------------------------------------------------------------------
         '4 Rückgabe und Übersetzung der Koordinaten Abhängig steht der Rückgabeparameter bereits
@@ -433,6 +438,8 @@ Partial Module SELVALIO_Gen_Modell_FEM3D
             F_ANA_Gen_Belastung_HilfsEl.Close()
             GHP.Dispose()
             F_ANA_Gen_Belastung_FEM3D.PicBox.Image = Grafik_Hlfs
+        Else
+            GHP.Dispose()
         End If
     End Sub
     '
