@@ -30,9 +30,9 @@ Module SELVALIO_Gen_Modell_MLT
         If Prog_Abfrage = 1 Then
             ' Loads are cleared and the load counter is set to 0 before the grid is rebuilt, so
             ' old loads never refer to cells of a new grid.
-            ReDim ANA_Mod_Bel(0, 0)
+            ReDim ANA_Mod_Bel(1, 2)
             ReDim ANA_Raster_Mod_Bel(0, 0)
-            ReDim ANA_Raster_Mod_Bel(1, 2)                                                 ' Belastungpunktadresse setzen
+            ReDim ANA_Raster_Mod_Bel(1, 6)                                                 ' Belastungpunktadresse setzen
             ANA_Raster_Mod_Bel(0, 0) = 0
             SELVALIO_Gen_Modell_FEM3D.SELVALIO_Gen_Modell_Raster()
         End If
@@ -184,11 +184,11 @@ Module SELVALIO_Gen_Modell_MLT
                                 temp_ANA_Raster_Mod_Bel(i2, j2) = ANA_Raster_Mod_Bel(i2, j2)
                             Next
                         Next
-                        ' After this ReDim only the counter in row 0 is restored. Row 0 columns 1
-                        ' to 6 start at zero, and their old values survive only in the new last
-                        ' row.
+                        ' After this ReDim row 0 is restored along with the stored rows, so the
+                        ' pending load in columns 1 to 6 is kept and is also copied to the new
+                        ' last row.
                         ReDim ANA_Raster_Mod_Bel(temp_ANA_Raster_Mod_Bel(0, 0) + 1, 6)                                                    ' Belastungspunktadresse setzen
-                        For i2 = 1 To temp_ANA_Raster_Mod_Bel(0, 0)
+                        For i2 = 0 To temp_ANA_Raster_Mod_Bel(0, 0)
                             For j2 = 0 To 6
                                 ANA_Raster_Mod_Bel(i2, j2) = temp_ANA_Raster_Mod_Bel(i2, j2)
                             Next
@@ -233,7 +233,7 @@ Module SELVALIO_Gen_Modell_MLT
                 temp_M_PosY - Bel_Radius / 2, CInt(Bel_Radius), CInt(Bel_Radius)) ' Rechteckberechnung
             temp_Graph.FillEllipse(myFillColor_mlt_aktu, temp_PicBox_Rect)
         End If
-        For i0 = 1 To ANA_Raster_Mod_Bel(0, 0)
+        For i0 = 1 To ANA_Raster_Mod_Bel(0, 0) - 1
             temp_M_PosX = CInt(ANA_Raster_Mod_Bel(i0, 1) * Raster_x) + Verlust_x
             temp_M_PosY = temp_PicBox_height - CInt(ANA_Raster_Mod_Bel(i0, 2) * Raster_y) - Verlust_y
             Dim Bel_Radius As Double = ANA_Raster_Mod_Bel(i0, 3) * 2 * Raster_x                                ' Radius der Anzeigerundung
@@ -279,8 +279,21 @@ Module SELVALIO_Gen_Modell_MLT
         ' The Graphics object is released before the bitmap is handed over. The bitmap itself
         ' stays alive as the picture box image.
         temp_Graph.Dispose()
+        myPen.Dispose()
+        myPen_thin.Dispose()
+        myPen_thick.Dispose()
+        myFillColor.Dispose()
+        myFillColor_aktu.Dispose()
+        myFillColor_red.Dispose()
+        myFont.Dispose()
+        myTextBrush.Dispose()
+        myPen_Green.Dispose()
+        myFillColor_mlt.Dispose()
+        myFillColor_mlt_aktu.Dispose()
 
+        Dim temp_Image_alt As Image = PicBox_OBF.Image
         PicBox_OBF.Image = temp_Bitmap
+        If temp_Image_alt IsNot Nothing Then temp_Image_alt.Dispose()
 
     End Sub
 
@@ -522,8 +535,18 @@ Module SELVALIO_Gen_Modell_MLT
         ' Modell zeichnen
         temp_Graph.DrawPolygon(myPen, aPoints_Modell)
         temp_Graph.Dispose()
+        myPen.Dispose()
+        myPen_thin.Dispose()
+        myPen_thick.Dispose()
+        myFillColor.Dispose()
+        myFillColor_red.Dispose()
+        myFillColor_act.Dispose()
+        myFont.Dispose()
+        myTextBrush.Dispose()
 
+        Dim temp_Image_alt As Image = PicBox_OBF.Image
         PicBox_OBF.Image = temp_Bitmap
+        If temp_Image_alt IsNot Nothing Then temp_Image_alt.Dispose()
 
     End Sub
 
