@@ -80,15 +80,16 @@ Module SELVALIO_KAufbau
                 End If
 
                 ' --Übergabe der Wärmeleitfähigkeit (temporär ON)
-                If F_ANA_main.DataGrid_KAufbau.Rows(i - 1).Cells(2).Value = "ADS" Then temp_Aufbau(i, 7) = 0.35        ' Bodenfeste Stoffe (Kiese ADS)
-                ' The conductivity checks read the material code from grid column 2, not from
-                ' temp_Aufbau(i, 3). A code not listed leaves column 7 unset.
-                If F_ANA_main.DataGrid_KAufbau.Rows(i - 1).Cells(2).Value = "ABS" Then temp_Aufbau(i, 7) = 0.35        ' Bodenfeste Stoffe (Kiese ABS)
-                If F_ANA_main.DataGrid_KAufbau.Rows(i - 1).Cells(2).Value = "ATS" Then temp_Aufbau(i, 7) = 0.35        ' Bodenfeste Stoffe (Kiese ATS)
-                If F_ANA_main.DataGrid_KAufbau.Rows(i - 1).Cells(2).Value = "FSS" Then temp_Aufbau(i, 7) = 0.5         ' Feste bituminöse Schichten (Asphalte FSS)
-                If F_ANA_main.DataGrid_KAufbau.Rows(i - 1).Cells(2).Value = "ToB" Then temp_Aufbau(i, 7) = 0.5         ' Feste bituminöse Schichten (Asphalte ToB)
-                If F_ANA_main.DataGrid_KAufbau.Rows(i - 1).Cells(2).Value = "HGT" Then temp_Aufbau(i, 7) = 0.25        ' Hydraulisch gebundene Stoffe (Beton C pebb N2) , R = min. 40mm° HGT
-                If F_ANA_main.DataGrid_KAufbau.Rows(i - 1).Cells(2).Value = "Boden" Then temp_Aufbau(i, 7) = 0.5        ' Sand/Kies..., R = unendlich, 0,5m°...
+                If temp_Aufbau(i, 3) = "ADS" Then temp_Aufbau(i, 7) = 0.35        ' Bodenfeste Stoffe (Kiese ADS)
+                ' The conductivity checks read the material code from temp_Aufbau(i, 3), which
+                ' holds the database material where the grid cell is empty. A code not listed
+                ' leaves column 7 unset.
+                If temp_Aufbau(i, 3) = "ABS" Then temp_Aufbau(i, 7) = 0.35        ' Bodenfeste Stoffe (Kiese ABS)
+                If temp_Aufbau(i, 3) = "ATS" Then temp_Aufbau(i, 7) = 0.35        ' Bodenfeste Stoffe (Kiese ATS)
+                If temp_Aufbau(i, 3) = "FSS" Then temp_Aufbau(i, 7) = 0.5         ' Feste bituminöse Schichten (Asphalte FSS)
+                If temp_Aufbau(i, 3) = "ToB" Then temp_Aufbau(i, 7) = 0.5         ' Feste bituminöse Schichten (Asphalte ToB)
+                If temp_Aufbau(i, 3) = "HGT" Then temp_Aufbau(i, 7) = 0.25        ' Hydraulisch gebundene Stoffe (Beton C pebb N2) , R = min. 40mm° HGT
+                If temp_Aufbau(i, 3) = "Boden" Then temp_Aufbau(i, 7) = 0.5        ' Sand/Kies..., R = unendlich, 0,5m°...
                 ' When ANA_Ber_Methode is not 1, every 0.5 set above becomes 0.49, e.g. for FSS,
                 ' ToB and Boden; 0.35 and 0.25 stay.
                 If ANA_Ber_Methode <> 1 Then
@@ -208,7 +209,7 @@ Module SELVALIO_KAufbau
         End If
         ' Grid row anz_Schicht - 2 is layer n-1, as rows are 0-based. Writing it back lets
         ' SELVALIO_Konstruktion_fertig read the fitted thickness from the grid.
-        F_ANA_main.DataGrid_KAufbau.Rows(anz_Schicht - 2).Cells(3).Value = ANA_Aufbau(anz_Schicht - 1, 4)     ' Dicke
+        If anz_Schicht > 1 Then F_ANA_main.DataGrid_KAufbau.Rows(anz_Schicht - 2).Cells(3).Value = ANA_Aufbau(anz_Schicht - 1, 4)     ' Dicke
 
     End Sub
 
@@ -224,6 +225,8 @@ Module SELVALIO_KAufbau
         Dim Bmp_Bef_Aufbau As New Bitmap(550, 550)                                              ' Festlegung der Arbeitsfläche
         Dim g_Bef_Aufbau As Graphics = Graphics.FromImage(Bmp_Bef_Aufbau)                       ' g für die temporäre Grafikfläche
         Dim Slz_Bef_Aufbau As String
+        g_Bef_Aufbau.Dispose()
+        Bmp_Bef_Aufbau.Dispose()
 
         ' --Übergabe der Konstruktionsdaten in Modul
         If Not ANA_Aufbau(0, 0) = 0 Then
@@ -256,8 +259,11 @@ Module SELVALIO_KAufbau
                 Bmp_Bef_Aufbau.Save(Slz_Bef_Aufbau.Replace("\", "/"))
 
                 ' --Darstellung in Picbox GUI
+                If F_ANA_main.Picbox_Vorschau.Image IsNot Nothing Then F_ANA_main.Picbox_Vorschau.Image.Dispose()
                 F_ANA_main.Picbox_Vorschau.Image = Bmp_Bef_Aufbau
             Else
+                Bmp_Bef_Aufbau.Dispose()
+                If F_ANA_main.Picbox_Vorschau.Image IsNot Nothing Then F_ANA_main.Picbox_Vorschau.Image.Dispose()
                 F_ANA_main.Picbox_Vorschau.Image = Nothing
             End If
 
