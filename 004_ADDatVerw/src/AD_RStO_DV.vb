@@ -248,7 +248,7 @@ Public Class AD_RStO_DV
                 Next
                 intHelp = Mid(strRStO_txt(intPos), intLen, 10)
                 temp_RStO_EDTA(intAnz_LK, 1) = intHelp
-            Else
+            ElseIf intAnz_LK > 1 Then
                 intHelp = Mid(strRStO_txt(intPos), intLen, 10)
                 temp_RStO_EDTA(intAnz_LK, 1) = intHelp
             End If
@@ -279,7 +279,7 @@ Public Class AD_RStO_DV
                 Next
                 dblHelp = Mid(strRStO_txt(intPos), intLen, 50)
                 temp_RStO_EDTA(intAnz_LK, 2) = dblHelp
-            Else
+            ElseIf intAnz_LK > 1 Then
                 dblHelp = Mid(strRStO_txt(intPos), intLen, 50)
                 temp_RStO_EDTA(intAnz_LK, 2) = dblHelp
             End If
@@ -306,7 +306,7 @@ Public Class AD_RStO_DV
                 Next
                 dblHelp = Mid(strRStO_txt(intPos), intLen, 50)
                 temp_RStO_EDTA(intAnz_LK, 3) = dblHelp
-            Else
+            ElseIf intAnz_LK > 1 Then
                 dblHelp = Mid(strRStO_txt(intPos), intLen, 50)
                 temp_RStO_EDTA(intAnz_LK, 3) = dblHelp
             End If
@@ -333,7 +333,7 @@ Public Class AD_RStO_DV
                 Next
                 dblHelp = Mid(strRStO_txt(intPos), intLen, 50)
                 temp_RStO_EDTA(intAnz_LK, 4) = dblHelp
-            Else
+            ElseIf intAnz_LK > 1 Then
                 dblHelp = Mid(strRStO_txt(intPos), intLen, 50)
                 temp_RStO_EDTA(intAnz_LK, 4) = dblHelp
             End If
