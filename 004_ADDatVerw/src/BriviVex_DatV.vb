@@ -1620,7 +1620,7 @@ Fehler:
             Next
 
         Catch ex As Exception
-            temp_Error = 0
+            temp_Error = 1
         End Try
 
     End Sub
@@ -1744,7 +1744,7 @@ Fehler:
             Next
 
         Catch ex As Exception
-            temp_Error = 0
+            temp_Error = 1
         End Try
 
     End Sub
@@ -1894,7 +1894,7 @@ Fehler:
             Next
 
         Catch ex As Exception
-            temp_Error = 0
+            temp_Error = 1
         End Try
 
     End Sub
