@@ -17,7 +17,7 @@ Public Class DALRODOR_DatV
     ''' <summary>
     ''' Lists the material sets: one row per .MDB file in the subfolders of Material, with column 1
     ''' the name without extension, column 2 the record count and column 3 the type. Row 0, column 0
-    ''' holds the number of folders, not the number of files found.
+    ''' holds the larger of the number of folders and the number of files found.
     ''' </summary>
     Public Shared Sub MDB_Auswahl_Erstellen(ByRef temp_MDB_Dat As Object(,), ByRef temp_Error As Integer)
         ' Für die Eingabe Ermüdung Studienabfrage 
@@ -35,9 +35,13 @@ Public Class DALRODOR_DatV
         'Materialdatenliste auslesen und zählen 
         Materialdat_Liste_gefunden = System.IO.Directory.GetDirectories(Prog_Projekt_Pfad & "Material\")
         anz = Materialdat_Liste_gefunden.Count ' Array Feldanzahl
-        ' Rows are sized by folder count, so each folder is expected to hold one .MDB file.
-        ReDim temp_MDB_Dat(anz, 3)
-        temp_MDB_Dat(0, 0) = anz
+        ' Rows are sized by the larger of folder count and .MDB file count.
+        Dim anz_MDB As Integer = 0
+        For Each dir_MDB In Materialdat_Liste_gefunden
+            anz_MDB = anz_MDB + New DirectoryInfo(dir_MDB).GetFiles("*.MDB").Length
+        Next
+        ReDim temp_MDB_Dat(Math.Max(anz, anz_MDB), 3)
+        temp_MDB_Dat(0, 0) = Math.Max(anz, anz_MDB)
 
 
         anz = 0
@@ -55,9 +59,12 @@ Public Class DALRODOR_DatV
                 FILE_NAME_MDB_Temp = Prog_Projekt_Pfad & "Material\" & MDB_Temp_Name & "\" & MDB_Temp_Name & ".MDB"
                 ' The path is rebuilt from the file name, so the file must sit in a folder of the
                 ' same name. temp_Error keeps the result of the last file opened.
+                temp_Error = 0
                 OpenFileFI(FILE_NAME_MDB_Temp, FI, MDB_temp_Feldnamen, temp_Error)
-                temp_MDB_Dat(anz, 2) = Str2Val(Mid(MDB_temp_Feldnamen(3), 23, 10))
-                temp_MDB_Dat(anz, 3) = Str2Val(Mid(MDB_temp_Feldnamen(4), 10, 2))
+                If temp_Error = 0 Then
+                    temp_MDB_Dat(anz, 2) = Str2Val(Mid(MDB_temp_Feldnamen(3), 23, 10))
+                    temp_MDB_Dat(anz, 3) = Str2Val(Mid(MDB_temp_Feldnamen(4), 10, 2))
+                End If
 
             Next
         Next
@@ -904,7 +911,7 @@ fehler_auftreten:
                     temp_MDB_Daten_SPP(i, 5) = 0
                     temp_MDB_Daten_SPP(i, 6) = 1
                     temp_MDB_Daten_SPP(i, 7) = 0
-                End If
+                Else
 
                 'Für Bereich Steifigkeit oder Typ IMK
                 temp_MDB_Daten_SPP(i, 3) = CInt(Mid$(MDP_temp_Feldnamen(3), 10, 1)) ' Typ IMK einlesen 
@@ -927,6 +934,7 @@ fehler_auftreten:
                     temp_MDB_Daten_SPP(i, 4 + ij) = Str2Val(Mid$(MDP_temp_Feldnamen(datfile), Laenge_text, Laenge_wort - Laenge_text - 1))
                 Next
                 temp_MDB_Daten_SPP(i, 7) = Str2Val(Mid$(MDP_temp_Feldnamen(datfile), Laenge_wort, 50))
+                End If
 
             Else
                 ' Without a file the material gets type 0 and the values 0, 0, 1, 0 in columns 4
