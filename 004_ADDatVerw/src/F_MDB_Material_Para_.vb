@@ -921,7 +921,7 @@ Public Class F_MDB_Material_Para_
             End Try
 
             ' Übertragen des Einlesevektors in das Grid
-            For i = 1 To 6
+            For i = 1 To Math.Min(6, MDB_DataGrid_Steif.RowCount)
                 MDB_DataGrid_Steif.Rows(i - 1).Cells(1).Value = Ein_Vektor_Steif(i)
             Next
 
@@ -930,6 +930,7 @@ Public Class F_MDB_Material_Para_
 ' Both the confirmed path and the failed-read path end here, so the child form is always closed.
 fertig:
         F_Stuetzstellen_ADS.Close()
+        F_Stuetzstellen_ADS.Dispose()
 
     End Sub
 
@@ -965,7 +966,7 @@ fertig:
             End Try
 
             ' Übertragen des Einlesevektors in das Grid
-            For i = 1 To 5
+            For i = 1 To Math.Min(5, MDB_DataGrid_Kaelte.RowCount)
                 MDB_DataGrid_Kaelte.Rows(i - 1).Cells(1).Value = Ein_Vektor_Kaelte(i)
             Next
 
@@ -973,6 +974,7 @@ fertig:
 
 fertig:
         F_Stuetzstellen_Kaelte.Close()
+        F_Stuetzstellen_Kaelte.Dispose()
 
     End Sub
 End Class
