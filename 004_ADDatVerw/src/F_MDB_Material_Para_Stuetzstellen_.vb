@@ -230,7 +230,12 @@ Public Class F_MDB_Material_Para_Stuetzstellen_
 
         For i1 As Integer = 1 To Anz_P
             ' An empty cell converts to 0 and passes the check below.
-            Mat_Radau_f(i1) = CDbl(Me.DataGridView1.Rows.Item(1).Cells(i1).Value)
+            Try
+                Mat_Radau_f(i1) = CDbl(Me.DataGridView1.Rows.Item(1).Cells(i1).Value)
+            Catch ex As InvalidCastException
+                MessageBox.Show("Fehler in Eingabedaten!")
+                Exit Sub
+            End Try
             Mat_Radau_a(i1) = CDbl(Me.DataGridView1.Rows.Item(0).Cells(i1).Value)
             ' A negative value stops before any fit. The chart stays cleared and DataGrid_Para
             ' keeps its earlier values.
@@ -326,7 +331,12 @@ Public Class F_MDB_Material_Para_Stuetzstellen_
         ReDim Mat_f_Poly(Anz_P)
 
         For i1 As Integer = 1 To Anz_P
-            Mat_Radau_f(i1) = CDbl(Me.DataGridView1.Rows.Item(1).Cells(i1).Value)
+            Try
+                Mat_Radau_f(i1) = CDbl(Me.DataGridView1.Rows.Item(1).Cells(i1).Value)
+            Catch ex As InvalidCastException
+                MessageBox.Show("Fehler in Eingabedaten!")
+                Exit Sub
+            End Try
             Mat_Radau_a(i1) = CDbl(Me.DataGridView1.Rows.Item(0).Cells(i1).Value)
             If Mat_Radau_f(i1) < 0 Then
                 MessageBox.Show("Fehler in Eingabedaten!")
