@@ -162,14 +162,13 @@ Public Class F_RDO_RSO_Datei_neu_
             DALRODOR_DatV.MDB_Auswahl_Erstellen(Mat_db, Anz_MatName)
 
             ' Mat_db(0, 0) holds the entry count, and names sit in column 1 of rows 1 to count.
-            ' With a count of 0 the list stays empty, and SelectedIndex = 0 below throws
-            ' ArgumentOutOfRangeException.
+            ' With a count of 0 the list stays empty and no entry is selected.
             For i = 1 To Mat_db(0, 0)
                 ComboBox_Mat.Items.Add(Mat_db(i, 1))
             Next
 
 
-            ComboBox_Mat.SelectedIndex = 0
+            If ComboBox_Mat.Items.Count > 0 Then ComboBox_Mat.SelectedIndex = 0
             ComboBox_Mat.Enabled = True
         End If
 
