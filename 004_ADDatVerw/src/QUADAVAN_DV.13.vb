@@ -116,7 +116,7 @@ Partial Public Class QUADAVAN_DV
                 zzE = zzE + 3
                 For Q = 1 To maxSEIL
                     zzE = zzE + 1
-                    tempSENK = Mid(Werte_f(zzE), 13, 10)
+                    tempSENK = AD_0.Func_2.Str2Val(Mid(Werte_f(zzE), 13, 10))
                     temp_Daten_T(Q, dat_T) = tempSENK
 
                 Next Q
