@@ -107,8 +107,9 @@ Partial Public Class QUADAVAN_DV
             ' The second set uses the same point count as the first.
             temp_Pfad = AD_0.Mod_0.Prog_Projekt_Pfad & "RDO\" & temp_Dat_Name & "\" & temp_Dat_Name & "_BE_HGT.BER"
 
-            ' Resetting here means that after a failed first file the caller only sees the status
-            ' of this second file.
+            ' The status of the first file is kept and handed back once this second file has
+            ' opened.
+            Dim temp_Error_BE As Integer = temp_Error
             temp_Error = 0
             AD_0.Func_2.OpenFileFI(temp_Pfad, temp_Fi, temp_FileArray, temp_Error)
             If temp_Error > 0 Then
@@ -118,6 +119,7 @@ Partial Public Class QUADAVAN_DV
                 ' Exit Sub leaves temp_Error above 0 for the caller.
                 Exit Sub
             End If
+            temp_Error = temp_Error_BE
 
             temp_SpG_Anz = AD_0.Func_2.Str2Val(Mid(temp_FileArray(3), 12, 10))
             ReDim temp_Prog_Daten_Ber_HGT(temp_SpG_Anz, temp_Prog_BerPunkte(0, 0), 20)
