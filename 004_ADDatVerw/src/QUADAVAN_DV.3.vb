@@ -131,7 +131,7 @@ Partial Public Class QUADAVAN_DV
         temp_text(7) = "1-    ID" & vbNewLine
         temp_text(8) = "2-    ncT oder RDO" & vbNewLine
         temp_text(9) = "3-    TOF" & vbNewLine
-        temp_text(8) = "4-    ALK" & vbNewLine
+        temp_text(9) &= "4-    ALK" & vbNewLine
         temp_text(10) = "5-    Schicht.-Nr." & vbNewLine
         temp_text(11) = "6-    Schichtdicke" & vbNewLine
         temp_text(12) = "7-    Materialbezeichnung" & vbNewLine
