@@ -71,9 +71,10 @@ Partial Public Class QUADAVAN_DV
                 ' Knotennummer
                 init_i1 = 1
                 ' Each field before the last must end with a tab, since the scan only stops on
-                ' vbTab.
+                ' vbTab, and reaching the end of the line raises an error.
                 Do While (Dummy <> vbTab)
                     Dummy = Mid(E1(Startpos), init_i1, 1)
+                    If Dummy = "" Then Err.Raise(5)
                     init_i1 = init_i1 + 1
                 Loop
                 ' After the scan, init_i1 sits one past the tab. For "12<Tab>A" the tab is at
@@ -85,6 +86,7 @@ Partial Public Class QUADAVAN_DV
                 Dummy = ""
                 Do While (Dummy <> vbTab)
                     Dummy = Mid(E1(Startpos), init_i1, 1)
+                    If Dummy = "" Then Err.Raise(5)
                     init_i1 = init_i1 + 1
                 Loop
                 ' A length of init_i1 - i1 - 1 drops the closing tab. For a field starting at 4
@@ -96,6 +98,7 @@ Partial Public Class QUADAVAN_DV
                 Dummy = ""
                 Do While (Dummy <> vbTab)
                     Dummy = Mid(E1(Startpos), init_i1, 1)
+                    If Dummy = "" Then Err.Raise(5)
                     init_i1 = init_i1 + 1
                 Loop
                 temp_Prog_Aufbau(i_n, 3) = Mid(E1(Startpos), i1, init_i1 - i1 - 1)
@@ -105,6 +108,7 @@ Partial Public Class QUADAVAN_DV
                 Dummy = ""
                 Do While (Dummy <> vbTab)
                     Dummy = Mid(E1(Startpos), init_i1, 1)
+                    If Dummy = "" Then Err.Raise(5)
                     init_i1 = init_i1 + 1
                 Loop
                 temp_Prog_Aufbau(i_n, 4) = Str2Val(Mid(E1(Startpos), i1, init_i1 - i1 - 1))
@@ -115,6 +119,7 @@ Partial Public Class QUADAVAN_DV
                 Dummy = ""
                 Do While (Dummy <> vbTab)
                     Dummy = Mid(E1(Startpos), init_i1, 1)
+                    If Dummy = "" Then Err.Raise(5)
                     init_i1 = init_i1 + 1
                 Loop
                 temp_Prog_Aufbau(i_n, 5) = Str2Val(Mid(E1(Startpos), i1, init_i1 - i1 - 1))
@@ -123,9 +128,10 @@ Partial Public Class QUADAVAN_DV
                 Dummy = ""
                 Do While (Dummy <> vbTab)
                     Dummy = Mid(E1(Startpos), init_i1, 1)
+                    If Dummy = "" Then Err.Raise(5)
                     init_i1 = init_i1 + 1
                 Loop
-                temp_Prog_Aufbau(i_n, 6) = Str2Val(Mid(E1(Startpos), i1, init_i1 - i1))
+                temp_Prog_Aufbau(i_n, 6) = Str2Val(Mid(E1(Startpos), i1, init_i1 - i1 - 1))
                 ' The last column has no closing tab, so up to 10 characters after the final tab
                 ' are read.
                 temp_Prog_Aufbau(i_n, 7) = Str2Val(Mid(E1(Startpos), init_i1, 10))
