@@ -26,13 +26,16 @@ Partial Public Class QUADAVAN_DV
         Dim t_filelist_length As Integer
 
         t_path = Prog_Projekt_Pfad + "RDO\"
-        t_filelist = Directory.GetDirectories(t_path)
-        t_filelist_length = t_filelist.Count
-        t_filelist = Directory.GetDirectories(Prog_Projekt_Pfad + "RDO-P\")
-        t_filelist_length = t_filelist_length + t_filelist.Count
-        ' One row is reserved per subfolder of RDO and RDO-P, and (0,0) holds that folder count,
-        ' not the number of filled rows. Trailing rows stay Nothing for files whose type is not
-        ' listed.
+        t_filelist_length = 0
+        For Each folder As String In Directory.GetDirectories(t_path)
+            t_filelist_length = t_filelist_length + New DirectoryInfo(folder).GetFiles("*.DIM").Length
+        Next
+        For Each folder As String In Directory.GetDirectories(Prog_Projekt_Pfad + "RDO-P\")
+            t_filelist_length = t_filelist_length + New DirectoryInfo(folder).GetFiles("*.PRB").Length
+        Next
+        ' One row is reserved per .DIM file in the subfolders of RDO and per .PRB file in those of
+        ' RDO-P, and (0,0) holds that file count, not the number of filled rows. Trailing rows stay
+        ' Nothing for files whose type is not listed.
         ReDim temp_RDO_RSO_Auswahl(t_filelist_length, 4)
         temp_RDO_RSO_Auswahl(0, 0) = t_filelist_length
         t_i = 0
@@ -234,7 +237,7 @@ ex_1:
                     t_str_Symbol = Mid(t_line(t_lng_ZeilenNr), t_j, 1)
                     t_j = t_j + 1
                 Loop
-                temp_Prog_Aufbau(t_i, 6) = Str2Val(Mid(t_line(t_lng_ZeilenNr), t_int_SpaltenNr, t_j - t_int_SpaltenNr))
+                temp_Prog_Aufbau(t_i, 6) = Str2Val(Mid(t_line(t_lng_ZeilenNr), t_int_SpaltenNr, t_j - t_int_SpaltenNr - 1))
                 ' Column 7 is at most 10 characters after the sixth tab.
                 temp_Prog_Aufbau(t_i, 7) = Str2Val(Mid(t_line(t_lng_ZeilenNr), t_j, 10))
             Next t_i
