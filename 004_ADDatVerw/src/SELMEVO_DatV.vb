@@ -49,8 +49,11 @@ Public Class SELMEVO_DatV
         ' Checkt den Inhalt auf AWC-Dateien
         Dim Dirs() As System.IO.FileInfo = Ver.GetFiles(" * .AWC")
 
-        ' Bestimmt Anzahl der Unterverzeichnisse = Anzahl Anzahl Versuche
-        temp_Anz_VA = temp_Unterverz.Count
+        ' Bestimmt Anzahl der AWC-Dateien in allen Unterverzeichnissen = Anzahl Versuche
+        temp_Anz_VA = 0
+        For Each UnterV As String In temp_Unterverz
+            temp_Anz_VA = temp_Anz_VA + Directory.GetFiles(UnterV, "*.AWC").Length
+        Next UnterV
 
         ' Ergebnisfeld erstellen
         ReDim temp_AWG_Auswahl(temp_Anz_VA, 4)
@@ -68,8 +71,7 @@ Public Class SELMEVO_DatV
 
             Dim Dirs1 As System.IO.FileInfo() = Ver1.GetFiles("*.AWC")
 
-            ' Rows were allocated one per subfolder but are counted one per .AWC file. Each
-            ' subfolder may therefore hold at most one .AWC file.
+            ' Rows were allocated one per .AWC file and are counted one per .AWC file here.
             For Each Datei1 As System.IO.FileInfo In Dirs1
 
                 ' lade informationen aus AWG-Dateien von vorhanden Pruefkoerpern
@@ -141,8 +143,9 @@ Public Class SELMEVO_DatV
         Exit Sub
 
 Fehler:
-        ' Runtime errors are reported through E_VA.E_VA_Error with code 301. temp_Error is not
-        ' set on this path, so it keeps the value left by OpenFileFI.
+        ' Runtime errors are reported through E_VA.E_VA_Error with code 301. temp_Error is
+        ' set to 1 on this path.
+        temp_Error = 1
         Call E_VA.E_VA_Error(301, Prog_SPN_index)
 
     End Sub
@@ -2446,7 +2449,7 @@ Fehler:
         temp_Dat_ar(3) = "-----------------------------------------------------------------------------------------------------------------" & vbNewLine
         temp_Dat_ar(4) = "Anzahl Konfigurationen: " & VA_PM_config(0, 0) & vbNewLine
         temp_Dat_ar(5) = "-----------------------------------------------------------------------------------------------------------------" & vbNewLine
-        temp_Dat_ar(6) = "t [s]" & vbTab & "N [-]" & vbTab & "T [°C]" & vbTab & "F [N]" & vbTab & "p [bar]" & vbTab & "rad1 [mm]" & vbTab & "rad2 [mm]" & vbTab & "rad3 [mm]" & vbTab & "rad4 [mm]" & vbTab & "rad5 [mm]" & vbTab & "rad6 [mm]" & vbTab & "rad7 [mm]" & vbTab & "rad8 [mm]" & vbTab & "rad9 [mm]" & vbTab & "vert1 [mm]" & vbTab & "vert2 [mm]" & vbTab & "vert2 [mm]" & vbTab & "vert3 [mm]" & vbTab & "vert4 [mm]" & vbTab & "vert5 [mm]" & vbTab & "vert6 [mm]" & vbNewLine
+        temp_Dat_ar(6) = "t [s]" & vbTab & "N [-]" & vbTab & "T [°C]" & vbTab & "F [N]" & vbTab & "p [bar]" & vbTab & "rad1 [mm]" & vbTab & "rad2 [mm]" & vbTab & "rad3 [mm]" & vbTab & "rad4 [mm]" & vbTab & "rad5 [mm]" & vbTab & "rad6 [mm]" & vbTab & "rad7 [mm]" & vbTab & "rad8 [mm]" & vbTab & "rad9 [mm]" & vbTab & "vert1 [mm]" & vbTab & "vert2 [mm]" & vbTab & "vert3 [mm]" & vbTab & "vert4 [mm]" & vbTab & "vert5 [mm]" & vbTab & "vert6 [mm]" & vbNewLine
 
         temp_Dat_ar(7) = "-----------------------------------------------------------------------------------------------------------------" & vbNewLine
 
