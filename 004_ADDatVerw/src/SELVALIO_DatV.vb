@@ -22,9 +22,12 @@ Public Class SELVALIO_DatV
         '***********************************************************
 
         'Anzahl der Objekte ermitteln
-        temp_Anzahl = Directory.GetDirectories(temp_Datei).Count
-        ' Rows are sized by the number of subfolders, and (0,0) holds that number, not the number
-        ' of analyses found. Each subfolder may therefore hold at most one .ANA file. Row n holds
+        temp_Anzahl = 0
+        For Each temp_Ordner As String In Directory.GetDirectories(temp_Datei)
+            temp_Anzahl = temp_Anzahl + New System.IO.DirectoryInfo(temp_Ordner).GetFiles("*.ANA").Length
+        Next
+        ' Rows are sized by the number of .ANA files in the subfolders, and (0,0) is set after the
+        ' loop to the number of analyses actually listed. Row n holds
         ' (n,1) name and (n,2) method.
         ReDim temp_ANA_Auswahl(temp_Anzahl, 2)
         temp_ANA_Auswahl(0, 0) = temp_Anzahl
@@ -50,10 +53,9 @@ Public Class SELVALIO_DatV
 
                 'Datei einlesen und Berechnungsart ermitteln
                 temp_Error = 0
-                ' Any read error ends the whole listing. Rows after that stay empty while (0,0)
-                ' already holds the folder count.
+                ' A file that cannot be read is left out of the list.
                 Call AD_0.Func_2.OpenFileFI(temp_Datei, temp_File, temp_Lesen, temp_Error)
-                If temp_Error > 0 Then Exit Sub
+                If temp_Error > 0 Then Continue For
                 ' Only the single character at column 21 is taken, so a method number above 9
                 ' would list as its first digit. SELVALIO_einlesen reads up to five characters
                 ' there.
@@ -65,6 +67,7 @@ Public Class SELVALIO_DatV
                 temp_ANA_Auswahl(temp_Anzahl, 2) = temp_Methode
             Next
         Next
+        temp_ANA_Auswahl(0, 0) = temp_Anzahl
 
     End Sub
     ''' <summary>
