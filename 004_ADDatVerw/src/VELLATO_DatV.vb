@@ -559,9 +559,9 @@ Fehler3:
                 fehler = 0
                 Call OpenFileFI(Pfad_Projekt_String, datei_Nr, einlese_text, fehler)
                 If fehler > 0 Then
-                    ' A file that cannot be opened ends the whole scan, and rows already filled
-                    ' stay.
-                    GoTo Fehler4
+                    ' A file that cannot be opened is skipped, and the scan goes on with the next
+                    ' one.
+                    Continue For
                 End If
                 ' Only column 21, the first character of the method value, is kept, whereas
                 ' VELLATO_oeffnen reads up to five.
