@@ -50,8 +50,8 @@ Public Class AD_KuV_KIST
 
         ' Cell index is the whole-km offset plus one, since rows and columns start at 1. Example:
         ' 12500 m east of the origin gives offset 12 and column 13.
-        temp_Ost_int = CInt(CLng(temp_Koord(1) - temp_Ost_min) \ 1000)
-        temp_Nord_int = CInt(CLng(temp_Koord(2) - temp_Nord_min) \ 1000)
+        temp_Ost_int = CInt(CLng(Fix(temp_Koord(1) - temp_Ost_min)) \ 1000)
+        temp_Nord_int = CInt(CLng(Fix(temp_Koord(2) - temp_Nord_min)) \ 1000)
 
         ' Only a whole-km offset matches exactly. Such a point lies on a grid line and belongs to
         ' both neighbouring cells, e.g. 12000 m gives columns 12 and 13.
@@ -412,6 +412,7 @@ Error1:
             geo(1) = ekgeo2 * tan + thh
             geo(2) = ekgeo1 / cos + hilf
             gk(1) = gk(1) * f + 500000.0
+            gk(2) = gk(2) * f
         Else
             'PAR_5 ist 1 oder 2(ein Geo.-Typ)
             'Also Umrechnung Geo->GK.
