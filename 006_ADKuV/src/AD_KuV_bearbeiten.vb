@@ -733,8 +733,9 @@ Module AD_KuV_bearbeiten
         '----------------------------------------------------------------------------------------
         Dim temp_Spalten As Integer = temp_form1.DataGrid_ncT.ColumnCount() - 1
 
-        ' Only levels and frequencies are written. The level count in (temp_TOF, 1, 0) keeps
-        ' its value. More than 17 data rows would fall outside the third dimension (0 to 17).
+        ' Levels, frequencies and the level count in (temp_TOF, 1, 0) are written.
+        ' More than 17 data rows would fall outside the third dimension (0 to 17).
+        H_T_ncT(temp_TOF, 1, 0) = temp_form1.DataGrid_ncT.RowCount() - 1
         For i = 1 To temp_form1.DataGrid_ncT.RowCount() - 1
             H_T_ncT(temp_TOF, 0, i) = Math.Round(Str2Val(temp_form1.DataGrid_ncT.Rows(i).Cells(0).Value), 8)
             For j = 1 To temp_Spalten
@@ -865,9 +866,10 @@ Module AD_KuV_bearbeiten
         If temp_TOF_Link > 0 Then
             temp_Spalten = temp_form1.DataGrid_ncT.ColumnCount() - 1
             temp_Laststufen = temp_form1.DataGrid_ncT.RowCount() - 1
-            ' The overwrite writes the name, levels and frequencies. The level count in
-            ' (temp_TOF_Link, 1, 0) is not rewritten here.
+            ' The overwrite writes the name, the level count in (temp_TOF_Link, 1, 0),
+            ' levels and frequencies.
             H_T_ncT(temp_TOF_Link, 0, 0) = temp_TOF_Bez
+            H_T_ncT(temp_TOF_Link, 1, 0) = temp_Laststufen
             For i = 1 To temp_Laststufen
                 H_T_ncT(temp_TOF_Link, 0, i) = Math.Round(Str2Val(temp_form1.DataGrid_ncT.Rows(i).Cells(0).Value), 8)
                 For j = 1 To temp_Spalten
