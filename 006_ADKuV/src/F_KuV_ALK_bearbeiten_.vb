@@ -165,6 +165,7 @@ Public Class F_KuV_ALK_bearbeiten_
     Private Sub Button_OK_Click(sender As Object, e As EventArgs) Handles Button_OK.Click
 
         '' Prüfen ob Summe korrekt ist ----------------------------------------------------------------
+        Button_Summe_Click(sender, e)
         If AD_0.Func_2.Str2Val(Me.KuV_txt_Summe.Text) <> 100 Then
 
             Me.KuV_txt_Summe.BackColor = Color.LightPink
