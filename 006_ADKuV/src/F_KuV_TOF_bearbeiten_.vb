@@ -45,11 +45,11 @@ Public Class F_KuV_TOF_bearbeiten_
                 num = Math.Round(Str2Val(DataGrid_ncT.Rows(i).Cells(j).Value), 8)
                 If num > 0 Then
                     DataGrid_ncT.Rows(i).Cells(j).Style.BackColor = Color.LightGreen
+                    sum = sum + num
                 Else
                     DataGrid_ncT.Rows(i).Cells(j).Value = Nothing
                     DataGrid_ncT.Rows(i).Cells(j).Style.BackColor = Color.White
                 End If
-                sum = sum + num
             Next
         Next
 
@@ -106,6 +106,7 @@ Public Class F_KuV_TOF_bearbeiten_
     Private Sub Button_OK_Click(sender As Object, e As EventArgs) Handles Button_OK.Click
         ' OK is refused unless the sum field rounds to 100; Prog_Abfrage 1 means confirmed, 0
         ' means cancelled.
+        Button_Summe_Click(sender, e)
         If Math.Round(Str2Val(KuV_txt_Summe.Text), 8) = 100 Then
             Prog_Abfrage = 1
             ' Hide rather than Close keeps the form and its grid available to the caller.
