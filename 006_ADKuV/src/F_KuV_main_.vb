@@ -661,6 +661,7 @@ Public Class F_KuV_main_
             End Select
             Prog_Abfrage = 0
             Hinweis_Form.ShowDialog()
+            Hinweis_Form.Dispose()
             'Abfragewert verarbeiten
             If Prog_Abfrage = 1 Then
                 'Verteilungen neu speichern
@@ -898,11 +899,13 @@ Public Class F_KuV_main_
         Dim temp_status As Integer
         temp_Rad = Math.PI
 
-        ' The implicit String to Double conversion uses the current culture. A typed dot is turned
-        ' into a comma so that it is read as the decimal separator under a comma culture.
-        temp_RW = Replace(Me.TextBox_GK_RW.Text, ".", ",")
-        temp_HW = Replace(Me.TextBox_GK_HW.Text, ".", ",")
-        temp_zone = CInt(Me.TextBox_GK_Zone.Text)
+        ' The coordinates are read independently of the current culture. A typed comma is turned
+        ' into a dot so that both are read as the decimal separator. Unreadable input ends the click.
+        If Not Double.TryParse(Replace(Me.TextBox_GK_RW.Text, ",", "."), System.Globalization.NumberStyles.Float, System.Globalization.CultureInfo.InvariantCulture, temp_RW) _
+            OrElse Not Double.TryParse(Replace(Me.TextBox_GK_HW.Text, ",", "."), System.Globalization.NumberStyles.Float, System.Globalization.CultureInfo.InvariantCulture, temp_HW) _
+            OrElse Not Integer.TryParse(Me.TextBox_GK_Zone.Text, temp_zone) Then
+            Exit Sub
+        End If
 
         ' Any zero or negative coordinate or zone ends the click without a message and without
         ' touching the result box.
@@ -1105,6 +1108,7 @@ Public Class F_KuV_main_
         ''' Öffnet die KIST-Zonen-Karte
         Dim KuV_KIST_Karte As New F_KuV_KIST_Karte_
         KuV_KIST_Karte.ShowDialog()
+        KuV_KIST_Karte.Dispose()
     End Sub
 
 End Class
