@@ -141,7 +141,7 @@ Partial Module DALRODOR_Bearbeiten
                     DataGrid.DataGrid.Columns(1).HeaderText = "el. Anf. Dehn. [‰]"
                     DataGrid.DataGrid.Columns(2).HeaderText = "N_Makro [-]"
                 Case 2  'ENG
-                    DataGrid.Text = "Versuchsdaten Ermüdungsfunktion"
+                    DataGrid.Text = "Test data fatigue function"
                     DataGrid.DataGrid.Columns(0).HeaderText = "Nr."
                     DataGrid.DataGrid.Columns(1).HeaderText = "elast. strain [‰]"
                     DataGrid.DataGrid.Columns(2).HeaderText = "N_Makro [-]"
