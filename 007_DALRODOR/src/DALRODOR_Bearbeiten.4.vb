@@ -291,9 +291,11 @@ Partial Module DALRODOR_Bearbeiten
                     Next i
                 End If
                 'Prob_Daten
-                MDB_Daten_prob(temp_MatNr, 1) = MDB_Daten_Steif(temp_MatNr, 1)
-                MDB_Daten_prob(temp_MatNr, 2) = 0
-                MDB_Daten_prob(temp_MatNr, 3) = "keine"
+                If MDB_Daten_Steif(0, 1) <> 2 Then
+                    MDB_Daten_prob(temp_MatNr, 1) = MDB_Daten_Steif(temp_MatNr, 1)
+                    MDB_Daten_prob(temp_MatNr, 2) = 0
+                    MDB_Daten_prob(temp_MatNr, 3) = "keine"
+                End If
 
                 'Ermüdung
                 MDB_Daten_Ermued(temp_MatNr, 1) = MDB_Daten_Steif(temp_MatNr, 1)
@@ -303,9 +305,11 @@ Partial Module DALRODOR_Bearbeiten
                 Next i
 
                 'Prob_Daten Ermüdung
-                MDB_Daten_prob(temp_MatNr, 1) = MDB_Daten_Steif(temp_MatNr, 1)
-                MDB_Daten_prob(temp_MatNr, 4) = 0
-                MDB_Daten_prob(temp_MatNr, 5) = "keine"
+                If MDB_Daten_Steif(0, 1) <> 2 Then
+                    MDB_Daten_prob(temp_MatNr, 1) = MDB_Daten_Steif(temp_MatNr, 1)
+                    MDB_Daten_prob(temp_MatNr, 4) = 0
+                    MDB_Daten_prob(temp_MatNr, 5) = "keine"
+                End If
 
                 'Kaelte
                 MDB_Daten_Kaelte(temp_MatNr, 1) = MDB_Daten_Steif(temp_MatNr, 1)
@@ -344,9 +348,11 @@ Partial Module DALRODOR_Bearbeiten
 
 
                 'Prob_Daten
-                MDB_Daten_prob(temp_MatNr, 1) = MDB_Daten_Steif(temp_MatNr, 1)
-                MDB_Daten_prob(temp_MatNr, 2) = 0
-                MDB_Daten_prob(temp_MatNr, 3) = "keine"
+                If MDB_Daten_Steif(0, 1) <> 2 Then
+                    MDB_Daten_prob(temp_MatNr, 1) = MDB_Daten_Steif(temp_MatNr, 1)
+                    MDB_Daten_prob(temp_MatNr, 2) = 0
+                    MDB_Daten_prob(temp_MatNr, 3) = "keine"
+                End If
 
                 'Ermüdung
                 MDB_Daten_Ermued(temp_MatNr, 1) = MDB_Daten_Steif(temp_MatNr, 1)
@@ -356,9 +362,11 @@ Partial Module DALRODOR_Bearbeiten
                 Next i
 
                 'Prob_Daten Ermüdung
-                MDB_Daten_prob(temp_MatNr, 1) = MDB_Daten_Steif(temp_MatNr, 1)
-                MDB_Daten_prob(temp_MatNr, 4) = 0
-                MDB_Daten_prob(temp_MatNr, 5) = "keine"
+                If MDB_Daten_Steif(0, 1) <> 2 Then
+                    MDB_Daten_prob(temp_MatNr, 1) = MDB_Daten_Steif(temp_MatNr, 1)
+                    MDB_Daten_prob(temp_MatNr, 4) = 0
+                    MDB_Daten_prob(temp_MatNr, 5) = "keine"
+                End If
 
                 'Kaelte
                 MDB_Daten_Kaelte(temp_MatNr, 1) = MDB_Daten_Steif(temp_MatNr, 1)
@@ -388,9 +396,11 @@ Partial Module DALRODOR_Bearbeiten
 
         ' Without a database name the import dialog is not shown.
         If MDB_Name = "" Then
+            F_MDB_Import_neu.Dispose()
             Exit Sub
         End If
         F_MDB_Import_neu.ShowDialog()
+        F_MDB_Import_neu.Dispose()
 
     End Sub
 
