@@ -84,6 +84,7 @@ Public Class DALRODOR_SModul
 
             MLT_Fehler = 0
             AD_MLT.AD_MLT_Main.AD_MLT_calc(MLT_Ergebnis, MLT_Aufbau, MLT_Last, MLT_Punkte, MLT_Fehler, MLT_Info)
+            If MLT_Fehler <> 0 Then GoTo Fehler_EV2
             Einsenk_1 = MLT_Ergebnis(1, 1, 3)
 
             ' This is the second load step on the same structure and point, and only the stress
@@ -101,7 +102,9 @@ Public Class DALRODOR_SModul
             MLT_Last(1, 6) = 0
             MLT_Last(1, 7) = 0
 
+            MLT_Fehler = 0
             AD_MLT.AD_MLT_Main.AD_MLT_calc(MLT_Ergebnis, MLT_Aufbau, MLT_Last, MLT_Punkte, MLT_Fehler, MLT_Info)
+            If MLT_Fehler <> 0 Then GoTo Fehler_EV2
             Einsenk_Diff = MLT_Ergebnis(1, 1, 3) - Einsenk_1
 
             ' EV2 comes from the settlement difference between the two stress levels. Example: a
@@ -313,6 +316,8 @@ Fehler_EV2:
         End If
 
 Fehler_Ausgang:
+
+        F_MDB_Hinweis_SModul.Dispose()
 
         ' On any error, nothing is written to MDB_Daten_Steif or saved.
         If temp_Error = 0 Then
