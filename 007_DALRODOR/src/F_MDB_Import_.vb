@@ -379,6 +379,7 @@ Public Class F_MDB_Import_
             For kop_Z = 2 To 8
                 AD_0.Mod_3.MDB_Daten_SPP(zeilen_alt + i, kop_Z) = MDB_Daten_SPP_EXT(rowcount, kop_Z)
             Next
+            AD_0.Mod_3.MDB_Daten_SPP(zeilen_alt + i, 1) = Versuch_Z
 
             If AD_0.Mod_3.MDB_Daten_Steif(0, 1) <> 2 Then
 
