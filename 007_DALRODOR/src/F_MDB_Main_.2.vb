@@ -176,6 +176,7 @@ Partial Public Class F_MDB_Main_
                 TabControl1.TabPages(2).Text = "Behaviour at low T."
                 TabControl1.TabPages(3).Text = "Cost para."
                 TabControl1.TabPages(4).Text = "Prob.-para."
+                TabControl1.TabPages(5).Text = "ImKK model"
 
                 'MWDaten Steif
                 Label_SteifD.Text = "Stiffness parameters:"
