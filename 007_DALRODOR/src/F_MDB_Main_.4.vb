@@ -347,11 +347,11 @@ Partial Public Class F_MDB_Main_
                 Dim Kaelte_Anf As Integer
                 Kaelte_Anf = 0
                 For i As Integer = 1 To 5
-                    Kaelte_Anf = Kaelte_Anf + MDB_Daten_Kaelte(Matnumber, i + 2)
+                    If MDB_Daten_Kaelte(Matnumber, i + 2) = 1 Then Kaelte_Anf = Kaelte_Anf + 1
                 Next
-                ' Only the sum of the five stored cold values is tested. Exactly 5, as with five
-                ' entries of 1, counts as no temperature dependence, and the value cells are shown
-                ' empty. Values such as 1, 2, 0, 1, 1 also add up to 5 and take this branch.
+                ' Only stored cold values of exactly 1 are counted. Five of them, as with five
+                ' entries of 1, count as no temperature dependence, and the value cells are shown
+                ' empty. Values such as 1, 2, 0, 1, 1 do not take this branch.
                 If Kaelte_Anf = 5 Then
                     'keine Temperaturabhängigkeit nach Datenbank
                     MDB_check_Kaelte.Checked = True
