@@ -145,6 +145,7 @@ Partial Public Class F_MDB_Main_
             ' This is reset so that only a choice made in the dialog that sets 1 leads to saving.
             Prog_Abfrage = 0
             Dlg_abfrage.ShowDialog()
+            Dlg_abfrage.Dispose()
 
             If Prog_Abfrage = 1 Then
                 AD_DatVerw.DALRODOR_DatV.MDB_speichern(MDB_Name, MDB_Daten_Steif(0, 1), MDB_Daten_Steif(0, 0), MDB_Daten_Steif, _
