@@ -61,7 +61,7 @@ Public Class F_MDB_MatVerg_ASP_
         Dim Cnt, Merk_1 As Integer       ' Zähler
         Dim Mattxt As String ' Hilfstexte
         Dim Ind_Mat, Anz_Pnkt, MaxVal As Integer
-        ' Any runtime error jumps to L1 and ends the refresh without a message. The charts then
+        ' Any runtime error jumps to L1 and ends the refresh with a message. The charts then
         ' hold only the series added up to that point.
         On Error GoTo L1
         'leere chart-Objekte
@@ -261,9 +261,13 @@ Public Class F_MDB_MatVerg_ASP_
             MDB_Chart4_ASP.ChartAreas(0).AxisX.Minimum = -25
             MDB_Chart4_ASP.ChartAreas(0).AxisX.Interval = 5
             MDB_Chart4_ASP.ChartAreas(0).AxisY.Interval = 0.5
-            ' If no material delivered low-temperature points, Cnt is still 0. Maximum and Minimum
-            ' are then both 0.
-            MDB_Chart4_ASP.ChartAreas(0).AxisY.Maximum = Cnt
+            ' If no material delivered low-temperature points, Cnt is still 0. The maximum is then
+            ' left automatic.
+            If Cnt > 0 Then
+                MDB_Chart4_ASP.ChartAreas(0).AxisY.Maximum = Cnt
+            Else
+                MDB_Chart4_ASP.ChartAreas(0).AxisY.Maximum = Double.NaN
+            End If
             MDB_Chart4_ASP.ChartAreas(0).AxisY.Minimum = 0
             Select Case Prog_SPN_index
                 Case 1
@@ -275,8 +279,10 @@ Public Class F_MDB_MatVerg_ASP_
             End Select
         End If
 
-' Target of On Error GoTo. Reaching it normally and through an error look the same.
+        Exit Sub
+' Target of On Error GoTo. Only an error reaches it, as the normal path leaves above.
 L1:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, Me.Text)
     End Sub
 
     ''' <summary>
