@@ -208,7 +208,7 @@ Partial Public Class F_MDB_Tools_ASP_
             Next
 
             'Füllung der ASP-Listen für die Kältezähigkeits-Parameter-----
-            Dim MDB_Sum_kryo As Integer
+            Dim MDB_Sum_kryo As Double
             MDB_Sum_kryo = 0
             ' The same material row index is used in MDB_Daten_Kaelte, so its rows must line up
             ' with MDB_Daten_Steif.
