@@ -52,7 +52,7 @@ Public Class AD_MLT_ANA
         'Berechnung aller Teilsysteme
         Parallel.For(1, SubSAnz + 1, Sub(i)
                                          SELVALIO_MLT_calc(i, ANA_Aufbau, ANA_Raster_Mod_Bel, ANA_Mat_EModul)
-                                         SubSNr += 1
+                                         Interlocked.Increment(SubSNr)
                                          Prog_Progress = (SubSNr / (ANA_Aufbau(0, 0) - 1)) * 100
                                      End Sub)
 
@@ -97,7 +97,7 @@ Public Class AD_MLT_ANA
             If ElPar(i, 3) = SubSNr Then
                 ' Columns 4 to 23 of ElPar hold up to 20 node numbers of an element.
                 For m = 4 To 23
-                    Dim kn As Integer = ElPar(i, m)
+                    Dim kn As Integer = Math.Abs(ElPar(i, m))
                     If t(kn, 1) = 0 Then
                         KCount = KCount + 1
                         t(kn, 1) = KCount
@@ -232,7 +232,7 @@ Public Class AD_MLT_ANA
             Next
 
             'Ergebnisse abspeichern
-            While MLT_DatZugriff = 1
+            While Interlocked.CompareExchange(MLT_DatZugriff, 1, 0) = 1
                 Thread.Sleep(10)
             End While
             MLT_DatZugriff = 1
@@ -340,13 +340,15 @@ Public Class AD_MLT_ANA
             End If
             FileStr_KV = New FileStream(index, FileMode.OpenOrCreate, FileAccess.ReadWrite)
             BinReader_KV = New BinaryReader(FileStr_KV)
+            Try
             ' Must equal the writer's 28 bytes; 4 + 6 * 4 gives the same length as 4 + 3 * 8.
             LenDo_KV = 4 + (6 * 4)
-            ' One record per node up to KnKLS(0, 0, 0) is read. A file with fewer records
-            ' makes the reader throw EndOfStreamException.
+            ' One record per node up to KnKLS(0, 0, 0) is read. Reading stops at the end of a
+            ' file with fewer records.
             For i = 1 To Kliste
                 Index_ReadPos = i
                 FileStr_KV.Position = (Index_ReadPos - 1) * LenDo_KV
+                If FileStr_KV.Position + LenDo_KV > FileStr_KV.Length Then Exit For
                 '------- Einlesen der Knotennummer (Achtung: können lücken auftreten)
                 KCount = BinReader_KV.ReadInt32()
                 MLT_KV(KCount, 1) = BinReader_KV.ReadDouble()
@@ -360,8 +362,10 @@ Public Class AD_MLT_ANA
                 If MLT_KV(i, 3) < KpMin(3) Then KpMin(3) = MLT_KV(i, 3)
                 If MLT_KV(i, 3) > KpMax(3) Then KpMax(3) = MLT_KV(i, 3)
             Next i
+            Finally
             FileStr_KV.Close()
             BinReader_KV.Close()
+            End Try
         End If
         If Math.Abs(Kompo) >= 1 And Math.Abs(Kompo) <= 9 Then
             ReDim MLT_Sp(KnKLS(0, 0, 0), 9)
@@ -376,6 +380,7 @@ Public Class AD_MLT_ANA
             For i = 1 To Kliste
                 Index_ReadPos = i
                 FileStr_Sp.Position = (Index_ReadPos - 1) * LenDo_Sp
+                If FileStr_Sp.Position + LenDo_Sp > FileStr_Sp.Length Then Exit For
                 For j = 1 To 9
                     MLT_Sp(i, j) = BinReader_Sp.ReadDouble()
                 Next j
@@ -423,6 +428,7 @@ Public Class AD_MLT_ANA
             For i = 1 To Kliste
                 Index_ReadPos = i
                 FileStr_De.Position = (Index_ReadPos - 1) * LenDo_De
+                If FileStr_De.Position + LenDo_De > FileStr_De.Length Then Exit For
                 For j = 1 To 9
                     MLT_De(i, j) = BinReader_De.ReadDouble()
                 Next j
