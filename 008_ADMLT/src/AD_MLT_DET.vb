@@ -132,15 +132,15 @@ Public Class AD_MLT_DET
             ' its own case slice of the shared arrays.
             Parallel.For(1, MLT_ges_Termine + 1,
                         Sub(i As Long)
-                            pCount += 1
-                            pProgress(pCount) = AD_MLT_det_calc(MLT_Aufbau, MLT_Para_KontaktSp, MLT_BerPunkte, MLT_SModul_MDB, MLT_HGT,
+                            pProgress(i) = AD_MLT_det_calc(MLT_Aufbau, MLT_Para_KontaktSp, MLT_BerPunkte, MLT_SModul_MDB, MLT_HGT,
                                                                       MLT_Para_BerOpt, MLT_MDB_Daten_Steif, MLT_Para_ncT_TG, MLT_Para_RDO09_TG,
                                                                       MLT_H_ALK, MLT_H_T_ncT, MLT_H_T_RDO, MLT_TOF_zuord,
                                                                       MLT_data_Slaps, i)
+                            System.Threading.Interlocked.Increment(pCount)
                             ' Percent of cases done: 50 of 200 gives 25.
                             MLT_Progress = CInt(pCount / MLT_ges_Termine * 100)
 
-                            If pProgress(pCount) > 0 Then i = MLT_ges_Termine + 1
+                            If pProgress(i) > 0 Then i = MLT_ges_Termine + 1
                         End Sub)
             ' Codes are checked only after all iterations have finished. A failure returns before
             ' scaling, so the 10t arrays are never scaled with missing cases.
@@ -157,14 +157,14 @@ Public Class AD_MLT_DET
             ReDim pProgress(CInt(MLT_act_ID))
             Parallel.For(1, MLT_act_ID + 1,
                         Sub(i As Long)
-                            pCount += 1
-                            pProgress(pCount) = AD_MLT_det_calc(MLT_Aufbau, MLT_Para_KontaktSp, MLT_BerPunkte, MLT_SModul_MDB, MLT_HGT,
+                            pProgress(i) = AD_MLT_det_calc(MLT_Aufbau, MLT_Para_KontaktSp, MLT_BerPunkte, MLT_SModul_MDB, MLT_HGT,
                                                                       MLT_Para_BerOpt, MLT_MDB_Daten_Steif, MLT_Para_ncT_TG, MLT_Para_RDO09_TG,
                                                                       MLT_H_ALK, MLT_H_T_ncT, MLT_H_T_RDO, MLT_TOF_zuord,
                                                                       MLT_data_Slaps, i)
+                            System.Threading.Interlocked.Increment(pCount)
                             MLT_Progress = CInt(pCount / MLT_act_ID * 100)
 
-                            If pProgress(pCount) > 0 Then i = MLT_act_ID + 1
+                            If pProgress(i) > 0 Then i = MLT_act_ID + 1
                         End Sub)
             For MLT_ges = 1 To MLT_act_ID
                 If pProgress(MLT_ges) > 0 Then
