@@ -161,18 +161,22 @@ Public Class AD_MLT_PROP
         ' The upper bound of Parallel.For is exclusive, hence the +1. Each iteration writes to the
         ' shared result arrays only under its own combination index.
         Parallel.For(1, MLT_Prob_KAufbau_Anzahl + 1,
-                     Sub(z_IDAufbMLT)
-                         MLT_Prob_Fehler = AD_MLT_KAufb_calc(z_IDAufbMLT, MLT_Prob_Aufbau_Anzahl_Index, MLT_Aufbau, MLT_Para_KontaktSp, MLT_BerPunkte, MLT_SModul_MDB, MLT_Para_BerOpt,
+                     Sub(z_IDAufbMLT As Integer, loopState As System.Threading.Tasks.ParallelLoopState)
+                         Dim temp_Fehler As Integer = AD_MLT_KAufb_calc(z_IDAufbMLT, MLT_Prob_Aufbau_Anzahl_Index, MLT_Aufbau, MLT_Para_KontaktSp, MLT_BerPunkte, MLT_SModul_MDB, MLT_Para_BerOpt,
                                                       MLT_MDB_Daten_Steif, MLT_Prob_Mat_Diskr, MLT_Prob_Gen_Mat_MasterE, MLT_Para_ncT_TG, MLT_Para_RDO09_TG, MLT_H_ALK, MLT_H_T_ncT, MLT_H_T_RDO, MLT_TOF_zuord, MLT_Mat_Komb,
                                                       MLT_Prob_Gen_Aufbau, MLT_Prob_Daten_Ber_TuE, MLT_Prob_Daten_Ber_10t, MLT_Prob_Daten_Ber, MLT_Prob_Daten_Ber_Extra)
-                         MLT_Prob_Zaehler = MLT_Prob_Zaehler + 1
+                         If temp_Fehler > 0 Then
+                             MLT_Prob_Fehler = temp_Fehler
+                         End If
+                         Dim temp_Zaehler As Integer = System.Threading.Interlocked.Increment(MLT_Prob_Zaehler)
                          ' Progress is refreshed on every tenth finished combination; 30 of 120
                          ' gives 25.
-                         If MLT_Prob_Zaehler Mod 10 = 0 Then
-                             MLT_Prob_Progress = MLT_Prob_Zaehler / MLT_Prob_KAufbau_Anzahl * 100
+                         If temp_Zaehler Mod 10 = 0 Then
+                             MLT_Prob_Progress = temp_Zaehler / MLT_Prob_KAufbau_Anzahl * 100
                          End If
                          If MLT_Prob_Fehler > 0 Then
                              z_IDAufbMLT = MLT_Prob_KAufbau_Anzahl + 1
+                             loopState.Stop()
                          End If
                      End Sub)
         If MLT_Prob_Fehler > 0 Then
@@ -228,12 +232,13 @@ Public Class AD_MLT_PROP
             ' In mode 0 the point names a layer of the base structure. Its material is then
             ' searched from the bottom layer upwards in the variant, so the deepest layer with
             ' that material wins and its column 5 becomes the point value. Without a match the
-            ' base layer index is kept.
+            ' base layer index and the point's own column 4 value are kept.
             If MLT_BerPunkte(0, 3) = 0 Then
                 'Aufbau_Kante = 1, da spaltenweise Aufbaukant manipulierten
                 temp_Aufb_ID_kante = MLT_BerPunkte(z_Punkte, 1)
                 temp_Aufb_Kante_Mat = MLT_Aufbau(temp_Aufb_ID_kante, 2)
                 If MLT_BerPunkte(z_Punkte, 5) = "ASP" Then
+                    temp_Aufb_Kante_Thermo = MLT_BerPunkte(z_Punkte, 4)
                     For z_MLT_konv As Integer = temp_Prob_TofVar_Anzahl To 1 Step -1
                         If temp_Aufb_Kante_Mat = temp_Prob_Aufbau(z_MLT_konv, 2) Then
                             temp_Aufb_Kante_Thermo = temp_Prob_Aufbau(z_MLT_konv, 5)
@@ -288,9 +293,12 @@ Public Class AD_MLT_PROP
         ' rows by scaling.
         For z_DD As Integer = 1 To temp_DD_Anzahl
             '*****alle Aufbauvariationen erstellen
-            temp_Prob_Error = AD_MLT_prob_calc(temp_Prob_Aufbau, MLT_Para_KontaktSp, MLT_Prob_Nachw_punkte, MLT_SModul_MDB, MLT_Para_BerOpt,
+            Dim temp_DD_Error As Integer = AD_MLT_prob_calc(temp_Prob_Aufbau, MLT_Para_KontaktSp, MLT_Prob_Nachw_punkte, MLT_SModul_MDB, MLT_Para_BerOpt,
                                          MLT_MDB_Daten_Steif, MLT_Prob_Mat_Diskr, MLT_Prob_Gen_Mat_MasterE, MLT_Aufbau, MLT_Para_ncT_TG, MLT_Para_RDO09_TG, MLT_H_ALK, MLT_H_T_ncT, MLT_H_T_RDO, MLT_TOF_zuord, MLT_ID,
                                          z_DD, MLT_ID_KAufbau, temp_ID_KAufbau, temp_Prob_Daten_Ber, temp_Prob_Daten_Ber_Extra, temp_Prob_Daten_Ber_TuE)
+            If temp_DD_Error <> 0 And temp_Prob_Error = 0 Then
+                temp_Prob_Error = temp_DD_Error
+            End If
         Next
         'Bestimmung der Temperaturen in 10er Tiefen
         AD_MLT_prob_10t_lin(MLT_Prob_Nachw_punkte, MLT_Para_BerOpt, MLT_H_ALK, MLT_TOF_zuord, MLT_ID, temp_Prob_Daten_Ber, temp_Prob_Daten_Ber_Extra, temp_ID_KAufbau, temp_Prob_Daten_Ber_TuE, MLT_Prob_Daten_Ber_TuE, MLT_Prob_Daten_Ber_10t, MLT_Prob_Daten_Ber, MLT_Prob_Daten_Ber_Extra)
