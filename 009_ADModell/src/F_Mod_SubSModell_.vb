@@ -216,6 +216,7 @@ Public Class F_Mod_SubSModell_
 
             F_Mod_Para_Subschichten.Close()
         End If
+        F_Mod_Para_Subschichten.Dispose()
 
     End Sub
 
