@@ -77,7 +77,7 @@ Partial Module P_ZALDETEC_RDO_RSO_Det
             Form_Print_Main.CheckBox_Logo.Checked = True
 
             Dim fs As New System.IO.FileStream(Datei_Name, System.IO.FileMode.Open, System.IO.FileAccess.Read)
-            Bild = System.Drawing.Bitmap.FromStream(fs)
+            Bild = New Bitmap(System.Drawing.Bitmap.FromStream(fs))
             fs.Close()
             ZALDETEC_RDO_Logo = Bild
 
