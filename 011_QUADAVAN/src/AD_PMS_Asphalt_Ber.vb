@@ -362,12 +362,12 @@ Module AD_PMS_Asphalt_Ber
         F_PMS_AusFall.ShowDialog()
         ' These values are read back whatever way the dialog was closed. CInt rounds to even, so
         ' 1100.5 becomes 1100.
-        Prog_Para_RDO_RSO(3) = CDbl(F_PMS_AusFall.TextBox_F_SoB.Text)
-        Prog_Para_RDO_RSO(4) = CDbl(F_PMS_AusFall.TextBox_F_HGT.Text)
-        Prog_Para_RDO_RSO(5) = CDbl(F_PMS_AusFall.TextBox_F_Boden.Text)
-        RDO_Q_AF(1) = CInt(CDbl(F_PMS_AusFall.TextBox_ADS_AF.Text))
-        RDO_Q_AF(2) = CInt(CDbl(F_PMS_AusFall.TextBox_ABS_AF.Text))
-        RDO_Q_AF(3) = CInt(CDbl(F_PMS_AusFall.TextBox_ASP_AF.Text))
+        Prog_Para_RDO_RSO(3) = AD_PMS_Zahl_lesen(F_PMS_AusFall.TextBox_F_SoB.Text, Prog_Para_RDO_RSO(3))
+        Prog_Para_RDO_RSO(4) = AD_PMS_Zahl_lesen(F_PMS_AusFall.TextBox_F_HGT.Text, Prog_Para_RDO_RSO(4))
+        Prog_Para_RDO_RSO(5) = AD_PMS_Zahl_lesen(F_PMS_AusFall.TextBox_F_Boden.Text, Prog_Para_RDO_RSO(5))
+        RDO_Q_AF(1) = CInt(AD_PMS_Zahl_lesen(F_PMS_AusFall.TextBox_ADS_AF.Text, 1100))
+        RDO_Q_AF(2) = CInt(AD_PMS_Zahl_lesen(F_PMS_AusFall.TextBox_ABS_AF.Text, 1100))
+        RDO_Q_AF(3) = CInt(AD_PMS_Zahl_lesen(F_PMS_AusFall.TextBox_ASP_AF.Text, 1100))
         F_PMS_AusFall.Close()
 
         For i = 1 To PMS_Anz
@@ -490,11 +490,20 @@ L0:
             'Berechnung fehlgeschlagen
             PMS_AusDaten(i, 1) = PMS_EinDaten(i, 1)
             PMS_AusDaten(i, 7) = 0
+            On Error GoTo -1
 L1:
             ' This runs after both success and failure. For example, section 3 of 12 gives 25.
             PMS_Progress = (i / PMS_Anz) * 100
         Next i
     End Sub
+
+    Private Function AD_PMS_Zahl_lesen(ByVal temp_Text As String, ByVal temp_Vorgabe As Double) As Double
+        Dim temp_Wert As Double
+        If Double.TryParse(temp_Text, temp_Wert) Then
+            Return temp_Wert
+        End If
+        Return temp_Vorgabe
+    End Function
 
     Sub AD_PMS_RDO_Asphalt_Q_QV_berechnen(ByVal temp_KlBreite As Integer, ByVal temp_MittelWert As Double, ByVal temp_St_Abw As Double, ByVal temp_UnterW As Double, ByRef temp_Error As Integer)
         Dim temp_GoQ As Integer
@@ -665,7 +674,7 @@ L1:
         PMS_Solver_uK = 0
         ' The search runs from the last row upward, so the deepest layer with that name wins. With
         ' no match, PMS_Solver_uK stays 0 and row 0 is read.
-        For i = 1 To Prog_Aufbau(0, 0)
+        For i = 0 To Prog_Aufbau(0, 0) - 1
             If Prog_Aufbau(Prog_Aufbau(0, 0) - i, 2) = PMS_akt_Schicht Then
                 PMS_Solver_uK = Prog_Aufbau(0, 0) - i
                 Exit For
