@@ -7,6 +7,7 @@ Public Class AD_PMS_Asphalt_main
         f.Text = "ADtoPave - PMS Asphalt"
         f.PicBox_Modul.Image = Prog_Modul_Pic(19, 2)
         f.ShowDialog()
+        f.Dispose()
 
     End Sub
 End Class
