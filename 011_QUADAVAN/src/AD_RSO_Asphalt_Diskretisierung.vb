@@ -453,7 +453,7 @@ Public Class AD_RSO_Asphalt_Diskretisierung
 
                 F_RSO_Asphalt_Diskr_Mat.DataGrid_Parameter.Rows(0).Cells(2).ReadOnly = True
                 F_RSO_Asphalt_Diskr_Mat.DataGrid_Parameter.Rows(0).Cells(2).Value = ""
-            ElseIf MDB_Daten_Steif(0, 1) = 3 AndAlso MDB_Daten_prob(steifigkeits_Nr, 4) = 0 Then
+            ElseIf MDB_Daten_Steif(0, 1) = 3 AndAlso MDB_Daten_prob(steifigkeits_Nr, 1) = 0 Then
                 CType(F_RSO_Asphalt_Diskr_Mat.DataGrid_Parameter.Rows(0).Cells(1), DataGridViewComboBoxCell).Items.Clear()
                 CType(F_RSO_Asphalt_Diskr_Mat.DataGrid_Parameter.Rows(0).Cells(1), DataGridViewComboBoxCell).Items.Add("1")
                 F_RSO_Asphalt_Diskr_Mat.DataGrid_Parameter.Rows(0).Cells(1).Value = "1"
@@ -497,7 +497,7 @@ Public Class AD_RSO_Asphalt_Diskretisierung
 
                 F_RSO_Asphalt_Diskr_Mat.DataGrid_Parameter.Rows(1).Cells(2).ReadOnly = True
                 F_RSO_Asphalt_Diskr_Mat.DataGrid_Parameter.Rows(1).Cells(2).Value = ""
-            ElseIf MDB_Daten_Steif(0, 1) = 3 AndAlso MDB_Daten_prob(steifigkeits_Nr, 8) = 0 Then
+            ElseIf MDB_Daten_Steif(0, 1) = 3 AndAlso MDB_Daten_prob(steifigkeits_Nr, 5) = 0 Then
                 CType(F_RSO_Asphalt_Diskr_Mat.DataGrid_Parameter.Rows(1).Cells(1), DataGridViewComboBoxCell).Items.Clear()
                 CType(F_RSO_Asphalt_Diskr_Mat.DataGrid_Parameter.Rows(1).Cells(1), DataGridViewComboBoxCell).Items.Add("1")
                 F_RSO_Asphalt_Diskr_Mat.DataGrid_Parameter.Rows(1).Cells(1).Value = "1"
