@@ -271,7 +271,10 @@ Module AD_RSO_Asphalt_KAufbau
 
         Dim temp_bmp_asphalt As New Bitmap(550, 550) 'Erzeugung einer Bitmap
         Dim gr2 As Graphics
+        Dim temp_alt_bild As Image
         gr2 = Graphics.FromImage(temp_bmp_asphalt)
+        gr2.Dispose()
+        temp_bmp_asphalt.Dispose()
 
         If Prog_Aufbau(0, 0) <> 0 Then
             anz_schichten = F_RSO_Asphalt_prob.DataGrid_KAufbau.RowCount
@@ -300,7 +303,10 @@ Module AD_RSO_Asphalt_KAufbau
             temp_pfad_dateiname_str = Prog_Projekt_Pfad
             ' Without a name the preview is cleared and nothing is saved.
             If Prog_RDO_RSO_Name = "" Then
+                temp_alt_bild = F_RSO_Asphalt_prob.Picbox_Vorschau.Image
                 F_RSO_Asphalt_prob.Picbox_Vorschau.Image = Nothing
+                If temp_alt_bild IsNot Nothing Then temp_alt_bild.Dispose()
+                temp_bmp_asphalt.Dispose()
                 Exit Sub
             End If
 
@@ -309,7 +315,9 @@ Module AD_RSO_Asphalt_KAufbau
             temp_pfad_dateiname_str = Prog_Projekt_Pfad & "RDO-P\" & Prog_RDO_RSO_Name & "\" & Prog_RDO_RSO_Name & ".bmp"
 
             temp_bmp_asphalt.Save(temp_pfad_dateiname_str)
+            temp_alt_bild = F_RSO_Asphalt_prob.Picbox_Vorschau.Image
             F_RSO_Asphalt_prob.Picbox_Vorschau.Image = temp_bmp_asphalt
+            If temp_alt_bild IsNot Nothing AndAlso temp_alt_bild IsNot temp_bmp_asphalt Then temp_alt_bild.Dispose()
         End If
     End Sub
 
