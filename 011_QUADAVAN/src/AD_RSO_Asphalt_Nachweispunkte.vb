@@ -117,9 +117,9 @@ Module AD_RSO_Asphalt_Nachweispunkte
             Dim temp_Nachweispunkte_4 As Double = Nachweispunkte(num, 4)
             ' Column 5 of a layer is its bottom depth and column 4 its thickness. Example: bottom
             ' 12, thickness 4 gives top 8. A point depth of 8 shows "Oberseite" and 12 shows
-            ' "Unterseite". The Double comparison is exact, so any other depth leaves the cell
-            ' empty.
-            If temp_Nachweispunkte_4 = (Aufbaudaten(Nachweispunkte(num, 1), 5) - Aufbaudaten(Nachweispunkte(num, 1), 4)) Then
+            ' "Unterseite". The top is compared in Decimal, so 12.3 - 4.1 matches 8.2; any other
+            ' depth leaves the cell empty.
+            If CDec(temp_Nachweispunkte_4) = CDec(Aufbaudaten(Nachweispunkte(num, 1), 5)) - CDec(Aufbaudaten(Nachweispunkte(num, 1), 4)) Then
                 AD_RSO_Asphalt_Nachweispunkte_Anzeige.NP_DataGrid_BE_Punkte.Rows(num - 1).Cells(4).Value = "Oberseite"
             End If
             If temp_Nachweispunkte_4 = Aufbaudaten(Nachweispunkte(num, 1), 5) Then
@@ -131,6 +131,7 @@ Module AD_RSO_Asphalt_Nachweispunkte
             End If
         Next num
         AD_RSO_Asphalt_Nachweispunkte_Anzeige.ShowDialog()
+        AD_RSO_Asphalt_Nachweispunkte_Anzeige.Dispose()
     End Sub
 
 End Module
