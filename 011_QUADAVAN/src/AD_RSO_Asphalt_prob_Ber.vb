@@ -81,11 +81,14 @@ Module AD_RSO_Asphalt_prob_Ber
         Do
             If Prog_Abort = 1 Then
                 ThreadExample_Gen_KAufbau.Abort()
+                F_Progress.Close()
                 GoTo ExitSub
             End If
         Loop While ThreadExample_Gen_KAufbau.IsAlive
         If Prog_Error > 0 Then
+            temp_Error = Prog_Error
             AD_Error.E_RDO_RSO.E_RDO_RSO_Error(251, Prog_SPN_index)
+            F_Progress.Close()
             GoTo ExitSub
         End If
         ' Each generated result is written out before the next generation step starts.
@@ -105,11 +108,14 @@ Module AD_RSO_Asphalt_prob_Ber
         Do
             If Prog_Abort = 1 Then
                 ThreadExample_Gen_MasterE.Abort()
+                F_Progress.Close()
                 GoTo ExitSub
             End If
         Loop While ThreadExample_Gen_MasterE.IsAlive
         If Prog_Error > 0 Then
+            temp_Error = Prog_Error
             AD_Error.E_RDO_RSO.E_RDO_RSO_Error(251, Prog_SPN_index)
+            F_Progress.Close()
             GoTo ExitSub
         End If
         AD_DatVerw.QUADAVAN_DV.RSO_Gen_MasterE_ASP_ausgeben(Prog_RDO_RSO_Name, Prog_Aufbau, Prob_Gen_Mat_MasterE)
@@ -126,11 +132,14 @@ Module AD_RSO_Asphalt_prob_Ber
         Do
             If Prog_Abort = 1 Then
                 ThreadExample_Gen_Erm.Abort()
+                F_Progress.Close()
                 GoTo ExitSub
             End If
         Loop While ThreadExample_Gen_Erm.IsAlive
         If Prog_Error > 0 Then
+            temp_Error = Prog_Error
             AD_Error.E_RDO_RSO.E_RDO_RSO_Error(251, Prog_SPN_index)
+            F_Progress.Close()
             GoTo ExitSub
         End If
         AD_DatVerw.QUADAVAN_DV.RSO_Gen_Erm_ASP_ausgeben(Prog_RDO_RSO_Name, Prog_Aufbau, Prob_Gen_Mat_Erm)
@@ -389,6 +398,7 @@ Module AD_RSO_Asphalt_prob_Ber
         Loop While ThreadExample_AusfW.IsAlive
 
         If Prog_Error > 0 Then
+            temp_Error = Prog_Error
             AD_Error.E_RDO_RSO.E_RDO_RSO_Error(233, Prog_SPN_index)
             F_Progress.Close()
             GoTo ExitSub
