@@ -461,9 +461,9 @@ Error_type1:
         'Berechne bereitgestellten Wahrscheinlichkeitsverteilungen via sub -----------------------------------
         temp_Fehler = 0
         ' Cell (0,1) selects variant 1a or 2. Row 1 holds class count (3), lower probability (4),
-        ' standard deviation (5), mean thickness (6), alpha (8) and n (9).
+        ' standard deviation (5), mean thickness (6), alpha (8), n (9) and minimum thickness (10).
         If temp_Prob_SDicke_Diskr(0, 1) = 1 Then
-            Prob_Diskr_Kl_W_SDicke_1a(CDbl(temp_Prob_SDicke_Diskr(1, 5)), Prob_SDicke(1, 1), CDbl(temp_Prob_SDicke_Diskr(1, 4)), temp_Prob_SDicke_Diskr(1, 3), Prob_SDicke,
+            Prob_Diskr_Kl_W_SDicke_1a(CDbl(temp_Prob_SDicke_Diskr(1, 5)), CDbl(temp_Prob_SDicke_Diskr(1, 10)), CDbl(temp_Prob_SDicke_Diskr(1, 4)), temp_Prob_SDicke_Diskr(1, 3), Prob_SDicke,
                                       Prob_Pj_temp, temp_Fehler)
         End If
         If temp_Prob_SDicke_Diskr(0, 1) = 2 Then
