@@ -62,7 +62,7 @@ Public Class AD_RSO_SDicke_AWT
         Dim Zeile_volstaendig As Long
 
 
-        ' Any run-time error jumps to L1 and skips the remaining reads. temp_Error is not set on
+        ' Any run-time error jumps to L1 and skips the remaining reads. temp_Error is set to 1 on
         ' that path.
         On Error GoTo L1
 
@@ -143,8 +143,10 @@ Public Class AD_RSO_SDicke_AWT
             j = j + 1
             temp_erfP(i) = Str2Val(Mid(FileContents(j), 1, 20))
         Next
+        Exit Sub
 
 L1:
+        temp_Error = 1
 
     End Sub
 
@@ -235,9 +237,9 @@ L1:
         temp_Meldung = temp_File
         Dim objFileInfo As FileInfo
         objFileInfo = New System.IO.FileInfo(temp_Meldung)
-        ' This compares the whole attribute set, so the flag is cleared only when ReadOnly is the
-        ' sole attribute. Xor then removes it so OpenMode.Output can overwrite the file.
-        If objFileInfo.Attributes = FileAttributes.ReadOnly Then
+        ' This tests only the ReadOnly bit of an existing file, so the flag is cleared whatever
+        ' other attributes are set. Xor then removes it so OpenMode.Output can overwrite the file.
+        If objFileInfo.Exists AndAlso (objFileInfo.Attributes And FileAttributes.ReadOnly) = FileAttributes.ReadOnly Then
             objFileInfo.Attributes = objFileInfo.Attributes Xor FileAttributes.ReadOnly
         End If
 
