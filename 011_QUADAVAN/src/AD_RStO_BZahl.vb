@@ -328,9 +328,8 @@ Public Class AD_RStO_BZahl
             Next temp_Zaehler
 
             temp_BZahl(0, 0) = temp_BZahl_Ges
-            ' In this mode row 0, column 1 holds the total as whole passes formatted N0, not in
-            ' millions.
-            temp_BZahl(0, 1) = (temp_BZahl_Ges).ToString("N0")
+            ' As in mode 0, row 0, column 1 holds the total in millions formatted N1.
+            temp_BZahl(0, 1) = (temp_BZahl_Ges / 1000000d).ToString("N1")
 
         End If
 
