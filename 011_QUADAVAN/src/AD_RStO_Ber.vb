@@ -138,6 +138,9 @@ Module AD_RStO_Ber
         Dim MemoryBmp As New Bitmap(550, 550)
         Dim tempbmp As New Bitmap(550, 550)
         Dim VorschauGrafik As Graphics = Graphics.FromImage(MemoryBmp)
+        VorschauGrafik.Dispose()
+        tempbmp.Dispose()
+        MemoryBmp.Dispose()
 
         'Konstruktionsaufbau generieren_______________________________________________________
         BoFe = F_RStO.RSTO_Combo_Auswahl_BW.SelectedIndex + 1
