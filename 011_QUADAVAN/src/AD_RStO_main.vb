@@ -12,6 +12,7 @@ Public Class AD_RStO_main
         frm_F_RStO_main.PicBox_Modul.Image = Prog_Modul_Pic(6, 2)
 
         frm_F_RStO_main.ShowDialog()
+        frm_F_RStO_main.Dispose()
 
     End Sub
 End Class
