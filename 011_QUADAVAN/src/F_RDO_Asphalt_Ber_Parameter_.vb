@@ -73,16 +73,17 @@ Public Class F_RDO_Asphalt_Ber_Parameter_
     ''' </summary>
     Sub F_RDO_Ber_Para_setzen()
 
-        ' Only the value of the active mode is loaded. The other box keeps its designer default of
-        ' 150 or 0,8.
+        ' Both stored values are loaded, so OK keeps the value of the inactive mode.
         If Prog_Para_KontaktSp(1) = 2 Then 'sigma
             Radio_Sigkonstant.Checked = True
+            TextBox_R.Text = Prog_Para_KontaktSp(2)
             ' The numeric parameter is converted to text with the current culture, so its decimal
             ' separator can differ from the "0,8" default.
             TextBox_Sig.Text = Prog_Para_KontaktSp(3)
         Else 'R
             Radio_Rkonstant.Checked = True
             TextBox_R.Text = Prog_Para_KontaktSp(2)
+            TextBox_Sig.Text = Prog_Para_KontaktSp(3)
         End If
 
         ' A stored value other than 1 or 2 leaves no item selected, which OK then saves as 2.
@@ -158,6 +159,7 @@ Public Class F_RDO_Asphalt_Ber_Parameter_
     Private Sub Button_Standardwerte_Click(sender As Object, e As EventArgs) Handles Button_Standardwerte.Click
         Radio_Rkonstant.Checked = True
         TextBox_R.Text = 150
+        TextBox_Sig.Text = "0,8"
         ' The default Poisson's ratio method is the table, index 1.
         Combo_QDZ.SelectedIndex = 1
         Check_Ber_Frequ_Asp.Checked = False
