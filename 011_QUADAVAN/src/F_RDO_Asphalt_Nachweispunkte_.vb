@@ -286,6 +286,7 @@ Public Class F_RDO_Asphalt_Nachweispunkte_
             ' sets no Maximum, so the control's default of 100 caps the count and a larger value
             ' throws.
             NP_Num_BEPunkte.Value = AnzBerPunkte
+            AnzBerPunkte = NP_Num_BEPunkte.Value
             NP_DataGrid_BE_Punkte.Rows(AnzBerPunkte - 1).Cells(0).Value = AnzBerPunkte
             NP_DataGrid_BE_Punkte.Rows(AnzBerPunkte - 1).Cells(1).Value = Str(SuchIndex)
             NP_DataGrid_BE_Punkte.Rows(AnzBerPunkte - 1).Cells(2).Value = Prog_Aufbau(SuchIndex, 2)
@@ -580,9 +581,10 @@ Public Class F_RDO_Asphalt_Nachweispunkte_
             Index = Str2Val(NP_DataGrid_BE_Punkte.Rows(i - 1).Cells(1).Value)
             tmpSchichtBez = Prog_Aufbau(Index, 3)
             NP_DataGrid_BE_Punkte.Rows(i - 1).Cells(2).Value = Prog_Aufbau(Index, 2)
-            ' z_NP is not reset per row, so a row whose column 4 holds neither face gets the
-            ' previous row's z, or 0 on the first row.
+            ' z_NP starts from the row's current z, so a row whose column 4 holds neither face
+            ' keeps its z.
             NP_DataGrid_BE_Punkte.Rows(i - 1).Cells(3).Value = Prog_Aufbau(Index, 3)
+            z_NP = Str2Val(NP_DataGrid_BE_Punkte.Rows(i - 1).Cells(7).Value)
 
             'new 6.01
             If NP_DataGrid_BE_Punkte.Rows(i - 1).Cells(4).Value = "Oberseite" Then
@@ -626,7 +628,7 @@ Public Class F_RDO_Asphalt_Nachweispunkte_
                 GoTo label1
             End If
         Next
-        If ActRow = 0 Then Exit Sub
+        If ActRow = 0 Then F_NP_Auswahl.Dispose() : Exit Sub
 
 label1:
         ' Layers are copied only below tool status 3; otherwise AnzSchichten stays 0 and the
@@ -669,6 +671,7 @@ label1:
         ' Prog_Abfrage was cleared just before, so a nonzero value afterwards comes from a choice
         ' made during the dialog and is read as the layer index.
         F_NP_Auswahl.ShowDialog()
+        F_NP_Auswahl.Dispose()
         'Variablen aus Unterformulardie update überprüfen
         If Prog_Abfrage <> 0 Then
             Index = Prog_Abfrage
