@@ -345,7 +345,7 @@ Partial Public Class F_RDO_Asphalt_Q_main_
         Call Application.DoEvents()
 
         Call QUADAVAN_Asphalt_Q_GUI_fuellen()
-        Prog_txt_Statusbox = "Dimensionierung: " & dateiname & " geladen!" & vbNewLine
+        Prog_txt_Statusbox = Prog_txt_Statusbox & vbNewLine & "Dimensionierung: " & dateiname & " geladen!" & vbNewLine
         Statusbox.Text = Prog_txt_Statusbox
         Call QUADAVAN_Asphalt_Q_GUI_Ansicht(1)
 ' Every exit, including errors, passes here to restore the status box colour and the progress bar
@@ -380,13 +380,14 @@ Ende:
             Exit Sub
         End If
 
-        ' Exceptions from the AF and QV saves are dropped. The confirmation is shown anyway.
+        ' Exceptions from the AF and QV saves are shown and stop here, before the confirmation.
         Try
             Call RDO_A_Q_AF_speichern(Prog_RDO_RSO_Name, RDO_Q_AF)
             Call RDO_A_Q_QV_speichern(Prog_RDO_RSO_Name, RDO_Q_Gen_QV)
 
         Catch ex As Exception
-
+            Call MessageBox.Show(ex.Message)
+            Exit Sub
         End Try
 
         Dim temp_stext As String
@@ -439,7 +440,7 @@ Ende:
             Next
         Next
         If temp_index_datei = 1 Then
-            If temp_name_neu = temp_name Then
+            If temp_name_neu = Prog_RDO_RSO_Name Then
                 Exit Sub
             End If
             Prog_Abfrage = 0
