@@ -26,7 +26,14 @@ Public Class F_RDO_Asphalt_SDicke_anpassen_
 
     Private Sub Button_OK_Click(sender As Object, e As EventArgs) Handles Button_OK.Click
 
-        Dim myAlphaObj As Integer = CInt(TextBox_ErmStatus.Text)
+        Dim myAlphaObj As Integer
+        Try
+            myAlphaObj = CInt(TextBox_ErmStatus.Text)
+        Catch ex As InvalidCastException
+            Exit Sub
+        Catch ex As OverflowException
+            Exit Sub
+        End Try
 
         ' Outside 1 to 100 the dialog stays open and shows no message.
         If myAlphaObj > 0 And myAlphaObj <= 100 Then
