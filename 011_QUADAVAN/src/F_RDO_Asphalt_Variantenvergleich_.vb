@@ -78,6 +78,12 @@ Public Class F_RDO_Asphalt_Variantenvergleich_
 
         Dim pfad As String
 
+        For Each GrB_Alt As GroupBox In Panel_Darstellung.Controls.OfType(Of GroupBox)().ToArray()
+            For Each PicB_Alt As PictureBox In GrB_Alt.Controls.OfType(Of PictureBox)()
+                If PicB_Alt.Image IsNot Nothing Then PicB_Alt.Image.Dispose()
+            Next
+            GrB_Alt.Dispose()
+        Next
         Panel_Darstellung.Controls.Clear()
 
 
