@@ -676,8 +676,9 @@ Partial Public Class F_RDO_Asphalt_main_
 
     Private Sub BerechnungsparameterToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BerechnungsparameterToolStripMenuItem.Click
         ' ShowDialog blocks this form until the parameter dialog is closed.
-        Dim Form_A = New F_RDO_Asphalt_Ber_Parameter_()
-        Form_A.ShowDialog()
+        Using Form_A = New F_RDO_Asphalt_Ber_Parameter_()
+            Form_A.ShowDialog()
+        End Using
     End Sub
 
     Private Sub VariantenvergleichToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VariantenvergleichToolStripMenuItem.Click
