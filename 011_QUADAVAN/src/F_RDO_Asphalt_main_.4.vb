@@ -193,7 +193,7 @@ Partial Public Class F_RDO_Asphalt_main_
                 Next
                 If X2 = 1 Then
                     '   Fortsetzen nur, falls eingegebener Name der Konstruktion gleich dem aktuellen dateinamen ist...
-                    If text_1 = text_2 Then Exit Sub
+                    If text_1 = Prog_RDO_RSO_Name Then Exit Sub
 
                     Prog_Abfrage = 0
                     Select Case Prog_SPN_index
@@ -251,6 +251,7 @@ Partial Public Class F_RDO_Asphalt_main_
         ' temp_index 1 reopens the current design and 0 asks the user for a file; any other value
         ' leaves text_1 empty.
         Dim text_1 As String = ""
+        Dim text_2 As String = ""
         Dim x01, x02, x03 As Integer
         Dim Objekt_F_AD_ProgressBar As New F_AD_ProgressBar_
 
@@ -340,7 +341,7 @@ Partial Public Class F_RDO_Asphalt_main_
                 QUADAVAN_Asphalt_GUI_fuellen()
                 QUADAVAN_DV.RDO_A_Berechnung_laden(text_1, Prog_Daten_Ber, Prog_Daten_Ber_HGT, Prog_BerPunkte, Prog_Para_BerOpt, x01)
                 If x01 > 0 Then
-                    Prog_txt_Statusbox += "Keine Berechnungsdaten gefunden!"
+                    text_2 = "Keine Berechnungsdaten gefunden!"
                 Else
                     '   Ergebnisse lesen, Berechnung und Formatierung Ergebnisübersicht...
                     ProgressBar1.Value = 75
@@ -369,7 +370,7 @@ Partial Public Class F_RDO_Asphalt_main_
                         End If
                     End If
                 End If
-                Prog_txt_Statusbox = "Dimensionierung: " & text_1 & " geladen!" & vbNewLine
+                Prog_txt_Statusbox = "Dimensionierung: " & text_1 & " geladen!" & vbNewLine & text_2
                 Statusbox.Text = Prog_txt_Statusbox
                 QUADAVAN_Asphalt_GUI_Ansicht(1)
             End If
