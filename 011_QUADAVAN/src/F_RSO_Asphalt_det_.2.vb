@@ -269,7 +269,7 @@ Partial Class F_RSO_Asphalt_det_
             Case 2
 
                 Me.Text = "ADtoPave - RSO Asphalt (Deterministic)"
-                Me.PicBox_Modul.Image = Prog_Modul_Pic(7, 2)
+                Me.PicBox_Modul.Image = Prog_Modul_Pic(8, 2)
                 Me.Main_label_Proj_akt.Text = "RSO project file:"
                 Me.Main_label_MDB.Text = "Material database:"
                 Me.Main_Label_RDO_Version.Text = "RSO version:"
