@@ -236,9 +236,9 @@ Partial Public Class F_RSO_Asphalt_det_
             Next
         Next
         If FileIndex = 1 Then
-            ' After the loop QUADAVAN_Name_alt holds the last name scanned. If that equals the new
-            ' name, the method ends at Weiter without copying or saving.
-            If QUADAVAN_Name_neu = QUADAVAN_Name_alt Then
+            ' If the new name equals the current project name, the method ends at Weiter without
+            ' copying or saving.
+            If QUADAVAN_Name_neu = Prog_RDO_RSO_Name Then
                 GoTo Weiter
             End If
             Prog_Abfrage = 0
