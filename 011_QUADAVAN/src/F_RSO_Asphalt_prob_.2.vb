@@ -243,6 +243,7 @@ Partial Public Class F_RSO_Asphalt_prob_
         ' is closed.
         Dim m_F_RDO_Asphalt_Ber_Parameter As New F_RDO_Asphalt_Ber_Parameter_
         m_F_RDO_Asphalt_Ber_Parameter.ShowDialog()
+        m_F_RDO_Asphalt_Ber_Parameter.Dispose()
     End Sub
 
 End Class
