@@ -88,7 +88,7 @@ Partial Public Class F_RSO_Asphalt_prob_
         Next
 
         If Datei_gefunden = 1 Then
-            If Neuer_Dateiname = Vorhandener_Dateiname Then
+            If Neuer_Dateiname = Prog_RDO_RSO_Name Then
                 GoTo Ende
             End If
 
@@ -139,7 +139,7 @@ Partial Public Class F_RSO_Asphalt_prob_
             Laenge_D = Len(Dateiname)
 
             Endung = Mid(Dateiname, Laenge_D - 2, 3)
-            If Mid(Dateiname, Laenge_D - 3, 3) = "SDA" Then GoTo Naechste_Datei
+            If Endung = "SDA" Then GoTo Naechste_Datei
             ' Strips the old project name from the front of each copied file name and puts the new
             ' name in its place. Example: old name "Alt", file "Alt_ErmStatus.ERG", gives
             ' "_ErmStatus.ERG", which is renamed to "Neu_ErmStatus.ERG". Files not starting with
@@ -176,6 +176,7 @@ Ende:
         Dim Laenge_RDO_RSO_Name As Integer
         Dim Laenge_Von_Name As Integer
         Dim Index As Integer
+        Dim Geladen As Boolean = False
 
         'Fenster Instanzen
         Dim M_Progress As New AD_0.F_AD_ProgressBar_  'Progressbarfenster
@@ -424,14 +425,17 @@ Ende:
 
                 End If
 
+                Geladen = True
             End If 'Ende Check MDB
         End If
 
 ' Every path ends here, including cancel and read errors, so the progress window is always closed
 ' and the view reset.
 Ende:
-        Prog_txt_Statusbox = "Substanzbewertung: " & Name_Arbeitsverz & " geladen!" & vbNewLine
-        Statusbox.Text = Prog_txt_Statusbox
+        If Geladen Then
+            Prog_txt_Statusbox = "Substanzbewertung: " & Name_Arbeitsverz & " geladen!" & vbNewLine
+            Statusbox.Text = Prog_txt_Statusbox
+        End If
 
 
         Call AD_RSO_Asphalt_prob_GUI_Ansicht(1)
@@ -522,7 +526,7 @@ Marke_Ende:
         Dim Anz_Aufb As Integer
         Dim KAufbau(1, 5) As Object
         Dim Ind_SDicke_neu As Integer
-        Dim Akt_Dicke As Integer
+        Dim Akt_Dicke As Double
         Dim Prog_SD_Index_max As Integer
 
 
@@ -583,7 +587,7 @@ Marke_Ende:
                 ' The new thickness is the measured value minus the sum of all layers above the
                 ' chosen one, so the layers above keep their thickness. Example: layers 1 and 2
                 ' are 4 and 8 thick, layer 3 is chosen and the measured value is 30, so layer 3
-                ' becomes 30 - 12 = 18. Akt_Dicke is an Integer, so each addition is rounded.
+                ' becomes 30 - 12 = 18. Akt_Dicke is a Double, so fractional thicknesses are kept.
                 For ii = 1 To Ind_SDicke_neu - 1
                     Akt_Dicke += KAufbau(ii, 4)
                 Next
@@ -638,6 +642,7 @@ Marke_Ende:
         Dim temp_Dummy As Integer
 
         Art = Prob_DataGrid_SDicke_Diskr.Columns(e.ColumnIndex).Index
+        If e.RowIndex < 0 Then Exit Sub
         temp_Dummy = Prob_DataGrid_SDicke_Diskr.Rows(e.RowIndex).Index
         Lfd = temp_Dummy
 
@@ -652,6 +657,7 @@ Marke_Ende:
         Dim temp_Dummy As Integer
 
         Art = Prob_DataGrid_Material_Diskr.Columns(e.ColumnIndex).Index
+        If e.RowIndex < 0 Then Exit Sub
         temp_Dummy = Prob_DataGrid_Material_Diskr.Rows(e.RowIndex).Index
         Lfd = temp_Dummy
 
