@@ -160,6 +160,9 @@ Partial Public Class F_RSO_Asphalt_prob_
 
         Dim IDVariChartwert As Long
 
+        ' Without evaluation points the loader fills no first row in the fatigue and thickness grids.
+        If Prog_BerPunkte(0, 0) = 0 Then Exit Sub
+
         'Lokale Variablen aufzählen ...
         akti_SDicke = Str2Val(Prob_Erg_DataGrid_SDicke.Rows(0).Cells(1).Value)
 
