@@ -135,6 +135,9 @@ Public Class F_RSO_Diskr_Vorschau
                 End If
             End If
             If anz_ref = 1 Then
+                ' Without data from the reader there are no mean line coefficients: the chart is
+                ' emptied and nothing else is drawn.
+                If UBound(MDB_y_p_Bez) < 4 Then Prob_Vorschau_chart_MasterE.Series.Clear() : Exit Sub
                 'Statistikkurve :
                 If MDB_Daten_Steif(0, 1) = 1 Or MDB_Daten_Steif(0, 1) = 4 Then
                     ' A single existing series is the "VD" point series, so the mean line goes to
