@@ -165,9 +165,12 @@ Public Class F_RSO_SDicke_AWT_
         Dim VZ_Werte(1) As Double
         Dim Erg(6) As Object
 
-        ' The count comes from SDicke_txt_Anzah_ErfP, set by the last read or evaluation, not from
-        ' SDicke_num_anzP. Grid rows beyond that count are not written.
-        Erg(2) = Str2Val(SDicke_txt_Anzah_ErfP.Text)
+        ' The count comes from SDicke_num_anzP. When it differs from the count of the last read or
+        ' evaluation, the evaluation is run again first so the statistics match the grid.
+        If Str2Val(SDicke_txt_Anzah_ErfP.Text) <> Str2Val(SDicke_num_anzP.Value) Then
+            AusführenToolStripMenuItem_Click(sender, e)
+        End If
+        Erg(2) = Str2Val(SDicke_num_anzP.Value)
         Erg(3) = Str2Val(SDicke_txt_MittelW.Text)
         Erg(4) = Str2Val(SDicke_txt_StandAbw.Text)
         Erg(5) = Str2Val(txt_SDicke_MinQuantil.Text)
@@ -221,8 +224,12 @@ Public Class F_RSO_SDicke_AWT_
                 txt_SDicke_MinQuantil.Text = Erg(6)
 
                 ' This draws the cumulative chart through SelectedIndexChanged. That event fires
-                ' only when the index actually changes.
-                SDicke_Combo_Dia.SelectedIndex = 0
+                ' only when the index actually changes, so the handler is called directly otherwise.
+                If SDicke_Combo_Dia.SelectedIndex = 0 Then
+                    SDicke_Combo_Dia_SelectedIndexChanged(SDicke_Combo_Dia, EventArgs.Empty)
+                Else
+                    SDicke_Combo_Dia.SelectedIndex = 0
+                End If
 
 
             End If
