@@ -51,6 +51,7 @@ Public Class F_RStO_DTV_variabel_bearbeiten_
             ' zeitlichen Abstand zwischen DTV min.- und DTV max.- Vorgabe festlegen 
             Dim deltaJahr As Integer
             deltaJahr = vJahr(2) - vJahr(1)
+            If deltaJahr = 0 Then Exit Sub
 
             Dim Steigerung_proz As Double
             ' Average yearly growth as a compound rate: 1000 in year X and 1210 two years later
