@@ -496,12 +496,15 @@ Partial Public Class F_RStO_main_
         F_NeuDatei.ShowDialog()
         If Prog_Abfrage = 0 Or Prog_Abfrage = 2 Then
             F_NeuDatei.Close()
+            F_NeuDatei.Dispose()
+            F_abfr.Dispose()
             Exit Sub
         End If
         temp_Name = F_NeuDatei.TextBox_Name.Text
         ' No selection (-1) gives method 0, and view 1 then shows no panel. Index 0 gives method
         ' 1.
         temp_ber_Methode = F_NeuDatei.ComboBox_BerMethode.SelectedIndex + 1
+        F_NeuDatei.Dispose()
         '-------
 
         '-----------------------------
@@ -547,9 +550,11 @@ Partial Public Class F_RStO_main_
             '-----Prüfabfrage---------------------------------------------------------------
             F_abfr.ShowDialog()
             If Prog_Abfrage <> 1 Then
+                F_abfr.Dispose()
                 Exit Sub
             End If        'Prog_Abfrage = 1 > OK
         End If
+        F_abfr.Dispose()
 
         ' The reset has to come before the name and method are set, because AD_RStO_GUI_loeschen
         ' blanks RStO_Name. In the other order the new project would lose its name.
