@@ -70,7 +70,7 @@ Partial Public Class F_RStO_main_
             Next
         Next
         If Pos = 1 Then
-            If neu_Name = Abfrage Then GoTo Raus
+            If neu_Name = RStO_Name Then GoTo Raus
             Prog_Abfrage = 0 'für ganz Schließen
             '               Für SN Sprache: sn = 1
             '               Für ENG Sprache: sn = 2
@@ -422,7 +422,7 @@ Raus:
                         End If
                         If i >= Value Then ' Datenblatt ab 20.. beginnen
                             ' Years past the last period are computed but not written.
-                            If i - Value <= Anz_ND - 1 Then
+                            If i - Value + 1 <= Anz_ND - 1 Then
                                 DataGrid_B.Rows(i - Value + 1).Cells(2).Value = Round(DTVx, 0)
                             End If
                         End If
