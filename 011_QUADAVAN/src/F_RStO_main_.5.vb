@@ -183,7 +183,7 @@ Partial Public Class F_RStO_main_
 
         ' A zero thickness counts as missing. The factor value fields below are not checked and
         ' may be 0.
-        i = RStO_txt_ADicke.Text
+        i = Str2Val(RStO_txt_ADicke.Text)
         If i = 0 Then GoTo lbl_Warnung
         ZALDETEC_RStO_MinDicke(3) = i
 
