@@ -34,8 +34,8 @@ Public Class F_RStO_qBM_
         End Select
         '########################
         RadioButton1.Checked = 1
-        ' Only exact matches of the stored factor move the selection; any other value, including a
-        ' computed one, leaves RadioButton1 checked.
+        ' Exact matches of the stored factor select the road class; any other positive value is
+        ' taken as computed from an axle load distribution.
         If Prog_Para_VB(8) = 0.33 Then RadioButton1.Checked = 1
         If Prog_Para_VB(8) = 0.25 Then RadioButton2.Checked = 1
         If Prog_Para_VB(8) = 0.23 Then RadioButton3.Checked = 1
@@ -48,12 +48,18 @@ Public Class F_RStO_qBM_
             combo_H_ALK.Items.Add(H_ALK(code, 0, 0))
         Next
         combo_H_ALK.Enabled = 0
+        ' A computed factor checks option 4 after the list is disabled, so its handler enables it.
+        If Prog_Para_VB(8) > 0 And Prog_Para_VB(8) <> 0.33 And Prog_Para_VB(8) <> 0.25 And Prog_Para_VB(8) <> 0.23 Then
+            RadioButton4.Checked = 1
+            TextBox4.Text = Prog_Para_VB(8).ToString("n3")
+        End If
         '##################
     End Sub
 
     Private Sub Button_OK_Click(sender As Object, e As EventArgs) Handles Button_OK.Click
         ' Only set on OK; closing the form any other way leaves Prog_Abfrage and Prog_Para_VB(8)
         ' untouched.
+        If RadioButton4.Checked = True And TextBox4.Text.Trim() = "" Then Exit Sub
         Prog_Abfrage = 1
         If RadioButton1.Checked = True Then Prog_Para_VB(8) = Str2Val(TextBox1.Text)
         If RadioButton2.Checked = True Then Prog_Para_VB(8) = Str2Val(TextBox2.Text)
