@@ -160,6 +160,9 @@ Module QUADAVAN_Asphalt_Ber
 
 
 Error_raus:
+        If Err.Number <> 0 Then
+            MsgBox("Fehler bei der Schichtdickenanpassung: " & Err.Description)
+        End If
 
     End Sub
 
@@ -179,6 +182,8 @@ Error_raus:
         Dim temp_form As New AD_0.F_AD_ProgressBar_
         Dim i As Integer
         Dim temp_cc As Integer = 0
+
+        On Error GoTo Ausgabe_fehler
 
         temp_form.Label_ProgBar.Text = ("Anpassung Schichtdicke")
         temp_form.ProgBar.Value = 0
@@ -256,6 +261,7 @@ Error_raus:
         Next
         temp_BerPunkte(0, 0) = Prog_BerPunkte(0, 0)
         temp_BerPunkte(0, 1) = Prog_BerPunkte(0, 1)
+        temp_BerPunkte(0, 2) = Prog_BerPunkte(0, 2)
 
         ' Iterationsindex - temp_i
         Dim temp_i_ind, temp_row_rso As Integer
@@ -400,6 +406,7 @@ Ausgabe_negativ:
 
         temp_BerPunkte_Dicke(0, 0) = temp_BerPunkte(0, 0)
         temp_BerPunkte_Dicke(0, 1) = temp_BerPunkte(0, 1)
+        temp_BerPunkte_Dicke(0, 2) = temp_BerPunkte(0, 2)
 
         ' Column 1 is re-matched to a sublayer of the new Prog_Aufbau by depth. ASP matches a
         ' layer bottom, HGT the bottom of the row above. Planum goes to the last row, SoB to the
@@ -486,14 +493,19 @@ Ausgabe_negativ:
         Application.DoEvents()
 
 
-        ' temp_i_ind is only reset before the jump at the limit check, so the loop ends only once
-        ' the largest fatigue value is within temp_maxErmStatus.
-        If temp_i_ind = 1 Then
+        ' temp_i_ind is only reset before the jump at the limit check, so the loop ends once
+        ' the largest fatigue value is within temp_maxErmStatus or after 50 passes.
+        If temp_i_ind = 1 And temp_cc < 50 Then
             GoTo Ausgabe_negativ
         End If
 
 Ausgabe_raus:
         temp_form.Close()
+        Exit Sub
+
+Ausgabe_fehler:
+        temp_form.Close()
+        Err.Raise(Err.Number, Err.Source, Err.Description)
 
     End Sub
 
