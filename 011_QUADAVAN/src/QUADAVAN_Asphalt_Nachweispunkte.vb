@@ -51,7 +51,7 @@ Module QUADAVAN_Asphalt_Nachweispunkte
             Dim Tiefe As Double = RDO_NP_Punkte(i, 4)
             ' Column 5 minus column 4 gives the layer's top depth. If they are 12 and 4, a depth
             ' of 8 is marked Oberseite.
-            If Tiefe = RDO_Aufbau(RDO_NP_Punkte(i, 1), 5) - RDO_Aufbau(RDO_NP_Punkte(i, 1), 4) Then 'Aufbaubeginn
+            If CDec(Tiefe) = CDec(RDO_Aufbau(RDO_NP_Punkte(i, 1), 5)) - CDec(RDO_Aufbau(RDO_NP_Punkte(i, 1), 4)) Then 'Aufbaubeginn
                 RDO_Asphalt.NP_DataGrid_BE_Punkte.Rows(i - 1).Cells(4).Value = "Oberseite"            'Oberseite
             End If
             ' This is checked after Oberseite, so a point matching both is marked Unterseite.
@@ -69,5 +69,6 @@ FehlerButton:
         RDO_Asphalt.NP_Num_BEPunkte.Value = 0
 Label10:
         RDO_Asphalt.ShowDialog()
+        RDO_Asphalt.Dispose()
     End Sub
 End Module
