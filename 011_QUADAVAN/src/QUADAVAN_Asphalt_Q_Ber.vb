@@ -160,8 +160,8 @@ Module QUADAVAN_Asphalt_Q_Ber
             F_RDO_Asphalt_Q_main.RDO_Q_Vorschau_QV_chart_VertFunktion.Series(0).Points.AddXY(temp_VertPunkt, temp_dVert)
         Next temp_Iter
 
-        F_RDO_Asphalt_Q_main.RDO_Q_Vorschau_QV_chart_VertFunktion.ChartAreas(0).AxisX.Minimum = -50
-        F_RDO_Asphalt_Q_main.RDO_Q_Vorschau_QV_chart_VertFunktion.ChartAreas(0).AxisX.Maximum = +50
+        F_RDO_Asphalt_Q_main.RDO_Q_Vorschau_QV_chart_VertFunktion.ChartAreas(0).AxisX.Minimum = Min(-50, Temp_KL_Punkt)
+        F_RDO_Asphalt_Q_main.RDO_Q_Vorschau_QV_chart_VertFunktion.ChartAreas(0).AxisX.Maximum = Max(+50, -Temp_KL_Punkt)
         F_RDO_Asphalt_Q_main.RDO_Q_Vorschau_QV_chart_VertFunktion.ChartAreas(0).AxisY.Minimum = 0
         F_RDO_Asphalt_Q_main.RDO_Q_Vorschau_QV_chart_VertFunktion.ChartAreas(0).AxisY.Maximum = 1
         F_RDO_Asphalt_Q_main.RDO_Q_Vorschau_QV_txt_Abst1Kl.Text = CStr(Temp_KL_Punkt)
@@ -373,6 +373,12 @@ Module QUADAVAN_Asphalt_Q_Ber
                     Application.DoEvents()
                 End If
             Loop While Thread_Ber.IsAlive = True
+            If Mod_0.Prog_Error <> 0 Then
+                MessageBox.Show("Fehler bei Berechnung der Beanspruchungen!")
+                temp_Error = 1
+                Progress_Add.Close()
+                Exit Sub
+            End If
 
             Progress_Add.ProgressBar.Value = 0
             Progress_Add.Status.Text = "0"
@@ -438,6 +444,11 @@ Module QUADAVAN_Asphalt_Q_Ber
                 Application.DoEvents()
             End If
         Loop While Thread_Erm.IsAlive = True
+        If Mod_0.Prog_Error <> 0 Then
+            temp_Error = 1
+            Progress_Add.Close()
+            Exit Sub
+        End If
 
         Progress_Add.ProgressBar.Value = 0
         Progress_Add.Status.Text = "0"
@@ -815,14 +826,19 @@ Module QUADAVAN_Asphalt_Q_Ber
         temp_Fertig = 0
 
         ' Temperaturen parallel verarbeiten lassen:
-        Parallel.For(1, Aufrufzähler + 1, Sub(Iter_T As Integer)
-                                              temp_Fehler = AD_MLT.AD_MLT_SPP.AD_MLT_SPP_BerBeanspruch(Iter_T, Mod_1.Prog_Aufbau, Mod_1.Prog_Para_BerOpt, Mod_1.Prog_TOF_zuord, Mod_2.H_T_ncT, Mod_2.H_T_RDO, Mod_1.RDO_Q_KoordKn, Mod_2.Para_ncT_TG, Mod_2.Para_RDO09_TG, Mod_3.MDB_Daten_Steif, Mod_1.Prog_SModul_MDB, Mod_1.Prog_Para_KontaktSp)
-                                              If temp_Fehler <> 0 Then
-                                                  Iter_T = Aufrufzähler + 1
+        Parallel.For(1, Aufrufzähler + 1, Sub(Iter_T As Integer, temp_Schleife As ParallelLoopState)
+                                              Dim temp_Fehler_T As Integer = AD_MLT.AD_MLT_SPP.AD_MLT_SPP_BerBeanspruch(Iter_T, Mod_1.Prog_Aufbau, Mod_1.Prog_Para_BerOpt, Mod_1.Prog_TOF_zuord, Mod_2.H_T_ncT, Mod_2.H_T_RDO, Mod_1.RDO_Q_KoordKn, Mod_2.Para_ncT_TG, Mod_2.Para_RDO09_TG, Mod_3.MDB_Daten_Steif, Mod_1.Prog_SModul_MDB, Mod_1.Prog_Para_KontaktSp)
+                                              If temp_Fehler_T <> 0 Then
+                                                  temp_Fehler = temp_Fehler_T
+                                                  temp_Schleife.Stop()
                                               End If
-                                              temp_Fertig = temp_Fertig + 1
-                                              Mod_0.Prog_Progress = temp_Fertig / Aufrufzähler * 100
+                                              Mod_0.Prog_Progress = Threading.Interlocked.Increment(temp_Fertig) / Aufrufzähler * 100
                                           End Sub)
+
+        If temp_Fehler <> 0 Then
+            Mod_0.Prog_Error = temp_Fehler
+            Exit Sub
+        End If
 
         ' Überleitung in globales Array:
         Mod_1.RDO_Q_Daten_Ber_10t = AD_MLT.AD_MLT_SPP.MLT_SPP_Daten_Ber_10t
@@ -839,9 +855,10 @@ Module QUADAVAN_Asphalt_Q_Ber
 
         QUADAVAN_Erm.QUADAVAN_Q_NZ_berechnen(Mod_1.RDO_Q_Daten_Ber_10t, Mod_1.RDO_Q_Daten_T, Mod_1.RDO_Q_KoordKn, Mod_1.Prog_Aufbau, Mod_1.Prog_DTV_variabel, Mod_1.Prog_Para_VB, Mod_2.H_ALK, Mod_2.H_T_ncT, Mod_2.H_T_RDO, Mod_3.MDB_Daten_Steif, Mod_3.MDB_Daten_Ermued, Mod_3.MDB_Daten_Kaelte, Mod_1.Prog_Para_RDO_RSO, Mod_1.Prog_Para_BerOpt, Mod_1.Prog_TOF_zuord, Mod_1.RDO_Q_AF, Mod_1.Prog_RDO_Erg, temp_Error)
 
-        ' A non-zero error only shows a message from this background thread.
-        ' QUADAVAN_Asphalt_Q_Berechnung still goes on to saving and to the distribution step.
+        ' A non-zero error shows a message from this background thread and is passed on in
+        ' Mod_0.Prog_Error, so QUADAVAN_Asphalt_Q_Berechnung stops before saving.
         If temp_Error <> 0 Then
+            Mod_0.Prog_Error = temp_Error
             MessageBox.Show("Fehler bei Berechnung Ermüdungsstatus! Ermüdungsfunktion prüfen!")
         End If
     End Sub
@@ -1004,7 +1021,11 @@ Module QUADAVAN_Asphalt_Q_Ber
         ' empty.
         On Error GoTo Error_Zeichnen
 
+        Dim temp_AltesBild As Image = F_RDO_Q_Main.PicBox_RDO_Q_Erg.Image
         F_RDO_Q_Main.PicBox_RDO_Q_Erg.Image = Nothing
+        If temp_AltesBild IsNot Nothing Then
+            temp_AltesBild.Dispose()
+        End If
 
         If Prog_RDO_RSO_Name <> "" Then
             If Mod_1.RDO_Q_KoordKn(0, 0) <> Nothing Then
@@ -1130,6 +1151,12 @@ Module QUADAVAN_Asphalt_Q_Ber
 
                 F_RDO_Q_Main.PicBox_RDO_Q_Erg.Image = Bild
                 G.Dispose()
+                Bild_HModell.Dispose()
+                Bild_Skala.Dispose()
+                Bild_Legende.Dispose()
+                bePen.Dispose()
+                beBrush.Dispose()
+                beBrushES.Dispose()
 
             End If
         End If
@@ -1285,6 +1312,9 @@ Error_Zeichnen:
             Next
         End If
 
+        G.Dispose()
+        bePen.Dispose()
+        beBrush.Dispose()
         Return Bild
     End Function
 
@@ -1464,6 +1494,10 @@ Error_Zeichnen:
         G.DrawLine(P, CInt(500 * temp_Skallierung), 12, CInt(500 * temp_Skallierung), 28)
         G.DrawString("500", SkalaFont, SkalaBrush, CInt(500 * temp_Skallierung) - 15, 35)
 
+        G.Dispose()
+        P.Dispose()
+        SkalaFont.Dispose()
+        SkalaBrush.Dispose()
         Return Bild
 
     End Function
@@ -1534,6 +1568,11 @@ Error_Zeichnen:
         G.DrawString("0", LegendenFont, LegendeBrush, 210, 65)
         G.DrawString(Leg_max.ToString("n4"), LegendenFont, LegendeBrush, 380, 65)
 
+        G.Dispose()
+        P.Dispose()
+        PB.Dispose()
+        LegendenFont.Dispose()
+        LegendeBrush.Dispose()
         Return Bild
 
 
@@ -1668,6 +1707,7 @@ Error_Zeichnen:
                 Zielname = .FileName
             End If
         End With
+        Zielname_BM.Dispose()
 
         If Zielname <> "" Then
 
@@ -1688,7 +1728,9 @@ Error_Zeichnen:
             ' Inhalt der Bildbox übernehmen:
             F_RDO_Asphalt_Q_main.PicBox_RDO_Q_Erg.DrawToBitmap(Bild, New Rectangle(0, 0, Bildgröße_x, Bildgröße_y))
             ' Grafik speichern
-            Bild.Save(Zielname)
+            Bild.Save(Zielname, System.Drawing.Imaging.ImageFormat.Bmp)
+            G.Dispose()
+            Bild.Dispose()
 
         End If
     End Sub
