@@ -202,6 +202,8 @@ Module QUADAVAN_Asphalt_Q_KAufbau
         Dim Pfad As String
         Dim myBitmap As New Bitmap(550, 550)
         Dim g As Graphics = Graphics.FromImage(myBitmap)
+        g.Dispose()
+        myBitmap.Dispose()
 
 
         ' Nothing is drawn while no structure is stored.
@@ -233,14 +235,17 @@ Module QUADAVAN_Asphalt_Q_KAufbau
             Pfad = AD_0.Mod_0.Prog_Projekt_Pfad
             ' The image is saved only when a structure name is set. Without a name the preview is
             ' cleared and no file is written.
+            Dim Vorschau_alt As Image = F_RDO_Asphalt_Q_main.Picbox_Vorschau.Image
             If AD_0.Mod_1.Prog_RDO_RSO_Name = "" Then
                 F_RDO_Asphalt_Q_main.Picbox_Vorschau.Image = Nothing
+                myBitmap.Dispose()
             Else
                 ' The file path is <project>\RDO\<name>\<name>.bmp.
                 Pfad = AD_0.Mod_0.Prog_Projekt_Pfad & "RDO\" & AD_0.Mod_1.Prog_RDO_RSO_Name & "\" & AD_0.Mod_1.Prog_RDO_RSO_Name & ".bmp"
                 myBitmap.Save(Pfad.Replace("\", "/"))
                 F_RDO_Asphalt_Q_main.Picbox_Vorschau.Image = myBitmap
             End If
+            If Vorschau_alt IsNot Nothing AndAlso Vorschau_alt IsNot myBitmap Then Vorschau_alt.Dispose()
         End If
     End Sub
     Public Sub QUADAVAN_Asphalt_Q_SubSModell_uebernehmen(ByRef F_RDO_Asphalt_Q_main As F_RDO_Asphalt_Q_main_)
@@ -463,7 +468,8 @@ Module QUADAVAN_Asphalt_Q_KAufbau
         For i As Integer = 1 To Zeilen - 1
 
             temp_Mat = temp_Dicke(i, 2)
-            For temp_index As Object = 1 To AD_0.Mod_3.MDB_Daten_Steif(0, 0)
+            temp_Nummer = 0
+            For temp_index As Object = 1 To AD_0.Mod_3.MDB_Daten_Kosten(0, 0)
                 If AD_0.Mod_3.MDB_Daten_Kosten(temp_index, 1) = temp_Mat Then
                     temp_Nummer = temp_index
                     Exit For
@@ -472,7 +478,7 @@ Module QUADAVAN_Asphalt_Q_KAufbau
 
             temp_Dicke_Ist = temp_Dicke(i, 4)
             ' A minimum of 0 in column 5 means the material has no minimum thickness.
-            If AD_0.Mod_3.MDB_Daten_Kosten(temp_Nummer, 5) <> 0 Then
+            If temp_Nummer > 0 AndAlso AD_0.Mod_3.MDB_Daten_Kosten(temp_Nummer, 5) <> 0 Then
                 If temp_Dicke_Ist < AD_0.Mod_3.MDB_Daten_Kosten(temp_Nummer, 5) Then
                     temp_Meldung = ""
                     ' Language 1 gives a German message and 2 an English one. Any other value
@@ -495,6 +501,7 @@ Module QUADAVAN_Asphalt_Q_KAufbau
                 End If
             End If
         Next
+        F_AD_Hinweis.Dispose()
     End Sub
 
 End Module
