@@ -59,7 +59,7 @@ Partial Public Class QUADAVAN_DV
             ' Every field read by such a scan must end with a tab. Only the last field of a line
             ' is read without one.
             Do While Line_Input <> vbTab
-                Line_Input = Mid(str_data(iLine), iChar, 1)
+                Line_Input = str_data(iLine).Chars(iChar - 1)
                 iChar = iChar + 1
             Loop
             ' The scan leaves iChar one past the tab, so the first field is iChar - 2 characters
@@ -74,7 +74,7 @@ Partial Public Class QUADAVAN_DV
             iCS = iChar
             Line_Input = ""
             Do While Line_Input <> vbTab
-                Line_Input = Mid(str_data(iLine), iChar, 1)
+                Line_Input = str_data(iLine).Chars(iChar - 1)
                 iChar = iChar + 1
             Loop
             Dim oo As String
@@ -87,7 +87,7 @@ Partial Public Class QUADAVAN_DV
             iCS = iChar
             Line_Input = ""
             Do While Line_Input <> vbTab
-                Line_Input = Mid(str_data(iLine), iChar, 1)
+                Line_Input = str_data(iLine).Chars(iChar - 1)
                 iChar = iChar + 1
             Loop
             dblGew = Str2Val(Mid(str_data(iLine), iCS, iChar - iCS - 1))
@@ -96,7 +96,7 @@ Partial Public Class QUADAVAN_DV
             iCS = iChar
             Line_Input = ""
             Do While Line_Input <> vbTab
-                Line_Input = Mid(str_data(iLine), iChar, 1)
+                Line_Input = str_data(iLine).Chars(iChar - 1)
                 iChar = iChar + 1
             Loop
             oo = Mid(str_data(iLine), iCS, iChar - iCS - 1)
@@ -105,7 +105,7 @@ Partial Public Class QUADAVAN_DV
             iCS = iChar
             Line_Input = ""
             Do While Line_Input <> vbTab
-                Line_Input = Mid(str_data(iLine), iChar, 1)
+                Line_Input = str_data(iLine).Chars(iChar - 1)
                 iChar = iChar + 1
             Loop
             Dim lngGew As Long
@@ -116,7 +116,7 @@ Partial Public Class QUADAVAN_DV
             iCS = iChar
             Line_Input = ""
             Do While Line_Input <> vbTab
-                Line_Input = Mid(str_data(iLine), iChar, 1)
+                Line_Input = str_data(iLine).Chars(iChar - 1)
                 iChar = iChar + 1
             Loop
             dblGew = Str2Val(Mid(str_data(iLine), iCS, iChar - iCS - 1))
@@ -126,7 +126,7 @@ Partial Public Class QUADAVAN_DV
             iCS = iChar
             Line_Input = ""
             Do While Line_Input <> vbTab
-                Line_Input = Mid(str_data(iLine), iChar, 1)
+                Line_Input = str_data(iLine).Chars(iChar - 1)
                 iChar = iChar + 1
             Loop
             dblGew = Str2Val(Mid(str_data(iLine), iCS, iChar - iCS - 1))
@@ -136,7 +136,7 @@ Partial Public Class QUADAVAN_DV
             iCS = iChar
             Line_Input = ""
             Do While Line_Input <> vbTab
-                Line_Input = Mid(str_data(iLine), iChar, 1)
+                Line_Input = str_data(iLine).Chars(iChar - 1)
                 iChar = iChar + 1
             Loop
             dblGew = Str2Val(Mid(str_data(iLine), iCS, iChar - iCS - 1))
@@ -146,7 +146,7 @@ Partial Public Class QUADAVAN_DV
             iCS = iChar
             Line_Input = ""
             Do While Line_Input <> vbTab
-                Line_Input = Mid(str_data(iLine), iChar, 1)
+                Line_Input = str_data(iLine).Chars(iChar - 1)
                 iChar = iChar + 1
             Loop
             dblGew = Str2Val(Mid(str_data(iLine), iCS, iChar - iCS - 1))
@@ -156,7 +156,7 @@ Partial Public Class QUADAVAN_DV
             iCS = iChar
             Line_Input = ""
             Do While Line_Input <> vbTab
-                Line_Input = Mid(str_data(iLine), iChar, 1)
+                Line_Input = str_data(iLine).Chars(iChar - 1)
                 iChar = iChar + 1
             Loop
             dblGew = Str2Val(Mid(str_data(iLine), iCS, iChar - iCS - 1))
@@ -166,7 +166,7 @@ Partial Public Class QUADAVAN_DV
             iCS = iChar
             Line_Input = ""
             Do While Line_Input <> vbTab
-                Line_Input = Mid(str_data(iLine), iChar, 1)
+                Line_Input = str_data(iLine).Chars(iChar - 1)
                 iChar = iChar + 1
             Loop
             dblGew = Str2Val(Mid(str_data(iLine), iCS, iChar - iCS - 1))
@@ -176,7 +176,7 @@ Partial Public Class QUADAVAN_DV
             iCS = iChar
             Line_Input = ""
             Do While Line_Input <> vbTab
-                Line_Input = Mid(str_data(iLine), iChar, 1)
+                Line_Input = str_data(iLine).Chars(iChar - 1)
                 iChar = iChar + 1
             Loop
             anzGew = Str2Val(Mid(str_data(iLine), iCS, iChar - iCS - 1))
@@ -194,7 +194,7 @@ Partial Public Class QUADAVAN_DV
                 iCS = iChar
                 Line_Input = ""
                 Do While Line_Input <> vbTab
-                    Line_Input = Mid(str_data(iLine), iChar, 1)
+                    Line_Input = str_data(iLine).Chars(iChar - 1)
                     iChar = iChar + 1
                 Loop
                 k = k + 1
@@ -208,7 +208,7 @@ Partial Public Class QUADAVAN_DV
                 iCS = iChar
                 Line_Input = ""
                 Do While Line_Input <> vbTab
-                    Line_Input = Mid(str_data(iLine), iChar, 1)
+                    Line_Input = str_data(iLine).Chars(iChar - 1)
                     iChar = iChar + 1
                 Loop
                 k = k + 1
@@ -224,7 +224,7 @@ Partial Public Class QUADAVAN_DV
                 iCS = iChar
                 Line_Input = ""
                 Do While Line_Input <> vbTab
-                    Line_Input = Mid(str_data(iLine), iChar, 1)
+                    Line_Input = str_data(iLine).Chars(iChar - 1)
                     iChar = iChar + 1
                 Loop
                 k = k + 1
@@ -241,7 +241,7 @@ Partial Public Class QUADAVAN_DV
             iCS = iChar
             Line_Input = ""
             Do While Line_Input <> vbTab
-                Line_Input = Mid(str_data(iLine), iChar, 1)
+                Line_Input = str_data(iLine).Chars(iChar - 1)
                 iChar = iChar + 1
             Loop
             anzGew = Str2Val(Mid(str_data(iLine), iCS, iChar - iCS - 1))
@@ -251,7 +251,7 @@ Partial Public Class QUADAVAN_DV
             iCS = iChar
             Line_Input = ""
             Do While Line_Input <> vbTab
-                Line_Input = Mid(str_data(iLine), iChar, 1)
+                Line_Input = str_data(iLine).Chars(iChar - 1)
                 iChar = iChar + 1
             Loop
             anzGew = Str2Val(Mid(str_data(iLine), iCS, iChar - iCS - 1))
