@@ -42,7 +42,7 @@ Partial Public Class QUADAVAN_DV
             ' Index (1, 0) flags more than one module; with one module or fewer the array still
             ' gets columns up to 4.
             If Modul_anz > 1 Then
-                ReDim temp_RDO_Q_Gen_QV(1, Modul_anz)
+                ReDim temp_RDO_Q_Gen_QV(1, Math.Max(Modul_anz, 4))
                 temp_RDO_Q_Gen_QV(1, 0) = 1
             Else
                 ReDim temp_RDO_Q_Gen_QV(1, 4)
