@@ -136,7 +136,7 @@ Partial Public Class QUADAVAN_DV
         Liste_Ber(7) = "1-    ID" + vbNewLine
         Liste_Ber(8) = "2-    ncT oder RDO" + vbNewLine
         Liste_Ber(9) = "3-    TOF" + vbNewLine
-        Liste_Ber(8) = "4-    ALK" + vbNewLine
+        Liste_Ber(9) = Liste_Ber(9) + "4-    ALK" + vbNewLine
         Liste_Ber(10) = "5-    Schicht.-Nr." + vbNewLine
         Liste_Ber(11) = "6-    Schichtdicke" + vbNewLine
         Liste_Ber(12) = "7-    Materialbezeichnung" + vbNewLine
