@@ -66,6 +66,7 @@ Partial Public Class QUADAVAN_DV
                 ' The scan stops only on a tab. Every row must hold all the tabs this block
                 ' expects.
                 While txt <> vbTab
+                    If temp1 > Len(temp_text(pos_in_File)) Then Err.Raise(5)
                     txt = Mid$(temp_text(pos_in_File), temp1, 1) : temp1 += 1
                 End While
                 ' After the scan, temp1 points one past the tab, so temp1 - 2 is the field length.
@@ -76,6 +77,7 @@ Partial Public Class QUADAVAN_DV
                 Dim pos_temp1 As Integer = CInt(temp1)
                 txt = ""
                 While txt <> vbTab
+                    If temp1 > Len(temp_text(pos_in_File)) Then Err.Raise(5)
                     txt = Mid$(temp_text(pos_in_File), temp1, 1) : temp1 += 1
                 End While
                 ' Start is the column after the previous tab, and the length drops the closing
@@ -85,6 +87,7 @@ Partial Public Class QUADAVAN_DV
                 pos_temp1 = CInt(temp1)
                 txt = ""
                 While txt <> vbTab
+                    If temp1 > Len(temp_text(pos_in_File)) Then Err.Raise(5)
                     txt = Mid$(temp_text(pos_in_File), temp1, 1) : temp1 += 1
                 End While
                 temp_Prog_Aufbau(zaehler1, 3) = Mid$(temp_text(pos_in_File), pos_temp1, temp1 - pos_temp1 - 1)
@@ -92,6 +95,7 @@ Partial Public Class QUADAVAN_DV
                 pos_temp1 = CInt(temp1)
                 txt = ""
                 While txt <> vbTab
+                    If temp1 > Len(temp_text(pos_in_File)) Then Err.Raise(5)
                     txt = Mid$(temp_text(pos_in_File), temp1, 1) : temp1 += 1
                 End While
                 temp_Prog_Aufbau(zaehler1, 4) = Str2Val(Mid$(temp_text(pos_in_File), pos_temp1, temp1 - pos_temp1 - 1))
@@ -99,6 +103,7 @@ Partial Public Class QUADAVAN_DV
                 pos_temp1 = CInt(temp1)
                 txt = ""
                 While txt <> vbTab
+                    If temp1 > Len(temp_text(pos_in_File)) Then Err.Raise(5)
                     txt = Mid$(temp_text(pos_in_File), temp1, 1) : temp1 += 1
                 End While
                 temp_Prog_Aufbau(zaehler1, 5) = Str2Val(Mid$(temp_text(pos_in_File), pos_temp1, temp1 - pos_temp1 - 1))
@@ -106,9 +111,10 @@ Partial Public Class QUADAVAN_DV
                 pos_temp1 = CInt(temp1)
                 txt = ""
                 While txt <> vbTab
+                    If temp1 > Len(temp_text(pos_in_File)) Then Err.Raise(5)
                     txt = Mid$(temp_text(pos_in_File), temp1, 1) : temp1 += 1
                 End While
-                temp_Prog_Aufbau(zaehler1, 6) = Str2Val(Mid$(temp_text(pos_in_File), pos_temp1, temp1 - pos_temp1))
+                temp_Prog_Aufbau(zaehler1, 6) = Str2Val(Mid$(temp_text(pos_in_File), pos_temp1, temp1 - pos_temp1 - 1))
                 ' The last field is up to 10 characters after the final tab.
                 temp_Prog_Aufbau(zaehler1, 7) = Str2Val(Mid$(temp_text(pos_in_File), temp1, 10))
             Next
