@@ -36,12 +36,18 @@ Partial Public Class QUADAVAN_DV
         'SINGLE_MODE
         temp_Verz = Prog_Projekt_Pfad + "RDO\"
         ' The first count covers RDO\; the second adds RDO-P\.
+        temp_Anz_Dtn = 0
         temp_DirList = System.IO.Directory.GetDirectories(temp_Verz)
-        temp_Anz_Dtn = temp_DirList.Count
+        For Each temp_Zaehlverz As String In temp_DirList
+            temp_Anz_Dtn = temp_Anz_Dtn + System.IO.Directory.GetFiles(temp_Zaehlverz, "*.DIM").Length
+        Next
         temp_DirList = System.IO.Directory.GetDirectories(Prog_Projekt_Pfad + "RDO-P\")
-        temp_Anz_Dtn = temp_Anz_Dtn + temp_DirList.Count
-        ' Rows are sized by the number of analysis folders in both trees, before any file is read.
-        ' Row 0, column 0 holds that folder count, and rows 1 to j hold the accepted files. Files
+        For Each temp_Zaehlverz As String In temp_DirList
+            temp_Anz_Dtn = temp_Anz_Dtn + System.IO.Directory.GetFiles(temp_Zaehlverz, "*.PRB").Length
+        Next
+        ' Rows are sized by the number of matching files in the analysis folders of both trees,
+        ' before any file is read.
+        ' Row 0, column 0 holds that file count, and rows 1 to j hold the accepted files. Files
         ' that are skipped leave empty rows at the end.
         ReDim temp_RDO_RSO_Auswahl(temp_Anz_Dtn, 4)
         temp_RDO_RSO_Auswahl(0, 0) = temp_Anz_Dtn
