@@ -342,7 +342,7 @@ Partial Public Class QUADAVAN_Erm
                                                  temp_Fehler = 1
                                                  i = Zaehler + 1
                                              Else
-                                                 temp_complete += 1
+                                                 System.Threading.Interlocked.Increment(temp_complete)
                                                  ERM_Progress = (temp_complete / Zaehler) * 100
                                              End If
 
@@ -381,7 +381,7 @@ Partial Public Class QUADAVAN_Erm
                                                  temp_Fehler = 1
                                                  i = Zaehler + 1
                                              Else
-                                                 temp_complete += 1
+                                                 System.Threading.Interlocked.Increment(temp_complete)
                                                  ERM_Progress = (temp_complete / Zaehler) * 100
                                              End If
                                          End Sub)
@@ -417,7 +417,7 @@ Partial Public Class QUADAVAN_Erm
                                                  temp_Fehler = 1
                                                  i = Zaehler + 1
                                              Else
-                                                 temp_complete += 1
+                                                 System.Threading.Interlocked.Increment(temp_complete)
                                                  ERM_Progress = (temp_complete / Zaehler) * 100
                                              End If
 
@@ -870,7 +870,7 @@ Partial Public Class QUADAVAN_Erm
                         temp_RDO_Erg(0, ij, 1) = DTV_Nutzungsdauer
                     Else
                         'Wenn die Erreichung eines Sollindikators (=1) nicht genau zum Ende des Jahres statt findet, werden die Nachkommastellen noch berechnet.
-                        temp_RDO_Erg(0, ij, 1) = DTV_Nutzungsdauer - 1 + ((temp_RDO_Erg(0, ij, 2) - (zaehler - DTV_Flugbewegungen(CInt(DTV_Nutzungsdauer)))) / DTV_Flugbewegungen(CInt(DTV_Nutzungsdauer)))
+                        temp_RDO_Erg(0, ij, 1) = DTV_Nutzungsdauer - 1 + ((1 - temp_RDO_Erg(CInt(DTV_Nutzungsdauer) - 1, ij, 2) / 100) / (temp_Schaden - temp_RDO_Erg(CInt(DTV_Nutzungsdauer) - 1, ij, 2) / 100))
                     End If
                 End If
             Next
@@ -1509,7 +1509,7 @@ Partial Public Class QUADAVAN_Erm
                         temp_RDO_Erg(0, ij, 1) = temp_BZ
                     Else
                         'Wenn die Erreichung eines Sollindikators (=1) nicht genau zum Ende des Jahres statt findet, werden die Nachkommastellen noch berechnet.
-                        temp_RDO_Erg(0, ij, 1) = temp_BZ - 1 + ((temp_RDO_Erg(0, ij, 2) - (temp_Flugbewegungen - Flugbewegungen(CInt(temp_BZ)))) / (Flugbewegungen(CInt(temp_BZ))))
+                        temp_RDO_Erg(0, ij, 1) = temp_BZ - 1 + ((1 - temp_RDO_Erg(CInt(temp_BZ) - 1, ij, 2) / 100) / (temp_Minersumme - temp_RDO_Erg(CInt(temp_BZ) - 1, ij, 2) / 100))
                     End If
                 End If
 
