@@ -133,7 +133,7 @@ Public Class QUADAVAN_RSO_AF
                     If ir = 3 Then
                         temp_max_AusfW = 20
                     End If
-                    F_RSO_AF_det.Close()
+                    F_RSO_AF_prob.Close()
                 Else
                     QUADAVAN_RSO_AF_Aufbau = 0
                     GoTo Exit_QUADAVAN_RSO_AF_Aufbau
@@ -327,6 +327,11 @@ Public Class QUADAVAN_RSO_AF
 
 ' Every GoTo lands here with the result at 0.
 Exit_QUADAVAN_RSO_AF_Aufbau:
+        F_RSO_AF_det.Dispose()
+        F_RSO_AF_prob.Dispose()
+        F_RSO_Auswahl_AF_ASP.Dispose()
+        F_RDO_F_ASP.Dispose()
+        F_RDO_AF_harmonisiert.Dispose()
         Return QUADAVAN_RSO_AF_Aufbau
 
 
