@@ -61,6 +61,7 @@ Public Class QUADAVAN_RSO_Allg
                 Prog_Sprache(5) = "probabilistic"
         End Select
 
+        Try
         With Form_Datei_oeffnen
             ' Start from an empty grid. Zeile counts the rows added below.
             .DataGrid_Datei.RowCount = 0
@@ -346,6 +347,9 @@ Public Class QUADAVAN_RSO_Allg
                 .Close()
             End If
         End With
+        Finally
+            Form_Datei_oeffnen.Dispose()
+        End Try
         Exit Sub
 
     End Sub
