@@ -94,6 +94,7 @@ Public Class F_VA_MWD_Daten_aus_txt_
                 If String3 = String2 Then TextInt = TextInt + 1     'Anzahl Trennzeichen ermitteln."Zeilenumbruch" - bedeutet, Datei hat Versuchsdaten im txt-Format
             Next i
             'Jetzt Array-Länge festlegen
+            If TextInt < 3 Then Exit Sub
             ReDim Array_text(TextInt)
             ZeichenInt = 0                'Abfrage im Array bei welchem Eintrag wir uns befinden
             'Daten in Array übertragen
@@ -177,7 +178,8 @@ Public Class F_VA_MWD_Daten_aus_txt_
 
             ' Werte des Arrays auslesen und übertragen
             For i = 2 To ZeichenInt - 1
-                String3 = Mid(Array_text(3), Zaehler, 1)
+                j = Zaehler
+                String3 = Mid(Array_text(3), j, 1)
                 Do Until String3 = String2
                     j = j + 1
                     String3 = Mid(Array_text(3), j, 1)
@@ -853,7 +855,7 @@ ende:
             'Aber nicht bei modifiziertem ÜBG - da wird die Prismenhöhe übergeben
             '--------------------------------------------------------------------------
 
-            If VA_AWG_config(2, 2) = 1 Then
+            If VA_AWG_config(2, 2) = 3 Or VA_AWG_config(2, 2) = 4 Then
                 For i = 1 To 10
                     DataGrid_MWD.Rows(i - 1).Cells(0).Style.BackColor = Drawing.Color.LightGray
                     DataGrid_MWD.Rows(i - 1).Cells(0).ReadOnly = True
