@@ -34,7 +34,10 @@ Public Class SELMEVO_DatV
         Dim VA_AWG_File_entries() As System.IO.FileInfo = theDirectory.GetFiles(" * .AWC")
 
         'Anzahl 
-        cou = FileEntries.Count
+        cou = 0
+        For Each element As String In FileEntries
+            cou = cou + New IO.DirectoryInfo(element).GetFiles("*.AWC").Length
+        Next
         ReDim temp_AWG_Auswahl(cou, 4)
         cou = 0
         For Each element As String In FileEntries
@@ -109,6 +112,7 @@ L0:
         ' Any runtime error while reading the fields is reported as error 301. VA_AWG_config then
         ' keeps the values set before the failure.
         E_VA_Error(301, Prog_SPN_index)
+        temp_Error = 1
 
     End Sub
     '**************************************************************************************************************************************
@@ -610,6 +614,7 @@ L0:
             Datei_Pfad = Prog_Projekt_Pfad & "Versuche\" & "VA_PM_config.CFG"
         End If
 
+        temp_Error = 0
         ' There are 7 header lines and one line per configuration. For example, 3 configurations
         ' give indexes 1 to 10.
         ReDim Dat_txt_KopfDat(7 + VA_PM_config(0, 0))
@@ -640,7 +645,10 @@ L0:
         Next
 
         FileClose(txt_file)
+        Exit Sub
 L0:
+        temp_Error = 1
+        If txt_file <> 0 Then FileClose(txt_file)
     End Sub
 
     Public Shared Sub VA_config_Zuord_speichern(temp_index As Integer, ByRef temp_Error As Integer)
@@ -665,6 +673,7 @@ L0:
             Datei_Pfad = Prog_Projekt_Pfad & "Versuche\" & "VA_PM_config_Zuordnung.CFG"
         End If
 
+        temp_Error = 0
         ' Each configuration writes two lines, one for each assignment set. For example, 3
         ' configurations give indexes 1 to 13.
         ReDim Dat_txt_KopfDat(7 + VA_PM_config(0, 0) * 2)
@@ -674,7 +683,7 @@ L0:
         Dat_txt_KopfDat(4) = "Anzahl Konfigurationen: " & VA_PM_config(0, 0) & Chr(13) & Chr(10)
         Dat_txt_KopfDat(5) = "-----------------------------------------------------------------------------------------------------------------" & System.Environment.NewLine
 
-        Dat_txt_KopfDat(6) = "t [s]" & Chr(9) & "N [-]" & Chr(9) & "T [°C]" & Chr(9) & "F [N]" & Chr(9) & "p [bar]" & Chr(9) & "rad1 [mm]" & Chr(9) & "rad2 [mm]" & Chr(9) & "rad3 [mm]" & Chr(9) & "rad4 [mm]" & Chr(9) & "rad5 [mm]" & Chr(9) & "rad6 [mm]" & Chr(9) & "rad7 [mm]" & Chr(9) & "rad8 [mm]" & Chr(9) & "rad9 [mm]" & Chr(9) & "vert1 [mm]" & Chr(9) & "vert2 [mm]" & Chr(9) & "vert2 [mm]" & Chr(9) & "vert3 [mm]" & Chr(9) & "vert4 [mm]" & Chr(9) & "vert5 [mm]" & Chr(9) & "vert6 [mm]" & Chr(13) & Chr(10)
+        Dat_txt_KopfDat(6) = "t [s]" & Chr(9) & "N [-]" & Chr(9) & "T [°C]" & Chr(9) & "F [N]" & Chr(9) & "p [bar]" & Chr(9) & "rad1 [mm]" & Chr(9) & "rad2 [mm]" & Chr(9) & "rad3 [mm]" & Chr(9) & "rad4 [mm]" & Chr(9) & "rad5 [mm]" & Chr(9) & "rad6 [mm]" & Chr(9) & "rad7 [mm]" & Chr(9) & "rad8 [mm]" & Chr(9) & "rad9 [mm]" & Chr(9) & "vert1 [mm]" & Chr(9) & "vert2 [mm]" & Chr(9) & "vert3 [mm]" & Chr(9) & "vert4 [mm]" & Chr(9) & "vert5 [mm]" & Chr(9) & "vert6 [mm]" & Chr(13) & Chr(10)
 
         Dat_txt_KopfDat(7) = "-----------------------------------------------------------------------------------------------------------------" & System.Environment.NewLine
         cou_gesamt = 7
@@ -705,6 +714,9 @@ L0:
         Next
 
         FileClose(txt_file)
+        Exit Sub
 L0:
+        temp_Error = 1
+        If txt_file <> 0 Then FileClose(txt_file)
     End Sub
 End Class
