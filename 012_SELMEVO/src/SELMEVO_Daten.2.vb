@@ -217,7 +217,7 @@ Partial Module SELMEVO_Daten
                     End If
                 End If
                 If (temp_index = 2) Then    '           soll unten geschoben werden
-                    If (((temp_flag_ZF_start + temp_AWS_Anzahl - 1) <> temp_AWS_Anzahl_alt) And (temp_AWS_Anzahl <> temp_AWS_Anzahl_alt)) Then
+                    If (((temp_flag_ZF_start + temp_AWS_Anzahl - 1) <> temp_AWS_Anzahl_alt) And (temp_AWS_Anzahl <> temp_AWS_Anzahl_alt) And (temp_AWS_Anzahl <> 0)) Then
                         'die markierung darf sich nicht in der letzten Zeile befinden und alle Zeilen dürfen nicht markiert sein
                         ReDim VA_AWG_ZF_Erg(temp_AWS_Anzahl_alt + 2, temp_Spalten_Anzahl_alt)
                         For i = 1 To temp_Spalten_Anzahl_alt
@@ -340,6 +340,7 @@ Partial Module SELMEVO_Daten
                 If temp_index = 2 Then  'einfügen
                     ' A count of 0 in (0, 0) means nothing was copied, and paste does nothing.
                     If VA_AWG_ZF_Erg_copy(0, 0) <> 0 Then 'Nein
+                        temp_flag_ZF_start = temp_AWS_Anzahl_alt + 1 'ohne Markierung am Ende einsetzen
                         For ii = 1 To temp_AWS_Anzahl_alt   'AWS_Zeile
                             temp_flag_ZF_1 = 0
                             For i = 1 To temp_DGV_Columnscount_alt  'Spalte
@@ -428,7 +429,7 @@ Weiter:
                         VA_AWG_ZF_Erg(i, ii) = temp_Dat_old(i, ii)
                     Next ii
                 Next i
-                For i = 1 To temp_Dat_old(0, 1)
+                For i = 1 To System.Math.Min(CInt(temp_Dat_old(0, 1)), temp_spaltenanzahl)
                     For ii = 1 To temp_Dat_old(0, 2)
                         VA_AWG_ZF_Erg(2 + i, ii) = temp_Dat_old(2 + i, ii)
                     Next ii
