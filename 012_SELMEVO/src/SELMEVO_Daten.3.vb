@@ -31,6 +31,7 @@ Partial Module SELMEVO_Daten
 
         Prog_Abfrage = 0
         F_VA_MWD_Daten_aus_txt.ShowDialog()
+        F_VA_MWD_Daten_aus_txt.Dispose()
 
         ' The dialog must set Prog_Abfrage to a non-zero value to continue. Closing it any other
         ' way counts as cancel and returns with temp_Error = 1.
@@ -106,7 +107,7 @@ Partial Module SELMEVO_Daten
 
                     '-----------------------------------------------------------------
                     ' temp_Zeile durchgehen und filtern
-                    Zeiger_in_Str = 0
+                    Zeiger_in_Str = 1
                     Dim Spalte_von As Integer = 1
                     Dim testStr As String = Mid(temp_Zeile, 1, 1)
 
@@ -195,7 +196,7 @@ Partial Module SELMEVO_Daten
 
                 ' Progressbar
                 If (k2 Mod 50) = 0 Then
-                    F_VA_main.ProgressBar1.Value = k2 / (Count - 1) * 100
+                    F_VA_main.ProgressBar1.Value = k2 / Count * 100
                     F_VA_main.ProgressBar1.Refresh()
                 End If
 
@@ -330,6 +331,7 @@ Partial Module SELMEVO_Daten
                         End If
 
                     Case 3 ' multi-Verfahren gem. ElPa längs zsl
+                        VA_MWD_Daten_aufbereiten_longterm_plastisch(temp_Error, F_VA_main)
                     Case 4 ' multi-Verfahren gem. ElPa quer zsl
                         VA_MWD_Daten_aufbereiten_longterm_plastisch(temp_Error, F_VA_main)
 
