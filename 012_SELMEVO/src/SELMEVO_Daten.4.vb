@@ -53,15 +53,15 @@ Partial Module SELMEVO_Daten
 		'Lastwechselanzahl bestimmung
 		a = 0
 		' The first pass counts rows whose cycle lies in VA_MWD_Para(3) to VA_MWD_Para(4),
-		' inclusive, to size VA_MWD_Daten. While hilf is still 0 it takes the time of the first
-		' such row, so output time starts at zero.
+		' inclusive, to size VA_MWD_Daten. At the first such row hilf takes its time, so output
+		' time starts at zero.
 		For x = 1 To VA_MWD_Rohdaten(0, 0)
 			i = VA_MWD_Rohdaten(x, 2)
 			If i >= VA_MWD_Para(3) And i <= VA_MWD_Para(4) Then
 				a = a + 1
 
 				'Zeitkorrektur bestimmen
-				If hilf = 0 Then hilf = VA_MWD_Rohdaten(x, 1)
+				If a = 1 Then hilf = VA_MWD_Rohdaten(x, 1)
 
 			End If
 		Next
