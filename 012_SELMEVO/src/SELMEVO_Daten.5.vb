@@ -111,11 +111,11 @@ Partial Module SELMEVO_Daten
             End If
         Next
         ' Achtung hier konnte es zu 'Überläufe' bei dicht beieinander liegenden Messpunkten kommen. "Abschneideeffekt"
-        n_seq(1) = pseudo_i \ i - 10 ' Berücksichtigung des Filterzeitraumes
-        ' Row 0 holds the stored-run count and T_O, and rows 1 to i hold the runs. A run is kept
+        n_seq(1) = pseudo_i \ Max(i, 1) - 10 ' Berücksichtigung des Filterzeitraumes
+        ' Row 0 holds the stored-run count and T_O, and rows 1 to snr_alt hold the runs. A run is kept
         ' only with more than n_seq(1) samples, the mean run length less 10. For example, 100
         ' samples over 4 changes gives 25 - 10 = 15, so a run needs at least 16 samples.
-        ReDim VA_MWD_Daten_long(i, 8)
+        ReDim VA_MWD_Daten_long(VA_MWD_Rohdaten(0, 0), 8)
 
         '-----------------------------------------------------------------------------------------------------------
 
@@ -282,7 +282,7 @@ Partial Module SELMEVO_Daten
                             delta_c = VA_MWD_Daten_long(snr_alt, 3) / T_O
                         End If
                         If VA_PM_config(pm_pos, 5) = 4 Or VA_PM_config(pm_pos, 5) = 5 Then
-                            delta_c = -VA_MWD_Daten_long(snr_alt, 3) / T_O
+                            delta_c = VA_MWD_Daten_long(snr_alt, 3) / T_O
                         End If
 
                         Vh = eta_rechen_p_h / delta_c ' verzerrtet oder weiterverrechnet. 
@@ -334,7 +334,7 @@ Partial Module SELMEVO_Daten
                 Tm = VA_MWD_Rohdaten(i1, 3)
                 n_mess = 0
 
-                n_seq(2) = 0
+                n_seq(2) = 1
             End If
         Next
         ' Readers take the valid row count from here. ReDim cleared the array, so rows beyond
