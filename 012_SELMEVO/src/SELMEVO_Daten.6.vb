@@ -48,7 +48,7 @@ Partial Module SELMEVO_Daten
         '---------Phasendifferenz Nulldurchgang zu erstem Peak------------
         Dim phi_1b = 0.0
 
-        If VA_Reg_Koeff(3, 3) = Nothing Or VA_Reg_Koeff(1, 3) = Nothing Then
+        If Not (VA_Reg_Koeff(3, 3) = Nothing Or VA_Reg_Koeff(1, 3) = Nothing) Then
             phi_1b = -(VA_Reg_Koeff(3, 3) - VA_Reg_Koeff(1, 3))
         End If
 
@@ -75,7 +75,7 @@ Partial Module SELMEVO_Daten
 
 
         Dim pkI_letzt As Double
-        pkI_letzt = j
+        pkI_letzt = j - 1
         pk_MW = 0
 
         '--------------------Peak zählen-------------------------------
@@ -216,16 +216,21 @@ Partial Module SELMEVO_Daten
                 pkI_letzt = VA_MWD_Rohdaten(i, 2)
                 pkI_max = VA_MWD_Rohdaten(i, 4)
                 pkI_min = VA_MWD_Rohdaten(i, 4)
-                If VA_PM_config(n_pm, 5) = 2 Then
-                    I_pk = (VA_MWD_Rohdaten(i, 15) + VA_MWD_Rohdaten(i, 16)) / 2
-                    pk_max = I_pk
-                    pk_min = I_pk
-                End If
+                Select Case VA_PM_config(n_pm, 5)
+                    Case 2, 4
+                        I_pk = (VA_MWD_Rohdaten(i, 15) + VA_MWD_Rohdaten(i, 16)) / 2
+                        pk_max = I_pk
+                        pk_min = I_pk
+                    Case 3, 5
+                        I_pk = (VA_MWD_Rohdaten(i, 15) + VA_MWD_Rohdaten(i, 16) + VA_MWD_Rohdaten(i, 17)) / 3
+                        pk_max = I_pk
+                        pk_min = I_pk
+                End Select
 
                 wert_Winkel = 0
                 I_MW = VA_MWD_Rohdaten(i, 3)
                 wert_zeit = 0
-                MW_PK(2) = 0
+                MW_PK(2) = 1
 
             End If
         Next i
