@@ -67,7 +67,8 @@ Partial Module SELMEVO_Daten
         ' ii is the row of VA_PM_config selected by its row 0, column 3.
         ii = VA_PM_config(0, 3)
         ' Without a start step, or when VA_MWD_Para(6) is 0, evaluation starts at step 1. i_st is
-        ' the first row of the start step; if no row carries that step, i_st stays 0.
+        ' the first row of the start step; if no row carries that step, i_st stays at row 1.
+        i_st = 1
         If VA_MWD_Para(5) = Nothing Or VA_MWD_Para(6) = 0 Then
             temp4 = 1
             For i = 1 To VA_MWD_Rohdaten(0, 0)
@@ -168,12 +169,11 @@ Partial Module SELMEVO_Daten
             VA_MWD_Daten_long(0, 4) = (TiefeLage(1) + TiefeLage(2) + TiefeLage(3)) / 3
         End If
 
-        ' Extremes start from row 1, not from i_st, so when i_st > 1 the first step's range also
-        ' covers row 1.
-        Dstart = VA_MWD_Rohdaten(1, 4)
-        Dstop = VA_MWD_Rohdaten(1, 4)
-        Dmstart = VA_MWD_Rohdaten(1, 5)
-        Dmstop = VA_MWD_Rohdaten(1, 5)
+        ' Extremes start from start row i_st.
+        Dstart = VA_MWD_Rohdaten(i_st, 4)
+        Dstop = VA_MWD_Rohdaten(i_st, 4)
+        Dmstart = VA_MWD_Rohdaten(i_st, 5)
+        Dmstop = VA_MWD_Rohdaten(i_st, 5)
 
         ' maxTiefeo is the depth at start row i_st, and all later depths are taken relative to it.
         ' Depth mode 1 is not handled, so depths stay 0 in that mode. Mode 2 applies only when
@@ -183,24 +183,24 @@ Partial Module SELMEVO_Daten
                 If VA_AWG_config(1, 2) = 1 Then
                     maxTiefe = VA_MWD_Rohdaten(i_st, 6) + VA_MWD_Rohdaten(i_st, 7)
                     maxTiefeo = maxTiefe
-                    Tiefe_startt = VA_MWD_Rohdaten(1, 6) + VA_MWD_Rohdaten(1, 7) - maxTiefeo
-                    Tiefe_stopt = VA_MWD_Rohdaten(1, 6) + VA_MWD_Rohdaten(1, 7) - maxTiefeo
+                    Tiefe_startt = VA_MWD_Rohdaten(i_st, 6) + VA_MWD_Rohdaten(i_st, 7) - maxTiefeo
+                    Tiefe_stopt = VA_MWD_Rohdaten(i_st, 6) + VA_MWD_Rohdaten(i_st, 7) - maxTiefeo
                 End If
             Case 3
                 maxTiefe = (VA_MWD_Rohdaten(i_st, 6) + VA_MWD_Rohdaten(i_st, 7) + VA_MWD_Rohdaten(i_st, 8)) / 3
                 maxTiefeo = maxTiefe
-                Tiefe_startt = (VA_MWD_Rohdaten(1, 6) + VA_MWD_Rohdaten(1, 7) + VA_MWD_Rohdaten(1, 8)) / 3 - maxTiefeo
-                Tiefe_stopt = (VA_MWD_Rohdaten(1, 6) + VA_MWD_Rohdaten(1, 7) + VA_MWD_Rohdaten(1, 8)) / 3 - maxTiefeo
+                Tiefe_startt = (VA_MWD_Rohdaten(i_st, 6) + VA_MWD_Rohdaten(i_st, 7) + VA_MWD_Rohdaten(i_st, 8)) / 3 - maxTiefeo
+                Tiefe_stopt = (VA_MWD_Rohdaten(i_st, 6) + VA_MWD_Rohdaten(i_st, 7) + VA_MWD_Rohdaten(i_st, 8)) / 3 - maxTiefeo
             Case 4
                 maxTiefe = (VA_MWD_Rohdaten(i_st, 6) + VA_MWD_Rohdaten(i_st, 7)) / 2
                 maxTiefeo = maxTiefe
-                Tiefe_startt = (VA_MWD_Rohdaten(1, 6) + VA_MWD_Rohdaten(1, 7)) / 2 - maxTiefeo
-                Tiefe_stopt = (VA_MWD_Rohdaten(1, 6) + VA_MWD_Rohdaten(1, 7)) / 2 - maxTiefeo
+                Tiefe_startt = (VA_MWD_Rohdaten(i_st, 6) + VA_MWD_Rohdaten(i_st, 7)) / 2 - maxTiefeo
+                Tiefe_stopt = (VA_MWD_Rohdaten(i_st, 6) + VA_MWD_Rohdaten(i_st, 7)) / 2 - maxTiefeo
             Case 5
                 maxTiefe = (VA_MWD_Rohdaten(i_st, 6) + VA_MWD_Rohdaten(i_st, 7) + VA_MWD_Rohdaten(i_st, 8)) / 3
                 maxTiefeo = maxTiefe
-                Tiefe_startt = (VA_MWD_Rohdaten(1, 6) + VA_MWD_Rohdaten(1, 7) + VA_MWD_Rohdaten(1, 8)) / 3 - maxTiefeo
-                Tiefe_stopt = (VA_MWD_Rohdaten(1, 6) + VA_MWD_Rohdaten(1, 7) + VA_MWD_Rohdaten(1, 8)) / 3 - maxTiefeo
+                Tiefe_startt = (VA_MWD_Rohdaten(i_st, 6) + VA_MWD_Rohdaten(i_st, 7) + VA_MWD_Rohdaten(i_st, 8)) / 3 - maxTiefeo
+                Tiefe_stopt = (VA_MWD_Rohdaten(i_st, 6) + VA_MWD_Rohdaten(i_st, 7) + VA_MWD_Rohdaten(i_st, 8)) / 3 - maxTiefeo
         End Select
 
         ' Dial gauge readings are zeroed at row i_st in the same way. Mode 1 first subtracts
@@ -212,32 +212,32 @@ Partial Module SELMEVO_Daten
                 temp1(3) = VA_MWD_Rohdaten(i_st, 17) - VA_MWD_Rohdaten(i_st, 20)
                 maxTiefe3 = (temp1(1) + temp1(2) + temp1(3)) / 3
                 maxTiefe3o = maxTiefe3
-                temp1(1) = VA_MWD_Rohdaten(1, 15) - VA_MWD_Rohdaten(1, 18)
-                temp1(2) = VA_MWD_Rohdaten(1, 16) - VA_MWD_Rohdaten(1, 19)
-                temp1(3) = VA_MWD_Rohdaten(1, 17) - VA_MWD_Rohdaten(1, 20)
+                temp1(1) = VA_MWD_Rohdaten(i_st, 15) - VA_MWD_Rohdaten(i_st, 18)
+                temp1(2) = VA_MWD_Rohdaten(i_st, 16) - VA_MWD_Rohdaten(i_st, 19)
+                temp1(3) = VA_MWD_Rohdaten(i_st, 17) - VA_MWD_Rohdaten(i_st, 20)
                 maxTiefe3 = (temp1(1) + temp1(2) + temp1(3)) / 3
                 TiefeW_max_abs = maxTiefe3 - maxTiefe3o
                 TiefeW_min_abs = maxTiefe3 - maxTiefe3o
             Case 2
                 maxTiefe3 = (VA_MWD_Rohdaten(i_st, 15) + VA_MWD_Rohdaten(i_st, 16)) / 2
                 maxTiefe3o = maxTiefe3
-                TiefeW_max_abs = (VA_MWD_Rohdaten(1, 15) + VA_MWD_Rohdaten(1, 16)) / 2 - maxTiefe3o
-                TiefeW_min_abs = (VA_MWD_Rohdaten(1, 15) + VA_MWD_Rohdaten(1, 16)) / 2 - maxTiefe3o
+                TiefeW_max_abs = (VA_MWD_Rohdaten(i_st, 15) + VA_MWD_Rohdaten(i_st, 16)) / 2 - maxTiefe3o
+                TiefeW_min_abs = (VA_MWD_Rohdaten(i_st, 15) + VA_MWD_Rohdaten(i_st, 16)) / 2 - maxTiefe3o
             Case 3
                 maxTiefe3 = (VA_MWD_Rohdaten(i_st, 15) + VA_MWD_Rohdaten(i_st, 16) + VA_MWD_Rohdaten(i_st, 17)) / 3
                 maxTiefe3o = maxTiefe3
-                TiefeW_max_abs = (VA_MWD_Rohdaten(1, 15) + VA_MWD_Rohdaten(1, 16) + VA_MWD_Rohdaten(1, 17)) / 3 - maxTiefe3o
-                TiefeW_min_abs = (VA_MWD_Rohdaten(1, 15) + VA_MWD_Rohdaten(1, 16) + VA_MWD_Rohdaten(1, 17)) / 3 - maxTiefe3o
+                TiefeW_max_abs = (VA_MWD_Rohdaten(i_st, 15) + VA_MWD_Rohdaten(i_st, 16) + VA_MWD_Rohdaten(i_st, 17)) / 3 - maxTiefe3o
+                TiefeW_min_abs = (VA_MWD_Rohdaten(i_st, 15) + VA_MWD_Rohdaten(i_st, 16) + VA_MWD_Rohdaten(i_st, 17)) / 3 - maxTiefe3o
             Case 4
                 maxTiefe3 = (VA_MWD_Rohdaten(i_st, 15) + VA_MWD_Rohdaten(i_st, 16)) / 2
                 maxTiefe3o = maxTiefe3
-                TiefeW_max_abs = (VA_MWD_Rohdaten(1, 15) + VA_MWD_Rohdaten(1, 16)) / 2 - maxTiefe3o
-                TiefeW_min_abs = (VA_MWD_Rohdaten(1, 15) + VA_MWD_Rohdaten(1, 16)) / 2 - maxTiefe3o
+                TiefeW_max_abs = (VA_MWD_Rohdaten(i_st, 15) + VA_MWD_Rohdaten(i_st, 16)) / 2 - maxTiefe3o
+                TiefeW_min_abs = (VA_MWD_Rohdaten(i_st, 15) + VA_MWD_Rohdaten(i_st, 16)) / 2 - maxTiefe3o
             Case 5
                 maxTiefe3 = (VA_MWD_Rohdaten(i_st, 15) + VA_MWD_Rohdaten(i_st, 16) + VA_MWD_Rohdaten(i_st, 17)) / 3
                 maxTiefe3o = maxTiefe3
-                TiefeW_max_abs = (VA_MWD_Rohdaten(1, 15) + VA_MWD_Rohdaten(1, 16) + VA_MWD_Rohdaten(1, 17)) / 3 - maxTiefe3o
-                TiefeW_min_abs = (VA_MWD_Rohdaten(1, 15) + VA_MWD_Rohdaten(1, 16) + VA_MWD_Rohdaten(1, 17)) / 3 - maxTiefe3o
+                TiefeW_max_abs = (VA_MWD_Rohdaten(i_st, 15) + VA_MWD_Rohdaten(i_st, 16) + VA_MWD_Rohdaten(i_st, 17)) / 3 - maxTiefe3o
+                TiefeW_min_abs = (VA_MWD_Rohdaten(i_st, 15) + VA_MWD_Rohdaten(i_st, 16) + VA_MWD_Rohdaten(i_st, 17)) / 3 - maxTiefe3o
         End Select
 
 #Region "Erstellung der Long-Daten"
@@ -252,7 +252,7 @@ Partial Module SELMEVO_Daten
         Ksdyn = 0
         ' Rows must be sorted by step in column 2. Each run of equal steps forms one group, and a
         ' step that reappears later forms a second group.
-        For i = i_st To VA_MWD_Rohdaten(0, 0)
+        For i = i_st To VA_MWD_Rohdaten(0, 0) + 1
             ' A positive VA_MWD_Para(6) is the last step to evaluate. The loop stops on the row
             ' after a step above it has begun, so that step is never written.
             If VA_MWD_Para(6) > 0 Then
@@ -260,7 +260,7 @@ Partial Module SELMEVO_Daten
                     Exit For
                 End If
             End If
-            If temp2 = VA_MWD_Rohdaten(i, 2) Then
+            If i <= VA_MWD_Rohdaten(0, 0) AndAlso temp2 = VA_MWD_Rohdaten(i, 2) Then
                 ' Dstart tracks the largest and Dstop the smallest force in column 4 of the step.
                 ' The force in column 5 is tracked only in mode 3.
                 If Dstart < VA_MWD_Rohdaten(i, 4) Then
@@ -335,8 +335,8 @@ Partial Module SELMEVO_Daten
                 i_tempb(2) = i_tempb(2) + 1
                 temp3 = temp3 + VA_MWD_Rohdaten(i, 3)
             Else
-                ' A step is written only when the next step begins. When the loop runs to the end
-                ' of the data, the step still in progress gets no result row. Steps with two rows
+                ' A step is written only when the next step begins. After the last data row, one
+                ' extra pass writes the step still in progress. Steps with two rows
                 ' or fewer are dropped.
                 If i_tempb(2) > 2 Then
                     i_tempw = i_tempw + 1
@@ -346,7 +346,7 @@ Partial Module SELMEVO_Daten
 
                     Select Case VA_AWG_config(1, 2)
                         Case 1
-                            System.Diagnostics.Debugger.Break()
+                            If System.Diagnostics.Debugger.IsAttached Then System.Diagnostics.Debugger.Break()
                             VA_MWD_Daten_long(i_tempw, 2) = -(Dstart - Dstop)
                             Dim mühlhan As Double = 0.15 + 0.35 / (1 + Math.Exp(3.1849 - 0.04233 * (1.8 * VA_MWD_Daten_long(i_tempw, 6) + 32)))
                             VA_MWD_Daten_long(i_tempw, 3) = 2 * VA_MWD_Daten_long(i_tempw, 2) / (PI * DBohr * rMan_neg)
@@ -418,7 +418,7 @@ Partial Module SELMEVO_Daten
                             VA_MWD_Daten_long(i_tempw, 12) = qdyn
                             VA_MWD_Daten_long(i_tempw, 13) = qdyn / VA_MWD_Daten_long(0, 3) * 1000
                         Case 3
-                            System.Diagnostics.Debugger.Break()
+                            If System.Diagnostics.Debugger.IsAttached Then System.Diagnostics.Debugger.Break()
                             VA_MWD_Daten_long(i_tempw, 2) = (Dstart - Dstop) / AreaM
                             If Dstart < 0 And Dstop < 0 Then VA_MWD_Daten_long(i_tempw, 2) = -(VA_MWD_Daten_long(i_tempw, 2))
                             VA_MWD_Daten_long(i_tempw, 3) = (Dmstart - Dmstop) / 10
@@ -452,6 +452,7 @@ Partial Module SELMEVO_Daten
                             VA_MWD_Daten_long(i_tempw, 5) = qdyn
                     End Select
                 End If
+                If i > VA_MWD_Rohdaten(0, 0) Then Exit For
 
                 '################################      neuer Start  #######################
                 temp2 = VA_MWD_Rohdaten(i, 2)
@@ -467,8 +468,8 @@ Partial Module SELMEVO_Daten
                         If VA_AWG_config(1, 2) = 1 Then
                             maxTiefe = VA_MWD_Rohdaten(i, 6) + VA_MWD_Rohdaten(i, 7)
                             maxTiefe = maxTiefe - maxTiefeo
-                            Tiefe_startt = maxTiefe - maxTiefeo
-                            Tiefe_stopt = maxTiefe - maxTiefeo
+                            Tiefe_startt = maxTiefe
+                            Tiefe_stopt = maxTiefe
                         End If
                     Case 3
                         maxTiefe = (VA_MWD_Rohdaten(i, 6) + VA_MWD_Rohdaten(i, 7) + VA_MWD_Rohdaten(i, 8)) / 3
