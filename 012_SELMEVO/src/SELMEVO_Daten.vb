@@ -103,10 +103,11 @@ Partial Module SELMEVO_Daten
             ' Prog_Abfrage is read back as the 1-based row picked; 0 means no choice was made.
             Prog_Abfrage = 0
             F_VA_AWG_open.ShowDialog()
-            If Prog_Abfrage = 0 Then temp_Error = 1 : Exit Sub
+            If Prog_Abfrage = 0 Then temp_Error = 1 : F_VA_AWG_open.Dispose() : Exit Sub
 
             temp_AWG_Name = F_VA_AWG_open.DataGrid_Datei.Rows(Prog_Abfrage - 1).Cells(0).Value
         End If
+        F_VA_AWG_open.Dispose()
 
 
     End Sub
@@ -123,7 +124,7 @@ Partial Module SELMEVO_Daten
 
         F_VA_ZF_Ansicht_Auswahl = New F_VA_ZF_Ansicht_Auswahl_
         ' With no columns, neither the dialog nor the main grid is touched.
-        If VA_AWG_ZF_Erg_Ansicht(0) = 0 Then Exit Sub
+        If VA_AWG_ZF_Erg_Ansicht(0) = 0 Then F_VA_ZF_Ansicht_Auswahl.Dispose() : Exit Sub
 
         If temp_index = 1 Then
             F_VA_ZF_Ansicht_Auswahl.DataGrid.RowCount = VA_AWG_ZF_Erg_Ansicht(0)
@@ -140,7 +141,7 @@ Partial Module SELMEVO_Daten
             F_VA_ZF_Ansicht_Auswahl.ShowDialog()
             ' Any dialog result other than 1 discards the choice and leaves the main grid as it
             ' was.
-            If Prog_Abfrage <> 1 Then Exit Sub
+            If Prog_Abfrage <> 1 Then F_VA_ZF_Ansicht_Auswahl.Dispose() : Exit Sub
 
             For i = 1 To VA_AWG_ZF_Erg_Ansicht(0)
                 If F_VA_ZF_Ansicht_Auswahl.DataGrid.Rows(i - 1).Cells(1).Value = True Then
@@ -150,6 +151,7 @@ Partial Module SELMEVO_Daten
                 End If
             Next i
         End If
+        F_VA_ZF_Ansicht_Auswahl.Dispose()
 
         ' Columns are counted first so that ColumnCount is set before any cell is addressed.
         j = 0
