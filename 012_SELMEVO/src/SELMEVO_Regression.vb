@@ -1071,7 +1071,7 @@ Berechnung_reg_Werte:
 
             DSV_gl(j, 7) = temp_Koeff(7)
 
-            If y_reg(10) > 10 Or y_reg(10) < -10 Then
+            If n_temp >= 10 AndAlso (y_reg(10) > 10 Or y_reg(10) < -10) Then
                 check_help = 0
             End If
 
