@@ -564,8 +564,8 @@ Module VA_4PB_Erm_main
 
                 ' Only rows whose column 2 value lies from VA_MWD_Para(3) to VA_MWD_Para(4), both
                 ' ends included, set the plotted range and axis bounds. temp_Punkt_begin = 0 means
-                ' no such row has been found yet. If none qualifies, begin and end stay 0 and the
-                ' bounds keep their start values.
+                ' no such row has been found yet. If none qualifies, nothing is plotted and the
+                ' axes scale themselves.
                 If (temp_Punkt >= VA_MWD_Para(3)) And (temp_Punkt <= VA_MWD_Para(4)) Then
 
                     If temp_Punkt_begin = 0 Then
@@ -588,6 +588,12 @@ Module VA_4PB_Erm_main
                 End If
 
             Next
+
+            If temp_Punkt_begin = 0 Then
+                temp_Punkt_end = -1
+                temp_x_begin(1) = Double.NaN
+                temp_x_begin(2) = Double.NaN
+            End If
 
             'Parameter/Konstanten für die Diagramme speichern
 
@@ -700,6 +706,10 @@ Module VA_4PB_Erm_main
                 Next
 
 
+                If temp_Punkt_begin = 0 Then
+                    temp_y_begin(1) = Double.NaN
+                    temp_y_begin(2) = Double.NaN
+                End If
                 F_VA_main.Chart2.ChartAreas(0).AxisY.Minimum = temp_y_begin(1)
                 F_VA_main.Chart2.ChartAreas(0).AxisY.Maximum = temp_y_begin(2)
             End If
@@ -1689,6 +1699,10 @@ Module VA_4PB_Erm_main
             '#########################
 
             MDB_oeffnen(1, temp_Bit, MDB_Daten_Steif, MDB_Daten_Ermued, MDB_Daten_Kaelte, MDB_Daten_Kosten, MDB_Daten_prob, temp_Error)
+
+            If temp_Error <> 0 Then
+                Exit Sub
+            End If
 
             MDB_Name = temp_Bit
 
