@@ -223,7 +223,7 @@ Module VA_4PB_Steif_main
                 temp_PK(26, 1) = "K(x)"
                 temp_PK(26, 2) = "[mm^-1]"
                 temp_PK(27, 1) = "ε(x)"
-                temp_PK(27, 2) = "[" + ChrW(&H3BC) + "m]"
+                temp_PK(27, 2) = "[" + ChrW(&H3BC) + "m/m]"
                 temp_PK(28, 1) = "σ(x)"
                 temp_PK(28, 2) = "[MPa]"
 
@@ -407,8 +407,8 @@ Module VA_4PB_Steif_main
         If temp_index = 1 Then
             ' i becomes the first row and j the last row whose column-2 value lies within
             ' VA_MWD_Para(3) to VA_MWD_Para(4). Every row between them is plotted, including any
-            ' that fall outside that range. If no row qualifies, both stay 0 and the plot loops
-            ' run only over row 0.
+            ' that fall outside that range. If no row qualifies, i stays 0, j is set to -1 below
+            ' and nothing is plotted.
             Dim j, i As Long
             Dim temp_Max_Kraft As Long
             Dim index_Temp As Integer = VA_PM_config(0, 3)
@@ -444,6 +444,7 @@ Module VA_4PB_Steif_main
 
                 End If
             Next k
+            If i = 0 Then j = -1 : temp_PK1(1) = Double.NaN : temp_PK1(2) = Double.NaN
 
             ' The grid has seven rows, coefficients a(1) to a(6) and R², left empty until a
             ' regression fills them.
@@ -536,6 +537,7 @@ Module VA_4PB_Steif_main
                         F_VA_main.Chart2.Series(k - 1).Points.AddXY(VA_MWD_Rohdaten(anz_Zeile, 1), VA_MWD_Rohdaten(anz_Zeile, 14 + k))
                     Next anz_Zeile
                 Next k
+                If i = 0 Then temp_PK2(1) = Double.NaN : temp_PK2(2) = Double.NaN
                 F_VA_main.Chart2.ChartAreas(0).AxisY.Minimum = temp_PK2(1)
                 F_VA_main.Chart2.ChartAreas(0).AxisY.Maximum = temp_PK2(2)
 
@@ -2002,6 +2004,8 @@ Datei_oeffnen:
         Call AD_DatVerw.DALRODOR_DatV.MDB_oeffnen(1, MDB_Dateiname, MDB_Daten_Steif, _
                                               MDB_Daten_Ermued, MDB_Daten_Kaelte, MDB_Daten_Kosten, _
                                               MDB_Daten_prob, temp_Error)
+
+        If temp_Error <> 0 Then Exit Sub
 
         MDB_Name = MDB_Dateiname
 
