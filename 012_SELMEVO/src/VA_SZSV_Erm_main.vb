@@ -335,7 +335,8 @@ Module VA_SZSV_Erm_main
 
             temp_LW_l = VA_PM_config(0, 3)
             ' The minimum starts at 100000 and the maximum at 0, so the first row in the window
-            ' sets both limits. If no row falls in the window, both row indices stay 0.
+            ' sets both limits. If no row falls in the window, the first index stays 0 and the last
+            ' is set to -1 below.
             werte1(1) = 100000
             werte1(2) = 0
             temp_F_max = 0
@@ -358,6 +359,7 @@ Module VA_SZSV_Erm_main
                     If werte1(1) > VA_MWD_Rohdaten(i, 1) Then werte1(1) = (Math.Round(VA_MWD_Rohdaten(i, 1) * 10) - 1) / 10
                 End If
             Next i
+            If temp_F_max = 0 Then temp_F_Min = -1 : werte1(1) = Double.NaN : werte1(2) = Double.NaN
 
             ' Rückmeldung auf GUI 
             F_VA_main.DataGrid_RegPara_1.RowCount = 7
@@ -412,6 +414,7 @@ Module VA_SZSV_Erm_main
                     Next temp_azf
                 Next i
 
+                If temp_F_max = 0 Then werte2(1) = Double.NaN : werte2(2) = Double.NaN
                 F_VA_main.Chart2.ChartAreas(0).AxisY.Minimum = werte2(1)
                 F_VA_main.Chart2.ChartAreas(0).AxisY.Maximum = werte2(2)
 
@@ -485,6 +488,7 @@ Module VA_SZSV_Erm_main
                 Next temp_azf
 
                 ' Maximale y
+                If temp_F_max = 0 Then werte2(1) = Double.NaN : werte2(2) = Double.NaN
                 F_VA_main.Chart3.ChartAreas(0).AxisY.Minimum = werte2(1)
                 F_VA_main.Chart3.ChartAreas(0).AxisY.Maximum = werte2(2)
             End If
@@ -1198,6 +1202,7 @@ Module VA_SZSV_Erm_main
             ' ####################################################################################################
 
             Call DALRODOR_DatV.MDB_oeffnen(1, dateiname, MDB_Daten_Steif, MDB_Daten_Ermued, MDB_Daten_Kaelte, MDB_Daten_Kosten, MDB_Daten_prob, temp_Error)
+            If temp_Error <> 0 Then Exit Sub
 
             ' Keine neue MDB erzeugen!
 
@@ -1400,6 +1405,7 @@ Module VA_SZSV_Erm_main
             Else
 
                 ' SCHREIBROUTINE PARA
+                einheit = F_Material_Para.MDB_combo_MatK.SelectedItem
                 If einheit = "ADS" Or einheit = "ABS" Or einheit = "ATS" Then
                     ' seperates Speichern der Ermüdungsdaten
 
