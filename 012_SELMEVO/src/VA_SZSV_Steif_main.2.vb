@@ -53,7 +53,8 @@ Partial Module VA_SZSV_Steif_main
                 If lng_temp_index >= VA_MWD_Para(3) And lng_temp_index <= VA_MWD_Para(4) Then
                     ' Start is the first row inside the range and end is the last. Every plot loop
                     ' below runs from start to end, so rows between them are drawn even if their
-                    ' column 2 lies outside the range. If no row matches, both indices stay 0.
+                    ' column 2 lies outside the range. If no row matches, start stays 0 and end is
+                    ' set to -1 below.
                     If lng_Start_Index = 0 Then lng_Start_Index = i
                     lng_Ende_Index = i
                     'Zwischenwerte merken
@@ -61,6 +62,12 @@ Partial Module VA_SZSV_Steif_main
                     If x_Pos(1) > VA_MWD_Rohdaten(i, 1) Then x_Pos(1) = ((Round(VA_MWD_Rohdaten(i, 1) * 10) - 1) / 10)
                 End If
             Next
+            If lng_Start_Index = 0 Then
+                ' No row lies in the range: nothing is plotted and the axes scale automatically.
+                lng_Ende_Index = -1
+                x_Pos(1) = Double.NaN
+                x_Pos(2) = Double.NaN
+            End If
 
             '*******************************************************************
             'Template für Grid-1 (Tabelle)
@@ -140,6 +147,7 @@ Partial Module VA_SZSV_Steif_main
                         If y_Pos(1) > VA_MWD_Rohdaten(i, Index) Then y_Pos(1) = ((Round(VA_MWD_Rohdaten(i, Index) * 1000) - 1) / 1000)
                     Next
                 Next
+                If lng_Start_Index = 0 Then y_Pos(1) = Double.NaN : y_Pos(2) = Double.NaN
                 F_VA_main.Chart2.ChartAreas(0).AxisY.Minimum = y_Pos(1)
                 F_VA_main.Chart2.ChartAreas(0).AxisY.Maximum = y_Pos(2)
                 '******************************************************************
@@ -223,6 +231,7 @@ Partial Module VA_SZSV_Steif_main
                     Next
                 Next
                 'y-Achse
+                If lng_Start_Index = 0 Then y_Pos(1) = Double.NaN : y_Pos(2) = Double.NaN
                 F_VA_main.Chart3.ChartAreas(0).AxisY.Minimum = y_Pos(1)
                 F_VA_main.Chart3.ChartAreas(0).AxisY.Maximum = y_Pos(2)
             End If
