@@ -156,6 +156,36 @@ Public Class AnalyseTests
     End Sub
 
     <Fact>
+    Public Sub A_folder_of_that_name_without_its_file_is_only_overwritten_after_OK_in_the_notice()
+        Dim p = Projekt()
+        Dim Alt = p & "Analyse/Saeule/alt.txt"
+        Directory.CreateDirectory(p & "Analyse/Saeule")
+        File.WriteAllText(Alt, "x")
+        ImFenster(Sub(f)
+                      NeuBeantworten("Saeule")
+                      Antwort("F_AD_Hinweis_", Sub(d) Klick(Ctl(d, "Button_Abbrechen")))
+                      Klick(Feld(f, "PicBox_New"))
+                      Assert.True(File.Exists(Alt))
+                  End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub The_model_dialog_shows_the_stored_extents_again()
+        Dim Alt = CType(ANA_Modell_Para.Clone(), Object())
+        Try
+            ANA_Modell_Para = {Nothing, 1, 2, 3, 0}
+            Fenster(Sub()
+                        Using d As New F_ANA_Gen_Modell_Para_FEM3D_
+                            d.SELVALIO_Modell_Para_setzen()
+                            Assert.Equal({"1", "2", "3"}, {Ctl(d, "ANA2_txt_xMass").Text, Ctl(d, "ANA2_txt_yMass").Text, Ctl(d, "ANA2_txt_zMass").Text})
+                        End Using
+                    End Sub)
+        Finally
+            ANA_Modell_Para = Alt
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Multilayer_variant_writes_node_results_and_reads_them_back()
         Projekt()
         ANA_Name = "T"
