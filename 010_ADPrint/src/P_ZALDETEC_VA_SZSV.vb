@@ -57,7 +57,7 @@ Module P_ZALDETEC_VA_SZSV
             m_PF.PicBox_Logo.Enabled = True
             m_PF.CheckBox_Logo.Checked = True
             Dim fs As New IO.FileStream(m_Path, IO.FileMode.Open, IO.FileAccess.Read)
-            ZALDETEC_VA_Logo = Bitmap.FromStream(fs)
+            ZALDETEC_VA_Logo = New Bitmap(Bitmap.FromStream(fs))
             fs.Close()
             m_PF.PicBox_Logo.Image = AD_Grafik_AutoSizeImage(ZALDETEC_VA_Logo, 150, 150, False)
         Else
