@@ -94,7 +94,7 @@ Module P_ZALDETEC_RStO
             Dim fstr As New System.IO.FileStream(tempText_Pfad, IO.FileMode.Open, IO.FileAccess.Read)
             ' The file is decoded as an image whatever its .BLD extension. A file that cannot be
             ' decoded throws here, before the dialog opens.
-            tempImg = Drawing.Bitmap.FromStream(fstr)
+            tempImg = New Drawing.Bitmap(Drawing.Bitmap.FromStream(fstr))
             fstr.Close()
 
             ' Printing uses this unscaled image; the preview box only gets a copy fitted to 150 x
