@@ -51,7 +51,7 @@ Module P_ZALDETEC_RDO_RSO_Prob
             Form_Print_Main.PicBox_Logo.Enabled = True
             Form_Print_Main.CheckBox_Logo.Checked = True
             Dim fs As New System.IO.FileStream(Datei_Name, System.IO.FileMode.Open, System.IO.FileAccess.Read)
-            ZALDETEC_RDO_Logo = System.Drawing.Bitmap.FromStream(fs)
+            ZALDETEC_RDO_Logo = New Bitmap(System.Drawing.Bitmap.FromStream(fs))
             fs.Close()
             Form_Print_Main.PicBox_Logo.Image = AD_Grafik_Tools.AD_Grafik_AutoSizeImage(ZALDETEC_RDO_Logo, 150, 150, False)
         Else
