@@ -511,6 +511,10 @@ Public Class GrafikModellKuVTests
                        Suchen("4", "4468000", "5400000")
                        Assert.Equal("3", Zone.Text)
                        Assert.StartsWith("3", RW.Text)
+                       ' an empty field ends the search and keeps the last zone
+                       Zone.Text = ""
+                       Klick(Feld(f, "Button_KIST_Zone"))
+                       Assert.Equal("Zone 4", CType(Feld(f, "TextBox_KIST_Zone"), TextBox).Text)
                    End Sub)
         Assert.Equal({"Zone 2", "Zone 1", "Zone 4"}, Zonen)
         Assert.Contains("Zone 3", Meldung)
@@ -532,6 +536,9 @@ Public Class GrafikModellKuVTests
             Assert.Equal(2, z(0))
             AD_KuV_KIST.AD_KuV_KIST_Zone_bestimmen({0, 3292414, 5737500}, z, Fehlercode)
             Assert.Equal(4, z(0))
+            ' 0,4 m short of the eastern edge: the last column
+            AD_KuV_KIST.AD_KuV_KIST_Zone_bestimmen({0, 3280414 + 653999.6, 5800000}, z, Fehlercode)
+            Assert.Equal(1, z(0))
             ' a project without the map: the program says so and reports error 3
             File.Delete(Path.Combine(Ordner, "Verkehr", "Kist-Zonen.asc"))
             KuV_Kist_Zonen(0, 0) = 0
