@@ -142,6 +142,29 @@ Public Class MaterialdatenbankTests
     End Sub
 
     <Fact>
+    Public Sub A_database_of_type_2_takes_a_second_material()
+        Im_Fenster(Sub(f)
+                       Im("F_MDB_neu_", Sub(d)
+                                            CType(Feld(d, "TextBox_MDB_Bez"), TextBox).Text = "NeuDB"
+                                            CType(Feld(d, "ComboBox_MDB_Typ"), ComboBox).SelectedIndex = 1
+                                            Klick(Feld(d, "Button_OK"))
+                                        End Sub)
+                       Klick(Feld(f, "PicBox_MDBNew"))
+                       For Each Name In {"Boden_1", "Boden_2"}
+                           Name_geben(Name)
+                           Im("F_MDB_Material_Para_", Sub(p)
+                                                          CType(Feld(p, "MDB_combo_MatK"), ComboBox).SelectedItem = "Boden"
+                                                          Grid(p, "MDB_DataGrid_Steif").Rows(0).Cells(1).Value = "45"
+                                                          Klick(Feld(p, "Button_OK"))
+                                                      End Sub)
+                           Klick(Feld(f, "PicBox_MatNew"))
+                       Next
+                       Assert.Equal(2, Grid(f, "MDB_DataGrid").RowCount)
+                       Assert.Equal("Boden_2", MDB_Daten_Kosten(2, 1))
+                   End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Materials_are_added_edited_copied_deleted_and_sorted()
         Im_Fenster(Sub(f)
                        Oeffnen(f)
@@ -320,6 +343,7 @@ Public Class MaterialdatenbankTests
                        Klick(Feld(f, "PicBox_MatImport"))
                        Assert.Equal(8, CInt(MDB_Daten_Steif(0, 0)))
                        Assert.Equal({"AC11_DS_1", "35000"}, {MDB_Daten_Steif(8, 1), CStr(MDB_Daten_Steif(8, 4))})
+                       Assert.Equal("AC11_DS_1", MDB_Daten_SPP(8, 1))
                        ' both compared (the first and fourth asphalt): the same master curve twice
                        Im("F_MDB_MatVerg_ASP_", Sub(v)
                                                     Dim g = Grid(v, "DataGrid_MatAuswahl")
