@@ -163,7 +163,7 @@ Module QUADAVAN_Asphalt_Eingabe
 
             Dim Temp_Tiefe As Double = Prog_BerPunkte(I, 4)
             ' A depth equal to the layer bottom minus its thickness is the top of that layer.
-            If Temp_Tiefe = Prog_Aufbau(Prog_BerPunkte(I, 1), 5) - Prog_Aufbau(Prog_BerPunkte(I, 1), 4) Then
+            If CDec(Temp_Tiefe) = CDec(Prog_Aufbau(Prog_BerPunkte(I, 1), 5)) - CDec(Prog_Aufbau(Prog_BerPunkte(I, 1), 4)) Then
                 DataGrid_NP.Rows(I - 1).Cells(4).Value = "Oberseite"
             End If
             If Temp_Tiefe = Prog_Aufbau(Prog_BerPunkte(I, 1), 5) Then
