@@ -135,10 +135,10 @@ Module Mod_Nachweispunkte
             z_lok = BEP_mat(s, 4)
             ' The stored depth decides the side label. Column 5 is the depth of the layer
             ' underside and column 4 its thickness: with 0.30 and 0.10, a depth of 0.20 reads
-            ' Oberseite and 0.30 reads Unterseite. The comparison is exact, so a depth matching
-            ' neither leaves cell 4 unset. With zero thickness both match and Unterseite wins
-            ' because it is checked later.
-            If z_lok = NPmat(BEP_mat(s, 1), 5) - NPmat(BEP_mat(s, 1), 4) Then
+            ' Oberseite and 0.30 reads Unterseite. The top is compared in Decimal, so a depth
+            ' matching neither leaves cell 4 unset. With zero thickness both match and
+            ' Unterseite wins because it is checked later.
+            If CDec(z_lok) = CDec(NPmat(BEP_mat(s, 1), 5)) - CDec(NPmat(BEP_mat(s, 1), 4)) Then
                 F_Nachweispunkte.NP_DataGrid_BE_Punkte.Rows.Item(s - 1).Cells(4).Value = "Oberseite"
             End If
             If z_lok = NPmat(BEP_mat(s, 1), 5) Then
