@@ -1107,7 +1107,7 @@ raus:
                 Dim Temp_Tiefe As Double = Prog_BerPunkte(I, 4)
 
                 '1) Berechnung NP Tiefe oben/unten
-                If (Temp_Tiefe = Prog_Aufbau(Prog_BerPunkte(I, 1), 5) - Prog_Aufbau(Prog_BerPunkte(I, 1), 4)) Then
+                If (CDec(Temp_Tiefe) = CDec(Prog_Aufbau(Prog_BerPunkte(I, 1), 5)) - CDec(Prog_Aufbau(Prog_BerPunkte(I, 1), 4))) Then
                     ' A depth equal to the layer bottom (column 5) minus its thickness (column 4)
                     ' is the top of that layer. Example: bottom 120 and thickness 80 give 40.
                     F_RDO_Main.DataGrid_NP.Rows(I - 1).Cells(4).Value = "Oberseite" 'NP-Seite Oberseite/Unterseite
