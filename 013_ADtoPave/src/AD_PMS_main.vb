@@ -755,9 +755,9 @@ Module AD_PMS_main
         Dim temp_subsch As String = PMS_EinDaten(temp_akt_Ber, 12 + ((temp_Nrp - 1) * 3 + 1))
         Dim temp_subsch_schicht As Integer = 0
 
-        ' The search runs from row Prog_Aufbau(0,0) - 1 up to row 0, so for a repeated name the
+        ' The search runs from row Prog_Aufbau(0,0) up to row 1, so for a repeated name the
         ' deepest match wins. With no match the index stays 0.
-        For i = 1 To Prog_Aufbau(0, 0)
+        For i = 0 To Prog_Aufbau(0, 0) - 1
             If Prog_Aufbau(Prog_Aufbau(0, 0) - i, 2) = temp_subsch Then
                 temp_subsch_schicht = Prog_Aufbau(0, 0) - i : Exit For
             End If
