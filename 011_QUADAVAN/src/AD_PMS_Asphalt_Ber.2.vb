@@ -79,6 +79,7 @@ L0:
             'Berechnung fehlgeschlagen
             PMS_AusDaten(i, 1) = PMS_EinDaten(i, 1)
             PMS_AusDaten(i, 11) = 1
+            On Error GoTo -1
 L1:
             PMS_Progress = (i / PMS_Anz) * 100
         Next i
@@ -211,6 +212,7 @@ L1:
 L0:
             PMS_AusDaten(i, 1) = PMS_EinDaten(i, 1)
             PMS_AusDaten(i, 11) = 1
+            On Error GoTo -1
 L1:
             PMS_Progress = (i / PMS_Anz) * 100
         Next i
