@@ -193,7 +193,7 @@ Partial Public Class F_RSO_Asphalt_det_
         Dim Prob_Index As Integer
         Dim KAufbau(1, 5) As Object
         Dim Ind_SDicke_neu As Integer
-        Dim Akt_Dicke As Integer
+        Dim Akt_Dicke As Double
         Dim AD_SDicke As New F_RSO_SDicke_Zuord_
 
         If Prog_Aufbau(0, 1) = 0 Then Exit Sub
