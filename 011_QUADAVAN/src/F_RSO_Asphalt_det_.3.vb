@@ -677,6 +677,7 @@ Partial Public Class F_RSO_Asphalt_det_
         ' closes.
         Dim Dialog As New F_RDO_Asphalt_Ber_Parameter_
         Dialog.ShowDialog()
+        Dialog.Dispose()
     End Sub
 
     REM #####################################################################################################################################
