@@ -612,6 +612,7 @@ Partial Public Class F_RDO_Asphalt_Q_main_
         'Berechnungsparameter
         Dim frm As New F_RDO_Asphalt_Ber_Parameter_
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub BerechnungsmodellToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BerechnungsmodellToolStripMenuItem.Click
