@@ -62,6 +62,11 @@ Public Class QuadavanRDOTests
                    ' 100 mm: 195 % after the 30 years; the limit offered is the window's 100 %
                    Im("F_RDO_Asphalt_SDicke_anpassen_", Sub(d)
                                                             Assert.Equal("100", TB(d, "TextBox_ErmStatus").Text)
+                                                            ' an empty box keeps the dialog open
+                                                            TB(d, "TextBox_ErmStatus").Text = ""
+                                                            Klick(Feld(d, "Button_OK"))
+                                                            Assert.True(d.Visible)
+                                                            TB(d, "TextBox_ErmStatus").Text = "100"
                                                             Klick(Feld(d, "Button_OK"))
                                                         End Sub)
                    Klick(Feld(f, "ApassungSchichtdickeATSToolStripMenuItem"))
