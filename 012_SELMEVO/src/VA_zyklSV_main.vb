@@ -469,7 +469,8 @@ Module VA_zyklSV_main
                 If temp_num >= VA_MWD_Para(3) And temp_num <= VA_MWD_Para(4) Then
                     ' The first matching row is kept and the last matching row overwrites the end
                     ' each time. Every row between them is plotted, including rows whose column-2
-                    ' value lies outside the window. If no row matches, both stay 0.
+                    ' value lies outside the window. If no row matches, the first stays 0 and the
+                    ' last is set to -1 below.
                     If temp_Int(1) = 0 Then
                         temp_Int(1) = Zeile_MWD
                     End If
@@ -493,6 +494,7 @@ Module VA_zyklSV_main
 
                 End If
             Next Zeile_MWD
+            If temp_Int(1) = 0 Then temp_Int(2) = -1 : temp_Int_Zeit(1) = Double.NaN : temp_Int_Zeit(2) = Double.NaN
             '
 #Region "Kanal 1: Kraftwerte"
             '
@@ -636,6 +638,7 @@ Module VA_zyklSV_main
                         F_VA_main.Chart3.Series.Item(Zeile_MWD - 1).Points.AddXY(VA_MWD_Rohdaten(Zeile_Zf, 1), VA_MWD_Rohdaten(Zeile_Zf, 14 + Zeile_MWD))
                     Next Zeile_Zf
                 Next Zeile_MWD
+                If temp_Int(1) = 0 Then temp_Int_c(1) = Double.NaN : temp_Int_c(2) = Double.NaN
                 F_VA_main.Chart3.ChartAreas(0).AxisY.Minimum = temp_Int_c(1)
                 F_VA_main.Chart3.ChartAreas(0).AxisY.Maximum = temp_Int_c(2)
             End If
@@ -679,6 +682,7 @@ Module VA_zyklSV_main
                         End If
                     Next Spalte_MWD
                 Next Zeile_MWD
+                If temp_Int(1) = 0 Then temp_Int_c(1) = Double.NaN : temp_Int_c(2) = Double.NaN
                 F_VA_main.Chart4.ChartAreas(0).AxisY.Minimum = temp_Int_c(1)
                 F_VA_main.Chart4.ChartAreas(0).AxisY.Maximum = temp_Int_c(2)
                 For Zeile_MWD = 1 To 2
