@@ -58,4 +58,16 @@ Public Class AD1Tests
         Assert.Equal(5.0, s(2), 6)
     End Sub
 
+    <Fact>
+    Public Sub AD_math_HauptSp_of_pure_shear_gives_plus_and_minus_the_shear()
+        ' Only an xy shear of 4: principal values 4, 0 and -4.
+        Dim t(3, 3) As Double
+        t(1, 2) = 4 : t(2, 1) = 4
+        Dim HSp(3) As Double
+        Func_4.AD_math_HauptSp(t, HSp)
+        Assert.Equal(4.0, HSp(1), 6)
+        Assert.Equal(0.0, HSp(2), 6)
+        Assert.Equal(-4.0, HSp(3), 6)
+    End Sub
+
 End Class

@@ -154,6 +154,34 @@ Public Class AirFieldTests
                     End Sub)
     End Sub
 
+    ' Delete with no cell of the traffic grid selected keeps every aircraft, and the rebuilt rows
+    ' keep number, name, class and weight read-only.
+    <Fact>
+    Public Sub Deleting_with_no_row_selected_keeps_the_traffic_rows_locked()
+        Im_AirField(Sub(f)
+                        P.Neu(f, "A1")
+                        Dim Zeilen = -1, Gesperrt = False
+                        Im("F_AirField_Flugbewegungen_", Sub(fb)
+                                                               For Each Name In {"Muster_M", "Muster_L"}
+                                                                   Im("F_AirField_AirCraft_Auswahl_", Sub(d)
+                                                                                                            Dim g = DG(d, "DataGrid_AirCraft")
+                                                                                                            Zellklick(g, 2, Enumerable.Range(0, g.RowCount).First(Function(r) CStr(g.Rows(r).Cells(0).Value) = Name))
+                                                                                                        End Sub)
+                                                                   Druecken(Feld(fb, "PicBox_AircraftNew"))
+                                                               Next
+                                                               Dim t = DG(fb, "DataGrid_Aircraft_Traffic")
+                                                               t.ClearSelection()
+                                                               Druecken(Feld(fb, "PicBox_AircraftDelete"))
+                                                               Zeilen = t.RowCount
+                                                               Gesperrt = Enumerable.Range(0, 4).All(Function(k) t.Rows(1).Cells(k).ReadOnly)
+                                                               fb.Close()
+                                                           End Sub)
+                        Druecken(Feld(f, "Button_AircraftTraffic_bearbeiten"))
+                        Assert.Equal(2, Zeilen)
+                        Assert.True(Gesperrt)
+                    End Sub)
+    End Sub
+
     <Fact>
     Public Sub Saved_airfield_opens_again_with_layers_traffic_and_climate()
         Im_AirField(Sub(f)
