@@ -631,6 +631,21 @@ Public Class SelmevoTests
                    End Sub)
     End Sub
 
+    ' A range from cycle 1 starts at the file's first row, recorded at time 0: the prepared time
+    ' starts at 0 and keeps the spacing of 40 samples at 10 Hz.
+    <Fact>
+    Public Sub Prepared_time_of_a_range_from_the_first_row_starts_at_zero()
+        Dim Datei = Sinusversuch()
+        Im_Fenster(Sub(f)
+                       Neue_Serie(f, "LW0", 1)
+                       Einlesen(f, "StB_Button_DateiEinlesen", Datei, "PK1;;60;150;2,4;10;20;1;5")
+                       Klick(Feld(f, "StB_Button_DatenAuslesen"))
+                       Assert.Equal(5 * 40, CInt(VA_MWD_Daten(0, 0)))
+                       Assert.Equal(0.0, VA_MWD_Daten(1, 1), 9)
+                       Assert.Equal(0.0025, VA_MWD_Daten(2, 1), 9)
+                   End Sub)
+    End Sub
+
     <Fact>
     Public Sub Empty_series_and_unfit_raw_data_are_refused()
         Dim Falsch = Basis & "daten/falsch.TXT"
