@@ -537,6 +537,7 @@ Module VA_UCTST_main
                     End If
                 End If
             Next i
+            If j1 = 0 Then j2 = -1 : temp_WASP(1) = Double.NaN : temp_WASP(2) = Double.NaN
 
             ' Rows 0 to 5 name the coefficients a(1) to a(6) and row 6 holds R². Values stay empty
             ' until a regression fills them.
@@ -674,6 +675,7 @@ Module VA_UCTST_main
                     Next
                 Next i
 
+                If j1 = 0 Then temp_WAVK(1) = Double.NaN : temp_WAVK(2) = Double.NaN
                 F_VA_main.Chart3.ChartAreas(0).AxisY.Minimum = temp_WAVK(1)
                 F_VA_main.Chart3.ChartAreas(0).AxisY.Maximum = temp_WAVK(2)
             End If
@@ -710,6 +712,7 @@ Module VA_UCTST_main
                     Next
                 Next i
 
+                If j1 = 0 Then temp_WAVK(1) = Double.NaN : temp_WAVK(2) = Double.NaN
                 F_VA_main.Chart3.ChartAreas(0).AxisY.Minimum = temp_WAVK(1)
                 F_VA_main.Chart3.ChartAreas(0).AxisY.Maximum = temp_WAVK(2)
             End If
