@@ -34,8 +34,8 @@ Partial Module VA_UniAxial_Steif_main
             TMP_PM_Zeile = VA_PM_config(0, 3)
 
             ' The lower limit starts at 1000 and the upper at 0, so the X minimum is never above
-            ' 1000 and the X maximum never below 0. With no matching row, both keep these seeds
-            ' and TMP_n1 and TMP_n2 stay 0.
+            ' 1000 and the X maximum never below 0. With no matching row, TMP_n1 stays 0 and below
+            ' TMP_n2 becomes -1 and the limits scale themselves.
             TMP_max(1) = 1000 : TMP_max(2) = 0
             TMP_n1 = 0 : TMP_n2 = 0
 
@@ -62,6 +62,7 @@ Partial Module VA_UniAxial_Steif_main
                     End If
                 End If
             Next
+            If TMP_n1 = 0 Then TMP_n2 = -1 : TMP_max(1) = Double.NaN : TMP_max(2) = Double.NaN
 
             ' Seven rows hold a(1) to a(6) in rows 0 to 5 and R² in row 6. Labels are rewritten
             ' each call and only the value column 1 is cleared.
@@ -175,6 +176,7 @@ Partial Module VA_UniAxial_Steif_main
                     Next
                 Next
 
+                If TMP_n1 = 0 Then TMP_Raster(1) = Double.NaN : TMP_Raster(2) = Double.NaN
                 F_VA_main.Chart2.ChartAreas(0).AxisY.Minimum = TMP_Raster(1)
                 F_VA_main.Chart2.ChartAreas(0).AxisY.Maximum = TMP_Raster(2)
 
@@ -213,6 +215,7 @@ Partial Module VA_UniAxial_Steif_main
                     Next
                 Next
 
+                If TMP_n1 = 0 Then TMP_Raster(1) = Double.NaN : TMP_Raster(2) = Double.NaN
                 F_VA_main.Chart3.ChartAreas(0).AxisY.Minimum = TMP_Raster(1)
                 F_VA_main.Chart3.ChartAreas(0).AxisY.Maximum = TMP_Raster(2)
 
