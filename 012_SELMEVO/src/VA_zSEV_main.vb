@@ -423,6 +423,7 @@ Module VA_zSEV_main
                 End If
 
             Next a
+            If Minimum(1) = 0 Then Minimum(2) = -1 : temp_t(1) = Double.NaN : temp_t(2) = Double.NaN
 
             'Ergebniszusammenfassung
             '--------------------------------
@@ -533,6 +534,7 @@ Module VA_zSEV_main
                     Next a_1
                 Next a
 
+                If Minimum(1) = 0 Then temp_D(1) = Double.NaN : temp_D(2) = Double.NaN
                 F_VA_main.Chart3.ChartAreas(0).AxisY.Minimum = temp_D(1)
                 F_VA_main.Chart3.ChartAreas(0).AxisY.Maximum = temp_D(2)
             End If
@@ -577,6 +579,7 @@ Module VA_zSEV_main
                     Next a_1
                 Next a
 
+                If Minimum(1) = 0 Then temp_D(1) = Double.NaN : temp_D(2) = Double.NaN
                 F_VA_main.Chart3.ChartAreas(0).AxisY.Minimum = temp_D(1)
                 F_VA_main.Chart3.ChartAreas(0).AxisY.Maximum = temp_D(2)
             End If
