@@ -148,6 +148,7 @@ Partial Module VA_SZSV_Steif_main
                     temp_MatBez = MDB_Open_Form.DataGrid_Datei.Rows(Prog_Abfrage - 1).Cells(0).Value
 aa:
                     Call AD_DatVerw.DALRODOR_DatV.MDB_oeffnen(1, temp_MatBez, MDB_Daten_Steif, MDB_Daten_Ermued, MDB_Daten_Kaelte, MDB_Daten_Kosten, MDB_Daten_prob, temp_Error)
+                    If temp_Error <> 0 Then GoTo ende
 
                     ' MDB_Name is set here and becomes part of HKP_Load_Kennz and the target of
                     ' MDB_speichern.
