@@ -943,6 +943,7 @@ L0:
                          MDB_Daten_Kosten,
                          MDB_Daten_prob,
                          temp_Error)
+        If temp_Error <> 0 Then Exit Sub
 
         MDB_Name = temp_Datei_Name
 
