@@ -1782,6 +1782,7 @@ Module VA_UniAxial_ImKK_main
                 temp_MDB_Bez = temp_Form.DataGrid_Datei.Rows.Item(Prog_Abfrage - 1).Cells(0).Value
             End If
             Call MDB_oeffnen(1, temp_MDB_Bez, MDB_Daten_Steif, MDB_Daten_Ermued, MDB_Daten_Kaelte, MDB_Daten_Kosten, MDB_Daten_prob, temp_Error)
+            If temp_Error <> 0 Then Exit Sub
             MDB_Name = temp_MDB_Bez
             Call MDB_SPP_einlesen(MDB_Name, MDB_Daten_Steif, MDB_Daten_SPP)
             '**************************************************************
