@@ -94,6 +94,7 @@ Span_Ende:
                 ' Fills the global MDB_Daten_* arrays. In MDB_Daten_Steif, (0,0) is the material
                 ' count and (0,1) the database type used below.
                 Call MDB_oeffnen(1, Name_Ext_MDB, MDB_Daten_Steif, MDB_Daten_Ermued, MDB_Daten_Kaelte, MDB_Daten_Kosten, MDB_Daten_prob, temp_Error)
+                If temp_Error <> 0 Then Exit Sub
                 MDB_Name = Name_Ext_MDB
                 F_MDB_Mat_neu_VA.TextBox_MDB_Bez.Text = MDB_Name
                 F_MDB_Mat_neu_VA.TextBox_MDB_Typ.Text = MDB_Daten_Steif(0, 1)
