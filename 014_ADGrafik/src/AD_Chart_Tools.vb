@@ -32,7 +32,7 @@ Module AD_Chart_Tools
             ' The image has the chart's current on-screen size, so resizing the window first
             ' changes the saved resolution.
             F_AD_Chart_main.AD_Dia_Chart.DrawToBitmap(MyBitmap, New Rectangle(0, 0, width_image, height_image))
-            MyBitmap.Save(Pfad_bmp)
+            MyBitmap.Save(Pfad_bmp, System.Drawing.Imaging.ImageFormat.Bmp)
         End If
     End Sub
 
