@@ -234,7 +234,7 @@ Partial Public Class F_SPP_main_
 
             ' The image has the on-screen size of PicBox_SPP and shows the control as it is drawn.
             PicBox_SPP.DrawToBitmap(MyBMP, New Rectangle(0, 0, width, height))
-            MyBMP.Save(save_name)
+            MyBMP.Save(save_name, System.Drawing.Imaging.ImageFormat.Bmp)
         End If
 
     End Sub
