@@ -370,10 +370,10 @@ Partial Module DALRODOR_Bearbeiten
             MDB_Para.MDB_check_Kaelte.Visible = True
             MDB_Para.MDB_txt_Kaelte.Visible = True
             n_steif_arr = 0
-            ' The five frost values are summed. Exactly 5, for example 1,1,1,1,1, ticks the
+            ' Frost values of exactly 1 are counted. Five of them, 1,1,1,1,1, tick the
             ' checkbox and leaves the cells blank. Non-numeric entries raise an error here.
             For z = 1 To 5
-                n_steif_arr = n_steif_arr + MDB_Daten_Kaelte(MDB_Mat_index, z + 2)
+                If MDB_Daten_Kaelte(MDB_Mat_index, z + 2) = 1 Then n_steif_arr = n_steif_arr + 1
             Next
             If n_steif_arr = 5 Then
                 For z = 1 To 5
