@@ -416,11 +416,11 @@ Fehler:
             Dim Kälte_total As Integer
             Kälte_total = 0
             For j1 = 1 To 5
-                Kälte_total = Kälte_total + MDB_Daten_Kaelte(q_id, j1 + 2)
+                If MDB_Daten_Kaelte(q_id, j1 + 2) = 1 Then Kälte_total = Kälte_total + 1
             Next
 
-            ' A total of exactly 5 from the five frost entries (for example all 1) is shown as the
-            ' checked box with empty cells. Any other total shows the single values.
+            ' Five frost entries of exactly 1 are shown as the
+            ' checked box with empty cells. Any other entries show the single values.
             If Kälte_total = 5 Then
                 For j1 = 1 To 5
                     f_para.MDB_DataGrid_Kaelte.Rows(j1 - 1).Cells(1).Value = ""
