@@ -1893,11 +1893,11 @@ Module VA_4PB_Erm_main
                 Dim temp_Kaelte As Integer
                 temp_Kontrolle = 0
 
-                ' Sums the five values in columns 3 to 7 of the material's row. A sum of exactly 5
-                ' shows the checkbox ticked with empty cells; any other sum shows the values and
+                ' Counts the values of exactly 1 in columns 3 to 7 of the material's row. Five of them
+                ' show the checkbox ticked with empty cells; any other values are shown and
                 ' locks the checkbox.
                 For II = 1 To 5
-                    temp_Kontrolle = temp_Kontrolle + MDB_Daten_Kaelte(0 + temp_EMat, II + 2)
+                    If MDB_Daten_Kaelte(0 + temp_EMat, II + 2) = 1 Then temp_Kontrolle = temp_Kontrolle + 1
                 Next
 
                 If temp_Kontrolle = 5 Then
