@@ -2180,7 +2180,7 @@ Datei_oeffnen:
             Dim anz_Kaelte As Integer = 0
 
             For j = 1 To 5
-                anz_Kaelte = anz_Kaelte + MDB_Daten_Kaelte(Mat_Index, j + 2)
+                If MDB_Daten_Kaelte(Mat_Index, j + 2) = 1 Then anz_Kaelte = anz_Kaelte + 1
             Next j
 
             If anz_Kaelte = 5 Then
