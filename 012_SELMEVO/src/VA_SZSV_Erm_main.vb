@@ -1358,9 +1358,9 @@ Module VA_SZSV_Erm_main
                 ' Kältedaten checken
                 check = 0
                 For i = 1 To 5
-                    check = check + MDB_Daten_Kaelte(auswahl, i + 2)
+                    If MDB_Daten_Kaelte(auswahl, i + 2) = 1 Then check = check + 1
                 Next i
-                ' When the five cold values in columns 3..7 sum to exactly 5, the fields are shown
+                ' When the five cold values in columns 3..7 are all exactly 1, the fields are shown
                 ' empty and the box is ticked. Otherwise the stored values are shown and the box
                 ' is locked.
                 If check = 5 Then
