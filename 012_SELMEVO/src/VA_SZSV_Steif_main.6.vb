@@ -341,12 +341,12 @@ bb:                             If temp_index > 0 Then
                             Mat_Para_Form.MDB_check_Kaelte.Visible = True
                             Mat_Para_Form.MDB_txt_Kaelte.Visible = True
 
-                            ' Only the sum of cold columns 3..7 is tested. Any five values adding
-                            ' up to 5 choose the AWT branch. Any other sum shows the database
+                            ' Only cold values of exactly 1 in columns 3..7 are counted. Five of them
+                            ' choose the AWT branch. Any other values show the database
                             ' values.
                             temp_MDB_Index = 0
                             For temp_AK = 1 To 5
-                                temp_MDB_Index = temp_MDB_Index + MDB_Daten_Kaelte(temp_Mat_Index, temp_AK + 2)
+                                If MDB_Daten_Kaelte(temp_Mat_Index, temp_AK + 2) = 1 Then temp_MDB_Index = temp_MDB_Index + 1
                             Next
                             If temp_MDB_Index = 5 Then
                                 ''' Übernahme von K-Beiwerten aus AWT
