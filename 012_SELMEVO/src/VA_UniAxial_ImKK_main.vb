@@ -1935,7 +1935,7 @@ Module VA_UniAxial_ImKK_main
                 Dim temp_i_Mat As Integer
                 temp_i_Mat = 0
                 For i = 1 To 5
-                    temp_i_Mat = temp_i_Mat + MDB_Daten_Kaelte(temp_MatNr, i + 2)
+                    If MDB_Daten_Kaelte(temp_MatNr, i + 2) = 1 Then temp_i_Mat = temp_i_Mat + 1
                 Next
                 If temp_i_Mat = 5 Then 'Kälteparameter sind zu bestimmen
                     For i = 1 To 5
