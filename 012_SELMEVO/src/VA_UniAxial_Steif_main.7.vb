@@ -260,7 +260,7 @@ Span_Ende:
                     Dim i_Kaelte As Integer
                     i_Kaelte = 0
                     For j = 1 To 5
-                        i_Kaelte = i_Kaelte + MDB_Daten_Kaelte(MDB_temp_Index_MatNr, j + 2)
+                        If MDB_Daten_Kaelte(MDB_temp_Index_MatNr, j + 2) = 1 Then i_Kaelte = i_Kaelte + 1
                     Next
                     If i_Kaelte = 5 Then 'Kennzeichen für keine Daten
                         For j = 1 To 5
