@@ -216,7 +216,7 @@ Public Class F_RDO_Asphalt_Variantenvergleich_
 
                     Dim Schnittbild As New Bitmap(550, 550)
 
-                    Schnittbild = System.Drawing.Image.FromStream(mystream)
+                    Schnittbild = New Bitmap(System.Drawing.Image.FromStream(mystream))
                     mystream.Close()
 
                     PicB_RDO_Schnitt(Vgl).Image = Schnittbild
