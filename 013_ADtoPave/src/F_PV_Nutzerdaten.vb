@@ -96,7 +96,7 @@ Public Class F_PV_Nutzerdaten
             StreamMisc = New System.IO.FileStream(pfad_et, System.IO.FileMode.Open, System.IO.FileAccess.Read)
             ' Image.FromStream reads the format from the file's content, so the .BLD extension
             ' does not affect loading.
-            BitMapMisc = Bitmap.FromStream(StreamMisc)
+            BitMapMisc = New Bitmap(Bitmap.FromStream(StreamMisc))
             StreamMisc.Close()
 
             PicBox_Logo.Image = AD_Grafik_AutoSizeImage(BitMapMisc, 150, 150, False)
@@ -157,7 +157,7 @@ Public Class F_PV_Nutzerdaten
         If Not filename = "" Then
             Try
                 StreamMisc = New System.IO.FileStream(filename, System.IO.FileMode.Open, System.IO.FileAccess.Read)
-                BitMapMisc = Bitmap.FromStream(StreamMisc)
+                BitMapMisc = New Bitmap(Bitmap.FromStream(StreamMisc))
                 StreamMisc.Close()
 
                 PicBox_Logo.Image = AD_Grafik_AutoSizeImage(BitMapMisc, 150, 150, False)
