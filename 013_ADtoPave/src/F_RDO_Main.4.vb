@@ -210,6 +210,7 @@ Partial Public Class F_RDO_Main
     Private Sub Prob_DataGrid_Material_Diskr_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles Prob_DataGrid_Material_Diskr.CellContentClick
         ' Col and Zeile are the zero-based column and row of the clicked cell.
         Dim Col As Integer = Prob_DataGrid_Material_Diskr.Columns(e.ColumnIndex).Index '-> Spalte
+        If e.RowIndex < 0 Then Exit Sub
         Dim Zeile As Integer = Prob_DataGrid_Material_Diskr.Rows(e.RowIndex).Index '-> Zeile
 
         RSO_Diskr_Mat_bearbeiten(Col, Zeile)
@@ -217,6 +218,7 @@ Partial Public Class F_RDO_Main
 
     Private Sub Prob_DataGrid_SDicke_Diskr_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles Prob_DataGrid_SDicke_Diskr.CellContentClick
         Dim Col As Integer = Prob_DataGrid_SDicke_Diskr.Columns(e.ColumnIndex).Index '-> Spalte
+        If e.RowIndex < 0 Then Exit Sub
         Dim Zeile As Integer = Prob_DataGrid_SDicke_Diskr.Rows(e.RowIndex).Index '-> Zeile
 
         RSO_Diskr_SDicke_bearbeiten(Col, Zeile)
