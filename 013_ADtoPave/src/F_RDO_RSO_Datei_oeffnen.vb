@@ -57,6 +57,7 @@ Public Class F_RDO_RSO_Datei_oeffnen
 
     Private Sub DataGrid_Datei_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGrid_Datei.CellContentClick
         Dim col_index As Integer = DataGrid_Datei.Columns(e.ColumnIndex).Index
+        If e.RowIndex < 0 Then Exit Sub
         Dim row_index As Integer = DataGrid_Datei.Rows(e.RowIndex).Index
 
         ' Only the Status button column at index 4 opens a calculation. Clicks on text cells do
