@@ -61,9 +61,10 @@ Partial Public Class QUADAVAN_DV
             Zeile = ""
             m = 1
             ' Each field is read by stepping one character at a time up to its closing tab. Every
-            ' field up to and including column 53 must therefore end with a tab.
+            ' field up to and including column 53 must therefore end with a tab; a line that ends
+            ' sooner raises an error, which ends in Fehler_.
             Do While Zeile <> Chr(9)
-                Zeile = (Mid(fileNameAktStr(Zeile1), m, 1))
+                Zeile = fileNameAktStr(Zeile1).Chars(m - 1)
                 m = m + 1
             Loop
             ' After the scan, m points one past the tab, so the ID spans characters 1 to m - 2.
@@ -74,7 +75,7 @@ Partial Public Class QUADAVAN_DV
             'Schritt 2 - (Spalte 2)
             Zeile = ""
             Do While Zeile <> Chr(9)
-                Zeile = (Mid(fileNameAktStr(Zeile1), m, 1))
+                Zeile = fileNameAktStr(Zeile1).Chars(m - 1)
                 m = m + 1
             Loop
             ' The length m - i - 1 leaves out the tab. With i = 4 and a tab at position 8, m
@@ -86,7 +87,7 @@ Partial Public Class QUADAVAN_DV
             Zeile = ""
             i = m
             Do While Zeile <> Chr(9)
-                Zeile = (Mid(fileNameAktStr(Zeile1), m, 1))
+                Zeile = fileNameAktStr(Zeile1).Chars(m - 1)
                 m = m + 1
             Loop
             Wert = Str2Val(Mid(fileNameAktStr(Zeile1), i, m - i - 1))
@@ -96,7 +97,7 @@ Partial Public Class QUADAVAN_DV
             Zeile = ""
             i = m
             Do While Zeile <> Chr(9)
-                Zeile = (Mid(fileNameAktStr(Zeile1), m, 1))
+                Zeile = fileNameAktStr(Zeile1).Chars(m - 1)
                 m = m + 1
             Loop
             ' Column 4 is kept as text without numeric conversion.
@@ -107,7 +108,7 @@ Partial Public Class QUADAVAN_DV
             Zeile = ""
             i = m
             Do While Zeile <> Chr(9)
-                Zeile = (Mid(fileNameAktStr(Zeile1), m, 1))
+                Zeile = fileNameAktStr(Zeile1).Chars(m - 1)
                 m = m + 1
             Loop
             Zahl_L = Str2Val(Mid(fileNameAktStr(Zeile1), i, m - i - 1))
@@ -117,7 +118,7 @@ Partial Public Class QUADAVAN_DV
             Zeile = ""
             i = m
             Do While Zeile <> Chr(9)
-                Zeile = (Mid(fileNameAktStr(Zeile1), m, 1))
+                Zeile = fileNameAktStr(Zeile1).Chars(m - 1)
                 m = m + 1
             Loop
             Wert = Str2Val(Mid(fileNameAktStr(Zeile1), i, m - i - 1))
@@ -127,7 +128,7 @@ Partial Public Class QUADAVAN_DV
             Zeile = ""
             i = m
             Do While Zeile <> Chr(9)
-                Zeile = (Mid(fileNameAktStr(Zeile1), m, 1))
+                Zeile = fileNameAktStr(Zeile1).Chars(m - 1)
                 m = m + 1
             Loop
             Wert = Str2Val(Mid(fileNameAktStr(Zeile1), i, m - i - 1))
@@ -137,7 +138,7 @@ Partial Public Class QUADAVAN_DV
             Zeile = ""
             i = m
             Do While Zeile <> Chr(9)
-                Zeile = (Mid(fileNameAktStr(Zeile1), m, 1))
+                Zeile = fileNameAktStr(Zeile1).Chars(m - 1)
                 m = m + 1
             Loop
             Wert = Str2Val(Mid(fileNameAktStr(Zeile1), i, m - i - 1))
@@ -147,7 +148,7 @@ Partial Public Class QUADAVAN_DV
             Zeile = ""
             i = m
             Do While Zeile <> Chr(9)
-                Zeile = (Mid(fileNameAktStr(Zeile1), m, 1))
+                Zeile = fileNameAktStr(Zeile1).Chars(m - 1)
                 m = m + 1
             Loop
             Wert = Str2Val(Mid(fileNameAktStr(Zeile1), i, m - i - 1))
@@ -157,7 +158,7 @@ Partial Public Class QUADAVAN_DV
             Zeile = ""
             i = m
             Do While Zeile <> Chr(9)
-                Zeile = (Mid(fileNameAktStr(Zeile1), m, 1))
+                Zeile = fileNameAktStr(Zeile1).Chars(m - 1)
                 m = m + 1
             Loop
             Wert = Str2Val(Mid(fileNameAktStr(Zeile1), i, m - i - 1))
@@ -167,7 +168,7 @@ Partial Public Class QUADAVAN_DV
             Zeile = ""
             i = m
             Do While Zeile <> Chr(9)
-                Zeile = (Mid(fileNameAktStr(Zeile1), m, 1))
+                Zeile = fileNameAktStr(Zeile1).Chars(m - 1)
                 m = m + 1
             Loop
             Wert = Str2Val(Mid(fileNameAktStr(Zeile1), i, m - i - 1))
@@ -177,7 +178,7 @@ Partial Public Class QUADAVAN_DV
             Zeile = ""
             i = m
             Do While Zeile <> Chr(9)
-                Zeile = (Mid(fileNameAktStr(Zeile1), m, 1))
+                Zeile = fileNameAktStr(Zeile1).Chars(m - 1)
                 m = m + 1
             Loop
             AnzDat = Str2Val(Mid(fileNameAktStr(Zeile1), i, m - i - 1))
@@ -193,7 +194,7 @@ Partial Public Class QUADAVAN_DV
                 i = m
                 Zeile = ""
                 Do While Zeile <> Chr(9)
-                    Zeile = (Mid(fileNameAktStr(Zeile1), m, 1))
+                    Zeile = fileNameAktStr(Zeile1).Chars(m - 1)
                     m = m + 1
                 Loop
                 k = k + 1
@@ -208,7 +209,7 @@ Partial Public Class QUADAVAN_DV
                 i = m
                 Zeile = ""
                 Do While Zeile <> Chr(9)
-                    Zeile = (Mid(fileNameAktStr(Zeile1), m, 1))
+                    Zeile = fileNameAktStr(Zeile1).Chars(m - 1)
                     m = m + 1
                 Loop
                 k = k + 1
@@ -226,7 +227,7 @@ Partial Public Class QUADAVAN_DV
                 i = m
                 Zeile = ""
                 Do While Zeile <> Chr(9)
-                    Zeile = (Mid(fileNameAktStr(Zeile1), m, 1))
+                    Zeile = fileNameAktStr(Zeile1).Chars(m - 1)
                     m = m + 1
                 Loop
                 k = k + 1
@@ -242,7 +243,7 @@ Partial Public Class QUADAVAN_DV
             i = m
             Zeile = ""
             Do While Zeile <> Chr(9)
-                Zeile = (Mid(fileNameAktStr(Zeile1), m, 1))
+                Zeile = fileNameAktStr(Zeile1).Chars(m - 1)
                 m = m + 1
             Loop
             AnzDat = Str2Val(Mid(fileNameAktStr(Zeile1), i, m - i - 1))
@@ -252,7 +253,7 @@ Partial Public Class QUADAVAN_DV
             i = m
             Zeile = ""
             Do While Zeile <> Chr(9)
-                Zeile = (Mid(fileNameAktStr(Zeile1), m, 1))
+                Zeile = fileNameAktStr(Zeile1).Chars(m - 1)
                 m = m + 1
             Loop
             AnzDat = Str2Val(Mid(fileNameAktStr(Zeile1), i, m - i - 1))
@@ -262,7 +263,7 @@ Partial Public Class QUADAVAN_DV
             i = m
             Zeile = ""
             Do While Zeile <> Chr(9)
-                Zeile = (Mid(fileNameAktStr(Zeile1), m, 1))
+                Zeile = fileNameAktStr(Zeile1).Chars(m - 1)
                 m = m + 1
             Loop
             AnzDat = Str2Val(Mid(fileNameAktStr(Zeile1), i, m - i - 1))
@@ -277,7 +278,7 @@ Partial Public Class QUADAVAN_DV
                 i = m
                 Zeile = ""
                 Do While Zeile <> Chr(9)
-                    Zeile = (Mid(fileNameAktStr(Zeile1), m, 1))
+                    Zeile = fileNameAktStr(Zeile1).Chars(m - 1)
                     m = m + 1
                 Loop
                 temp_PMS_EinDaten(n, k) = Str2Val(Mid(fileNameAktStr(Zeile1), i, m - i - 1))
