@@ -205,7 +205,7 @@ Public Class AD_RStO_DV
             Next
             iInt = CInt(Mid(dateityp_ark(sPosition), sText_Laenge, 10))
             temp_RStO_EDTA(anz_LK, 1) = iInt
-        Else
+        ElseIf anz_LK > 1 Then
             iInt = CInt(Mid(dateityp_ark(sPosition), sText_Laenge, 10))
             temp_RStO_EDTA(anz_LK, 1) = iInt
         End If
@@ -237,7 +237,7 @@ Public Class AD_RStO_DV
             Next
             dDou = Mid(dateityp_ark(sPosition), sText_Laenge, 50)
             temp_RStO_EDTA(anz_LK, 2) = dDou
-        Else
+        ElseIf anz_LK > 1 Then
             dDou = Mid(dateityp_ark(sPosition), sText_Laenge, 50)
             temp_RStO_EDTA(anz_LK, 2) = dDou
         End If
@@ -265,7 +265,7 @@ Public Class AD_RStO_DV
             Next
             dDou = CDbl(Mid(dateityp_ark(sPosition), sText_Laenge, 50))
             temp_RStO_EDTA(anz_LK, 3) = dDou
-        Else
+        ElseIf anz_LK > 1 Then
             dDou = CDbl(Mid(dateityp_ark(sPosition), sText_Laenge, 50))
             temp_RStO_EDTA(anz_LK, 3) = dDou
         End If
@@ -293,7 +293,7 @@ Public Class AD_RStO_DV
             Next
             dDou = CDbl(Mid(dateityp_ark(sPosition), sText_Laenge, 50))
             temp_RStO_EDTA(anz_LK, 4) = dDou
-        Else
+        ElseIf anz_LK > 1 Then
             dDou = CDbl(Mid(dateityp_ark(sPosition), sText_Laenge, 50))
             temp_RStO_EDTA(anz_LK, 4) = dDou
         End If
