@@ -181,9 +181,8 @@ Public Class F_RDO_RSO_Datei_neu
                 ComboBox_Mat.Items.Add(MDB_Auswahl_Dim(Schleifen_Zaehler_B, 1))
             Next Schleifen_Zaehler_B
 
-            ' This needs at least one entry. Setting SelectedIndex 0 on an empty list throws
-            ' ArgumentOutOfRangeException.
-            ComboBox_Mat.SelectedIndex = 0
+            ' With no entry the list stays empty and nothing is selected.
+            If ComboBox_Mat.Items.Count > 0 Then ComboBox_Mat.SelectedIndex = 0
             ComboBox_Mat.Enabled = True
         End If
 
