@@ -97,10 +97,11 @@ Partial Public Class QUADAVAN_DV
         End If
 
         ' The HGT file is read only when flag (0,2) is 1; otherwise the HGT array is left as the
-        ' caller passed it. temp_Error is reset here, so it then reports only the HGT file.
+        ' caller passed it. The status of the _BE.BER file is kept once the HGT file has opened.
         If temp_Prog_BerPunkte(0, 2) = 1 Then
             ' Same line layout as the _BE.BER file above.
             Datei_Name = Prog_Projekt_Pfad & "RDO\" & temp_Dat_Name & "\" & temp_Dat_Name & "_BE_HGT.BER"
+            Dim temp_Error_BE As Integer = temp_Error
             temp_Error = 0
             OpenFileFI(Datei_Name, Datei_Position, Datei_Zeilen, temp_Error)
 
@@ -108,6 +109,7 @@ Partial Public Class QUADAVAN_DV
                 ReDim temp_Prog_Daten_Ber_HGT(1, 1, 20)
                 temp_Prog_Daten_Ber_HGT(0, 0, 0) = 0
             Else
+                temp_Error = temp_Error_BE
                 Integer6 = Str2Val(Mid(Datei_Zeilen(3), 12, 10))
                 ReDim temp_Prog_Daten_Ber_HGT(Integer6, temp_Prog_BerPunkte(0, 0), 20)
                 temp_Prog_Daten_Ber_HGT(0, 0, 0) = Integer6
