@@ -463,4 +463,46 @@ Public Class MaterialdatenbankTests
         Assert.Equal({2.0, 12.5, 8.25, -3.5, 0.0}, {CDbl(T3(0, 0)), CDbl(T3(1, 1)), CDbl(T3(2, 1)), CDbl(T3(1, 2)), CDbl(T3(2, 2))})
     End Sub
 
+
+    <Fact>
+    Public Sub A_copy_of_a_database_in_its_folder_is_listed_beside_it()
+        ' Material/Beispiel holds Beispiel.MDB and a backup copy of it
+        File.Copy(Ordner & "Material/Beispiel/Beispiel.MDB", Ordner & "Material/Beispiel/Beispiel_alt.MDB")
+        Dim Liste(1, 1) As Object, Fe As Integer
+        DALRODOR_DatV.MDB_Auswahl_Erstellen(Liste, Fe)
+        Assert.Equal(2, CInt(Liste(0, 0)))
+        Dim i = If(CStr(Liste(1, 1)) = "Beispiel", 1, 2)
+        Assert.Equal({"Beispiel", 7.0, 1.0}, {Liste(i, 1), CDbl(Liste(i, 2)), CDbl(Liste(i, 3))})
+        Assert.Equal("Beispiel_alt", Liste(3 - i, 1))
+    End Sub
+
+    <Fact>
+    Public Sub A_design_folder_holding_two_DIM_files_lists_both()
+        Directory.CreateDirectory(Ordner & "RDO/A1")
+        Directory.CreateDirectory(Ordner & "RDO-P")
+        For Each n In {"A1", "A1_alt"}
+            File.WriteAllText(Ordner & "RDO/A1/" & n & ".DIM", "-----" & vbCrLf & "Bezeichnung: " & n & vbCrLf & "Berechnungsverfahren: 1" & vbCrLf)
+        Next
+        Dim Liste(1, 1) As Object
+        QUADAVAN_DV.RDO_RSO_Auswahl(Liste)
+        Assert.Equal(2, CInt(Liste(0, 0)))
+        Assert.Equal({"A1", "A1_alt"}, {CStr(Liste(1, 1)), CStr(Liste(2, 1))}.OrderBy(Function(x) x).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub RStO_design_with_one_load_class_is_read_back()
+        Dim M12() As Object = {1, 1500, 4.5, 1, 0.5, 1, 1, 0.02, 1, 30, 1000000, "BK1,0", Nothing}
+        Dim M22() As Object = {Nothing, 1, 1500, "ALK_BAB", 4.5, 0.5, 1, 1, 0.02, 1, 30, 0, "", Nothing}
+        Dim EDTA(1, 4) As Object
+        EDTA(0, 0) = 1 : EDTA(1, 1) = 10 : EDTA(1, 2) = 120 : EDTA(1, 3) = 50 : EDTA(1, 4) = 8
+        Dim MinD() As Object = {Nothing, "BK1,0", "F3", 60, "Zone II", 5, Nothing, 0, Nothing, 0, Nothing, 0, Nothing, 0, 65}
+        Dim KA() As Object = {Nothing, "Tafel 1", "BK1,0", "", 65}
+        AD_RStO_DV.RStO_txt_speichern("R1", M12, M22, EDTA, MinD, KA)
+        Dim M12b() As Object = Nothing, M22b() As Object = Nothing, EDTAb(,) As Object = Nothing, MinDb() As Object = Nothing, KAb() As Object = Nothing
+        Dim Fe As Integer
+        AD_RStO_DV.RStO_txt_oeffnen("R1", M12b, M22b, EDTAb, MinDb, KAb, Fe)
+        Assert.Equal(0, Fe)
+        Assert.Equal({1.0, 10, 120, 50, 8}, {CDbl(EDTAb(0, 0)), CDbl(EDTAb(1, 1)), CDbl(EDTAb(1, 2)), CDbl(EDTAb(1, 3)), CDbl(EDTAb(1, 4))})
+    End Sub
+
 End Class
