@@ -86,6 +86,10 @@ Friend Module Dialoge
                                  Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso x.GetType().Name.EndsWith(Typ))
                                  If f Is Nothing Then Return
                                  Uhr.Stop()
+                                 ' the tick may come before the window thread went idle with the dialog shown: the
+                                 ' idle moment a person always leaves first, in which the program notes its dialogs to
+                                 ' give their windows back once hidden (AD_0.Mod_Dialoge), else left disabled
+                                 Application.RaiseIdle(EventArgs.Empty)
                                  Try
                                      Schritte(f)
                                      ' a dialog that refuses the answer fails the test instead of hanging it
