@@ -222,11 +222,8 @@ Module SELVALIO_KAufbau
         Dim temp_Aufbau(1, 4) As Object
         Dim anz_Schichten As Integer
         Dim temp_Dicke_ges As Double
-        Dim Bmp_Bef_Aufbau As New Bitmap(550, 550)                                              ' Festlegung der Arbeitsfläche
-        Dim g_Bef_Aufbau As Graphics = Graphics.FromImage(Bmp_Bef_Aufbau)                       ' g für die temporäre Grafikfläche
+        Dim Bmp_Bef_Aufbau As Bitmap                                                            ' Festlegung der Arbeitsfläche
         Dim Slz_Bef_Aufbau As String
-        g_Bef_Aufbau.Dispose()
-        Bmp_Bef_Aufbau.Dispose()
 
         ' --Übergabe der Konstruktionsdaten in Modul
         If Not ANA_Aufbau(0, 0) = 0 Then

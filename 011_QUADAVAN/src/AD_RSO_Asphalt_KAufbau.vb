@@ -269,12 +269,8 @@ Module AD_RSO_Asphalt_KAufbau
         Dim temp_dicke As Double
         Dim temp_pfad_dateiname_str As String
 
-        Dim temp_bmp_asphalt As New Bitmap(550, 550) 'Erzeugung einer Bitmap
-        Dim gr2 As Graphics
+        Dim temp_bmp_asphalt As Bitmap 'Erzeugung einer Bitmap
         Dim temp_alt_bild As Image
-        gr2 = Graphics.FromImage(temp_bmp_asphalt)
-        gr2.Dispose()
-        temp_bmp_asphalt.Dispose()
 
         If Prog_Aufbau(0, 0) <> 0 Then
             anz_schichten = F_RSO_Asphalt_prob.DataGrid_KAufbau.RowCount
@@ -317,7 +313,7 @@ Module AD_RSO_Asphalt_KAufbau
             temp_bmp_asphalt.Save(temp_pfad_dateiname_str)
             temp_alt_bild = F_RSO_Asphalt_prob.Picbox_Vorschau.Image
             F_RSO_Asphalt_prob.Picbox_Vorschau.Image = temp_bmp_asphalt
-            If temp_alt_bild IsNot Nothing AndAlso temp_alt_bild IsNot temp_bmp_asphalt Then temp_alt_bild.Dispose()
+            If temp_alt_bild IsNot Nothing Then temp_alt_bild.Dispose()
         End If
     End Sub
 

@@ -135,12 +135,7 @@ Module AD_RStO_Ber
         ' the minimum-thickness calculation.
         Dim BoFe, BK, WKS, FDicke As Integer
 
-        Dim MemoryBmp As New Bitmap(550, 550)
-        Dim tempbmp As New Bitmap(550, 550)
-        Dim VorschauGrafik As Graphics = Graphics.FromImage(MemoryBmp)
-        VorschauGrafik.Dispose()
-        tempbmp.Dispose()
-        MemoryBmp.Dispose()
+        Dim MemoryBmp As Bitmap
 
         'Konstruktionsaufbau generieren_______________________________________________________
         BoFe = F_RStO.RSTO_Combo_Auswahl_BW.SelectedIndex + 1

@@ -200,10 +200,7 @@ Module QUADAVAN_Asphalt_Q_KAufbau
         Dim temp_Aufbau(,) As Object = New Object(1, 4) {}
         Dim NO As Double
         Dim Pfad As String
-        Dim myBitmap As New Bitmap(550, 550)
-        Dim g As Graphics = Graphics.FromImage(myBitmap)
-        g.Dispose()
-        myBitmap.Dispose()
+        Dim myBitmap As Bitmap
 
 
         ' Nothing is drawn while no structure is stored.
@@ -245,7 +242,7 @@ Module QUADAVAN_Asphalt_Q_KAufbau
                 myBitmap.Save(Pfad.Replace("\", "/"))
                 F_RDO_Asphalt_Q_main.Picbox_Vorschau.Image = myBitmap
             End If
-            If Vorschau_alt IsNot Nothing AndAlso Vorschau_alt IsNot myBitmap Then Vorschau_alt.Dispose()
+            If Vorschau_alt IsNot Nothing Then Vorschau_alt.Dispose()
         End If
     End Sub
     Public Sub QUADAVAN_Asphalt_Q_SubSModell_uebernehmen(ByRef F_RDO_Asphalt_Q_main As F_RDO_Asphalt_Q_main_)
