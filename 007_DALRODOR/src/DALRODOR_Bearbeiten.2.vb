@@ -371,7 +371,7 @@ Partial Module DALRODOR_Bearbeiten
             MDB_Para.MDB_txt_Kaelte.Visible = True
             n_steif_arr = 0
             ' Frost values of exactly 1 are counted. Five of them, 1,1,1,1,1, tick the
-            ' checkbox and leaves the cells blank. Non-numeric entries raise an error here.
+            ' checkbox and leave the cells blank. Non-numeric entries raise an error here.
             For z = 1 To 5
                 If MDB_Daten_Kaelte(MDB_Mat_index, z + 2) = 1 Then n_steif_arr = n_steif_arr + 1
             Next

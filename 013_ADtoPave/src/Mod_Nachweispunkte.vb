@@ -135,7 +135,7 @@ Module Mod_Nachweispunkte
             z_lok = BEP_mat(s, 4)
             ' The stored depth decides the side label. Column 5 is the depth of the layer
             ' underside and column 4 its thickness: with 0.30 and 0.10, a depth of 0.20 reads
-            ' Oberseite and 0.30 reads Unterseite. The top is compared in Decimal, so a depth
+            ' Oberseite and 0.30 reads Unterseite. The top is compared in Decimal; a depth
             ' matching neither leaves cell 4 unset. With zero thickness both match and
             ' Unterseite wins because it is checked later.
             If CDec(z_lok) = CDec(NPmat(BEP_mat(s, 1), 5)) - CDec(NPmat(BEP_mat(s, 1), 4)) Then
