@@ -27,6 +27,7 @@ Partial Module VA_SZSV_Steif_main
         Call F_VA_GM_RegPara.ShowDialog()
         If Prog_Abfrage <> 1 Then
             temp_Error = 1
+            F_VA_GM_RegPara.Dispose()
             Exit Sub
         End If
 
@@ -357,8 +358,15 @@ nach_oben:
         ' Axis end is E_max rounded to the nearest 5000 plus one more step. Example: 23400 / 5000
         ' = 4.68 rounds to 5, giving 30000. Round uses banker's rounding: 12500 / 5000 = 2.5
         ' rounds to 2, giving 15000.
-        temp_VD_Diagramm_Emax_gerundet = (Round(Emax / 5000, 0) * 5000) + 5000
-        F_VA_main.VA_AWT_chart_GrenzM.ChartAreas(0).AxisX.Maximum = temp_VD_Diagramm_Emax_gerundet
+        If Double.IsNaN(Emax) OrElse Double.IsInfinity(Emax) Then
+            ' An infinite E_max is treated as NaN, so neither the end point nor the curve below
+            ' is drawn (a loop up to infinity would never end).
+            Emax = Double.NaN
+            F_VA_main.VA_AWT_chart_GrenzM.ChartAreas(0).AxisX.Maximum = Double.NaN
+        Else
+            temp_VD_Diagramm_Emax_gerundet = (Round(Emax / 5000, 0) * 5000) + 5000
+            F_VA_main.VA_AWT_chart_GrenzM.ChartAreas(0).AxisX.Maximum = temp_VD_Diagramm_Emax_gerundet
+        End If
         F_VA_main.VA_AWT_chart_GrenzM.ChartAreas(0).AxisX.Interval = 5000
 
         '##############################################################################################################
