@@ -151,7 +151,7 @@ Partial Module VA_SZSV_Steif_main
                                     ' The degree 4 fit is evaluated at log10 of column 4, so that
                                     ' value must be positive. Zero gives negative infinity and a
                                     ' negative value gives NaN.
-                                    arr_k_fit(i_ln) = CDbl(func_poly(2, CDbl(Math.Log10(arr_inp_GM(i_ln, 4))), arr_Dehnung_fit))     'DM
+                                    arr_k_fit(Regr_HK_exist) = CDbl(func_poly(2, CDbl(Math.Log10(arr_inp_GM(i_ln, 4))), arr_Dehnung_fit))     'DM
                                     If E_max > arr_inp_GM(i_ln, 4) Then
                                         E_max = CDbl(arr_inp_GM(i_ln, 4))
                                     End If
