@@ -391,6 +391,7 @@ bb:                             If temp_index > 0 Then
                         ''' ist dies nicht der Fall, wird der nachfolgende Code-Teil nicht ausgeführt
                         If Prog_Abfrage = 1 Then
 
+                            MDBDateiDatInfo = Mat_Para_Form.MDB_combo_MatK.SelectedItem
                             If MDBDateiDatInfo = "ADS" Or MDBDateiDatInfo = "ABS" Or MDBDateiDatInfo = "ATS" Then
 
                                 ''' Überprüfen, ob Material bereits vorhanden ist, d.h. Index kleiner gleich Anzahl Steifigkeitsdaten
@@ -609,7 +610,7 @@ bb:                             If temp_index > 0 Then
                                 Call AD_DatVerw.DALRODOR_DatV.MDB_speichern(MDB_Name, MDB_Daten_Steif(0, 1), MDB_Daten_Steif(0, 0), MDB_Daten_Steif, MDB_Daten_Ermued, MDB_Daten_Kaelte, MDB_Daten_Kosten, MDB_Daten_prob)
 
                             Else
-                                ' The type before the dialog was not ADS, ABS or ATS, so neither
+                                ' The type chosen in the dialog was not ADS, ABS or ATS, so neither
                                 ' the file nor the database is written.
                                 temp_Error = 1
                             End If
