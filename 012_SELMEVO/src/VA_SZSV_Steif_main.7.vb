@@ -160,7 +160,7 @@ Partial Module VA_SZSV_Steif_main
 
         F_VA_main.VA_AWT_DataGrid_MasterE_Para.Rows(3).Cells(0).Value = "Φ"c
         F_VA_main.VA_AWT_DataGrid_MasterE_Para.Rows(3).Cells(0).Style.BackColor = Color.LightGray
-        F_VA_main.VA_AWT_DataGrid_MasterE_Para.Rows(3).Cells(1).Value = Math.Round(Em_2, 0)
+        F_VA_main.VA_AWT_DataGrid_MasterE_Para.Rows(3).Cells(1).Value = Em_2
         F_VA_main.VA_AWT_DataGrid_MasterE_Para.Rows(3).Cells(2).Value = "[-]"
         F_VA_main.VA_AWT_DataGrid_MasterE_Para.Rows(3).Cells(2).Style.BackColor = Color.LightGray
 
