@@ -854,6 +854,7 @@ Module VA_UCTST_main
         ' temp_Error = 1.
         Prog_Abfrage = 0
         F_VA_RegPara.ShowDialog()                                     'aufrufen, wo die Daten eingegeben werden müssen
+        F_VA_RegPara.Dispose()
         If Prog_Abfrage <> 1 Then
             temp_Error = 1
             Exit Sub
