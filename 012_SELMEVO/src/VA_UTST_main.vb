@@ -367,11 +367,10 @@ Module VA_UTST_main
         Dim tempX(2), tempYMax(2) As Double
         '
         '(1) Fenster löschen
-        If temp_index = 1 Then
+        If temp_index = 0 Or temp_index = 1 Then
             'Einträge im Datagrid auf null setzen
-            For temp_i = 1 To 4
-                ' Only rows 0 to 3 are cleared here, because rows 4 to 9 are always overwritten
-                ' below.
+            For temp_i = 1 To 10
+                ' All rows 0 to 9 are cleared here; with index 1 they are filled again below.
                 F_VA_main.VA_DataGrid_AbkV_Erg.Rows(temp_i - 1).Cells(1).Value = Nothing
             Next
             '
