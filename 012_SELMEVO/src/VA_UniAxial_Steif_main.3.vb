@@ -25,6 +25,7 @@ Partial Module VA_UniAxial_Steif_main
         Prog_Abfrage = 0
 
         F_VA_RegPara.ShowDialog()
+        F_VA_RegPara.Dispose()
 
         '' Abbruch
         If Prog_Abfrage <> 1 Then
