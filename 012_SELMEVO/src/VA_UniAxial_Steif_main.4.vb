@@ -303,8 +303,15 @@ Partial Module VA_UniAxial_Steif_main
         ' The axis maximum is E_max rounded to a multiple of 5000, plus one more 5000 step. For
         ' example, 32400 → 6.48 → 6 → 35000. Math.Round rounds halves to even, so 12500 → 2.5 → 2
         ' → 15000.
-        ref_emax = (Math.Round(Emax / 5000.0, 0) * 5000) + 5000
-        F_VA_main.VA_AWT_chart_GrenzM.ChartAreas(0).AxisX.Maximum = ref_emax
+        If Double.IsNaN(Emax) OrElse Double.IsInfinity(Emax) Then
+            ' An infinite E_max is treated as NaN, so neither the end point nor the curve below
+            ' is drawn (a loop up to infinity would never end).
+            Emax = Double.NaN
+            F_VA_main.VA_AWT_chart_GrenzM.ChartAreas(0).AxisX.Maximum = Double.NaN
+        Else
+            ref_emax = (Math.Round(Emax / 5000.0, 0) * 5000) + 5000
+            F_VA_main.VA_AWT_chart_GrenzM.ChartAreas(0).AxisX.Maximum = ref_emax
+        End If
         F_VA_main.VA_AWT_chart_GrenzM.ChartAreas(0).AxisX.Interval = 5000
 
         F_VA_main.VA_AWT_chart_GrenzM.Series.Add(1)
