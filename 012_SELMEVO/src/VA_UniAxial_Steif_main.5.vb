@@ -121,7 +121,7 @@ Partial Module VA_UniAxial_Steif_main
                             If Steifigkeit_vorhanden = 2 Then
                                 ' The x value is log10 of the measured stress. A stress of 0 gives
                                 ' -Infinity and a negative stress gives NaN.
-                                regressionslinie_polynom(i) = func_poly(2, Math.Log10(temp_Versuchsdaten(i, 4)), temp_Reg_Linie)
+                                regressionslinie_polynom(GM_anzahl) = func_poly(2, Math.Log10(temp_Versuchsdaten(i, 4)), temp_Reg_Linie)
                                 If E_max > temp_Versuchsdaten(i, 4) Then
                                     E_max = temp_Versuchsdaten(i, 4)
                                 End If
