@@ -57,6 +57,7 @@ Partial Module VA_UniAxial_Steif_main
         If Prog_Abfrage <> 1 Then
 
             temp_Error = 1
+            F_VA_HK_Para.Dispose()
             Exit Sub                                                                                                            'Abbrechen der Berechnung (Steuerung)
 
         End If
@@ -69,6 +70,7 @@ Partial Module VA_UniAxial_Steif_main
         VA_Reg_GM_HK(2) = temp_Steif_HK_Typ
         ' The values are read before the dialog is closed.
         F_VA_HK_Para.Close()
+        F_VA_HK_Para.Dispose()
         '########################################################################################################################
         temp_Anz_Dat = 0
         ' The first pass only counts the checked rows (column 4) so the data matrix can be sized.
