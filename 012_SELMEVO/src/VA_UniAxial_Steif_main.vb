@@ -397,7 +397,7 @@ Partial Module VA_UniAxial_Steif_main
             AD_0.Mod_5.VA_AWG_ZF_Erg_Ansicht(6) = 1
         End If
 
-        AD_0.Mod_5.VA_AWG_ZF_Erg_Ansicht(9) = 1 'ΔF 
+        AD_0.Mod_5.VA_AWG_ZF_Erg_Ansicht(10) = 1 'ΔF 
         AD_0.Mod_5.VA_AWG_ZF_Erg_Ansicht(18) = 1 'Δσ(v)
         AD_0.Mod_5.VA_AWG_ZF_Erg_Ansicht(19) = 1 ' ε(v) 
         AD_0.Mod_5.VA_AWG_ZF_Erg_Ansicht(22) = 1 ' E-Modul
