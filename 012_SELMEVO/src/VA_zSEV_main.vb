@@ -814,7 +814,7 @@ Module VA_zSEV_main
             F_VA_main.DataGrid_RegPara_2.Rows(a - 1).Cells(1).Value = Round(temp_ET(a), 6)
         Next a
 
-        F_VA_main.DataGrid_RegPara_2.Rows(5).Cells(1).Value = temp_ET(0).ToString("n3")
+        F_VA_main.DataGrid_RegPara_2.Rows(6).Cells(1).Value = temp_ET(0).ToString("n3")
 
 
         ' Series 0 is expected to exist already from VA_zSEV_DIA_MWD. A second run reuses series 1
@@ -859,7 +859,7 @@ Module VA_zSEV_main
 
 FEHLER:     For i = 1 To VA_AWG_ZF_Erg(0, 1)
 
-                If temp_2 = VA_AWG_ZF_Erg(i + 1, 1) Then
+                If temp_2 = VA_AWG_ZF_Erg(2 + i, 1) Then
                     temp_2 = temp_2 & "1"
                     GoTo FEHLER
                 End If
