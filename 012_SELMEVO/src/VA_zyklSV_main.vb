@@ -847,11 +847,14 @@ Module VA_zyklSV_main
         If temp_index = 1 Then
             Prog_Abfrage = 0
             F_VA_RegPara.ShowDialog()
+            F_VA_RegPara.Dispose()
             ' Anything but 1 from the dialog counts as cancelled and stops before any fit.
             If Prog_Abfrage <> 1 Then
                 temp_Error = 1
                 Exit Sub
             End If
+        Else
+            F_VA_RegPara.Dispose()
         End If
         '
         If VA_Reg_Para(1, 1) = 1 Then
@@ -1018,6 +1021,9 @@ Module VA_zyklSV_main
             End If
             '
             Call VA_zyklSV_Auswertung(F_VA_main, temp_Error)
+            If temp_Error <> 0 Then
+                Exit While
+            End If
             '
             '
             Dim temp_Array() As Object
