@@ -92,6 +92,7 @@ Module AD_PMS_main
         Dim i As Integer = 0
 
         temp_Projekt_Pfad = Prog_Projekt_Pfad & "PMS\"
+        If IO.Directory.Exists(temp_Projekt_Pfad) = False Then IO.Directory.CreateDirectory(temp_Projekt_Pfad)
 
         'Datei Grid befüllen
         temp_Projekt_Datei = IO.Directory.GetDirectories(temp_Projekt_Pfad)
@@ -169,6 +170,8 @@ Module AD_PMS_main
             If temp_Error = 0 Then
                 Prog_Ber_Methode(1) = temp_Modell
             End If
+        Else
+            PMS_Name = ""
         End If
 
     End Sub
@@ -386,7 +389,9 @@ Module AD_PMS_main
         temp_RDO_Verfahren = F_RDO_RSO_Datei_neu.ComboBox_Verf.SelectedIndex + 1
         F_RDO_RSO_Datei_neu.Close()
 
+        temp_Error = 0
         DALRODOR_DatV.MDB_oeffnen(1, temp_MDB_Name, MDB_Daten_Steif, MDB_Daten_Ermued, MDB_Daten_Kaelte, MDB_Daten_Kosten, MDB_Daten_prob, temp_Error)
+        If temp_Error <> 0 Then Exit Sub
         MDB_Name = temp_MDB_Name
 
         ' The distributions must be read before the combo is filled from H_ALK, whose element
@@ -531,12 +536,8 @@ Module AD_PMS_main
             Next
             If PMS_AusDaten(j, 11) = 1 Then
                 F_PMS_Main.DataGrid_ErgDaten_PMS.Rows(j - 1).Cells(0).Style.BackColor = Color.Red
-            Else
-                F_PMS_Main.DataGrid_ErgDaten_PMS.Rows(j - 1).Cells(0).Style.BackColor = Color.White
-            End If
-
-            ' Yellow marks rows whose result column 4 is empty, 0 or at least 100.
-            If PMS_AusDaten(j, 4) = Nothing Or PMS_AusDaten(j, 4) = 0 Or PMS_AusDaten(j, 4) >= 100 Then
+                ' Yellow marks rows whose result column 4 is empty, 0 or at least 100.
+            ElseIf PMS_AusDaten(j, 4) = Nothing Or PMS_AusDaten(j, 4) = 0 Or PMS_AusDaten(j, 4) >= 100 Then
                 F_PMS_Main.DataGrid_ErgDaten_PMS.Rows(j - 1).Cells(0).Style.BackColor = Color.Yellow
             Else
                 F_PMS_Main.DataGrid_ErgDaten_PMS.Rows(j - 1).Cells(0).Style.BackColor = Color.White
@@ -627,11 +628,7 @@ Module AD_PMS_main
                 Next
                 If PMS_AusDaten(j, 11) = 1 Then
                     F_PMS_Main.DataGrid_ErgDaten_PMS.Rows(j - 1).Cells(0).Style.BackColor = Color.Red
-                Else
-                    F_PMS_Main.DataGrid_ErgDaten_PMS.Rows(j - 1).Cells(0).Style.BackColor = Color.White
-                End If
-
-                If PMS_AusDaten(j, 4) = Nothing Or PMS_AusDaten(j, 4) = 0 Or PMS_AusDaten(j, 4) >= 100 Then
+                ElseIf PMS_AusDaten(j, 4) = Nothing Or PMS_AusDaten(j, 4) = 0 Or PMS_AusDaten(j, 4) >= 100 Then
                     F_PMS_Main.DataGrid_ErgDaten_PMS.Rows(j - 1).Cells(0).Style.BackColor = Color.Yellow
                 Else
                     F_PMS_Main.DataGrid_ErgDaten_PMS.Rows(j - 1).Cells(0).Style.BackColor = Color.White
