@@ -13,6 +13,9 @@ Partial Module AD_RSO_A_Main
         ' percent value.
         Dim Prob_Alle(Prog_Para_RDO_RSO(6), 2) As Double
 
+        ' The text box is read only while the limit is still 0. A nonzero limit set earlier is
+        ' kept.
+        If Prog_Para_RDO_RSO(7) = 0 Then Prog_Para_RDO_RSO(7) = Str2Val(F_RDO_Main.Prob_TextBox_maxAusW.Text)
         '***Anpassung Erg Grid
         F_RDO_Main.Prob_DataGrid_Erg.RowCount = Prog_Para_RDO_RSO(6)
         For i = 1 To Prog_Para_RDO_RSO(6)
@@ -65,9 +68,6 @@ Partial Module AD_RSO_A_Main
         '***max. zulässige AusfW-Grenze in Ergebnis
         '-----------------------------------------
         Dim ZerstToleranzGrenze As Integer = 0
-        ' The text box is read only while the limit is still 0. A nonzero limit set earlier is
-        ' kept.
-        If Prog_Para_RDO_RSO(7) = 0 Then Prog_Para_RDO_RSO(7) = Str2Val(F_RDO_Main.Prob_TextBox_maxAusW.Text)
 
         ' The marker lines are drawn only if the final year is above the limit. The loop below
         ' then always finds a year, so ZerstToleranzGrenze is at least 1 inside this block. For
