@@ -68,11 +68,10 @@ Module AD_RSO_A_Main
                 'Sonderfall hier wird die Tragfaehigkeit fuer Schicht n bestimmt
                 K1 = Prog_BerPunkte(1, 1)
                 Dim Mat As String = Prob_Gen_Aufbau(1, K1, 2)
-                ' The first layer with that material is taken.
+                ' The last layer with that material is taken, as in the fatigue calculation.
                 For I = 1 To Prog_Aufbau(0, 0)
                     If Mat = Prog_Aufbau(I, 2) Then
                         K2 = I
-                        Exit For
                     End If
                 Next
                 'Ermittlung der Materialnummer hier auch noch Schichtdicke durchfuehren
@@ -142,6 +141,9 @@ Module AD_RSO_A_Main
         Dim P2((Prog_Aufbau(0, 0))) As Integer
         Dim IN2 As Integer
         Dim P1P2(1, 2) As Double
+        If Prog_BerPunkte(0, 0) = 0 Then
+            Exit Sub
+        End If
         IN1 = Str2Val(F_RDO_Main.Prob_Erg_DataGrid_SDicke.Rows(0).Cells(1).Value)
         'Vom Nutzer ausgewaehlte Kombination ID
         For I = 1 To Prog_Aufbau(0, 0)
