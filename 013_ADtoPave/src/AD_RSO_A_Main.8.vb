@@ -222,9 +222,19 @@ Ende:
                     If (MDB_Daten_Steif(0, 1) = 1 Or MDB_Daten_Steif(0, 1) = 4) AndAlso MDB_Daten_prob(zeile, 2) = 0 Then ' Then Erster probabilistischer schritt
                         Anz_Klasse = 1
                         TG_Aufbau_Schicht(0, 1) = 0
+                        MP = New Double(1) {0, 1}
+                        Mat_Klassenliste = New Double(1) {}
+                        BezSti = 0
+                        Sti_mean = 0
+                        Guete = 0
                     ElseIf MDB_Daten_Steif(0, 1) = 3 AndAlso MDB_Daten_prob(zeile, 1) = 0 Then
                         Anz_Klasse = 1
                         TG_Aufbau_Schicht(0, 1) = 0
+                        MP = New Double(1) {0, 1}
+                        Mat_Klassenliste = New Double(1) {}
+                        BezSti = 0
+                        Sti_mean = 0
+                        Guete = 0
                     Else
                         Call QUADAVAN.QUADAVAN_DV.RSO_Diskr_Mat_VD_einlesen(1, MDB_Name, zeile, MDB_Daten_Steif, MDB_Daten_prob, MDB_Daten_Ermued, TG_Aufbau_Schicht, Faktor,
                                                         Prog_Error)
