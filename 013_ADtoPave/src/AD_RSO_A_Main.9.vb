@@ -52,6 +52,9 @@ Partial Module AD_RSO_A_Main
                     End If
 
 
+                    Me_1 = 0 : Me_2 = 0 : Ew = 0
+                    w(1) = 1
+                    Grenz_NP_Wert1(0) = 0 : Grenz_NP_Wert1(1) = 0
                     ' A zero in column 4 (modes 1, 4) or column 5 (mode 3) means one layer with
                     ' abort flag 0, and nothing is read.
                     If (MDB_Daten_Steif(0, 1) = 1 Or MDB_Daten_Steif(0, 1) = 4) AndAlso MDB_Daten_prob(Ind_Steif, 4) = 0 Then
