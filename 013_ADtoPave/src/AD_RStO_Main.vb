@@ -331,6 +331,7 @@ Module AD_RStO_Main
         F_RDO_Main.RStO_txt_DTVSV.Text = Nothing
         F_RDO_Main.RStO_txt_fa.Enabled = True
         F_RDO_Main.RStO_txt_fa.Text = Nothing
+        F_RDO_Main.RStO_txt_qbm.Enabled = True
         F_RDO_Main.RStO_txt_qbm.Text = Nothing
         F_RDO_Main.RStO_txt_f1.Enabled = True
         F_RDO_Main.RStO_txt_f1.Text = Nothing
@@ -341,6 +342,7 @@ Module AD_RStO_Main
         F_RDO_Main.RStO_txt_fz.Enabled = True
         F_RDO_Main.RStO_txt_fz.Text = Nothing
         Prog_Para_VB(7) = CInt(0)
+        F_RDO_Main.RStO_txt_ND.ReadOnly = False
         F_RDO_Main.RStO_txt_ND.Text = CStr(30)
         F_RDO_Main.RStO_txt_BZahl.Text = Nothing
         F_RDO_Main.RStO_txt_BKL.Text = Nothing
@@ -682,6 +684,7 @@ Module AD_RStO_Main
                     F_RDO_Main.RStO_txt_fz.Enabled = True
                     F_RDO_Main.RStO_txt_qbm.Enabled = True
                     F_RDO_Main.RStO_txt_ND.ReadOnly = False
+                    Prog_DTV_variabel(0, 0) = 0
 
                     F_RDO_Main.RStO_txt_DTVSV.Text = Para_BZahl(1)
                     F_RDO_Main.RStO_txt_fa.Text = Para_BZahl(2)
@@ -1342,6 +1345,7 @@ Module AD_RStO_Main
 
         Dim Zeicheneinheit As Graphics
         Zeicheneinheit = Graphics.FromImage(Bild_Vorschau)
+        Dim Bild_leer_Vorschau As Bitmap = Bild_Vorschau
 
 
         Bauweise = F_RDO_Main.RSTO_Combo_Auswahl_BW.SelectedIndex + 1
@@ -1389,6 +1393,9 @@ Module AD_RStO_Main
 
         End If
 
+        Zeicheneinheit.Dispose()
+        Bild_leer_Vorschau.Dispose()
+        Bild_temp_Vorschau.Dispose()
 
     End Sub
 
