@@ -45,9 +45,8 @@ Public Class F_PV_anlegen
         With FBD
             .Filter = "Projektdatei (*.ADP)|*.ADP"
             .FileName = Datei
-            .ShowDialog()
 
-            If .FileName <> "" Then
+            If .ShowDialog() = System.Windows.Forms.DialogResult.OK AndAlso .FileName <> "" Then
                 Datei = .FileName
                 PV_GetFilePath(Datei, Pfad, Name, Prgroot)
                 PV_Name_txt.Text = Name
@@ -63,8 +62,8 @@ Public Class F_PV_anlegen
     End Sub
 
     ''' <summary>
-    ''' Accepts the project only when a folder is given, an existing project file is confirmed and
-    ''' the folder is empty; only then are the global project values set.
+    ''' Accepts the project only when a folder is given and either an existing project file is confirmed
+    ''' for overwriting or the folder is empty; only then are the global project values set.
     ''' </summary>
     Private Sub Button_OK_Click(sender As Object, e As EventArgs) Handles Button_OK.Click
         ' Projektordner anlegen
@@ -99,14 +98,15 @@ Public Class F_PV_anlegen
                 i.Button_Abbrechen.Focus()
                 i.ShowDialog()
                 If (Prog_Abfrage <> 1) Then
+                    i.Dispose()
                     Exit Sub
                 End If
             End If
 
 
-            ' 0 means the folder holds data; this always stops, even after the overwrite was
-            ' confirmed, and leaves Prog_Abfrage at 0.
-            If (IsFolderEmpty(SPath) = 0) Then
+            ' 0 means the folder holds data; this stops unless the overwrite of an existing project
+            ' file was confirmed, and leaves Prog_Abfrage at 0.
+            If (System.IO.File.Exists(SPath + SPN + ".ADP") = False AndAlso IsFolderEmpty(SPath) = 0) Then
                 Prog_Abfrage = 0
 
                 Select Case Prog_SPN_index
@@ -125,6 +125,7 @@ Public Class F_PV_anlegen
                 i.ShowDialog()
 
                 Prog_Abfrage = 0
+                i.Dispose()
                 Exit Sub
             End If
 
@@ -136,6 +137,7 @@ Public Class F_PV_anlegen
 
             Me.Close()
         End If
+        i.Dispose()
 
 
     End Sub
