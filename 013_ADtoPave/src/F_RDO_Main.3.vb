@@ -276,9 +276,8 @@ Partial Public Class F_RDO_Main
             ' The year value is kept in two places, Prog_DTV_variabel(0, 1) and Prog_Para_VB(9).
             Prog_DTV_variabel(0, 1) = Wert
             Prog_Para_VB(9) = Wert
-            ' TextBox_ND must also hold a number here, because an empty or non-numeric box makes
-            ' the conversion throw.
-            Dim ND As Integer = Me.TextBox_ND.Text
+            ' An empty or non-numeric ND box is read as 0.
+            Dim ND As Integer = Str2Val(Me.TextBox_ND.Text)
             ' A positive ND in (0, 0) means variable traffic mode is active. Zero or negative
             ' input is stored as 0, meaning inactive.
             If ND > 0 Then
