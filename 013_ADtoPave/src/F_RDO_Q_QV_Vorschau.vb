@@ -31,8 +31,8 @@ Public Class F_RDO_Q_QV_Vorschau
             Case 2
                 'Sprache englisch:
                 Me.RDO_Q_Vorschau_QV_Button_schliessen.Text = "close"
-                Me.RDO_Q_Vorschau_label_Dia1.Text = "Verteilungsfunktion"
-                Me.RDO_Q_Vorschau_label_Dia2.Text = "Klassenwahrscheinlichkeiten"
+                Me.RDO_Q_Vorschau_label_Dia1.Text = "Distribution function"
+                Me.RDO_Q_Vorschau_label_Dia2.Text = "Class probabilities"
 
                 Me.Label_AnzKlassen.Text = "Number classes:"
                 Me.Label_UnterW.Text = "Lower DP:"
