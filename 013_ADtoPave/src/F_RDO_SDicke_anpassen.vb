@@ -15,7 +15,7 @@ Public Class F_RDO_SDicke_anpassen
 
             Case 2 ' englisch
 
-                Me.Text = "Schichtdickenanpassung Asphalttraschicht"
+                Me.Text = "Layer thickness adjustment asphalt base course"
                 Button_Abbruch.Text = "Cancel"
 
         End Select
@@ -25,7 +25,14 @@ Public Class F_RDO_SDicke_anpassen
 
     Private Sub Button_OK_Click(sender As Object, e As EventArgs) Handles Button_OK.Click
 
-        Dim val As Integer = CType(TextBox_ErmStatus.Text, Integer)
+        Dim val As Integer
+        Try
+            val = CType(TextBox_ErmStatus.Text, Integer)
+        Catch ex As InvalidCastException
+            Exit Sub
+        Catch ex As OverflowException
+            Exit Sub
+        End Try
 
         ' Values outside 1 to 100 leave the dialog open and Prog_Abfrage unchanged.
         If val > 0 And val <= 100 Then
