@@ -548,9 +548,8 @@ Module Mod_Konstruktionsaufbau
                     temp_dat_Aufbau_Sub(AnzSubSchichten, 1) = AnzSubSchichten
                     temp_dat_Aufbau_Sub(AnzSubSchichten, 4) = Prog_Modell_Para_SubSchichten(2)
                     If AnzSubSchichten = 1 Then
-                        ' The first slice gets depth Prog_Modell_Para_SubSchichten(1) rather than
-                        ' its own slice size.
-                        temp_dat_Aufbau_Sub(AnzSubSchichten, 5) = Prog_Modell_Para_SubSchichten(1)
+                        ' The first slice gets its own slice size as depth.
+                        temp_dat_Aufbau_Sub(AnzSubSchichten, 5) = Prog_Modell_Para_SubSchichten(2)
                     Else
                         temp_dat_Aufbau_Sub(AnzSubSchichten, 5) = temp_dat_Aufbau_Sub(AnzSubSchichten - 1, 5) + temp_dat_Aufbau_Sub(AnzSubSchichten, 4)
                     End If
@@ -610,7 +609,7 @@ Module Mod_Konstruktionsaufbau
                     temp_dat_Aufbau_Sub(AnzSubSchichten, 1) = AnzSubSchichten
                     temp_dat_Aufbau_Sub(AnzSubSchichten, 4) = Prog_Modell_Para_SubSchichten(3)
                     If AnzSubSchichten = 1 Then
-                        temp_dat_Aufbau_Sub(AnzSubSchichten, 5) = Prog_Modell_Para_SubSchichten(1)
+                        temp_dat_Aufbau_Sub(AnzSubSchichten, 5) = Prog_Modell_Para_SubSchichten(3)
                     Else
                         temp_dat_Aufbau_Sub(AnzSubSchichten, 5) = temp_dat_Aufbau_Sub(AnzSubSchichten - 1, 5) + temp_dat_Aufbau_Sub(AnzSubSchichten, 4)
                     End If
