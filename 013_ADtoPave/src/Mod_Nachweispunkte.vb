@@ -250,6 +250,8 @@ Ende1:
     ''' </summary>
     Public Sub Auswahl_Nachweispunkte_ATS()
         Dim m As Integer
+        Dim m_lok As Integer
+        Dim temp_mat(1, 7) As Object
 
         Dim n As Integer
         Dim kh6lok, kh7lok, kh8lok As Object
@@ -299,8 +301,20 @@ Ende1:
                 n = n + 1
                 F_Nachweispunkte.NP_Num_BEPunkte.Value = n
                 F_Nachweispunkte.NP_DataGrid_BE_Punkte.Rows(n - 1).Cells(0).Value = n
+                ' With the generated model active, the grid indexes the generated table, so the
+                ' lowest ATS layer is looked up there.
+                m_lok = m
+                If Prog_Tool_Status = 3 And Prog_BerPunkte(0, 3) = 1 Then
+                    Call Mod_BerModell_generieren(1, Prog_Aufbau, temp_mat)
+                    For u = CInt(temp_mat(0, 0)) To 1 Step -1
+                        If temp_mat(u, 3) = "ATS" Then
+                            m_lok = u
+                            Exit For
+                        End If
+                    Next
+                End If
                 ' Written with Str so the value matches the combo items of cell 1.
-                F_Nachweispunkte.NP_DataGrid_BE_Punkte.Rows(n - 1).Cells(1).Value = Str(m)
+                F_Nachweispunkte.NP_DataGrid_BE_Punkte.Rows(n - 1).Cells(1).Value = Str(m_lok)
                 F_Nachweispunkte.NP_DataGrid_BE_Punkte.Rows(n - 1).Cells(2).Value = Prog_Aufbau(m, 2)
                 F_Nachweispunkte.NP_DataGrid_BE_Punkte.Rows(n - 1).Cells(3).Value = Prog_Aufbau(m, 3)
                 F_Nachweispunkte.NP_DataGrid_BE_Punkte.Rows(n - 1).Cells(5).Value = 0
