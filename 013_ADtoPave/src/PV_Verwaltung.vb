@@ -167,6 +167,8 @@ Module PV_Verwaltung
 
     End If
 
+        F_AD_Hinweis.Dispose()
+
     End Sub
 
     ''' <summary>
