@@ -390,9 +390,8 @@ Module QUADAVAN_RSO_main
                 Temp_Error = 0
                 OpenFileFI(Temp_pfad, Temp_n, Temp_Daten, Temp_Error)
 
-                ' A file that cannot be read jumps past every remaining file and past ShowDialog,
-                ' so no list appears at all.
-                If Temp_Error > 0 Then GoTo raus
+                ' A file that cannot be read is skipped and the scan goes on with the next file.
+                If Temp_Error > 0 Then Continue For
 
                 'Convert to integer
                 Temp_ModusTool = CInt(Mid(Temp_Daten(3), 23, 1))
@@ -515,7 +514,7 @@ Module QUADAVAN_RSO_main
 
                 ' Inside RDO-P, mode 1 is listed as "RDO Asphalt" and mode 2 as "RSO Asphalt".
                 ' Both carry the probabilistic label.
-                If Temp_Error > 0 Then GoTo raus
+                If Temp_Error > 0 Then Continue For
                 'Convert to integer
                 Temp_ModusTool = CInt(Mid(Temp_Daten(3), 23, 1))
 
@@ -700,7 +699,7 @@ raus:
         '-----------------------------------------------------------------------
 
         'Prüfen ob Name schon vorhanden
-        If Prog_Tool_Status = 1 Or Prog_Tool_Status = 2 Then
+        If Prog_Tool_Status = 1 Or Prog_Tool_Status = 2 Or Prog_Tool_Status = 13 Then
 
             Temp_Pfad_A = Prog_Projekt_Pfad + "RDO\"
 
@@ -742,7 +741,7 @@ raus:
 
         'Bereits vorhanden
         If Temp_vorhanden = 1 Then
-            If Temp_datei = Temp_datei_alt Then GoTo raus
+            If Temp_datei = Prog_RDO_RSO_Name Then GoTo raus
             Prog_Abfrage = 0
 
             Select Case Prog_SPN_index
@@ -759,7 +758,7 @@ raus:
         End If
 
         'Datei anlegen:
-        If Prog_Tool_Status = 1 Or Prog_Tool_Status = 2 Then
+        If Prog_Tool_Status = 1 Or Prog_Tool_Status = 2 Or Prog_Tool_Status = 13 Then
             Temp_Pfad_E = Prog_Projekt_Pfad + "RDO\" + Temp_datei + "\"
             Temp_Pfad_A = Prog_Projekt_Pfad + "RDO\" + Prog_RDO_RSO_Name + "\"
             ' The target is emptied first so no stale files mix with the copy. CopyDirectory then
@@ -781,7 +780,7 @@ raus:
                 Temp_N = Len(Temp_Name)
                 Temp_FeldName = Mid(Temp_Name, (Temp_N - 2), 3)
 
-                If Mid(Temp_Name, (Temp_N - 3), 3) <> "SDA" Then
+                If Temp_FeldName <> "SDA" Then
                     ' Drops as many leading characters as the old project name has and puts the
                     ' new name in front. Example: old "Alt", new "Neu", file "Alt.DIM" gives
                     ' Mid("Alt.DIM", 4, 100) = ".DIM", renamed to "Neu.DIM". Every copied file is
@@ -822,7 +821,7 @@ raus:
                 Temp_N = Len(Temp_Name)
                 Temp_FeldName = Mid(Temp_Name, (Temp_N - 2), 3)
 
-                If Mid(Temp_Name, (Temp_N - 3), 3) <> "SDA" Then
+                If Temp_FeldName <> "SDA" Then
                     Temp_Name_transfer = Mid(Temp_Name, I_alt + 1, 100)
                     My.Computer.FileSystem.RenameFile(Temp_Pfad_E + Temp_Name, Temp_datei + Temp_Name_transfer)
                 End If
@@ -993,8 +992,8 @@ raus:
         Dim Temp_x As Integer
         Dim Temp_Dicke_Gesamt As Double
         Dim Temp_Path As String
-        Dim bmp As New System.Drawing.Bitmap(550, 550)
-        Dim bmb_neu As New System.Drawing.Bitmap(550, 550)
+        Dim bmp As System.Drawing.Bitmap
+        Dim bmb_neu As System.Drawing.Bitmap
 
         ' Without layers there is nothing to draw, and the preview is left as it is.
         If Prog_Aufbau(0, 0) = 0 Then Exit Sub
@@ -1019,6 +1018,7 @@ raus:
 
         If temp_index = 2 Then
             bmp = AD_Grafik_Bef_Aufbau(Temp_KOBB, 2)
+            bmb_neu = AD_Grafik_Bef_Aufbau(Temp_KOBB, 1)
         Else
             bmp = AD_Grafik_Bef_Aufbau(Temp_KOBB, 1)
             bmb_neu = AD_Grafik_Bef_Aufbau(Temp_KOBB, 1)
@@ -1296,6 +1296,7 @@ raus:
             temp_String = temp_feld(Index02, 2) 'Materialbezeichnung
             'Speichern der kalk. KOBB
 
+            temp_index_matKO = 0
             For Index03 = 1 To MDB_Daten_Steif(0, 0)
                 ' MDB_Daten_Kosten is searched with the row count of MDB_Daten_Steif, so it must
                 ' have at least that many rows in the same range.
@@ -1309,7 +1310,7 @@ raus:
 
             ' A minimum of 0 means no limit for that material. A thinner layer only raises a
             ' warning dialog and does not stop the run.
-            If MDB_Daten_Kosten(temp_index_matKO, 5) <> 0 Then
+            If temp_index_matKO <> 0 AndAlso MDB_Daten_Kosten(temp_index_matKO, 5) <> 0 Then
                 If temp_Dicke < MDB_Daten_Kosten(temp_index_matKO, 5) Then
                     temp_String_Text = ""
                     Select Case Prog_SPN_index
