@@ -165,6 +165,7 @@ Public Class AD_Chart_main
         'Darstellung
         '======================================================================================
         AD_Dia.ShowDialog()
+        AD_Dia.Dispose()
     End Sub
 
 #End Region
