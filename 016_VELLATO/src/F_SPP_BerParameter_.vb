@@ -64,9 +64,11 @@ Public Class F_SPP_BerParameter_
         If SPP_Para_KontaktSp(1) = 2 Then
             Radio_Sigkonstant.Checked = True
             TextBox_Sig.Text = SPP_Para_KontaktSp(3)
+            TextBox_R.Text = SPP_Para_KontaktSp(2)
         Else
             Radio_Rkonstant.Checked = True
             TextBox_R.Text = SPP_Para_KontaktSp(2)
+            TextBox_Sig.Text = SPP_Para_KontaktSp(3)
         End If
         If SPP_Para_BerOpt(1) = 1 Then
             Combo_QDZ.SelectedIndex = 0
