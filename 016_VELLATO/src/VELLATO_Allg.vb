@@ -340,22 +340,27 @@ Module VELLATO_Allg
 
         ' Parallel.For excludes its upper bound, so DimZeile + 1 covers states 1 to DimZeile.
         Parallel.For(1, DimZeile + 1,
-            Sub(t_Nr As Integer)
+            Sub(t_Nr As Integer, Zustand As ParallelLoopState)
 
-                Fehler = AD_MLT_SPP.AD_MLT_SPP_BerBeanspruch(t_Nr, SPP_Aufbau, SPP_Para_BerOpt, SPP_TOF_zuord, H_T_ncT, H_T_RDO, SPP_KoordKn, Para_ncT_TG, Para_RDO09_TG, MDB_Daten_Steif, SPP_SModul_MDB, SPP_Para_KontaktSp)
+                Dim Fehler_t As Integer = AD_MLT_SPP.AD_MLT_SPP_BerBeanspruch(t_Nr, SPP_Aufbau, SPP_Para_BerOpt, SPP_TOF_zuord, H_T_ncT, H_T_RDO, SPP_KoordKn, Para_ncT_TG, Para_RDO09_TG, MDB_Daten_Steif, SPP_SModul_MDB, SPP_Para_KontaktSp)
 
-                If Fehler <> 0 Then
-                    t_Nr = DimZeile + 1
+                If Fehler_t <> 0 Then
+                    System.Threading.Interlocked.CompareExchange(Fehler, Fehler_t, 0)
+                    Zustand.Stop()
                 End If
 
-                Zaehler = Zaehler + 1
-                Prog_Progress = CInt(Zaehler / DimZeile * 100)
+                Dim Zaehler_t As Integer = System.Threading.Interlocked.Increment(Zaehler)
+                Prog_Progress = CInt(Zaehler_t / DimZeile * 100)
 
             End Sub)
 
         '***** Zurückgeben der berechneten Werte aus Parallel.For
 
-        SPP_Daten_Ber_10t = AD_MLT_SPP.MLT_SPP_Daten_Ber_10t
+        ' VELLATO_Berechnung reads the code from Prog_Error and stops on a nonzero one.
+        Prog_Error = Fehler
+        If Fehler = 0 Then
+            SPP_Daten_Ber_10t = AD_MLT_SPP.MLT_SPP_Daten_Ber_10t
+        End If
 
         ReDim AD_MLT_SPP.MLT_SPP_Daten_Ber_10t(1, 1, 18)
 
@@ -1574,7 +1579,7 @@ Module VELLATO_Allg
 
                                     If Eff_Spannung + temp_AUE_Paket >= 1 Then
 
-                                        temp_New_Eff_eps_pl = temp_New_paIMme * Math.Log10(Eff_Spannung + temp_AUE_Paket) ^ temp_New_m
+                                        temp_New_Eff_eps_pl = temp_New_paIMme * Math.Log10(Eff_Spannung + temp_AUE_Paket + 1) ^ temp_New_m
 
                                     Else
 
@@ -2709,7 +2714,7 @@ Module VELLATO_Allg
                     If Testmodus <> 1 Then
                         For ND = 1 To Anz_Pix
 
-                            If KoordDrei(ND, 1) > 0 And KoordDrei(ND, 1) < temp_Breite Then
+                            If KoordDrei(ND, 1) > 0 And KoordDrei(ND, 1) < temp_Breite And KoordDrei(ND, 2) >= 0 And KoordDrei(ND, 2) < temp_Hoch Then
                                 bmp.SetPixel(KoordDrei(ND, 1), KoordDrei(ND, 2), Color.FromArgb(farbe(ND, 1), farbe(ND, 2), farbe(ND, 3)))
                             End If
                         Next
@@ -2726,10 +2731,12 @@ Module VELLATO_Allg
                 Dim bmpsc As Bitmap = VELLATO_Visualisierung_Skala_darstellen(Skallierung)
 
                 g.DrawImage(bmpsc, XY_Buf(1), y_me_norm + 30)
+                bmpsc.Dispose()
 
                 Dim bmpleg As Bitmap = VELLATO_Visualisierung_Legende_darstellen(-leg_max, leg_max)
 
                 g.DrawImage(bmpleg, 350, temp_Hoch - 100)
+                bmpleg.Dispose()
 
                 F_SPP_main.PicBox_SPP.Image = bmp
                 g.Dispose()
@@ -2870,6 +2877,12 @@ Module VELLATO_Allg
         g.DrawString(Leg_min.ToString("n4"), myFont, myBrush, 30, 65)
         g.DrawString("0", myFont, myBrush, 210, 65)
         g.DrawString(Leg_max.ToString("n4"), myFont, myBrush, 380, 65)
+
+        myPen_Fa.Dispose()
+        myBrush.Dispose()
+        myFont.Dispose()
+        myPen.Dispose()
+        g.Dispose()
 
         Return Ergebnisbitmap
 
