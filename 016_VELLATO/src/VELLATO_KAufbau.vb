@@ -144,14 +144,16 @@ Module VELLATO_KAufbau
 		For i = 1 To anzz - 2
 			dicke_W = dicke_W + SPP_Aufbau(i, 4)
 		Next
-		If SPP_Aufbau(anzz - 1, 3) = "ATS" Then
-			F_SPP_main.TextBox_Dicke_OBB.Text = (dicke_W + SPP_Aufbau(anzz - 1, 4)) / 10
-		Else
-			SPP_Aufbau(anzz - 1, 4) = dicke_T - dicke_W
-			SPP_Aufbau(anzz - 1, 5) = dicke_T
+		If anzz > 1 Then
+			If SPP_Aufbau(anzz - 1, 3) = "ATS" Then
+				F_SPP_main.TextBox_Dicke_OBB.Text = (dicke_W + SPP_Aufbau(anzz - 1, 4)) / 10
+			Else
+				SPP_Aufbau(anzz - 1, 4) = dicke_T - dicke_W
+				SPP_Aufbau(anzz - 1, 5) = dicke_T
+			End If
+			' Rows are zero-based, so row anzz-2 is layer anzz-1.
+			F_SPP_main.DataGrid_KAufbau.Rows(anzz - 2).Cells(3).Value = SPP_Aufbau(anzz - 1, 4)
 		End If
-		' Rows are zero-based, so row anzz-2 is layer anzz-1.
-		F_SPP_main.DataGrid_KAufbau.Rows(anzz - 2).Cells(3).Value = SPP_Aufbau(anzz - 1, 4)
 	End Sub
 
 	Public Sub VELLATO_Bef_Aufbau_darstellen(ByVal temp_index As Integer, ByRef F_SPP_main As F_SPP_main_)
@@ -161,6 +163,8 @@ Module VELLATO_KAufbau
 		Dim temp1_String As String
 		Dim bm As New Bitmap(550, 550)
 		Dim grafik As Graphics = Graphics.FromImage(CType(bm, Bitmap))
+		grafik.Dispose()
+		bm.Dispose()
 		If SPP_Aufbau(0, 0) <> 0 Then
 			' Aufbaudaten in kleinem Datenfeld verarbeiten
 			anz = F_SPP_main.DataGrid_KAufbau.RowCount
