@@ -16,6 +16,7 @@ Public Class VELLATO_main
         Prog_Tool_Status = enumPtool_Status.SPP_CAM
 
         F_SPP.ShowDialog()
+        F_SPP.Dispose()
     End Sub
 
 End Class
