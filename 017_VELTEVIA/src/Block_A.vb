@@ -35,11 +35,11 @@ Module Block_A
         BAnz = 0
         BAnzE = 0
 
-        ReDim BLL(156, 3) : ReDim BLE(156, 3) : BL1 = 0 : BL2 = 0 : BL3 = 0 : BL4 = 0 : BL5 = 0
+        ReDim BLL(156, 3) : ReDim BLE(156, 3) : ReDim BLZ(156, 3) : BL1 = 0 : BL2 = 0 : BL3 = 0 : BL4 = 0 : BL5 = 0
         ReDim BVL(156, 3) : ReDim BVE(156, 3) : ReDim BVZ(156, 3) : BV1 = 0 : BV2 = 0 : BV3 = 0 : BV4 = 0 : BV5 = 0
-        ReDim BFL(156, 3) : ReDim BFE(156, 3) : BF1 = 0 : BF2 = 0 : BF3 = 0 : BF4 = 0 : BF5 = 0
-        ReDim BTL(156, 3) : ReDim BTE(156, 3) : BT1 = 0 : BT2 = 0 : BT3 = 0 : BT4 = 0 : BT5 = 0
-        ReDim BWL(156, 3) : ReDim BWE(156, 3) : BW1 = 0 : BW2 = 0 : BW3 = 0 : BW4 = 0 : BW5 = 0
+        ReDim BFL(156, 3) : ReDim BFE(156, 3) : ReDim BFZ(156, 3) : BF1 = 0 : BF2 = 0 : BF3 = 0 : BF4 = 0 : BF5 = 0
+        ReDim BTL(156, 3) : ReDim BTE(156, 3) : ReDim BTZ(156, 3) : BT1 = 0 : BT2 = 0 : BT3 = 0 : BT4 = 0 : BT5 = 0
+        ReDim BWL(156, 3) : ReDim BWE(156, 3) : ReDim BWZ(156, 3) : BW1 = 0 : BW2 = 0 : BW3 = 0 : BW4 = 0 : BW5 = 0
 
         ' Type 4 is handled as 3 but skips all loading. It runs only the GED block read at
         ' Lab_EBENE.
@@ -842,9 +842,10 @@ Module Block_A
                             For iZr = 12 To 19
                                 ElPar(iE, iZr) = 0
                             Next iZr
+                            ZoNN = -1
                         End If
                         If ElPar(iE, 1) = 22 Then
-                            ZoNN = SNN(ZoNN)
+                            If ZoNN >= 0 Then ZoNN = SNN(ZoNN) Else ZoNN = 0
                             ZoNN = ZoNN + 2
                             If ZoNN > 2 Then
                                 ElPar(iE, 20) = Str2Val(Mid(KnREC(ZoNN), 15, 6))
@@ -1467,7 +1468,6 @@ Lab_EBENE:
                                 BL2 = YBB
                                 BL3 = ZBB
                                 BL5 = TBB
-                                Stop
                             End If
                             If iSE = 2 Then
 
