@@ -425,8 +425,8 @@ Module Block_C
         Next
 
         'Adjust 'pointer: low-left'
-        IkZap = Pa(2) + 1
-        ' The backward pass, counting down from Pa(2), leaves each node with the position of its
+        IkZap = IkZap + 1
+        ' The backward pass, counting down from the last position, leaves each node with the position of its
         ' first element.
         For IE = 99999 To 1 Step -1
             If SZo(IE) <> 0 Then
@@ -785,7 +785,7 @@ Module Block_C
                 Next
 
                 'Compare old & new bandwidth
-                If (NewKD < KD) Then
+                If (NewKD < KD And Ibfs = NumNN) Then
                     Pa(34) = NewKD
                     KD = NewKD
                     For I = 1 To 99999
@@ -914,14 +914,14 @@ Module Block_C
         Next
 
         '2.Sorting elements in increasing magnitude of NELD by shell sort
-        ITemp = Pa(2)
+        ITemp = Nel
 
 10:     ITemp = Int(ITemp / 2)
 
         ' Shell sort with halving gaps; e.g. 10 elements give gaps 5, 2 and 1, and a zero gap ends
         ' the sort. SNE and Neld are swapped together so each element keeps its key.
         If ITemp Then
-            LCsum = Pa(2) - ITemp
+            LCsum = Nel - ITemp
             For IE = 1 To LCsum
                 J = IE
 
