@@ -497,8 +497,6 @@ Frei() As Integer
         End If
         'II / 1 - Event
 
-        Stop
-
         If Pa(63) = 1 Then
             ReDim Hn(mn, mn)
             For k = 1 To mn
