@@ -293,6 +293,7 @@ Partial Module Block_D
             '
             If (ndof = ndofn) Then
                 For ig = 1 To ndofn
+                    db(ig) = 0.0#
                     ' A value counts as prescribed only when the node flag is set and its
                     ' magnitude exceeds 1E-6.
                     If ((Pa(62) = 1) AndAlso (ADFEM_Func.KnInf(KG, ig, 2) And (Math.Abs(KnKLS(3, KG, ig))) > 0.000001)) Then
