@@ -55,7 +55,6 @@ Partial Module Block_D
         ReDim KKN(8 * ndofn, 8 * ndofn)
         ReDim KLN(8 * ndofn, 8 * ndofn)
 
-        Stop
         If (Pa(76) = 3) Then
             If (Pa(81) >= 30 And Pa(81) <= 39) Then
                 Stop
@@ -348,8 +347,8 @@ Partial Module Block_D
         Dim BT(16, 3) As Double
         Dim JR(16, 3) As Double
         Dim PoDer(1) As Double
-        Dim VecOK(0, 2) As Double
-        Dim VecNa(0, 2) As Double
+        Dim VecOK(2, 0) As Double
+        Dim VecNa(2, 0) As Double
         Dim iv As Integer, jv As Integer
 
         '%    This is a subroutine for evaluating stiffness matrix of 2D
@@ -414,15 +413,15 @@ Partial Module Block_D
 
                 ' Assamble for matrix B
                 For i = 1 To 8
-                    VecOK(0, 1) = DerF(2, i)
-                    VecOK(0, 2) = DerF(3, i)
+                    VecOK(1, 0) = DerF(2, i)
+                    VecOK(2, 0) = DerF(3, i)
                     VecNa = AD_MatLib1.MatLib.Multiply(yx, VecOK)
                     ' Node i owns columns 2i-1 and 2i. The rows of B are the xx, yy and shear
                     ' strains.
-                    B(1, 1 + 2 * (i - 1)) = VecNa(0, 1)
-                    B(2, 2 + 2 * (i - 1)) = VecNa(0, 2)
-                    B(3, 1 + 2 * (i - 1)) = VecNa(0, 2)
-                    B(3, 2 + 2 * (i - 1)) = VecNa(0, 1)
+                    B(1, 1 + 2 * (i - 1)) = VecNa(1, 0)
+                    B(2, 2 + 2 * (i - 1)) = VecNa(2, 0)
+                    B(3, 1 + 2 * (i - 1)) = VecNa(2, 0)
+                    B(3, 2 + 2 * (i - 1)) = VecNa(1, 0)
                 Next i
 
                 ''Normal Tranfos
