@@ -20,9 +20,9 @@ Partial Module Block_D
         Dim kd1 As Double(,), kd2 As Double(,), kd3 As Double(,), kd4 As Double(,)
         Dim k1 As Double(,)
 
-        ' KL is a single row (row index 0) holding ndofn entries for each node; column 0 is left
+        ' KL is a single column (column index 0) holding ndofn entries for each node; row 0 is left
         ' unused.
-        ReDim KT(8 * ndofn, 8 * ndofn), KL(0, 8 * ndofn)
+        ReDim KT(8 * ndofn, 8 * ndofn), KL(8 * ndofn, 0)
         ReDim k1(1, 1), kd1(1, 1), kd2(1, 1), kd3(1, 1), kd4(1, 1)
 
         If Pa(76) = 3 Then
@@ -43,7 +43,7 @@ Partial Module Block_D
                 For t = 1 To ndofn
                     ' The load grows as 0.5*ex^2*KV + ex*K3. For example, with ex = 0.1 this is
                     ' 0.005*KV + 0.1*K3.
-                    KL(0, t + ndofn * (ie - 1)) = 0.5 * ex * ex * H_KV_d_new(H_KV_j_new(ii), t) + _
+                    KL(t + ndofn * (ie - 1), 0) = 0.5 * ex * ex * H_KV_d_new(H_KV_j_new(ii), t) + _
                       ex * H_K3_d_new(H_K3_j_new(ii), t)
                 Next t
             End If
@@ -116,7 +116,7 @@ Partial Module Block_D
         Dim kd1 As Double(,), kd2 As Double(,), kd3 As Double(,)
         Dim k1 As Double(,)
 
-        ' In this routine KL is a column (column index 0), unlike the row vector in D013_9.
+        ' In this routine KL is a column (column index 0), as in D013_9.
         ReDim KT(8 * ndofn, 8 * ndofn), KL(8 * ndofn, 0)
         ReDim k1(1, 1), kd1(1, 1), kd2(1, 1), kd3(1, 1)
 
