@@ -668,6 +668,7 @@ Partial Module Block_D
                             H_5K(s_counter) = rk_mu
                             ' resetting of restraint flag to zero
                             trans_KORD(s_counter) = 0
+                            BC_prev_nodes(k) = 0
                             ' re-setting of active dimension k_counter
                             Do
                                 If trans_KORD(k_counter) Then Exit Do
