@@ -516,7 +516,7 @@ Partial Module Block_D
     ''' Callers pass NORMal as nn, which receives the unit normal, and Bet as n, which receives
     ''' the unnormalised one.
     ''' </summary>
-    Public Sub D022_5(ByVal x As Double, ByVal y As Double, ByRef xy As Double(,), ByVal KKo() As Double, ByVal nbetr As Double, ByRef nn As Double(), ByRef n As Double())
+    Public Sub D022_5(ByVal x As Double, ByVal y As Double, ByRef xy As Double(,), ByVal KKo() As Double, ByRef nbetr As Double, ByRef nn As Double(), ByRef n As Double())
         Dim F3(3, 8), xvek(3), yvek(3) As Double
         Dim i, j As Integer
 
