@@ -172,12 +172,13 @@ Module Block_E
             noSp = 1
         End If
 
-        ' OpenOrCreate opens the stream even when the file is absent, creating an empty file. With
+        ' A missing file is not created; an empty stream stands in for it. With
         ' noSp or noVz = 1 nothing is read from it and zeros are used.
-        Dim fsSp As New System.IO.FileStream(Dat_Log(14), System.IO.FileMode.OpenOrCreate, System.IO.FileAccess.ReadWrite)
+        Dim fsSp As System.IO.Stream = If(noSp = 0, CType(New System.IO.FileStream(Dat_Log(14), System.IO.FileMode.Open, System.IO.FileAccess.ReadWrite), System.IO.Stream), New System.IO.MemoryStream())
         Dim brSp As New System.IO.BinaryReader(fsSp)
-        Dim fsVz As New System.IO.FileStream(Dat_Log(15), System.IO.FileMode.OpenOrCreate, System.IO.FileAccess.ReadWrite)
+        Dim fsVz As System.IO.Stream = If(noVz = 0, CType(New System.IO.FileStream(Dat_Log(15), System.IO.FileMode.Open, System.IO.FileAccess.ReadWrite), System.IO.Stream), New System.IO.MemoryStream())
         Dim brVz As New System.IO.BinaryReader(fsVz)
+        Try
 
         For sl = 1 To 99999
             If KnPar(sl, 16) > 0 Then
@@ -456,7 +457,7 @@ Module Block_E
 
                 For j = 1 To 3
                     ' Divides the sums by the number of contributing elements Nl.
-                    KnVKo(sl, 3 + j) = KnVKo(sl, 3 + j) / Nl
+                    If Nl > 0 Then KnVKo(sl, 3 + j) = KnVKo(sl, 3 + j) / Nl
                 Next j
 
             Else
@@ -465,10 +466,12 @@ Module Block_E
                 Next i
             End If
         Next sl
+        Finally
         fsSp.Close()
         brSp.Close()
         fsVz.Close()
         brVz.Close()
+        End Try
 	End Sub
 	
 	''' <summary>
@@ -518,7 +521,7 @@ Module Block_E
 		Dim KooS(2, 0) As Double
 		Dim CKoo(2, 0) As Double
 		Dim RKoo(2, 0) As Double
-        Dim Mit_Sp7 As Integer
+        Static Mit_Sp7 As Integer
 		
 		If Para <> 2 Then g = 0
 		
@@ -1205,7 +1208,7 @@ Module Block_E
                             ' gives band width 2, so Sn = 7 falls in band 4 (6 < 7 <= 8).
                             Sc_En = (Sn_En - Sn_An) / 51
                             For m = 1 To 51
-                                If Sn < Sn_An Then
+                                If Sn <= Sn_An Then
                                     Sn = 1
                                     Exit For
                                 ElseIf Sn > Sn_En Then
