@@ -559,8 +559,8 @@ CCC: 'Fehler aL Speicher voll
     End Sub
 
     ''' <summary>
-    ''' Releases every node slot owned by iBlock and clears its KnPar and the KnKLS columns 24 to
-    ''' 35.
+    ''' Releases every node slot owned by iBlock and clears its KnPar and the KnKLS columns 1 to
+    ''' 12.
     ''' </summary>
     Sub G08_2()
         Dim j1, j2 As Integer
@@ -570,7 +570,7 @@ CCC: 'Fehler aL Speicher voll
                 For j2 = 0 To 35
                     KnPar(j1, j2) = 0
                 Next j2
-                For j2 = 24 To 35
+                For j2 = 1 To 12
                     KnKLS(1, j1, j2) = 0
                     KnKLS(2, j1, j2) = 0
                     KnKLS(3, j1, j2) = 0
@@ -1041,13 +1041,13 @@ CCC: 'Fehler aL Speicher voll
         ' 
         ZaehlerZo = 0
         ' ZaehlerZo only serves as the progress denominator: ZoNum steps for the face loads plus
-        ' 150 for the single loads. When both flags are off no loop runs, so the zero is never
+        ' 500 for the single loads. When both flags are off no loop runs, so the zero is never
         ' divided by.
         If BL1 = 1 Then
             ZaehlerZo = ZoNum
         End If
         If BL2 = 1 Then
-            ZaehlerZo = ZaehlerZo + 150
+            ZaehlerZo = ZaehlerZo + 500
         End If
         ' 
         ' Elementlasten
