@@ -12,7 +12,7 @@ Module Block_Z
     ''' Rewrites the tail of NFile for the kind Nr and sets the format and headers for that kind.
     ''' Parameter j is not used here.
     ''' </summary>
-    Public Sub DName(ByRef NFile As String, NForm As String, ByRef NMa_1 As String, ByRef NMa_2 As String, Nr As Integer, i As Integer, j As Integer)
+    Public Sub DName(ByRef NFile As String, ByRef NForm As String, ByRef NMa_1 As String, ByRef NMa_2 As String, Nr As Integer, i As Integer, j As Integer)
 
         Dim z3, z4 As Integer
 
@@ -84,7 +84,7 @@ Module Block_Z
             If Nr = 32 Then NFile = str_replace(NFile, z4, z4 + 1, "L3")
             If Nr = 33 Then NFile = str_replace(NFile, z4, z4 + 1, "L4")
             If Pa(73) = 0 Then
-                NForm = "(3x,i4,2x,i4,2x,i4,3x,i2,2x,i2,3x,f11.4,3x,f11.4,3x,f11.4)'"
+                NForm = "(3x,i4,2x,i4,2x,i4,3x,i2,2x,i2,3x,f11.4,3x,f11.4,3x,f11.4)"
                 NMa_1 = "| Zeile | AKn | EKn | LF |Art|   Last X1   |   Last X2   |   Last X3   |        "
                 If Nr = 8 Then NMa_2 = "|-vorgeschriebene Knotenlasten-Fhg. 1 bis 3 -------------|-------------|        "
                 If Nr = 31 Then NMa_2 = "|-vorgeschriebene Knotenlasten-Fhg. 4 bis 6 -------------|-------------|        "
@@ -179,7 +179,7 @@ Module Block_Z
         If Nr = 14 Then
             NFile = str_replace(NFile, z4, z4 + 1, "MK")
             If Pa(73) = 1 Then
-                NForm = "(2x,i5,3x,f15.2,3x,f10.5,3x,f11.8,3x,f14.6)'"
+                NForm = "(2x,i5,3x,f15.2,3x,f10.5,3x,f11.8,3x,f14.6)"
                 NMa_1 = "| Zeile | Emodul          | Querdehn.  |  Temp. Koe. |    Dichte      |         "
                 NMa_2 = "|-Materialdaten-(linear)--|------------|-------------|----------------|         "
             End If
@@ -211,8 +211,8 @@ Module Block_Z
             If Nr = 83 Then NFile = str_replace(NFile, z4, z4 + 1, "M5")
             If Pa(73) = 1 Then
                 NForm = "(2x,i5,3x,e9.3,3x,e9.3,3x,e9.3,3x,e9.3,3x,e9.3,3x,e9.3)"
-                If Nr = 81 Then NMa_1 = "| Zeile | Param.  1 | Param.  2 | Param.  3 | Param.  4 | Param.  5 | Param.  6|"
-                If Nr = 82 Then NMa_1 = "| Zeile | Param.  7 | Param.  8 | Param.  9 | Param. 10 | Param. 11 | Param. 12|"
+                If Nr = 82 Then NMa_1 = "| Zeile | Param.  1 | Param.  2 | Param.  3 | Param.  4 | Param.  5 | Param.  6|"
+                If Nr = 83 Then NMa_1 = "| Zeile | Param.  7 | Param.  8 | Param.  9 | Param. 10 | Param. 11 | Param. 12|"
                 NMa_2 = "|-Materialdaten-(linear, instationär)-------|-----------|-----------|----------|"
             End If
         End If
@@ -272,7 +272,7 @@ Module Block_Z
             If (Pa(73) = 1) Then
                 NForm = "(2x,i5,16x,f10.4,12x,f10.4)"
                 NMa_1 = "| Zeile |             Zeitpunkt      |   Temperaturfaktor    |                  "
-                NMa_2 = "'|-Temperaturfaktor-Zeit-Funktion-(nichtlinear)---------------|                 "
+                NMa_2 = "|-Temperaturfaktor-Zeit-Funktion-(nichtlinear)---------------|                  "
             End If
         End If
 
@@ -310,7 +310,7 @@ Module Block_Z
             If Pa(73) = 1 Then
                 NForm = "(2x,i5,16x,f10.4,12x,f10.4)"
                 NMa_1 = "| Zeile |             Zeitpunkt      |         Wichtefaktor  |                  "
-                NMa_2 = "|-Feuchte-Zeit-Funktion-(nichtlinear)|-----------------------|                  "
+                NMa_2 = "|-Wichtefaktor-Zeit-Funktion-(nichtlinear)-------------------|                  "
             End If
         End If
 
@@ -376,7 +376,7 @@ Module Block_Z
     ''' Derives the data and sort file names for kind Nr from DFile. If the sort file exists, it
     ''' fills Sort(1..j) with the line of each element listed there.
     ''' </summary>
-    Public Sub FOpen(ByRef DFile As String, Nr As Integer, i As Integer, j As Integer, ByRef SFile As String, DForm As String, ByRef DMa_1 As String,
+    Public Sub FOpen(ByRef DFile As String, Nr As Integer, i As Integer, j As Integer, ByRef SFile As String, ByRef DForm As String, ByRef DMa_1 As String,
                             ByRef DMa_2 As String, ByRef Sort() As Integer, LNrD As Integer)
 
         Dim SatzTmp(0 To 1) As String
@@ -446,7 +446,7 @@ Module Block_Z
             Dim Weiter As Boolean
             Dim Num1, Num2, Num3 As Integer
 
-            Weiter = True : Num3 = 0 : SNr = 0
+            Weiter = ENr > 0 : Num3 = 0 : SNr = 0
 
             Do While Weiter
                 SNr = SNr + 1
@@ -466,7 +466,7 @@ Module Block_Z
                     ' listed keep 0 from the ReDim.
                     Sort(Num2) = Num1 - 2
                 Else
-                    Debugger.Break()
+                    If Debugger.IsAttached Then Debugger.Break()
                     Weiter = False
                 End If
 
