@@ -139,6 +139,7 @@ Module DAT_GEN_FDD
         Dim f2 = Pa(73)
         Dim ANR As Integer, i As Integer, KNr As Integer, ieq As Integer
         ANR = 0
+        i = 1
         For KNr = 1 To 99999
             If (Typ <> 3 And SKf(KNr) > 0) Or (Typ = 3 And BKn(KNr, 1) > 0 And BKn(KNr, 2) = iBlock) Then ' KNr in SFile1
                 ieq = 3 * (i - 1)
