@@ -1135,7 +1135,7 @@ Module DAT_GEN_GED
         BAuf = 0
         BAnz = 0
         BAnzE = 0
-        ReDim BLL(156, 3), BLE(156, 3)
+        ReDim BLL(156, 3), BLE(156, 3), BLZ(156, 3)
         BL1 = 0
         BL2 = 0
         BL3 = 0
@@ -1149,19 +1149,19 @@ Module DAT_GEN_GED
         BV3 = 0
         BV4 = 0
         BV5 = 0
-        ReDim BFL(156, 3), BFE(156, 3)
+        ReDim BFL(156, 3), BFE(156, 3), BFZ(156, 3)
         BF1 = 0
         BF2 = 0
         BF3 = 0
         BF4 = 0
         BF5 = 0
-        ReDim BTL(156, 3), BTE(156, 3)
+        ReDim BTL(156, 3), BTE(156, 3), BTZ(156, 3)
         BT1 = 0
         BT2 = 0
         BT3 = 0
         BT4 = 0
         BT5 = 0
-        ReDim BWL(156, 3), BWE(156, 3)
+        ReDim BWL(156, 3), BWE(156, 3), BWZ(156, 3)
         BW1 = 0
         BW2 = 0
         BW3 = 0
