@@ -15,7 +15,7 @@ Module DAT_GEN_IMD
         Dim fnr(99) As Integer
         Dim i As Integer, MemoLine As String
         Dim pfad(2) As String, icnt As Integer
-        Dim acc(99) As String, MemoText(99) As String, Text(99) As String
+        Dim acc(99) As String, MemoText(101) As String, Text(99) As String
         a3icnt = 0
         str = ""
         str1 = ""
