@@ -134,9 +134,10 @@ Mit_End:
 
         'Array initialisieren
         For k = 1 To SKn_Block(iBlock, 0)
-            SKn_Block(iBlock, k) = 0
+            kx = CInt(KnKLS_Block(iBlock, k + 2, 0))
+            If kx > 0 Then SKn_Block(iBlock, kx) = 0
             For j = 0 To 3
-                KnKLS_Block(iBlock, k, j) = 0
+                KnKLS_Block(iBlock, k + 2, j) = 0
             Next j
         Next k
 
