@@ -28,7 +28,7 @@ Module DAT_GEN_MKD
         Dim iZW As Integer
         Dim ii As Integer
 
-        Dim Aux_DAT(LMax) As String
+        Dim Aux_DAT(LMax + 2) As String
         Dim Aux_IDX_DAT(LMax) As String
 
 
