@@ -468,11 +468,16 @@ Module DAT_GEN_ZOD
         Dim NodeIndex As Integer
 
         ' SZo_Block(iBlock, 0) holds the bound saved by the previous call. Slots 1 to that bound
-        ' are zeroed before refilling.
+        ' are zeroed before refilling, and so are all rows of ElPar_Block for this block.
         Dim iBl = SZo_Block(iBlock, 0)
 
         For i = 1 To iBl
             SZo_Block(iBlock, i) = 0
+            For j = 0 To 23
+                ElPar_Block(iBlock, i, j) = 0
+            Next j
+        Next i
+        For i = iBl + 1 To ElPar_Block.GetUpperBound(1)
             For j = 0 To 23
                 ElPar_Block(iBlock, i, j) = 0
             Next j
