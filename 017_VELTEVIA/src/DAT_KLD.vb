@@ -50,8 +50,6 @@ Module DAT_KLD
                             ' Flags go to KnPar columns 24 to 26 for directions 1 to 3; a node
                             ' listed in two records gets +10 twice, e.g. 20.
                             KnPar(i, k + 23) = KnPar(i, k + 23) + 10
-                        Else
-                            Stop
                         End If
                         SKl(i) = 1
                     End If
@@ -100,9 +98,9 @@ Module DAT_KLD
             sa(i) = LineInput(1)
         Next i
         FileClose(1)
-        ' SNN is reallocated to the line count, dropping earlier contents, and SNN(0) holds that
-        ' count; a node number above the line count throws IndexOutOfRangeException.
-        ReDim SNN(0 To ZS)
+        ' SNN is reallocated to cover node numbers up to 99999 (or the line count if larger),
+        ' dropping earlier contents, and SNN(0) holds the line count.
+        ReDim SNN(0 To Math.Max(ZS, 99999))
         SNN(0) = ZS
         For i = 1 To ZS
             NKn = Str2Val(Mid$(sa(i), 1, 5))
