@@ -6,7 +6,6 @@ Module DAT_Main
     Public Sub DAT_oeffnen(ByVal DAT_Pfad As String, ByVal DAT_Name As String, ByVal Dat_Nr As Integer)
         If Dat_Nr = 26 Then
             VELTEVIA.ADFEM_Progress = 0
-            Stop
             DAT_PAD.DAT_PAS_oeffnen(DAT_Pfad & DAT_Name & ".PAS")
             DAT_PAD.DAT_PAD_oeffnen(DAT_Pfad & DAT_Name & ".PAD")
         End If
