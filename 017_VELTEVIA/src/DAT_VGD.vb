@@ -88,9 +88,9 @@ Module DAT_VGD
         Dim Dateiname As String
         Dim objectCopy As System.IO.FileInfo
 
-        ' A missing file zeroes SNN(1..99999) at its current size, so SNN must already span that
-        ' range.
+        ' A missing file zeroes SNN(1..99999), growing SNN to span that range first if needed.
         If Not System.IO.File.Exists(NFile) Then
+            If SNN Is Nothing OrElse UBound(SNN) < 99999 Then ReDim Preserve SNN(99999)
             For i = 1 To 99999
                 SNN(i) = 0
             Next
@@ -107,8 +107,9 @@ Module DAT_VGD
         Loop
         FileClose(1)
         LiNum = LiNum - 1
-        ' ReDim drops all earlier entries; SNN(0) holds the line count.
-        ReDim SNN(LiNum)
+        ' ReDim drops all earlier entries and covers node numbers up to 99999 (or the line count if
+        ' larger); SNN(0) holds the line count.
+        ReDim SNN(Math.Max(LiNum, 99999))
         SNN(0) = LiNum
         ReDim Line(LiNum)
         'Line() einlesen:
@@ -119,8 +120,8 @@ Module DAT_VGD
         FileClose(1)
         For i = 1 To LiNum
             kn = Str2Val(Mid(Line(i), 1, 5))
-            ' Node numbers must not exceed the line count, since SNN was sized to it. The value is
-            ' stored minus 2, so 0 means no entry and readers add 2 back, e.g. 7 is stored as 5.
+            ' The value is stored minus 2, so 0 means no entry and readers add 2 back, e.g. 7 is
+            ' stored as 5.
             If kn > 0 Then SNN(kn) = Str2Val(Mid(Line(i), 6, 5)) - 2
         Next
 
