@@ -54,6 +54,9 @@ Public Class VELTEVIA
             Date_Ende = Date.Now
             Fortschritt.Time_Dauer.Text = CStr(DateDiff(DateInterval.Minute, Date_Begin, Date_Ende))
             Fortschritt.Time_Dauer.Refresh()
+            System.Windows.Forms.Application.DoEvents()
+            ' A status window closed by its title bar cancels as its button does.
+            If Fortschritt.IsDisposed Then Prog_Abort = 1 : Exit Do
             If Prog_Abfrage = 2 Then
                 Prog_Abfrage = 0
                 Fortschritt.TextBox1.Text = ADFEM_txt_statusbox
