@@ -11,12 +11,12 @@ Public Class Mod_4
 
         Dim m_Text_Code As String, m_I As Integer, m_Text As Integer
 
+        Randomize()
         m_Text_Code = "PRCO-"
         For m_I = 1 To 6
             ' Starting outside 65–90 forces at least one draw for each letter.
             m_Text = 100
             Do While m_Text < 65 Or m_Text > 90
-                Randomize()
                 ' Rnd() lies in [0, 1). Assigning 100 × Rnd() to an Integer rounds it, giving
                 ' 0–100, and only 65–90 (ASCII A–Z) leave the loop, about one draw in four.
                 ' Example: 0.724 → 72.4 → 72 → "H".
