@@ -788,6 +788,8 @@ Module VA_TSRST_main
                                          temp_Data,
                                          temp_Error)
 
+            If temp_Error <> 0 Then Exit Sub
+
             ' b1..b5 sit in temp_db(1) to (5) and R² in temp_db(7). Index 0 of temp_Reg_Para stays
             ' unused.
             Dim temp_Reg_Para(5) As Double
@@ -1133,8 +1135,8 @@ L0:
 
         Prog_Abfrage = 0
 
-        F_MDB_Parameter.ShowDialog()
         F_MDB_Parameter.TabControl1.SelectTab(2)
+        F_MDB_Parameter.ShowDialog()
 
         If Prog_Abfrage <> 1 Then
             temp_Error = 1
