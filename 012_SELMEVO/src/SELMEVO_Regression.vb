@@ -547,6 +547,12 @@ Berechnung_reg_Werte:
 
         End If
 
+        ' The order-4 fit needs at least five points; with fewer it reports an error.
+        If n_temp < 5 Then
+            temp_Error = 1
+            Exit Sub
+        End If
+
         'kubische Regression
 
         Call Reg_Poly(n_temp, 4, x_temp, y_temp, Ab_temp)
