@@ -27,6 +27,7 @@ Partial Module VA_SZSV_Steif_main
         ReDim VA_Reg_Koeff(4, 7)
         Prog_Abfrage = 0
         F_VA_RegPara_.ShowDialog()
+        F_VA_RegPara_.Dispose()
 
         ' Only a dialog result of 1 continues; anything else is reported through temp_Error = 1.
         If Prog_Abfrage <> 1 Then
