@@ -636,6 +636,7 @@ Module VA_4PB_Steif_main
         ' every dialog so that a value left from an earlier dialog cannot count as confirmation.
         Prog_Abfrage = 0
         F_VA_RegPara.ShowDialog()
+        F_VA_RegPara.Dispose()
 
         If Prog_Abfrage <> 1 Then
             temp_Error = 1
@@ -894,6 +895,7 @@ Module VA_4PB_Steif_main
 
         If Prog_Abfrage <> 1 Then
             temp_Error = 1
+            F_VA_GM_RegPara.Dispose()
             Exit Sub
         End If
 
