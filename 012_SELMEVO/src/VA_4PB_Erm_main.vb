@@ -909,6 +909,7 @@ Module VA_4PB_Erm_main
 
         Prog_Abfrage = 0
         temp_R_Formular.ShowDialog()
+        temp_R_Formular.Dispose()
 
 
         ' The dialog signals OK by setting Prog_Abfrage to 1. Any other value counts as cancel and
