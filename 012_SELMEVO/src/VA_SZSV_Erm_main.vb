@@ -639,6 +639,7 @@ Module VA_SZSV_Erm_main
 
         Prog_Abfrage = 0
         F_RegPara.ShowDialog()
+        F_RegPara.Dispose()
         If Prog_Abfrage <> 1 Then
             temp_Error = 1
             Exit Sub
