@@ -2220,8 +2220,8 @@ Datei_oeffnen:
             Exit Sub
         End If
 
-        ' This test uses the material class set before the dialog. The class chosen in the dialog
-        ' is read afterwards and tested again before any parameter is written.
+        ' This test uses the material class chosen in the dialog, before a new row is added.
+        MaterialK = F_MDB_Material_Para.MDB_combo_MatK.SelectedItem
         If MaterialK <> "ADS" And MaterialK <> "ABS" And MaterialK <> "ATS" Then
             temp_Error = 1
             Exit Sub
