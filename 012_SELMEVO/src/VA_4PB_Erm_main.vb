@@ -1952,6 +1952,7 @@ Module VA_4PB_Erm_main
             '-----------------------
             'Kernmatrix festlegen
 
+            temp_Kernmatrix = Form_MDB_matErmF.MDB_combo_MatK.SelectedItem
             If temp_Kernmatrix <> "ADS" And temp_Kernmatrix <> "ABS" And temp_Kernmatrix <> "ATS" Then
                 temp_Error = 1
                 Exit Sub
