@@ -1972,9 +1972,9 @@ Module VA_UniAxial_ImKK_main
                 Exit Sub
             End If
             '*** Materialgruppe abfragen: ADS, ABS, ATS:
+            temp_MatKlasse = temp_Form_Material.MDB_combo_MatK.SelectedItem
             If temp_MatKlasse <> "ADS" And temp_MatKlasse <> "ABS" And temp_MatKlasse <> "ATS" Then
-                ' The class tested here is the one set before the dialog; the class picked in the
-                ' dialog is read again before writing.
+                ' The class tested here is the one picked in the dialog, before a new row is added.
                 temp_Error = 1 'Es sind nicht alle Parameter für die Modellbildung vorhanden!
                 Exit Sub
             End If
