@@ -345,6 +345,34 @@ Public Class SelmevoTests
                    End Sub)
     End Sub
 
+    ' A phase lag whose log fit never reaches zero, 0.1 + 0.05 (lg E - 4)², has no E_max: the
+    ' parabola is still determined and shown.
+    <Fact>
+    Public Sub Limit_modulus_log_fit_without_a_zero_phase_is_still_shown()
+        Im_Fenster(Sub(f)
+                       Neue_Serie(f, "SZSVGM", 1)
+                       Dim Daten = GetType(SELMEVO.SELMEVO_main).Assembly.GetType("SELMEVO.SELMEVO_Daten")
+                       For k = 0 To 11
+                           Dim E = 10 ^ (3 + 2 * k / 11)
+                           Dim d(22) As Object
+                           d(0) = 22 : d(1) = "P" & k : d(2) = 20.0 : d(3) = 10.0 : d(7) = "98-102"
+                           d(18) = 0.1 : d(19) = Math.Round(E) : d(22) = 0.1 + 0.05 * (Math.Log10(E) - 4) ^ 2
+                           Daten.GetMethod("VA_AWG_ZF_hinzufuegen").Invoke(Nothing, {d})
+                       Next
+                       Daten.GetMethod("VA_AWG_ZF_Ansicht").Invoke(Nothing, {0, -1, f})
+                       Klick(Feld(f, "Button4"))
+                       CType(Feld(f, "StB_Check_Tuf_TP"), CheckBox).Checked = False
+                       Klick(Feld(f, "StB_Button_GM_Daten"))
+                       Im("F_VA_GM_RegPara_", Sub(d)
+                                                       CType(Feld(d, "VA_combo_GM"), ComboBox).SelectedIndex = 1
+                                                       Klick(Feld(d, "Button_OK"))
+                                                   End Sub)
+                       Klick(Feld(f, "StB_Button_GM_bestimmen"))
+                       Assert.Equal(0.05, Zelle(f, "VA_AWT_DataGrid_GrenzM_Para", 2), 2)
+                       Assert.Equal(1.0, Zelle(f, "VA_AWT_DataGrid_GrenzM_Para", 5), 2)
+                   End Sub)
+    End Sub
+
     <Fact>
     Public Sub TSRST_series_gives_failure_temperatures_and_the_cryogenic_stress_function()
         Im_Fenster(Sub(f)
