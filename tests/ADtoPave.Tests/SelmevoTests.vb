@@ -311,38 +311,74 @@ Public Class SelmevoTests
                    End Sub)
     End Sub
 
+    ' twelve summary results on a sigmoid master curve, its limit modulus and its master curve determined
+    Private Shared Sub Masterkurve(ByVal f As Form, ByVal Name As String)
+        Neue_Serie(f, Name, 1)
+        ' twelve results as Daten übernehmen adds them: E(T, f) on a sigmoid of the reduced frequency
+        Dim Daten = GetType(SELMEVO.SELMEVO_main).Assembly.GetType("SELMEVO.SELMEVO_Daten")
+        For Each T In {-10, 0, 10, 20, 30, 40}
+            For Each fr In {1.0, 10.0}
+                Dim x = Math.Log10(fr) + 8000 * (1 / (T + 273.15) - 1 / 293.15) / Math.Log(10)
+                Dim E = 30000 / (1 + Math.Exp(-1.1 * x + 0.3))
+                Dim d(22) As Object
+                d(0) = 22 : d(1) = "P" & T & "_" & fr : d(2) = CDbl(T) : d(3) = fr : d(7) = "98-102"
+                d(18) = 0.1 : d(19) = Math.Round(E) : d(22) = 1.2 * (1 - E / 30000)
+                Daten.GetMethod("VA_AWG_ZF_hinzufuegen").Invoke(Nothing, {d})
+            Next
+        Next
+        Daten.GetMethod("VA_AWG_ZF_Ansicht").Invoke(Nothing, {0, -1, f})
+        Klick(Feld(f, "Button4"))
+        CType(Feld(f, "StB_Check_Tuf_TP"), CheckBox).Checked = False
+        Klick(Feld(f, "StB_Button_GM_Daten"))
+        Im("F_VA_GM_RegPara_", Sub(d) Klick(Feld(d, "Button_OK")))
+        Klick(Feld(f, "StB_Button_GM_bestimmen"))
+        Assert.InRange(Zelle(f, "VA_AWT_DataGrid_GrenzM_Para", 1), 29700, 30300)
+        Klick(Feld(f, "Button5"))
+        Klick(Feld(f, "StB_Button_HK_Daten"))
+        Im("F_VA_HK_Para_", Sub(d) Klick(Feld(d, "Button_OK")))
+        Klick(Feld(f, "StB_Button_HK_bestimmen"))
+    End Sub
+
     <Fact>
     Public Sub Master_curve_of_the_summary_gives_the_sigmoid_it_was_made_from()
         Im_Fenster(Sub(f)
-                       Neue_Serie(f, "SZSVHK", 1)
-                       ' twelve results as Daten übernehmen adds them: E(T, f) on a sigmoid of the reduced frequency
-                       Dim Daten = GetType(SELMEVO.SELMEVO_main).Assembly.GetType("SELMEVO.SELMEVO_Daten")
-                       For Each T In {-10, 0, 10, 20, 30, 40}
-                           For Each fr In {1.0, 10.0}
-                               Dim x = Math.Log10(fr) + 8000 * (1 / (T + 273.15) - 1 / 293.15) / Math.Log(10)
-                               Dim E = 30000 / (1 + Math.Exp(-1.1 * x + 0.3))
-                               Dim d(22) As Object
-                               d(0) = 22 : d(1) = "P" & T & "_" & fr : d(2) = CDbl(T) : d(3) = fr : d(7) = "98-102"
-                               d(18) = 0.1 : d(19) = Math.Round(E) : d(22) = 1.2 * (1 - E / 30000)
-                               Daten.GetMethod("VA_AWG_ZF_hinzufuegen").Invoke(Nothing, {d})
-                           Next
-                       Next
-                       Daten.GetMethod("VA_AWG_ZF_Ansicht").Invoke(Nothing, {0, -1, f})
-                       Klick(Feld(f, "Button4"))
-                       CType(Feld(f, "StB_Check_Tuf_TP"), CheckBox).Checked = False
-                       Klick(Feld(f, "StB_Button_GM_Daten"))
-                       Im("F_VA_GM_RegPara_", Sub(d) Klick(Feld(d, "Button_OK")))
-                       Klick(Feld(f, "StB_Button_GM_bestimmen"))
-                       Assert.InRange(Zelle(f, "VA_AWT_DataGrid_GrenzM_Para", 1), 29700, 30300)
-                       Klick(Feld(f, "Button5"))
-                       Klick(Feld(f, "StB_Button_HK_Daten"))
-                       Im("F_VA_HK_Para_", Sub(d) Klick(Feld(d, "Button_OK")))
-                       Klick(Feld(f, "StB_Button_HK_bestimmen"))
+                       Masterkurve(f, "SZSVHK")
                        Assert.Equal(8000, Zelle(f, "VA_AWT_DataGrid_MasterE_Para", 3), 0)
                        Assert.Equal(-1.1, Zelle(f, "VA_AWT_DataGrid_MasterE_Para", 4), 2)
                        Assert.Equal(0.3, Zelle(f, "VA_AWT_DataGrid_MasterE_Para", 5), 2)
                        Assert.True(File.Exists(Prog_Projekt_Pfad & "Versuche/SZSVHK/SZSVHK.HKB"))
                    End Sub)
+    End Sub
+
+    ' A new material whose type is switched in the parameter dialog to one the master curve does not
+    ' fit is not added: the database keeps its materials and gets no empty row.
+    <Fact>
+    Public Sub Master_curve_is_not_taken_into_a_new_material_switched_to_another_type()
+        Directory.CreateDirectory(Prog_Projekt_Pfad & "Material/Beispiel")
+        For Each d In Directory.GetFiles(Path.Combine(AppContext.BaseDirectory, "Vorlageprojekt", "Material", "Beispiel"))
+            File.Copy(d, Prog_Projekt_Pfad & "Material/Beispiel/" & Path.GetFileName(d))
+        Next
+        Dim Steif(,) As Object = Nothing, Erm(,) As Object = Nothing, Kaelte(,) As Object = Nothing, Kosten(,) As Object = Nothing, Prob(,) As Object = Nothing, Fe As Integer
+        AD_DatVerw.DALRODOR_DatV.MDB_oeffnen(1, "Beispiel", Steif, Erm, Kaelte, Kosten, Prob, Fe)
+        Dim Anzahl = CInt(Steif(0, 0))
+        Im_Fenster(Sub(f)
+                       Masterkurve(f, "SZSVMAT")
+                       Im("F_MDB_Mat_neu_VA_", Sub(d)
+                                                        CType(Feld(d, "Combo_Mat_Auswahl"), ComboBox).SelectedIndex = 0
+                                                        Klick(Feld(d, "Button_OK"))
+                                                    End Sub)
+                       Im("F_MDB_Material_neu_", Sub(d)
+                                                          CType(Feld(d, "TextBox_MatBez"), TextBox).Text = "NEU1"
+                                                          Klick(Feld(d, "Button_OK"))
+                                                      End Sub)
+                       Im("F_MDB_Material_Para_", Sub(d)
+                                                           CType(Feld(d, "MDB_combo_MatK"), ComboBox).SelectedItem = "FSS"
+                                                           Klick(Feld(d, "Button_OK"))
+                                                       End Sub)
+                       Klick(Feld(f, "StB_Button_HK_Para_uebernehmen"))
+                   End Sub)
+        AD_DatVerw.DALRODOR_DatV.MDB_oeffnen(1, "Beispiel", Steif, Erm, Kaelte, Kosten, Prob, Fe)
+        Assert.Equal(Anzahl, CInt(Steif(0, 0)))
     End Sub
 
     ' A phase lag whose log fit never reaches zero, 0.1 + 0.05 (lg E - 4)², has no E_max: the
