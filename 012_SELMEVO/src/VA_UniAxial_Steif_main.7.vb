@@ -40,6 +40,7 @@ Partial Module VA_UniAxial_Steif_main
             ' count. Column 3 equal to 1 marks an entry that can be offered.
             If Get_Data_Mat(0, 0) = 0 Then
                 Call E_VA_Error(320, Prog_SPN_index)
+                temp_Error = 1
             Else
                 i_Anzahl_Mat_MDB = 0
                 For j = 1 To Get_Data_Mat(0, 0)
@@ -49,6 +50,7 @@ Partial Module VA_UniAxial_Steif_main
                 Next
                 If i_Anzahl_Mat_MDB = 0 Then
                     Call E_VA_Error(320, Prog_SPN_index)
+                    temp_Error = 1
                     Exit Sub
                 ElseIf i_Anzahl_Mat_MDB = 1 Then
                     ' With exactly one usable database the selection dialog is skipped and that
@@ -297,6 +299,9 @@ Span_Ende:
                     Exit Sub
                 End If
                 ' Übergabe Daten in Materialdatenbank Dynamikmodul
+                ' The code is taken from the dialog now, so a changed selection is what is checked
+                ' and stored.
+                Mat_Kenn = F_MDB_Material_Para.MDB_combo_MatK.SelectedItem
                 If (Not (Mat_Kenn = "ADS")) And (Not (Mat_Kenn = "ABS")) And (Not (Mat_Kenn = "ATS")) Then
                     temp_Error = 1
                     Exit Sub
@@ -373,9 +378,6 @@ Span_Ende:
                 End If
 
                 Mat_Temp_Zeiger_Datensatz = MDB_temp_Index_MatNr
-                ' The code is taken from the dialog now, so a changed selection is what gets
-                ' stored.
-                Mat_Kenn = F_MDB_Material_Para.MDB_combo_MatK.SelectedItem
 
                 If (Mat_Kenn = "ADS") Or (Mat_Kenn = "ABS") Or (Mat_Kenn = "ATS") Then
 
