@@ -34,6 +34,7 @@ Partial Module VA_UniAxial_Steif_main
 
         If Prog_Abfrage <> 1 Then
             temp_Error = 1
+            temp_GM.Dispose()
             Exit Sub
         End If
         ' The combo index is shifted to 1-based. 1 selects the linear fit on the plain modulus, 2
@@ -43,6 +44,7 @@ Partial Module VA_UniAxial_Steif_main
         VA_Reg_GM_HK(1) = temp_RegFunktion
         ' The form is closed only after its combo has been read.
         temp_GM.Close()
+        temp_GM.Dispose()
 
 1:
         ' Label 1 is the re-entry point for the repeated evaluation. The selection is counted
