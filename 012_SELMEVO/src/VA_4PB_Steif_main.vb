@@ -1331,7 +1331,7 @@ Ende:
                     DpK(temp_Anz_AT) = func_poly(1, temp_Datei(i, 4), PK)
                 End If
                 If reg_Funktion = 2 Then
-                    DpK(i) = func_poly(2, Math.Log10(temp_Datei(i, 4)), PK)
+                    DpK(temp_Anz_AT) = func_poly(2, Math.Log10(temp_Datei(i, 4)), PK)
                     If temp_E_min_max > temp_Datei(i, 4) Then
                         temp_E_min_max = temp_Datei(i, 4)
                     End If
