@@ -311,6 +311,37 @@ Public Class SelmevoTests
                    End Sub)
     End Sub
 
+    ' the limit modulus of all results with the log fit, without the temperature and frequency
+    ' check
+    Private Shared Sub Grenzmodul_log(ByVal f As Form)
+        Klick(Feld(f, "Button4"))
+        CType(Feld(f, "StB_Check_Tuf_TP"), CheckBox).Checked = False
+        Klick(Feld(f, "StB_Button_GM_Daten"))
+        Im("F_VA_GM_RegPara_", Sub(d)
+                                    CType(Feld(d, "VA_combo_GM"), ComboBox).SelectedIndex = 1
+                                    Klick(Feld(d, "Button_OK"))
+                                End Sub)
+        Klick(Feld(f, "StB_Button_GM_bestimmen"))
+    End Sub
+
+    ' Takes the fitted master curve into a new material of the example database whose code is
+    ' switched to FSS in the parameter dialog.
+    Private Shared Sub Als_FSS_Material_uebernehmen(ByVal f As Form, ByVal Name As String)
+        Im("F_MDB_Mat_neu_VA_", Sub(d)
+                                     CType(Feld(d, "Combo_Mat_Auswahl"), ComboBox).SelectedIndex = 0
+                                     Klick(Feld(d, "Button_OK"))
+                                 End Sub)
+        Im("F_MDB_Material_neu_", Sub(d)
+                                       CType(Feld(d, "TextBox_MatBez"), TextBox).Text = Name
+                                       Klick(Feld(d, "Button_OK"))
+                                   End Sub)
+        Im("F_MDB_Material_Para_", Sub(d)
+                                        CType(Feld(d, "MDB_combo_MatK"), ComboBox).SelectedItem = "FSS"
+                                        Klick(Feld(d, "Button_OK"))
+                                    End Sub)
+        Klick(Feld(f, "StB_Button_HK_Para_uebernehmen"))
+    End Sub
+
     ' twelve summary results on a sigmoid master curve, its limit modulus and its master curve determined
     Private Shared Sub Masterkurve(ByVal f As Form, ByVal Name As String)
         Neue_Serie(f, Name, 1)
@@ -363,19 +394,7 @@ Public Class SelmevoTests
         Dim Anzahl = CInt(Steif(0, 0))
         Im_Fenster(Sub(f)
                        Masterkurve(f, "SZSVMAT")
-                       Im("F_MDB_Mat_neu_VA_", Sub(d)
-                                                        CType(Feld(d, "Combo_Mat_Auswahl"), ComboBox).SelectedIndex = 0
-                                                        Klick(Feld(d, "Button_OK"))
-                                                    End Sub)
-                       Im("F_MDB_Material_neu_", Sub(d)
-                                                          CType(Feld(d, "TextBox_MatBez"), TextBox).Text = "NEU1"
-                                                          Klick(Feld(d, "Button_OK"))
-                                                      End Sub)
-                       Im("F_MDB_Material_Para_", Sub(d)
-                                                           CType(Feld(d, "MDB_combo_MatK"), ComboBox).SelectedItem = "FSS"
-                                                           Klick(Feld(d, "Button_OK"))
-                                                       End Sub)
-                       Klick(Feld(f, "StB_Button_HK_Para_uebernehmen"))
+                       Als_FSS_Material_uebernehmen(f, "NEU1")
                    End Sub)
         AD_DatVerw.DALRODOR_DatV.MDB_oeffnen(1, "Beispiel", Steif, Erm, Kaelte, Kosten, Prob, Fe)
         Assert.Equal(Anzahl, CInt(Steif(0, 0)))
@@ -396,14 +415,7 @@ Public Class SelmevoTests
                            Daten.GetMethod("VA_AWG_ZF_hinzufuegen").Invoke(Nothing, {d})
                        Next
                        Daten.GetMethod("VA_AWG_ZF_Ansicht").Invoke(Nothing, {0, -1, f})
-                       Klick(Feld(f, "Button4"))
-                       CType(Feld(f, "StB_Check_Tuf_TP"), CheckBox).Checked = False
-                       Klick(Feld(f, "StB_Button_GM_Daten"))
-                       Im("F_VA_GM_RegPara_", Sub(d)
-                                                       CType(Feld(d, "VA_combo_GM"), ComboBox).SelectedIndex = 1
-                                                       Klick(Feld(d, "Button_OK"))
-                                                   End Sub)
-                       Klick(Feld(f, "StB_Button_GM_bestimmen"))
+                       Grenzmodul_log(f)
                        Assert.Equal(0.05, Zelle(f, "VA_AWT_DataGrid_GrenzM_Para", 2), 2)
                        Assert.Equal(1.0, Zelle(f, "VA_AWT_DataGrid_GrenzM_Para", 5), 2)
                    End Sub)
@@ -516,6 +528,59 @@ Public Class SelmevoTests
                        Assert.InRange(Erg(f, 22), 2800 / 17671.46 / 0.0002 - 5, 2800 / 17671.46 / 0.0002 + 5)
                        Assert.Equal(0.45, Erg(f, 24), 2)
                    End Sub)
+    End Sub
+
+    ' Results of a uniaxial stiffness series as Daten übernehmen adds them: modulus (column 22) and
+    ' phase angle (column 24) at temperature T and frequency f.
+    Private Shared Sub Uniaxial_Ergebnisse(ByVal f As Form, ByVal Werte As IEnumerable(Of (T As Double, fr As Double, E As Double, phi As Double)))
+        Dim Daten = GetType(SELMEVO.SELMEVO_main).Assembly.GetType("SELMEVO.SELMEVO_Daten")
+        For Each w In Werte
+            Dim d(25) As Object
+            d(0) = 25 : d(1) = "P" & w.T & "_" & w.fr & "_" & w.E : d(2) = w.T : d(3) = w.fr
+            d(22) = w.E : d(24) = w.phi
+            Daten.GetMethod("VA_AWG_ZF_hinzufuegen").Invoke(Nothing, {d})
+        Next
+        Daten.GetMethod("VA_AWG_ZF_Ansicht").Invoke(Nothing, {0, -1, f})
+    End Sub
+
+    ' Phase angles that level off at 0.2 rad: the parabola over lg E never reaches zero phase, so
+    ' there is no E_max, and the fit is still shown and stored.
+    <Fact>
+    Public Sub Uniaxial_limit_modulus_fit_that_never_reaches_zero_phase_is_shown()
+        Im_Fenster(Sub(f)
+                       Serie_oeffnen(f, "UNIGM", 2, 1)
+                       Uniaxial_Ergebnisse(f, {1000.0, 2000, 5000, 10000, 20000, 30000}.Select(Function(E) (20.0, 10.0, E, 0.1 * (Math.Log10(E) - 4.6) ^ 2 + 0.2)))
+                       Grenzmodul_log(f)
+                       Assert.Equal(0.1, Zelle(f, "VA_AWT_DataGrid_GrenzM_Para", 2), 2)
+                       Assert.True(File.Exists(Prog_Projekt_Pfad & "Versuche/UNIGM/UNIGM.GMB"))
+                   End Sub)
+    End Sub
+
+    ' A new material whose code is changed in the parameter dialog to one that takes no master
+    ' curve (FSS): nothing goes into the database.
+    <Fact>
+    Public Sub Uniaxial_master_curve_is_not_taken_into_the_database_under_a_non_asphalt_code()
+        Dim Material = Path.Combine(AppContext.BaseDirectory, "Vorlageprojekt", "Material", "Beispiel")
+        Directory.CreateDirectory(Prog_Projekt_Pfad & "Material/Beispiel")
+        For Each d In Directory.GetFiles(Material)
+            File.Copy(d, Prog_Projekt_Pfad & "Material/Beispiel/" & Path.GetFileName(d))
+        Next
+        Dim Vorher = File.ReadAllText(Prog_Projekt_Pfad & "Material/Beispiel/Beispiel.MDB")
+        Im_Fenster(Sub(f)
+                       Serie_oeffnen(f, "UNIHK", 2, 1)
+                       ' E(T, f) on a sigmoid of the reduced frequency between 0 and 25000 N/mm²
+                       Uniaxial_Ergebnisse(f, From T In {-10.0, 0, 10, 20, 30, 40} From fr In {1.0, 10.0}
+                                              Let x = Math.Log10(fr) + 8000 * (1 / (T + 273.15) - 1 / 293.15) / Math.Log(10)
+                                              Select (T, fr, CDbl(Math.Round(25000 / (1 + Math.Exp(-1.1 * x + 0.3)))), 0.5))
+                       Klick(Feld(f, "Button5"))
+                       Klick(Feld(f, "StB_Button_HK_Daten"))
+                       Im("F_VA_HK_Para_", Sub(d) Klick(Feld(d, "Button_OK")))
+                       Klick(Feld(f, "StB_Button_HK_bestimmen"))
+                       Assert.True(CType(Feld(f, "StB_Button_HK_Para_uebernehmen"), Button).Enabled)
+                       Als_FSS_Material_uebernehmen(f, "AC_UNI")
+                   End Sub)
+        Assert.Equal(Vorher, File.ReadAllText(Prog_Projekt_Pfad & "Material/Beispiel/Beispiel.MDB"))
+        Assert.False(File.Exists(Prog_Projekt_Pfad & "Material/Beispiel/Beispiel_AC_UNI_Steif.AZF"))
     End Sub
 
     <Fact>
