@@ -33,6 +33,8 @@ Module AD_Chart_Tools
             ' changes the saved resolution.
             F_AD_Chart_main.AD_Dia_Chart.DrawToBitmap(MyBitmap, New Rectangle(0, 0, width_image, height_image))
             MyBitmap.Save(Pfad_bmp, System.Drawing.Imaging.ImageFormat.Bmp)
+            MyGraphics.Dispose()
+            MyBitmap.Dispose()
         End If
     End Sub
 
@@ -243,6 +245,7 @@ Module AD_Chart_Tools
             F_AD_Chart_main.AD_Dia_Chart.Legends(0).Font = New Font(AD_Font_Name, Str2Val(AD_Chart_AOption.Num_Legende.Value))
 
         End If
+        AD_Chart_AOption.Dispose()
 
     End Sub
 
@@ -308,6 +311,7 @@ Module AD_Chart_Tools
                 End If
             Next i
         End If
+        AD_Chart_DOption.Dispose()
 
     End Sub
 
