@@ -235,7 +235,10 @@ Partial Public Class F_SPP_main_
             ' The image has the on-screen size of PicBox_SPP and shows the control as it is drawn.
             PicBox_SPP.DrawToBitmap(MyBMP, New Rectangle(0, 0, width, height))
             MyBMP.Save(save_name, System.Drawing.Imaging.ImageFormat.Bmp)
+            MyGraph4.Dispose()
+            MyBMP.Dispose()
         End If
+        MySaveDlg.Dispose()
 
     End Sub
 
