@@ -63,6 +63,11 @@ Module VELLATO_Ber
         ' 2) Beanspruchungen je Temperaturzustand
         Text_Add = IIf(Prog_SPN_index = 2, "Calculation of stresses and strains!", "Berechnung der Beanspruchungen!")
         VELLATO_Schritt(AddressOf VELLATO_Ber_Beanspruchungen_Thread, Progress_Add, Text_Add, temp_Start)
+        If Prog_Error <> 0 Then
+            E_RDO_RSO_Error(Prog_Error, Prog_SPN_index)
+            Progress_Add.Close()
+            Exit Sub
+        End If
         VELLATO_Beanspruch_10t_speichern(SPP_Name, SPP_Daten_Ber_10t)
 
         ' 3) Prognose und Verschiebungen, je Berechnungsdurchlauf; die Lastpakete jeder Jahreszeit laufen in
