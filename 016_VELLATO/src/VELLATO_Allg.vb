@@ -1746,7 +1746,7 @@ Module VELLATO_Allg
 
                                     If Eff_Spannung + temp_AUE_Paket >= 1 Then
 
-                                        temp_New_Eff_eps_pl = temp_New_paIMme * Math.Log10(Eff_Spannung + temp_AUE_Paket) ^ temp_New_m
+                                        temp_New_Eff_eps_pl = temp_New_paIMme * Math.Log10(Eff_Spannung + temp_AUE_Paket + 1) ^ temp_New_m
 
                                     Else
 
@@ -1871,7 +1871,7 @@ Module VELLATO_Allg
 
                                 If Eff_Spannung + temp_AUE_Paket >= 1 Then
 
-                                    temp_New_Eff_eps_pl = temp_New_paIMme * Math.Log10(Eff_Spannung + temp_AUE_Paket) ^ temp_New_m
+                                    temp_New_Eff_eps_pl = temp_New_paIMme * Math.Log10(Eff_Spannung + temp_AUE_Paket + 1) ^ temp_New_m
 
                                 Else
 
@@ -1953,7 +1953,7 @@ Module VELLATO_Allg
 
                                     If Eff_Spannung + temp_AUE_Paket >= 1 Then
 
-                                        temp_New_Eff_eps_pl = temp_New_paIMme * Math.Log10(Eff_Spannung + temp_AUE_Paket) ^ temp_New_m
+                                        temp_New_Eff_eps_pl = temp_New_paIMme * Math.Log10(Eff_Spannung + temp_AUE_Paket + 1) ^ temp_New_m
 
                                     Else
 
