@@ -2926,6 +2926,11 @@ Module VELLATO_Allg
         g.DrawLine(myPen, CInt(1500 * temp_Skallierung), 42, CInt(1500 * temp_Skallierung), 58)
         g.DrawString("1500", myFont, myBrush, (CInt(1500 * temp_Skallierung) - 15), 65)
 
+        myBrush.Dispose()
+        myFont.Dispose()
+        myPen.Dispose()
+        g.Dispose()
+
         Return Skala
 
     End Function
