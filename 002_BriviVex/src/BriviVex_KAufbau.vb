@@ -144,14 +144,16 @@ Module BriviVex_KAufbau
 		For i = 1 To anzz - 2
 			dicke_W = dicke_W + AirField_Aufbau(i, 4)
 		Next
-		If AirField_Aufbau(anzz - 1, 3) = "ATS" Then
-			F_AirField_Main.TextBox_Dicke_OBB.Text = (dicke_W + AirField_Aufbau(anzz - 1, 4)) / 10
-		Else
-			AirField_Aufbau(anzz - 1, 4) = dicke_T - dicke_W
-			AirField_Aufbau(anzz - 1, 5) = dicke_T
+		If anzz > 1 Then
+			If AirField_Aufbau(anzz - 1, 3) = "ATS" Then
+				F_AirField_Main.TextBox_Dicke_OBB.Text = (dicke_W + AirField_Aufbau(anzz - 1, 4)) / 10
+			Else
+				AirField_Aufbau(anzz - 1, 4) = dicke_T - dicke_W
+				AirField_Aufbau(anzz - 1, 5) = dicke_T
+			End If
+			' Rows are zero-based, so row anzz-2 is layer anzz-1.
+			F_AirField_Main.DataGrid_KAufbau.Rows(anzz - 2).Cells(3).Value = AirField_Aufbau(anzz - 1, 4)
 		End If
-		' Rows are zero-based, so row anzz-2 is layer anzz-1.
-		F_AirField_Main.DataGrid_KAufbau.Rows(anzz - 2).Cells(3).Value = AirField_Aufbau(anzz - 1, 4)
 	End Sub
 
 	Public Sub BriviVex_Bef_Aufbau_darstellen(ByVal temp_index As Integer, ByRef F_AirField_Main As F_AirField_Main_)
@@ -161,6 +163,8 @@ Module BriviVex_KAufbau
 		Dim temp1_String As String
 		Dim bm As New Bitmap(550, 550)
 		Dim grafik As Graphics = Graphics.FromImage(CType(bm, Bitmap))
+		grafik.Dispose()
+		bm.Dispose()
 		If AirField_Aufbau(0, 0) <> 0 Then
 			' Aufbaudaten in kleinem Datenfeld verarbeiten
 			anz = F_AirField_Main.DataGrid_KAufbau.RowCount
