@@ -357,6 +357,28 @@ Public Class SpurrinnenTests
         Assert.Equal({"210", "211"}, Codes)
     End Sub
 
+    ' A Poisson ratio of 0 entered for the soil sublayer: the stresses of every temperature state
+    ' fail (231). The calculation shows that and stops, instead of going on without stresses.
+    <Fact>
+    Public Sub Calculation_shows_the_error_of_the_stresses_and_stops()
+        Dim Code = ""
+        Im_SPP(Sub(f)
+                   P.Neu(f, "T1")
+                   P.Aufbau(f)
+                   P.Subschichten(f, 40)
+                   Im("F_Mod_SubSModell_", Sub(s)
+                                               Dim g = DG(s, "DataGrid_Subschichten")
+                                               g.Rows(g.RowCount - 1).Cells(6).Value = "0"
+                                               Druecken(Feld(s, "Button_OK"))
+                                           End Sub)
+                   Druecken(Feld(f, "Button_SubBearbeiten"))
+                   Klima_und_Verkehr(f)
+                   Code = P.Fehlercode(f)
+                   Assert.False(File.Exists(P.Ordner & "Spurrinne/T1/T1_Beansp.SPK"))
+               End Sub)
+        Assert.Equal("231", Code)
+    End Sub
+
     ' A rut prognosis over two years of the 40 mm asphalt over soil in asphalt sublayers of at most
     ' Max_ADS mm (the mesh has one layer for each), as the window's calculation runs it.
     Private Sub Prognose(ByVal f As Form, ByVal Max_ADS As Integer)
