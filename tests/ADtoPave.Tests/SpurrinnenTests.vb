@@ -379,6 +379,18 @@ Public Class SpurrinnenTests
         Assert.Equal("231", Code)
     End Sub
 
+    ' Sigma constant: OK in the calculation parameters keeps the stored radius as it is.
+    <Fact>
+    Public Sub Calculation_parameters_keep_the_radius_when_sigma_is_constant()
+        Im_SPP(Sub(f)
+                   P.Neu(f, "T1")
+                   SPP_Para_KontaktSp(1) = 2 : SPP_Para_KontaktSp(2) = 120 : SPP_Para_KontaktSp(3) = 0.7
+                   Im("F_SPP_BerParameter_", Sub(d) Druecken(Feld(d, "Button_OK")))
+                   Klick(Feld(f, "BerechnungsparameterToolStripMenuItem"))
+                   Assert.Equal({2.0, 120.0, 0.7}, {1, 2, 3}.Select(Function(k) CDbl(SPP_Para_KontaktSp(k))))
+               End Sub)
+    End Sub
+
     ' A rut prognosis over two years of the 40 mm asphalt over soil in asphalt sublayers of at most
     ' Max_ADS mm (the mesh has one layer for each), as the window's calculation runs it.
     Private Sub Prognose(ByVal f As Form, ByVal Max_ADS As Integer)
