@@ -6,7 +6,7 @@ Public Class F_RStO_p_
             Case 1
                 Me.Text = "mittlere jährliche Zunahme des SV"
                 Label1.Text = "Straßenklasse"
-                Label2.Text = "Faktor f"
+                Label2.Text = "Faktor p"
                 RadioButton1.Text = "Bundesautobahnen"
                 RadioButton2.Text = "Bundesstraßen"
                 RadioButton3.Text = "Landes- und Kreisstraßen"
@@ -14,7 +14,7 @@ Public Class F_RStO_p_
             Case 2
                 Me.Text = "average annual increase of heavy traffic"
                 Label1.Text = "Road class"
-                Label2.Text = "Factor f"
+                Label2.Text = "Factor p"
                 RadioButton1.Text = "Federal motorway"
                 RadioButton2.Text = "Main road"
                 RadioButton3.Text = "National or county road"
