@@ -35,8 +35,8 @@ Public Class F_AirField_QV_Vorschau_
                 RDO_Q_Vorschau_QV_Button_schliessen.Text = "close"
 
                 'Label
-                RDO_Q_Vorschau_label_Dia1.Text = "Verteilungsfunktion"
-                RDO_Q_Vorschau_label_Dia2.Text = "Klassenwahrscheinlichkeiten"
+                RDO_Q_Vorschau_label_Dia1.Text = "Distribution function"
+                RDO_Q_Vorschau_label_Dia2.Text = "Class probabilities"
                 Label_AnzKlassen.Text = "Number classes:"
                 Label_UnterW.Text = "Lower DP:"
                 Label_KlBreite.Text = "class width:"
