@@ -310,8 +310,8 @@ Partial Public Class F_RDO_Asphalt_Q_main_
 
                 Me.GroupBox_VBel.Text = "Traffic loads"
 
-                Me.RDO_Q_Vorschau_label_Dia1.Text = "Verteilungsfunktion"
-                Me.RDO_Q_Vorschau_label_Dia2.Text = "Klassenwahrscheinlichkeiten"
+                Me.RDO_Q_Vorschau_label_Dia1.Text = "Distribution function"
+                Me.RDO_Q_Vorschau_label_Dia2.Text = "Class probabilities"
                 Me.RDO_Q_Label_QV_AnzKl.Text = "Number classes:"
                 Me.RDO_Q_Label_QV_UnterWahr.Text = "Lower DP:"
                 Me.RDO_Q_Label_QV_KlBreite.Text = "class width:"
