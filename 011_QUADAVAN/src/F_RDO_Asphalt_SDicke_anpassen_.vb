@@ -11,7 +11,7 @@ Public Class F_RDO_Asphalt_SDicke_anpassen_
                 Me.Text = "Schichtdickenanpassung Asphalttraschicht"
                 Button_Abbruch.Text = "Abbrechen"
             Case 2
-                Me.Text = "Schichtdickenanpassung Asphalttraschicht"
+                Me.Text = "Layer thickness adjustment asphalt base course"
                 Button_Abbruch.Text = "Cancel"
         End Select
 
