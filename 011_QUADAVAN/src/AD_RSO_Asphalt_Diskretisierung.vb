@@ -818,8 +818,10 @@ Public Class AD_RSO_Asphalt_Diskretisierung
                         Next i
                     End If
 
-                    ' Without data for this layout, a single point of value 0 is stored and
-                    ' nothing is read from the database.
+                    ' Without data for this layout, a single point of weight 1 and value 0 is stored
+                    ' and nothing is read from the database.
+                    Error_integer_MasterE = New Double(1) {0, 1} : Temperatur_MasterE = New Double(1) {}
+                    Error_integer_Mat_dicke = 0 : Error_integer_Mat_Abminderung = 0 : Error_integer_Mat_Spannung = 0
                     If (MDB_Daten_Steif(0, 1) = 1 Or MDB_Daten_Steif(0, 1) = 4) AndAlso MDB_Daten_prob(i_steifigkeitindex, 2) = 0 Then
                         Anz_Punkte = 1
                         MasterE_temp(0, 1) = 0
