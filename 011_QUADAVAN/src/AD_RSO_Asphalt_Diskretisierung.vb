@@ -955,7 +955,9 @@ Public Class AD_RSO_Asphalt_Diskretisierung
                     End If
 
                     ' Layouts 1 and 4 test prob column 4, layout 3 tests column 5. Without data a
-                    ' single point of 0 is stored.
+                    ' single point of weight 1 and value 0 is stored.
+                    Error_integer_Erm = New Double(1) {0, 1} : Temperatur_Erm = New Double(1) {}
+                    Error_integer_Mat_dicke = 0 : Error_integer_Mat_Abminderung = 0 : Error_integer_Mat_Spannung = 0
                     If (MDB_Daten_Steif(0, 1) = 1 Or MDB_Daten_Steif(0, 1) = 4) AndAlso MDB_Daten_prob(i_steifigkeitindex, 4) = 0 Then
                         Anz_Punkte = 1
                         Erm_temp(0, 1) = 0
