@@ -70,10 +70,10 @@ Partial Public Class F_RSO_Asphalt_prob_
                 Dim akti_Punkte_ID As Integer = Prog_BerPunkte(1, 1)
                 Dim akti_Layer_ID As String = Prob_Gen_Aufbau(1, akti_Punkte_ID, 2)
 
+                ' The last layer of that material is taken, as in the calculation (AD_RSO_Erm_Status).
                 For j01 = 1 To Prog_Aufbau(0, 0)
                     If akti_Layer_ID = Prog_Aufbau(j01, 2) Then
                         akti_PosType = j01
-                        Exit For
                     End If
                 Next
 
@@ -262,8 +262,7 @@ Partial Public Class F_RSO_Asphalt_prob_
         If Prog_BerPunkte(0, 3) = 1 Then
             Dim akti_Punkte_ID As Integer = Prog_BerPunkte(1, 1)
             Dim akti_Layer_ID As String = Prob_Gen_Aufbau(1, akti_Punkte_ID, 2)
-            ' Without Exit For the last matching layer wins, while the loader takes the first one.
-            ' Both agree only when layer IDs are unique. With no match akti_PosType stays 0.
+            ' The last matching layer wins, as in the loader. With no match akti_PosType stays 0.
             For j01 = 1 To Prog_Aufbau(0, 0)
                 If akti_Layer_ID = Prog_Aufbau(j01, 2) Then
                     akti_PosType = j01
