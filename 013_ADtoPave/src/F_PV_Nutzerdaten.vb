@@ -157,8 +157,11 @@ Public Class F_PV_Nutzerdaten
         If Not filename = "" Then
             Try
                 StreamMisc = New System.IO.FileStream(filename, System.IO.FileMode.Open, System.IO.FileAccess.Read)
-                BitMapMisc = New Bitmap(Bitmap.FromStream(StreamMisc))
-                StreamMisc.Close()
+                Try
+                    BitMapMisc = New Bitmap(Bitmap.FromStream(StreamMisc))
+                Finally
+                    StreamMisc.Close()
+                End Try
 
                 PicBox_Logo.Image = AD_Grafik_AutoSizeImage(BitMapMisc, 150, 150, False)
 
