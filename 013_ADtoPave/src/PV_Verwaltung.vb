@@ -324,6 +324,8 @@ Module PV_Verwaltung
 
         End If
 
+        F_AD_Hinweis.Dispose()
+
     End Sub
 
     ''' <summary>
@@ -522,6 +524,8 @@ Module PV_Verwaltung
             End If
 
         End If
+
+        F_AD_Hinweis.Dispose()
 
     End Sub
 
