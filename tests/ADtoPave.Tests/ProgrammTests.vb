@@ -193,30 +193,33 @@ Public Class ProgrammTests
     End Sub
 
     <Fact>
-    Public Sub New_project_is_refused_in_a_folder_with_data_even_after_overwrite_is_confirmed()
+    Public Sub New_project_overwrites_an_existing_project_once_the_overwrite_is_confirmed()
         Dim Ordner = Projekt("Strasse")
         Dim Hinweise As New List(Of String)
         Fenster(Sub()
-                    Dim Hinweis As Action(Of Form) = Nothing
-                    Hinweis = Sub(h)
-                                  Hinweise.Add(Txt(h, "TextBox").Text)
-                                  If Hinweise.Count = 1 Then Beantworten("F_AD_Hinweis_", Hinweis)
-                                  If Hinweise.Count = 2 Then Beantworten("F_PV_anlegen", Sub(f) Klick(Feld(f, "Button_Abbrechen")))
-                                  Klick(Feld(h, "Button_OK"))
-                              End Sub
                     Beantworten("F_PV_anlegen", Sub(f)
                                                     Txt(f, "PV_Name_txt").Text = "Strasse"
                                                     Txt(f, "PV_Ordner_txt").Text = Ordner
                                                     Txt(f, "PV_Beschr_txt").Text = "ueberschrieben"
-                                                    Beantworten("F_AD_Hinweis_", Hinweis)
+                                                    ' every hint is confirmed, for as long as OK runs
+                                                    Dim Uhr As New Timer With {.Interval = 100}
+                                                    AddHandler Uhr.Tick, Sub()
+                                                                             For Each h In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Visible AndAlso x.GetType().Name.EndsWith("F_AD_Hinweis_")).ToList()
+                                                                                 Hinweise.Add(Txt(h, "TextBox").Text)
+                                                                                 Klick(Feld(h, "Button_OK"))
+                                                                             Next
+                                                                         End Sub
+                                                    Uhr.Start()
                                                     Klick(Feld(f, "Button_OK"))
+                                                    Uhr.Dispose()
+                                                    If f.Visible Then Klick(Feld(f, "Button_Abbrechen"))
                                                 End Sub)
                     Menue("NeuToolStripMenuItem")
                 End Sub)
+        Assert.Equal(1, Hinweise.Count)
         Assert.Contains("existiert bereits", Hinweise(0))
-        Assert.Contains("enthält bereits Daten", Hinweise(1))
-        Assert.Equal(0, Prog_Abfrage)
-        Assert.Equal("Erste Zeile", File.ReadAllLines(Ordner & "Strasse.ADP")(7))
+        Assert.Equal(1, Prog_Abfrage)
+        Assert.Equal("ueberschrieben", File.ReadAllLines(Ordner & "Strasse.ADP")(7))
     End Sub
 
     <Fact>
