@@ -130,6 +130,7 @@ Public Class F_PMS_Asphalt_main_
         Dim temp_Verf As Integer
         Dim i As Integer = 0
 
+        Directory.CreateDirectory(Prog_Projekt_Pfad & "PMS\")
         For Each temp_Ordner As String In Directory.GetDirectories(Prog_Projekt_Pfad & "PMS\")
             For Each temp_Datei As FileInfo In New DirectoryInfo(temp_Ordner).GetFiles("*.PMD")
                 i += 1
@@ -151,7 +152,10 @@ Public Class F_PMS_Asphalt_main_
         AD_DatVerw.QUADAVAN_DV.PMS_txt_einlesen(PMS_Name, Prog_Ber_Methode, Prog_Para_RDO_RSO, temp_Error)
         temp_Error = 0
         AD_DatVerw.QUADAVAN_DV.PMS_EinDaten_einlesen(PMS_Name, PMS_EinDaten, temp_Error)
-        If temp_Error > 0 Then Exit Sub
+        If temp_Error > 0 Then
+            PMS_Name = ""
+            Exit Sub
+        End If
         PMS_EinDaten_anzeigen()
         PMS_Ergebnisspalten(If(Prog_Ber_Methode(0) = 3, 52, 10))
         If File.Exists(Prog_Projekt_Pfad & "PMS\" & PMS_Name & "\" & PMS_Name & ".PMA") Then
