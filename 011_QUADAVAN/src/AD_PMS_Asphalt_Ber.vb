@@ -18,6 +18,7 @@ Module AD_PMS_Asphalt_Ber
             F_PMS_Main.DataGrid_EinDaten_PMS.CurrentCell = F_PMS_Main.DataGrid_EinDaten_PMS.Rows(0).Cells(0)
             MDB_Name = Prog_Para_RDO_RSO(8)
             MDB_oeffnen(1, MDB_Name, MDB_Daten_Steif, MDB_Daten_Ermued, MDB_Daten_Kaelte, MDB_Daten_Kosten, MDB_Daten_prob, temp_Error)
+            If temp_Error > 0 Then Exit Sub
 
             'Kurzverteilung einlesen
             KuV_Verteilung_ALK_einlesen()
@@ -165,13 +166,9 @@ Module AD_PMS_Asphalt_Ber
             Next f
             If PMS_AusDaten(m, 11) = 1 Then
                 F_PMS_Main.DataGrid_ErgDaten_PMS.Rows(m - 1).Cells(0).Style.BackColor = Color.Red
-            Else
-                F_PMS_Main.DataGrid_ErgDaten_PMS.Rows(m - 1).Cells(0).Style.BackColor = Color.White
-            End If
-
-            ' Column 4 empty, zero or at least 100 is flagged yellow. Or does not short-circuit,
-            ' so all three comparisons are evaluated.
-            If PMS_AusDaten(m, 4) = Nothing Or
+                ' Otherwise column 4 empty, zero or at least 100 is flagged yellow. Or does not
+                ' short-circuit, so all three comparisons are evaluated.
+            ElseIf PMS_AusDaten(m, 4) = Nothing Or
                 PMS_AusDaten(m, 4) = 0 Or
                 PMS_AusDaten(m, 4) >= 100 Then
                 F_PMS_Main.DataGrid_ErgDaten_PMS.Rows(m - 1).Cells(0).Style.BackColor = Color.Yellow
@@ -261,11 +258,7 @@ Module AD_PMS_Asphalt_Ber
                 Next f
                 If PMS_AusDaten(m, 11) = 1 Then
                     F_PMS_Main.DataGrid_ErgDaten_PMS.Rows(m - 1).Cells(0).Style.BackColor = Color.Red
-                Else
-                    F_PMS_Main.DataGrid_ErgDaten_PMS.Rows(m - 1).Cells(0).Style.BackColor = Color.White
-                End If
-
-                If PMS_AusDaten(m, 4) = Nothing Or
+                ElseIf PMS_AusDaten(m, 4) = Nothing Or
         PMS_AusDaten(m, 4) = 0 Or
         PMS_AusDaten(m, 4) >= 100 Then
                     F_PMS_Main.DataGrid_ErgDaten_PMS.Rows(m - 1).Cells(0).Style.BackColor = Color.Yellow
