@@ -43,6 +43,7 @@ Partial Public Class F_RStO_main_
             AD_DatVerw.AD_RStO_DV.RStO_txt_DTV_variabel_öffnen(temp_Name, Prog_DTV_variabel, Fehler)
         Else
             ComboBox_Faktoren.SelectedIndex = 0
+            Prog_DTV_variabel(0, 0) = 0
             TextBox_DTVSV.Text = M12(1)
             TextBox_fA.Text = M12(2)
             TextBox_f1.Text = M12(4)
