@@ -91,10 +91,10 @@ Public Class QUADAVAN_RSO_Allg
 
                     Pfad = deleteFolder & "\" & Dateiname & ".DIM"
                     Fehler_Nummer_aus_Function = 0
-                    ' Every listed file is read. The first file that reports an error ends the
-                    ' whole sub before the dialog is shown, so none of the ByRef results are set.
+                    ' Every listed file is read. A file that reports an error is skipped and the
+                    ' scan goes on with the next file.
                     OpenFileFI(Pfad, Inhalt, Datei_String, Fehler_Nummer_aus_Function)
-                    If Fehler_Nummer_aus_Function > 0 Then Exit Sub
+                    If Fehler_Nummer_aus_Function > 0 Then Continue For
                     ' Character 23 of Datei_String(3) carries the procedure code: 0 or 1 for RDO
                     ' Asphalt, 3 for RDO Asphalt (Q), 2 for RSO Asphalt. It is converted to
                     ' Integer implicitly, so it must be a digit. Any other digit lists nothing.
@@ -240,7 +240,7 @@ Public Class QUADAVAN_RSO_Allg
                     Pfad = deleteFolder & "\" & Dateiname & ".PRB"
                     Fehler_Nummer_aus_Function = 0
                     OpenFileFI(Pfad, Inhalt, Datei_String, Fehler_Nummer_aus_Function)
-                    If Fehler_Nummer_aus_Function > 0 Then Exit Sub
+                    If Fehler_Nummer_aus_Function > 0 Then Continue For
                     ' The code is at the same position as in .DIM files. Here code 1 is RDO and
                     ' code 2 is RSO, and any other code lists nothing.
                     test = Mid(Datei_String(3), 23, 1)
