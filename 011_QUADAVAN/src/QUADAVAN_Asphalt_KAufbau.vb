@@ -203,9 +203,8 @@ Module QUADAVAN_Asphalt_KAufbau
         Dim I_SZ As Integer
         Dim a_Aufbau(1, 4)
         Dim d_Verf_Dicke As Double
-        Dim bm As New Bitmap(550, 550)
+        Dim bm As Bitmap
         Dim S_PfadOrdner As String
-        Dim gr As Graphics = Graphics.FromImage(bm)
         ' Nothing is drawn while no build-up is stored.
         If Prog_Aufbau(0, 0) = 0 Then Exit Sub
         I_SZ = F_RDO_Asphalt_main.DataGrid_KAufbau.RowCount
@@ -665,9 +664,8 @@ Module QUADAVAN_Asphalt_KAufbau
         Dim I_SZ As Integer
         Dim a_Aufbau(1, 4)
         Dim d_Verf_Dicke As Double
-        Dim bm As New Bitmap(550, 550)
+        Dim bm As Bitmap
         Dim S_PfadOrdner As String
-        Dim gr As Graphics = Graphics.FromImage(bm)
         If Prog_Aufbau(0, 0) = 0 Then Exit Sub
         I_SZ = F_RDO_Asphalt_main.DataGrid_KAufbau.RowCount
         ReDim a_Aufbau(I_SZ, 4)
