@@ -463,6 +463,7 @@ Module QUADAVAN_Asphalt_KAufbau
 
         For I_LF = 1 To I_KAufbau - 1
             S_Mat = temp_aufbau(I_LF, 2)
+            I_Mat = 0
             For I_LF2 = 1 To Mod_3.MDB_Daten_Steif(0, 0)
                 If Mod_3.MDB_Daten_Kosten(I_LF2, 1) = S_Mat Then
                     I_Mat = I_LF2
@@ -470,8 +471,8 @@ Module QUADAVAN_Asphalt_KAufbau
                 End If
             Next I_LF2
             D_Dicke = temp_aufbau(I_LF, 4)
-            ' A minimum of 0 means the material has no minimum.
-            If Mod_3.MDB_Daten_Kosten(I_Mat, 5) <> 0 Then
+            ' A minimum of 0 means the material has no minimum; a material not found has none either.
+            If I_Mat > 0 AndAlso Mod_3.MDB_Daten_Kosten(I_Mat, 5) <> 0 Then
                 If D_Dicke < Mod_3.MDB_Daten_Kosten(I_Mat, 5) Then
                     S_Text = ""
                     ' Index 1 gives German text and 2 gives English. Any other index leaves the
