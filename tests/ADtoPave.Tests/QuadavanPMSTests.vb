@@ -99,4 +99,44 @@ Public Class QuadavanPMSTests
         Assert.True(Lebensdauer(0) < 100 AndAlso Lebensdauer(1) < Lebensdauer(0), "service life " & String.Join(" / ", Lebensdauer))
     End Sub
 
+    ' A project made as a new one has no PMS folder yet: opening before any PMS file was saved
+    ' says that there is none.
+    <Fact>
+    Public Sub PMS_open_before_any_file_was_saved_says_there_is_none()
+        Directory.Delete(Ordner & "PMS")
+        Dim Meldung = ""
+        Im_Fenster("F_PMS_Asphalt_main_", AddressOf QUADAVAN.AD_PMS_Asphalt_main.PMS_Asphalt_Starten,
+                   Sub(f)
+                       Im("MessageBoxForm", Sub(d)
+                                                Meldung = CStr(Feld(d, "msgbox_text"))
+                                                d.Close()
+                                            End Sub)
+                       Klick(f.GetType().GetProperty("ÖffnenToolStripMenuItem", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f))
+                   End Sub)
+        Assert.Equal("Keine PMS Datei vorhanden!", Meldung)
+    End Sub
+
+    ' RSO det of a section whose check point is set on the subgrade: no asphalt point, so the
+    ' calculation of the section fails, and its row is marked red.
+    <Fact>
+    Public Sub PMS_det_marks_a_section_whose_calculation_failed_red()
+        Dim Farbe As Drawing.Color
+        Im_Fenster("F_PMS_Asphalt_main_", AddressOf QUADAVAN.AD_PMS_Asphalt_main.PMS_Asphalt_Starten,
+                   Sub(f)
+                       Neu(f, "P4", Meldung:=False, Verf:=0, Datenbank:="Beispiel")
+                       Dim Zeile = ("1 5600000 3500000 Zone 100 2 0,5 1 1 4,5 100 2 AC32_TS 120 2000 Boden_45 0 2000").Split(" "c).
+                                    Concat(Enumerable.Repeat(Of String)(Nothing, 30)).Concat({"2", "2024", ""}).Cast(Of Object).ToArray()
+                       Zeile(3) = "Beispiel ncT 1"
+                       CType(Feld(f, "DataGrid_EinDaten_PMS"), DataGridView).Rows.Add(Zeile)
+                       Im("F_PMS_ALK_Auswahl_", Sub(d)
+                                                    CB(d, "ComboBox_ALK").SelectedIndex = 0
+                                                    Klick(Feld(d, "Button_OK"))
+                                                End Sub)
+                       Klick(Feld(f, "BerechnungDurchführenToolStripMenuItem"))
+                       Farbe = CType(Feld(f, "DataGrid_ErgDaten_PMS"), DataGridView).Rows(0).Cells(0).Style.BackColor
+                   End Sub)
+        Assert.Equal(1, CInt(PMS_AusDaten(1, 11)))
+        Assert.Equal(Drawing.Color.Red, Farbe)
+    End Sub
+
 End Class
