@@ -50,6 +50,24 @@ Public Class QuadavanBerichtTests
         Return If(Ende, n, -1)
     End Function
 
+    ' load number by method 1 (as in QuadavanTests), frost zone II on F3; asphalt surface on F2/F3
+    ' soil, class BK100, on a frost blanket layer (table 1, row 1)
+    Private Shared Sub RStO_Eingaben(ByVal f As Form)
+        CType(Feld(f, "ComboBox_Faktoren"), ComboBox).SelectedIndex = 0
+        For Each w In {"DTVSV 1500", "fA 4,5", "qbm 1", "f1 0,5", "f2 1", "f3 1", "fz 0,02"}
+            TB(f, "TextBox_" & w.Split(" "c)(0)).Text = w.Split(" "c)(1)
+        Next
+        CType(Feld(f, "Num_ND"), NumericUpDown).Value = 30
+        Klick(Feld(f, "PicBox_Calc_BZahl_M1"))
+        CType(Feld(f, "RStO_Combo_FEK"), ComboBox).SelectedItem = "F3"
+        For Each w In {"FZone 1", "KlimaU 1", "Wasser 0", "Grad 1", "Rand 0"}
+            CType(Feld(f, "RStO_Combo_" & w.Split(" "c)(0)), ComboBox).SelectedIndex = CInt(w.Split(" "c)(1))
+        Next
+        For Each w In {"BW 3", "BK 0", "wKS 0"}
+            CType(Feld(f, "RSTO_Combo_Auswahl_" & w.Split(" "c)(0)), ComboBox).SelectedIndex = CInt(w.Split(" "c)(1))
+        Next
+    End Sub
+
     <Fact>
     Public Sub RDO_and_RSO_det_reports_print_their_pages_after_the_design()
         Dim Seiten As New List(Of Integer)
@@ -93,21 +111,7 @@ Public Class QuadavanBerichtTests
                                                                 End Sub)
                                         Im("MessageBoxForm", Sub(d) d.Close())
                                         Klick(Feld(f, "NeuToolStripMenuItem"))
-                                        ' load number by method 1 (as in QuadavanTests), frost zone II on F3
-                                        CType(Feld(f, "ComboBox_Faktoren"), ComboBox).SelectedIndex = 0
-                                        For Each w In {"DTVSV 1500", "fA 4,5", "qbm 1", "f1 0,5", "f2 1", "f3 1", "fz 0,02"}
-                                            TB(f, "TextBox_" & w.Split(" "c)(0)).Text = w.Split(" "c)(1)
-                                        Next
-                                        CType(Feld(f, "Num_ND"), NumericUpDown).Value = 30
-                                        Klick(Feld(f, "PicBox_Calc_BZahl_M1"))
-                                        CType(Feld(f, "RStO_Combo_FEK"), ComboBox).SelectedItem = "F3"
-                                        For Each w In {"FZone 1", "KlimaU 1", "Wasser 0", "Grad 1", "Rand 0"}
-                                            CType(Feld(f, "RStO_Combo_" & w.Split(" "c)(0)), ComboBox).SelectedIndex = CInt(w.Split(" "c)(1))
-                                        Next
-                                        ' asphalt surface on F2/F3 soil, class BK100, on a frost blanket layer (table 1, row 1)
-                                        For Each w In {"BW 3", "BK 0", "wKS 0"}
-                                            CType(Feld(f, "RSTO_Combo_Auswahl_" & w.Split(" "c)(0)), ComboBox).SelectedIndex = CInt(w.Split(" "c)(1))
-                                        Next
+                                        RStO_Eingaben(f)
                                         Assert.Equal("70", CType(Feld(f, "RSTO_txt_Dicke_Oberbau"), TextBox).Text)
                                         Seiten = Drucken(f)
                                     End Sub)
@@ -115,6 +119,52 @@ Public Class QuadavanBerichtTests
         ' as printed: the load number (recomputed, in millions, and as shown), the structure of 70 cm
         ' and the frost-safe minimum thickness
         Assert.Equal({"50,0", "49.974.614", "700", "70"}, {CStr(ZALDETEC_BZahl(0, 1)), CStr(ZALDETEC_RStO_BZahl(10)), CStr(ZALDETEC_RStO_KAufbau(4)), CStr(ZALDETEC_RStO_MinDicke(14))})
+    End Sub
+
+    ' A file with a yearly table of variable factors (V1), then the report test's file with single
+    ' values (S1), both saved; V1 opened and then S1: the report prints S1's values, not the table.
+    <Fact>
+    Public Sub RStO_report_of_a_single_value_file_opened_after_a_yearly_table_prints_its_values()
+        ' the table is the program's variable traffic, which the other windows read: given back after
+        Dim Zuvor = Prog_DTV_variabel
+        Im_Fenster("F_RStO_main_", AddressOf QUADAVAN.AD_RStO_main.RStO_Starten,
+                Sub(f)
+                                        For Each Name In {"V1", "S1"}
+                                            Im("F_RStO_Datei_neu_", Sub(d)
+                                                                        CType(Feld(d, "TextBox_Name"), TextBox).Text = Name
+                                                                        CType(Feld(d, "ComboBox_BerMethode"), ComboBox).SelectedIndex = 0
+                                                                        Klick(Feld(d, "Button_OK"))
+                                                                    End Sub)
+                                            Im("MessageBoxForm", Sub(d) d.Close())
+                                            Klick(Feld(f, "NeuToolStripMenuItem"))
+                                            If Name = "V1" Then
+                                                ' 3 years of DTV(SV) 2000, fA 4,5, qBM 1, f1 0,5, f2 = f3 = 1
+                                                CType(Feld(f, "ComboBox_Faktoren"), ComboBox).SelectedIndex = 1
+                                                CType(Feld(f, "Num_ND"), NumericUpDown).Value = 3
+                                                For i = 0 To 2
+                                                    For Each w In {"2 2000", "3 4,5", "5 1", "6 0,5", "7 1", "8 1"}
+                                                        DG(f, "DataGrid_B").Rows(i).Cells(CInt(w.Split(" "c)(0))).Value = w.Split(" "c)(1)
+                                                    Next
+                                                Next
+                                                Klick(Feld(f, "PicBox_Calc_BZahl_M1"))
+                                            Else
+                                                ' as in the report test
+                                                RStO_Eingaben(f)
+                                            End If
+                                            Im("MessageBoxForm", Sub(d) d.Close())
+                                            Klick(Feld(f, "SpeichernToolStripMenuItem"))
+                                        Next
+                                        For Each Name In {"V1", "S1"}
+                                            Im("F_RStO_Datei_oeffnen_", Sub(d)
+                                                                            CType(Feld(d, "ComboBox1"), ComboBox).SelectedItem = Name
+                                                                            Klick(Feld(d, "Button1"))
+                                                                        End Sub)
+                                            Klick(f.GetType().GetProperty("ÖffnenToolStripMenuItem", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f))
+                                        Next
+                                        Drucken(f)
+                                    End Sub)
+        Prog_DTV_variabel = Zuvor
+        Assert.Equal({"1500", "50,0", "49.974.614"}, {CStr(ZALDETEC_RStO_BZahl(1)), CStr(ZALDETEC_BZahl(0, 1)), CStr(ZALDETEC_RStO_BZahl(10))})
     End Sub
 
     <Fact>
