@@ -186,6 +186,7 @@ Mit_Next2:
         ' Speichern in gemeinsamen Array
         '*******************************************************************
         Dim icnt As Integer = 0
+        j2 = 1
         For i = 1 To 99999
             If (Typ <> 3 And SKl(i) > 0) Or (Typ = 3 And BKn(i, 1) > 0 And BKn(i, 2) = iBlock) Then
                 i1 = 3 * (j2 - 1)
