@@ -113,9 +113,8 @@ Module DAT_FDD
         Next
         FileClose(1)
 
-        ' SNN is sized by the line count, so every element number in the file must not exceed that
-        ' count.
-        ReDim SNN(anz_z)
+        ' SNN is reallocated to cover numbers up to 99999 (or the line count if larger).
+        ReDim SNN(Math.Max(anz_z, 99999))
         For z = 1 To anz_z
             KS = Str2Val(Mid$(txt_line(z), 1, 5))
             ' Zero or blank first fields are skipped. The stored value is the second field minus
