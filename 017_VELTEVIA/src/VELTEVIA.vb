@@ -164,7 +164,6 @@ Public Class VELTEVIA
         Prog_Abfrage = 2
     End Sub
     Public Shared Sub VELTEVIA_oeffnen()
-        Stop
         Dim Liste As Integer
         Liste = 26
         DAT_Main.DAT_oeffnen(Dat_Pfad, Dat_Name, Liste)
