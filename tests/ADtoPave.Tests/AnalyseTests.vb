@@ -379,11 +379,20 @@ Public Class AnalyseTests
     ''' window is closed with OK and its text returned.</summary>
     Private Shared Function Gerechnet(ByVal f As F_ANA_main_, Optional ByVal Oben As Integer = 100, Optional ByVal Last As String = "-0,5") As String
         Saeule(f, Oben, Last)
+        Return Rechnen(f)
+    End Function
+
+    ''' <summary>The calculate button with the model as it is; the report window is closed with OK and its text returned.</summary>
+    Private Shared Function Rechnen(ByVal f As F_ANA_main_) As String
         Dim Bericht = ""
-        Antwort("F_VELTEVIA_Status_", Sub(d)
-                                          Bericht = Ctl(d, "TextBox1").Text
-                                          Klick(Ctl(d, "Button_OK"))
-                                      End Sub)
+        ' the status window takes input while the solver runs, its OK disabled: OK is clicked once it can be
+        Dim Schliessen As Action(Of Form) = Nothing
+        Schliessen = Sub(d)
+                         If Not Ctl(d, "Button_OK").Enabled Then Antwort("F_VELTEVIA_Status_", Schliessen) : Return
+                         Bericht = Ctl(d, "TextBox1").Text
+                         Klick(Ctl(d, "Button_OK"))
+                     End Sub
+        Antwort("F_VELTEVIA_Status_", Schliessen)
         Klick(Feld(f, "PicBox_Calc"))
         Return Bericht
     End Function
