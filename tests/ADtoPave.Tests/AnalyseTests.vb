@@ -430,6 +430,23 @@ Public Class AnalyseTests
     End Sub
 
     <Fact>
+    Public Sub The_solver_is_cancelled_while_it_runs_and_calculates_again_after()
+        Projekt()
+        ImFenster(Sub(f)
+                      Saeule(f)
+                      Dim Laeuft As Boolean? = Nothing
+                      Antwort("F_VELTEVIA_Status_", Sub(d)
+                                                        Laeuft = Not Ctl(d, "Button_OK").Enabled
+                                                        Klick(Ctl(d, "Button_Abbrechen"))
+                                                    End Sub)
+                      Klick(Feld(f, "PicBox_Calc"))
+                      Assert.True(Laeuft)
+                      Assert.Empty(Application.OpenForms.Cast(Of Form).Where(Function(x) TypeOf x Is VELTEVIA.F_VELTEVIA_Status_ AndAlso x.Visible))
+                      Assert.Contains("4- Berechnung der Spannungen", Rechnen(f))
+                  End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Sublayers_of_different_heights_give_the_same_column_as_equal_ones()
         Projekt()
         ImFenster(Sub(f)
