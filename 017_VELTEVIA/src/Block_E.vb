@@ -77,6 +77,7 @@ Module Block_E
 		
 		Dim fsKn As New System.IO.FileStream(Dat_Log(9), System.IO.FileMode.OpenOrCreate, System.IO.FileAccess.ReadWrite)
 		Dim brKn As New System.IO.BinaryReader(fsKn)
+		Try
 		
 		For sl = 1 To 99999
 			If KnPar(sl, 16) > 0 Then
@@ -106,8 +107,10 @@ Module Block_E
 
         Next sl
 		
+		Finally
 		fsKn.Close()
 		brKn.Close()
+		End Try
 		
 		' |Kompo| > 100 plots displacements. Columns 1 to 3 are copied into 4 to 6, min/max cover
 		' only nodes that have elements, and the strain and stress files are never opened.
