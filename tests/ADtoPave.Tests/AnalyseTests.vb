@@ -469,6 +469,24 @@ Public Class AnalyseTests
     End Sub
 
     <Fact>
+    Public Sub Missing_stresses_are_reported_each_time_the_results_are_read()
+        Projekt()
+        ImFenster(Sub(f)
+                      Gerechnet(f)
+                      ' displacements there, stresses not: each reading notes it and shows zeros, and makes no empty file
+                      Dim Sp = MELSADEX.Mod_2.Dat_Log(14)
+                      File.Delete(Sp)
+                      For i = 1 To 2
+                          Dim Kp(3), Kl(3) As Double
+                          Antwort("MessageBoxForm", Sub(d) d.Close())
+                          Statisch("SELVALIO_FEM3D", "ANA_FEM3D_oeffnen", 0, -3, Kp, Kl)
+                          Assert.Equal({0.0, 0.0}, {Kp(3), Kl(3)})
+                      Next
+                      Assert.False(File.Exists(Sp))
+                  End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Result_view_and_its_cut_perspective_scale_layer_and_displacement_dialogs()
         Projekt()
         ImFenster(Sub(f)
