@@ -2051,10 +2051,6 @@ Module VA_4PB_Erm_main
             '#########################################################################################
             'Kernmatrix festlegen
 
-            temp_Kernmatrix = Form_MDB_matErmF.MDB_combo_MatK.SelectedItem
-
-            ' With any other selection no material row is written, yet the data file and the
-            ' database save below still run.
             If temp_Kernmatrix = "ADS" Or temp_Kernmatrix = "ABS" Or temp_Kernmatrix = "ATS" Then
 
                 '-----------------------

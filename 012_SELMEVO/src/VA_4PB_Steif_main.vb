@@ -2291,7 +2291,6 @@ Datei_oeffnen:
         End If
 
         Mat_Index = MDBDatei_index
-        MaterialK = F_MDB_Material_Para.MDB_combo_MatK.SelectedItem
 
         ' The parameters are parsed back from the dialog grid with Str2Val, not taken from the
         ' master-curve grid.

@@ -482,7 +482,6 @@ bb:                             If temp_index > 0 Then
                                 temp_index = temp_Mat_Index
                                 ' Name and values are written only if the type chosen in the
                                 ' dialog is ADS, ABS or ATS.
-                                MDBDateiDatInfo = Mat_Para_Form.MDB_combo_MatK.SelectedItem
                                 If MDBDateiDatInfo = "ADS" Or MDBDateiDatInfo = "ABS" Or MDBDateiDatInfo = "ATS" Then
                                     MDB_Daten_Steif(temp_index, 1) = Neu_Mat_Bez
                                     MDB_Daten_Steif(temp_index, 2) = MDBDateiDatInfo

@@ -2059,7 +2059,6 @@ Module VA_UniAxial_ImKK_main
                 MDB_Daten_Steif(0, 1) = temp_Daten_1(0, 1)
             End If
             temp_MatNr = temp_MatAuswahl
-            temp_MatKlasse = temp_Form_Material.MDB_combo_MatK.SelectedItem
             If temp_MatKlasse = "ADS" Or temp_MatKlasse = "ABS" Or temp_MatKlasse = "ATS" Then
                 MDB_Daten_Steif(temp_MatNr, 1) = temp_MatGruppe
                 MDB_Daten_Steif(temp_MatNr, 2) = temp_MatKlasse
