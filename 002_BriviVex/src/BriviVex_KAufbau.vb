@@ -161,10 +161,7 @@ Module BriviVex_KAufbau
 		Dim temp3(0 To 1, 4) As Object
 		Dim dicke_ges As Double
 		Dim temp1_String As String
-		Dim bm As New Bitmap(550, 550)
-		Dim grafik As Graphics = Graphics.FromImage(CType(bm, Bitmap))
-		grafik.Dispose()
-		bm.Dispose()
+		Dim bm As Bitmap
 		If AirField_Aufbau(0, 0) <> 0 Then
 			' Aufbaudaten in kleinem Datenfeld verarbeiten
 			anz = F_AirField_Main.DataGrid_KAufbau.RowCount
