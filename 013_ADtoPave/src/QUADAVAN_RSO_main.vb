@@ -1018,11 +1018,10 @@ raus:
 
         If temp_index = 2 Then
             bmp = AD_Grafik_Bef_Aufbau(Temp_KOBB, 2)
-            bmb_neu = AD_Grafik_Bef_Aufbau(Temp_KOBB, 1)
         Else
             bmp = AD_Grafik_Bef_Aufbau(Temp_KOBB, 1)
-            bmb_neu = AD_Grafik_Bef_Aufbau(Temp_KOBB, 1)
         End If
+        bmb_neu = AD_Grafik_Bef_Aufbau(Temp_KOBB, 1)
 
         Temp_Path = Prog_Projekt_Pfad
 
