@@ -473,11 +473,8 @@ Module DAT_GEN_ZOD
 
         For i = 1 To iBl
             SZo_Block(iBlock, i) = 0
-            For j = 0 To 23
-                ElPar_Block(iBlock, i, j) = 0
-            Next j
         Next i
-        For i = iBl + 1 To ElPar_Block.GetUpperBound(1)
+        For i = 1 To ElPar_Block.GetUpperBound(1)
             For j = 0 To 23
                 ElPar_Block(iBlock, i, j) = 0
             Next j
