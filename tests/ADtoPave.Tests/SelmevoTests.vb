@@ -311,6 +311,14 @@ Public Class SelmevoTests
                    End Sub)
     End Sub
 
+    ' the template's example material database in the project
+    Private Shared Sub Beispiel_Datenbank()
+        Directory.CreateDirectory(Prog_Projekt_Pfad & "Material/Beispiel")
+        For Each d In Directory.GetFiles(Path.Combine(AppContext.BaseDirectory, "Vorlageprojekt", "Material", "Beispiel"))
+            File.Copy(d, Prog_Projekt_Pfad & "Material/Beispiel/" & Path.GetFileName(d))
+        Next
+    End Sub
+
     ' the limit modulus of all results with the log fit, without the temperature and frequency
     ' check
     Private Shared Sub Grenzmodul_log(ByVal f As Form)
@@ -385,10 +393,7 @@ Public Class SelmevoTests
     ' fit is not added: the database keeps its materials and gets no empty row.
     <Fact>
     Public Sub Master_curve_is_not_taken_into_a_new_material_switched_to_another_type()
-        Directory.CreateDirectory(Prog_Projekt_Pfad & "Material/Beispiel")
-        For Each d In Directory.GetFiles(Path.Combine(AppContext.BaseDirectory, "Vorlageprojekt", "Material", "Beispiel"))
-            File.Copy(d, Prog_Projekt_Pfad & "Material/Beispiel/" & Path.GetFileName(d))
-        Next
+        Beispiel_Datenbank()
         Dim Steif(,) As Object = Nothing, Erm(,) As Object = Nothing, Kaelte(,) As Object = Nothing, Kosten(,) As Object = Nothing, Prob(,) As Object = Nothing, Fe As Integer
         AD_DatVerw.DALRODOR_DatV.MDB_oeffnen(1, "Beispiel", Steif, Erm, Kaelte, Kosten, Prob, Fe)
         Dim Anzahl = CInt(Steif(0, 0))
@@ -560,11 +565,7 @@ Public Class SelmevoTests
     ' curve (FSS): nothing goes into the database.
     <Fact>
     Public Sub Uniaxial_master_curve_is_not_taken_into_the_database_under_a_non_asphalt_code()
-        Dim Material = Path.Combine(AppContext.BaseDirectory, "Vorlageprojekt", "Material", "Beispiel")
-        Directory.CreateDirectory(Prog_Projekt_Pfad & "Material/Beispiel")
-        For Each d In Directory.GetFiles(Material)
-            File.Copy(d, Prog_Projekt_Pfad & "Material/Beispiel/" & Path.GetFileName(d))
-        Next
+        Beispiel_Datenbank()
         Dim Vorher = File.ReadAllText(Prog_Projekt_Pfad & "Material/Beispiel/Beispiel.MDB")
         Im_Fenster(Sub(f)
                        Serie_oeffnen(f, "UNIHK", 2, 1)
@@ -699,11 +700,7 @@ Public Class SelmevoTests
 
     <Fact>
     Public Sub Fatigue_function_parameters_are_taken_into_the_material_database()
-        Dim Material = Path.Combine(AppContext.BaseDirectory, "Vorlageprojekt", "Material", "Beispiel")
-        Directory.CreateDirectory(Prog_Projekt_Pfad & "Material/Beispiel")
-        For Each d In Directory.GetFiles(Material)
-            File.Copy(d, Prog_Projekt_Pfad & "Material/Beispiel/" & Path.GetFileName(d))
-        Next
+        Beispiel_Datenbank()
         Im_Fenster(Sub(f)
                        Neue_Serie(f, "SZSVE", 0)
                        ' four results as Daten übernehmen adds them: N_Makro = 100 · ε(h)^-4
