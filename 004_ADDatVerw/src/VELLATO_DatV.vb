@@ -274,14 +274,14 @@ Public Class VELLATO_DatV
         Dim datei_Nr As Long
         Dim zeile As Long
         Dim einlese_text(1) As String
-        Dim ining_Ter As String
+        Dim Zeichen As String
         Dim datei_Info As String
 
         Dim i_anz_Spalten As Integer
 
         Dim Anz_Schichten, i, ii, iii As Integer
         Dim bb As Double
-        Dim facht As Integer
+        Dim Feld_Anfang As Integer
         Dim iwert As Integer
 
         temp_Error = 0
@@ -306,55 +306,55 @@ Public Class VELLATO_DatV
             ReDim temp_Aufbau(Anz_Schichten, 7)
             temp_Aufbau(0, 0) = Anz_Schichten
             For ii = 1 To Anz_Schichten
-                ining_Ter = ""
+                Zeichen = ""
                 zeile = zeile + 1
                 bb = 1
                 ' Each layer row must hold six tabs, giving seven fields as written by
                 ' VELLATO_speichern, because the scan stops only at a tab. bb ends one past the
                 ' tab, so the first field covers columns 1 to bb-2.
-                While ining_Ter <> vbTab
-                    ining_Ter = Mid(einlese_text(zeile), bb, 1)
+                While Zeichen <> vbTab
+                    Zeichen = Mid(einlese_text(zeile), bb, 1)
                     bb = bb + 1
                 End While
                 temp_Aufbau(ii, 1) = Str2Val(Mid(einlese_text(zeile), 1, bb - 2))
-                facht = bb
+                Feld_Anfang = bb
 
-                ining_Ter = ""
-                While ining_Ter <> vbTab
-                    ining_Ter = Mid(einlese_text(zeile), bb, 1)
+                Zeichen = ""
+                While Zeichen <> vbTab
+                    Zeichen = Mid(einlese_text(zeile), bb, 1)
                     bb = bb + 1
                 End While
                 ' Material assignment and identifier stay text, and the other layer fields go
                 ' through Str2Val.
-                temp_Aufbau(ii, 2) = Mid(einlese_text(zeile), facht, bb - facht - 1)
-                facht = bb
-                ining_Ter = ""
-                While ining_Ter <> vbTab
-                    ining_Ter = Mid(einlese_text(zeile), bb, 1)
+                temp_Aufbau(ii, 2) = Mid(einlese_text(zeile), Feld_Anfang, bb - Feld_Anfang - 1)
+                Feld_Anfang = bb
+                Zeichen = ""
+                While Zeichen <> vbTab
+                    Zeichen = Mid(einlese_text(zeile), bb, 1)
                     bb = bb + 1
                 End While
-                temp_Aufbau(ii, 3) = Mid(einlese_text(zeile), facht, bb - facht - 1)
-                facht = bb
-                ining_Ter = ""
-                While ining_Ter <> vbTab
-                    ining_Ter = Mid(einlese_text(zeile), bb, 1)
+                temp_Aufbau(ii, 3) = Mid(einlese_text(zeile), Feld_Anfang, bb - Feld_Anfang - 1)
+                Feld_Anfang = bb
+                Zeichen = ""
+                While Zeichen <> vbTab
+                    Zeichen = Mid(einlese_text(zeile), bb, 1)
                     bb = bb + 1
                 End While
-                temp_Aufbau(ii, 4) = Str2Val(Mid(einlese_text(zeile), facht, bb - facht - 1))
-                facht = bb
-                ining_Ter = ""
-                While ining_Ter <> vbTab
-                    ining_Ter = Mid(einlese_text(zeile), bb, 1)
+                temp_Aufbau(ii, 4) = Str2Val(Mid(einlese_text(zeile), Feld_Anfang, bb - Feld_Anfang - 1))
+                Feld_Anfang = bb
+                Zeichen = ""
+                While Zeichen <> vbTab
+                    Zeichen = Mid(einlese_text(zeile), bb, 1)
                     bb = bb + 1
                 End While
-                temp_Aufbau(ii, 5) = Str2Val(Mid(einlese_text(zeile), facht, bb - facht - 1))
-                facht = bb
-                ining_Ter = ""
-                While ining_Ter <> vbTab
-                    ining_Ter = Mid(einlese_text(zeile), bb, 1)
+                temp_Aufbau(ii, 5) = Str2Val(Mid(einlese_text(zeile), Feld_Anfang, bb - Feld_Anfang - 1))
+                Feld_Anfang = bb
+                Zeichen = ""
+                While Zeichen <> vbTab
+                    Zeichen = Mid(einlese_text(zeile), bb, 1)
                     bb = bb + 1
                 End While
-                temp_Aufbau(ii, 6) = Str2Val(Mid(einlese_text(zeile), facht, bb - facht))
+                temp_Aufbau(ii, 6) = Str2Val(Mid(einlese_text(zeile), Feld_Anfang, bb - Feld_Anfang))
                 ' The last field is whatever follows the sixth tab, up to 10 characters.
                 temp_Aufbau(ii, 7) = Str2Val(Mid(einlese_text(zeile), bb, 10))
             Next ii
@@ -387,10 +387,10 @@ Public Class VELLATO_DatV
             temp_Para_BerOpt(2) = 2
         End If
         zeile = zeile + 3
-        ining_Ter = ""
+        Zeichen = ""
         bb = 1
-        While ining_Ter <> vbTab
-            ining_Ter = Mid(einlese_text(zeile), bb, 1)
+        While Zeichen <> vbTab
+            Zeichen = Mid(einlese_text(zeile), bb, 1)
             bb = bb + 1
         End While
         temp_Para_BerOpt(3) = Mid(einlese_text(zeile), 1, bb - 2)
@@ -400,10 +400,10 @@ Public Class VELLATO_DatV
         iwert = Mid(einlese_text(zeile), bb, i_anz_Spalten)
         temp_Para_BerOpt(4) = iwert
         zeile = zeile + 5
-        ining_Ter = ""
+        Zeichen = ""
         bb = 1
-        While ining_Ter <> vbTab
-            ining_Ter = Mid(einlese_text(zeile), bb, 1)
+        While Zeichen <> vbTab
+            Zeichen = Mid(einlese_text(zeile), bb, 1)
             bb = bb + 1
         End While
         temp_Para_BerOpt(5) = Mid(einlese_text(zeile), 1, bb - 2)
@@ -422,10 +422,10 @@ Public Class VELLATO_DatV
         zeile = zeile + 1
         temp_Para_VB(5) = Str2Val(Mid(einlese_text(zeile), 5, 10))
         zeile = zeile + 1
-        ining_Ter = ""
+        Zeichen = ""
         bb = 1
-        While ining_Ter <> vbTab
-            ining_Ter = Mid(einlese_text(zeile), bb, 1)
+        While Zeichen <> vbTab
+            Zeichen = Mid(einlese_text(zeile), bb, 1)
             bb = bb + 1
         End While
         ' fZ has two values on one line: the first runs from after "fZ: " up to the tab, and the
@@ -457,40 +457,40 @@ Public Class VELLATO_DatV
         temp_Para_BerOpt(12) = Str2Val(Mid(einlese_text(zeile), 1, 10))
 
         zeile = zeile + 5
-        ining_Ter = ""
+        Zeichen = ""
         bb = 1
-        While ining_Ter <> vbTab
-            ining_Ter = Mid(einlese_text(zeile), bb, 1)
+        While Zeichen <> vbTab
+            Zeichen = Mid(einlese_text(zeile), bb, 1)
             bb = bb + 1
         End While
         ' The row label is already skipped. Twelve values each end in a tab, and the 13th is taken
         ' from the rest of the line.
         For i = 1 To 12
-            facht = bb
-            ining_Ter = ""
-            While ining_Ter <> vbTab
-                ining_Ter = Mid(einlese_text(zeile), bb, 1)
+            Feld_Anfang = bb
+            Zeichen = ""
+            While Zeichen <> vbTab
+                Zeichen = Mid(einlese_text(zeile), bb, 1)
                 bb = bb + 1
             End While
-            temp_SPP_Temp_Jahreszeit(0, i) = Str2Val(Mid(einlese_text(zeile), facht, bb - facht - 1))
+            temp_SPP_Temp_Jahreszeit(0, i) = Str2Val(Mid(einlese_text(zeile), Feld_Anfang, bb - Feld_Anfang - 1))
         Next
         temp_SPP_Temp_Jahreszeit(0, 13) = Str2Val(Mid(einlese_text(zeile), bb, 10))
         For ii = 1 To 4
             zeile = zeile + 1
-            ining_Ter = ""
+            Zeichen = ""
             bb = 1
-            While ining_Ter <> vbTab
-                ining_Ter = Mid(einlese_text(zeile), bb, 1)
+            While Zeichen <> vbTab
+                Zeichen = Mid(einlese_text(zeile), bb, 1)
                 bb = bb + 1
             End While
             For i = 1 To 12
-                facht = bb
-                ining_Ter = ""
-                While ining_Ter <> vbTab
-                    ining_Ter = Mid(einlese_text(zeile), bb, 1)
+                Feld_Anfang = bb
+                Zeichen = ""
+                While Zeichen <> vbTab
+                    Zeichen = Mid(einlese_text(zeile), bb, 1)
                     bb = bb + 1
                 End While
-                temp_SPP_Temp_Jahreszeit(ii, i) = Str2Val(Mid(einlese_text(zeile), facht, bb - facht - 1))
+                temp_SPP_Temp_Jahreszeit(ii, i) = Str2Val(Mid(einlese_text(zeile), Feld_Anfang, bb - Feld_Anfang - 1))
             Next
             temp_SPP_Temp_Jahreszeit(ii, 13) = Str2Val(Mid(einlese_text(zeile), bb, 10))
         Next ii
