@@ -4,7 +4,7 @@ Public Class F_MDB_Material_Para_
     ''' Prog_SPN_index 1 gives German and 2 gives English. Any other value leaves the designer's
     ''' texts, which are German but without the trailing colons set here.
     ''' </summary>
-    Private Sub F_MDB_Material_neu__Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub F_MDB_Material_Para__Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Select Case AD_0.Mod_0.Prog_SPN_index
 
