@@ -97,7 +97,7 @@ Partial Module P_ZALDETEC_RDO_RSO_Det
                     Punkte_E_Modul(z, 1) = E_Modul_fk
                     ' Type 1 takes only the first four parameters, and log10(fkorr) is passed
                     ' third.
-                    E_Modul = E_Modul_Typ1_fkorr(E_Mod_Para(1), E_Mod_Para(2), CDbl(E_Modul_fk), CDbl(E_Mod_Para(3)), CDbl(E_Mod_Para(4)))
+                    E_Modul = E_Modul_Typ1_fkorr(E_Mod_Para(1), E_Mod_Para(2), E_Modul_fk, E_Mod_Para(3), E_Mod_Para(4))
                     Punkte_E_Modul(z, 2) = E_Modul
                     ZALDETEC_RDO_chart1.Series.Item(i - 1).Points.AddXY(Punkte_E_Modul(z, 1), Punkte_E_Modul(z, 2))
                 Next z
@@ -111,7 +111,7 @@ Partial Module P_ZALDETEC_RDO_RSO_Det
                     E_Modul_fk = 0.24 + E_Modul_fk
                     Punkte_E_Modul(z, 1) = E_Modul_fk
                     ' Type 3 takes five parameters, and log10(fkorr) is passed last.
-                    E_Modul = E_Modul_lin_Typ3_fkorr(E_Mod_Para(1), E_Mod_Para(2), E_Mod_Para(3), E_Mod_Para(4), E_Mod_Para(5), CDbl(E_Modul_fk))
+                    E_Modul = E_Modul_lin_Typ3_fkorr(E_Mod_Para(1), E_Mod_Para(2), E_Mod_Para(3), E_Mod_Para(4), E_Mod_Para(5), E_Modul_fk)
                     Punkte_E_Modul(z, 2) = E_Modul
                     ZALDETEC_RDO_chart1.Series.Item(i - 1).Points.AddXY(Punkte_E_Modul(z, 1), Punkte_E_Modul(z, 2))
                 Next z

@@ -1122,7 +1122,7 @@ Module P_ZALDETEC_RStO
                                     If i > 1 Then
                                         ' Axle load of class n; the DTA and EDTA rows below read
                                         ' columns 3 and 4 of the same class row.
-                                        tempText = ZALDETEC_RStO_EDTA(CInt(tempZaehler_EDTA), 2)
+                                        tempText = ZALDETEC_RStO_EDTA(tempZaehler_EDTA, 2)
                                     End If
                                     tempPosition = New PointF(tempRec_X_DZ + 1, tempRec_y + 1)
                                     e.Graphics.DrawString(tempText, tempFont_bo_Text, tempSolidBrush_Black, tempPosition)
@@ -1145,7 +1145,7 @@ Module P_ZALDETEC_RStO
                                         tempText = "DTA"
                                     End If
                                     If i > 1 Then
-                                        tempText = ZALDETEC_RStO_EDTA(CInt(tempZaehler_EDTA), 3)
+                                        tempText = ZALDETEC_RStO_EDTA(tempZaehler_EDTA, 3)
                                     End If
                                     tempPosition = New PointF(tempRec_X_DZ + 1, tempRec_y + 1)
                                     e.Graphics.DrawString(tempText, tempFont_bo_Text, tempSolidBrush_Black, tempPosition)
@@ -1168,7 +1168,7 @@ Module P_ZALDETEC_RStO
                                         tempText = "EDTA"
                                     End If
                                     If i > 1 Then
-                                        tempText = ZALDETEC_RStO_EDTA(CInt(tempZaehler_EDTA), 4)
+                                        tempText = ZALDETEC_RStO_EDTA(tempZaehler_EDTA, 4)
                                     End If
                                     tempPosition = New PointF(tempRec_X_DZ + 1, tempRec_y + 1)
                                     e.Graphics.DrawString(tempText, tempFont_bo_Text, tempSolidBrush_Black, tempPosition)
