@@ -47,8 +47,8 @@ Public Class F_VA_HK_Para_
     End Sub
 
     Private Sub Button_OK_Click(sender As Object, e As EventArgs) Handles Button_OK.Click
-        ' Prog_Abfrage = 1 tells the caller the input was accepted. Hiding instead of closing
-        ' keeps the form's selection and E_min/E_max values readable.
+        ' Prog_Abfrage = 1 tells the caller the input was accepted. Closing a dialog only hides it,
+        ' which keeps the form's selection and E_min/E_max values readable.
         Prog_Abfrage = 1
         Me.Close()
     End Sub
