@@ -57,7 +57,6 @@ Partial Module VA_UniAxial_Steif_main
                     ' entry is opened directly.
                     For j = 1 To Get_Data_Mat(0, 0)
                         If Get_Data_Mat(j, 3) = 1 Then
-                            Dim j_k = CInt(j)
                             Name_Ext_MDB = Get_Data_Mat(j, 1)
                             GoTo Span_Ende
                         End If
