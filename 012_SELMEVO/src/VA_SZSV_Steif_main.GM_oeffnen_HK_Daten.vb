@@ -143,7 +143,7 @@ Partial Module VA_SZSV_Steif_main
 
                                 'Polynome 3 Grades
                                 If Prop_fit_HK = 1 Then
-                                    arr_k_fit(Regr_HK_exist) = CDbl(func_poly(1, CDbl(arr_inp_GM(i_ln, 4)), arr_Dehnung_fit))     'DM
+                                    arr_k_fit(Regr_HK_exist) = func_poly(1, CDbl(arr_inp_GM(i_ln, 4)), arr_Dehnung_fit)     'DM
                                 End If
 
                                 'Polynome 4 Grades
@@ -151,7 +151,7 @@ Partial Module VA_SZSV_Steif_main
                                     ' The degree 4 fit is evaluated at log10 of column 4, so that
                                     ' value must be positive. Zero gives negative infinity and a
                                     ' negative value gives NaN.
-                                    arr_k_fit(Regr_HK_exist) = CDbl(func_poly(2, CDbl(Math.Log10(arr_inp_GM(i_ln, 4))), arr_Dehnung_fit))     'DM
+                                    arr_k_fit(Regr_HK_exist) = func_poly(2, Math.Log10(arr_inp_GM(i_ln, 4)), arr_Dehnung_fit)     'DM
                                     If E_max > arr_inp_GM(i_ln, 4) Then
                                         E_max = CDbl(arr_inp_GM(i_ln, 4))
                                     End If
@@ -175,25 +175,25 @@ Partial Module VA_SZSV_Steif_main
                                 F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(0).Cells(0).Style.BackColor = Color.LightGray
                                 ' Rounding affects only the displayed value. Spannung_min keeps
                                 ' full precision for the chart.
-                                F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(0).Cells(1).Value = Math.Round(CDbl(Spannung_min), 0)       'range
+                                F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(0).Cells(1).Value = Math.Round(Spannung_min, 0)       'range
                                 F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(0).Cells(2).Value = "[N/mm²]"
                                 F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(0).Cells(2).Style.BackColor = Color.LightGray
 
                                 F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(1).Cells(0).Value = "E_max"
                                 F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(1).Cells(0).Style.BackColor = Color.LightGray
-                                F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(1).Cells(1).Value = Math.Round(CDbl(Spannung_max), 0)
+                                F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(1).Cells(1).Value = Math.Round(Spannung_max, 0)
                                 F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(1).Cells(2).Value = "[N/mm²]"
                                 F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(1).Cells(2).Style.BackColor = Color.LightGray
 
                                 F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(2).Cells(0).Value = "m₁"
                                 F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(2).Cells(0).Style.BackColor = Color.LightGray
-                                F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(2).Cells(1).Value = Math.Round(CDbl(arr_Dehnung_fit(1)), 8)
+                                F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(2).Cells(1).Value = Math.Round(arr_Dehnung_fit(1), 8)
                                 F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(2).Cells(2).Value = "[-]"
                                 F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(2).Cells(2).Style.BackColor = Color.LightGray
 
                                 F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(3).Cells(0).Value = "m₀"
                                 F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(3).Cells(0).Style.BackColor = Color.LightGray
-                                F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(3).Cells(1).Value = Math.Round(CDbl(arr_Dehnung_fit(2)), 8)
+                                F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(3).Cells(1).Value = Math.Round(arr_Dehnung_fit(2), 8)
                                 F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(3).Cells(2).Value = "[-]"
                                 F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(3).Cells(2).Style.BackColor = Color.LightGray
 
@@ -223,31 +223,31 @@ Partial Module VA_SZSV_Steif_main
 
                                 F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(0).Cells(0).Value = "E_min"
                                 F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(0).Cells(0).Style.BackColor = Color.LightGray
-                                F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(0).Cells(1).Value = Math.Round(CDbl(Spannung_min), 0)       'range
+                                F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(0).Cells(1).Value = Math.Round(Spannung_min, 0)       'range
                                 F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(0).Cells(2).Value = "[N/mm²]"
                                 F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(0).Cells(2).Style.BackColor = Color.LightGray
 
                                 F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(1).Cells(0).Value = "E_max"
                                 F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(1).Cells(0).Style.BackColor = Color.LightGray
-                                F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(1).Cells(1).Value = Math.Round(CDbl(Spannung_max), 0)
+                                F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(1).Cells(1).Value = Math.Round(Spannung_max, 0)
                                 F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(1).Cells(2).Value = "[N/mm²]"
                                 F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(1).Cells(2).Style.BackColor = Color.LightGray
 
                                 F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(2).Cells(0).Value = "a(1)"
                                 F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(2).Cells(0).Style.BackColor = Color.LightGray
-                                F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(2).Cells(1).Value = Math.Round(CDbl(arr_Dehnung_fit(1)), 8)
+                                F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(2).Cells(1).Value = Math.Round(arr_Dehnung_fit(1), 8)
                                 F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(2).Cells(2).Value = "[-]"
                                 F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(2).Cells(2).Style.BackColor = Color.LightGray
 
                                 F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(3).Cells(0).Value = "a(2)"
                                 F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(3).Cells(0).Style.BackColor = Color.LightGray
-                                F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(3).Cells(1).Value = Math.Round(CDbl(arr_Dehnung_fit(2)), 8)
+                                F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(3).Cells(1).Value = Math.Round(arr_Dehnung_fit(2), 8)
                                 F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(3).Cells(2).Value = "[-]"
                                 F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(3).Cells(2).Style.BackColor = Color.LightGray
 
                                 F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(4).Cells(0).Value = "a(3)"
                                 F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(4).Cells(0).Style.BackColor = Color.LightGray
-                                F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(4).Cells(1).Value = Math.Round(CDbl(arr_Dehnung_fit(3)), 8)
+                                F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(4).Cells(1).Value = Math.Round(arr_Dehnung_fit(3), 8)
                                 F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(4).Cells(2).Value = "[-]"
                                 F_VA_main.VA_AWT_DataGrid_GrenzM_Para.Rows(4).Cells(2).Style.BackColor = Color.LightGray
 

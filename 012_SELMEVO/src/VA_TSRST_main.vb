@@ -925,7 +925,7 @@ Module VA_TSRST_main
         ' not in temp_Datei.
         Prog_Abfrage = 0
 
-        CType(F_MDB_Open, Form).ShowDialog()
+        F_MDB_Open.ShowDialog()
 
         If Prog_Abfrage = 0 Then
             temp_Error = 1

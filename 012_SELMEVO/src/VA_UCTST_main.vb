@@ -1355,7 +1355,7 @@ Module VA_UCTST_main
         For i = 1 To temp_Count
             ' Index 1 of the Reg_Poly result is used as slope and index 2 as intercept; the
             ' conversion to k and n below depends on that order.
-            temp_z(i) = CDbl(temp_Reg(1) * temp_x(i) + temp_Reg(2)) 'Reg-Gerade
+            temp_z(i) = temp_Reg(1) * temp_x(i) + temp_Reg(2) 'Reg-Gerade
         Next i
         ' R² is measured on the log10 values, not on raw cycle counts.
         temp_Reg(0) = R_quad(temp_y, temp_z, temp_Count)

@@ -101,7 +101,7 @@ Partial Module VA_UniAxial_Steif_main
                 ' Config (3, 2) picks the dimension rows: 1 fills rows 4 and 5 (height, diameter),
                 ' 2 fills rows 4 to 6 (length, width, height). Any other value leaves rows 4 to 6
                 ' empty.
-                If CType(AD_0.Mod_5.VA_AWG_config, Object(,))(3, 2) = 1 Then
+                If AD_0.Mod_5.VA_AWG_config(3, 2) = 1 Then
                     temp_Col_ZK(4, 1) = "PK.-Höhe"
                     temp_Col_ZK(4, 2) = "[mm]"
                     temp_Col_ZK(5, 1) = "PK.-Durchm."
@@ -112,7 +112,7 @@ Partial Module VA_UniAxial_Steif_main
                     temp_Col_ZK(6, 2) = "[-]"
                 End If
 
-                If CType(AD_0.Mod_5.VA_AWG_config, Object(,))(3, 2) = 2 Then
+                If AD_0.Mod_5.VA_AWG_config(3, 2) = 2 Then
                     temp_Col_ZK(4, 1) = "PK Länge"
                     temp_Col_ZK(4, 2) = "[mm]"
                     temp_Col_ZK(5, 1) = "PK Breite"
@@ -225,7 +225,7 @@ Partial Module VA_UniAxial_Steif_main
                 temp_Col_ZK(3, 1) = "f"
                 temp_Col_ZK(3, 2) = "[Hz]"
 
-                If CType(AD_0.Mod_5.VA_AWG_config, Object(,))(3, 2) = 1 Then
+                If AD_0.Mod_5.VA_AWG_config(3, 2) = 1 Then
                     temp_Col_ZK(4, 1) = "TS.-height"
                     temp_Col_ZK(4, 2) = "[mm]"
                     temp_Col_ZK(5, 1) = "TS.-diameter"
@@ -234,7 +234,7 @@ Partial Module VA_UniAxial_Steif_main
                     temp_Col_ZK(6, 2) = "[-]"
                 End If
 
-                If CType(AD_0.Mod_5.VA_AWG_config, Object(,))(3, 2) = 2 Then
+                If AD_0.Mod_5.VA_AWG_config(3, 2) = 2 Then
                     temp_Col_ZK(4, 1) = "TS Length"
                     temp_Col_ZK(4, 2) = "[mm]"
                     temp_Col_ZK(5, 1) = "TS Width"
@@ -303,27 +303,27 @@ Partial Module VA_UniAxial_Steif_main
         End Select
 
         'Initialisierungswerte für neuen Prüfkörper / neue Datenauswertung nur bei Programmstart
-        If CType(AD_0.Mod_5.VA_MWD_LW_Bereich, Object(,))(0, 0) = 0 Then
+        If AD_0.Mod_5.VA_MWD_LW_Bereich(0, 0) = 0 Then
             AD_0.Mod_5.VA_MWD_LW_Bereich = New Object(6, 3) {}
-            CType(AD_0.Mod_5.VA_MWD_LW_Bereich, Object(,))(0, 0) = 6
-            CType(AD_0.Mod_5.VA_MWD_LW_Bereich, Object(,))(1, 1) = 10
-            CType(AD_0.Mod_5.VA_MWD_LW_Bereich, Object(,))(1, 2) = 98
-            CType(AD_0.Mod_5.VA_MWD_LW_Bereich, Object(,))(1, 3) = 102
-            CType(AD_0.Mod_5.VA_MWD_LW_Bereich, Object(,))(2, 1) = 5
-            CType(AD_0.Mod_5.VA_MWD_LW_Bereich, Object(,))(2, 2) = 93
-            CType(AD_0.Mod_5.VA_MWD_LW_Bereich, Object(,))(2, 3) = 97
-            CType(AD_0.Mod_5.VA_MWD_LW_Bereich, Object(,))(3, 1) = 3
-            CType(AD_0.Mod_5.VA_MWD_LW_Bereich, Object(,))(3, 2) = 43
-            CType(AD_0.Mod_5.VA_MWD_LW_Bereich, Object(,))(3, 3) = 47
-            CType(AD_0.Mod_5.VA_MWD_LW_Bereich, Object(,))(4, 1) = 1
-            CType(AD_0.Mod_5.VA_MWD_LW_Bereich, Object(,))(4, 2) = 13
-            CType(AD_0.Mod_5.VA_MWD_LW_Bereich, Object(,))(4, 3) = 17
-            CType(AD_0.Mod_5.VA_MWD_LW_Bereich, Object(,))(5, 1) = 0.3
-            CType(AD_0.Mod_5.VA_MWD_LW_Bereich, Object(,))(5, 2) = 8
-            CType(AD_0.Mod_5.VA_MWD_LW_Bereich, Object(,))(5, 3) = 12
-            CType(AD_0.Mod_5.VA_MWD_LW_Bereich, Object(,))(6, 1) = 0.1
-            CType(AD_0.Mod_5.VA_MWD_LW_Bereich, Object(,))(6, 2) = 3
-            CType(AD_0.Mod_5.VA_MWD_LW_Bereich, Object(,))(6, 3) = 7
+            AD_0.Mod_5.VA_MWD_LW_Bereich(0, 0) = 6
+            AD_0.Mod_5.VA_MWD_LW_Bereich(1, 1) = 10
+            AD_0.Mod_5.VA_MWD_LW_Bereich(1, 2) = 98
+            AD_0.Mod_5.VA_MWD_LW_Bereich(1, 3) = 102
+            AD_0.Mod_5.VA_MWD_LW_Bereich(2, 1) = 5
+            AD_0.Mod_5.VA_MWD_LW_Bereich(2, 2) = 93
+            AD_0.Mod_5.VA_MWD_LW_Bereich(2, 3) = 97
+            AD_0.Mod_5.VA_MWD_LW_Bereich(3, 1) = 3
+            AD_0.Mod_5.VA_MWD_LW_Bereich(3, 2) = 43
+            AD_0.Mod_5.VA_MWD_LW_Bereich(3, 3) = 47
+            AD_0.Mod_5.VA_MWD_LW_Bereich(4, 1) = 1
+            AD_0.Mod_5.VA_MWD_LW_Bereich(4, 2) = 13
+            AD_0.Mod_5.VA_MWD_LW_Bereich(4, 3) = 17
+            AD_0.Mod_5.VA_MWD_LW_Bereich(5, 1) = 0.3
+            AD_0.Mod_5.VA_MWD_LW_Bereich(5, 2) = 8
+            AD_0.Mod_5.VA_MWD_LW_Bereich(5, 3) = 12
+            AD_0.Mod_5.VA_MWD_LW_Bereich(6, 1) = 0.1
+            AD_0.Mod_5.VA_MWD_LW_Bereich(6, 2) = 3
+            AD_0.Mod_5.VA_MWD_LW_Bereich(6, 3) = 7
 
         End If
 
@@ -356,17 +356,17 @@ Partial Module VA_UniAxial_Steif_main
         ' for columns 1 to 25, and (0, 2) stores that column count of 25.
         AD_0.Mod_5.VA_AWG_ZF_Erg = New Object(2, 25) {}
 
-        CType(AD_0.Mod_5.VA_AWG_ZF_Erg, Object(,))(0, 2) = 25
+        AD_0.Mod_5.VA_AWG_ZF_Erg(0, 2) = 25
 
         ' Setzen Header Grid
         F_VA_main.VA_AWT_DataGrid_ErgZF.RowCount = 2
         F_VA_main.VA_AWT_DataGrid_ErgZF.ColumnCount = 25
 
         For j = 1 To 25
-            CType(AD_0.Mod_5.VA_AWG_ZF_Erg, Object(,))(1, j) = temp_Col_ZK(j, 1)
+            AD_0.Mod_5.VA_AWG_ZF_Erg(1, j) = temp_Col_ZK(j, 1)
             F_VA_main.VA_AWT_DataGrid_ErgZF.Rows(0).Cells(j - 1).Value = temp_Col_ZK(j, 1)
 
-            CType(AD_0.Mod_5.VA_AWG_ZF_Erg, Object(,))(2, j) = temp_Col_ZK(j, 2)
+            AD_0.Mod_5.VA_AWG_ZF_Erg(2, j) = temp_Col_ZK(j, 2)
             F_VA_main.VA_AWT_DataGrid_ErgZF.Rows(1).Cells(j - 1).Value = temp_Col_ZK(j, 2)
         Next
 
@@ -386,12 +386,12 @@ Partial Module VA_UniAxial_Steif_main
 
 
         ' For dimension set 1, row 6 has an empty name, so only flags 4 and 5 are switched on.
-        If CType(AD_0.Mod_5.VA_AWG_config, Object(,))(3, 2) = 1 Then
+        If AD_0.Mod_5.VA_AWG_config(3, 2) = 1 Then
             AD_0.Mod_5.VA_AWG_ZF_Erg_Ansicht(4) = 1
             AD_0.Mod_5.VA_AWG_ZF_Erg_Ansicht(5) = 1
         End If
 
-        If CType(AD_0.Mod_5.VA_AWG_config, Object(,))(3, 2) = 2 Then
+        If AD_0.Mod_5.VA_AWG_config(3, 2) = 2 Then
             AD_0.Mod_5.VA_AWG_ZF_Erg_Ansicht(4) = 1
             AD_0.Mod_5.VA_AWG_ZF_Erg_Ansicht(5) = 1
             AD_0.Mod_5.VA_AWG_ZF_Erg_Ansicht(6) = 1

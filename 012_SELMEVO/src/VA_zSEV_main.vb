@@ -946,7 +946,7 @@ FEHLER:     For i = 1 To VA_AWG_ZF_Erg(0, 1)
         'Vertikalen Verformung
         Dim temp_sV21 As Double
 
-        temp_sV21 = CType(VA_MWD_Daten_long((VA_MWD_Daten_long(0, 0)), 4), Double)
+        temp_sV21 = VA_MWD_Daten_long((VA_MWD_Daten_long(0, 0)), 4)
 
         F_VA_main.VA_AWT_DataGrid_Erg.Rows(13).Cells(1).Value = temp_sV21.ToString("n3")
 
@@ -968,7 +968,7 @@ FEHLER:     For i = 1 To VA_AWG_ZF_Erg(0, 1)
         If temp_t >= 2499 Then
             For temp_z = 1 To VA_MWD_Daten_long(0, 0)
                 If VA_MWD_Daten_long(temp_z, 1) >= 2499 Then
-                    temp_Om_1 = CType(VA_MWD_Daten_long(temp_z, 4), Double) 'Verformung
+                    temp_Om_1 = VA_MWD_Daten_long(temp_z, 4) 'Verformung
                     Exit For
                 End If
             Next temp_z
