@@ -1,6 +1,6 @@
 Imports SELRABEX0.Mod_0
 Public Class F_VA_GM_RegPara_
-    Private Sub F_VA_GM_RegPara_orm1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub F_VA_GM_RegPara__Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Select Case Prog_SPN_index
             Case 1
