@@ -14,40 +14,40 @@ Partial Module SELMEVO_Daten
         'VA_AWG_ZF_Erg(1,X)                         ,    VA_AWG_ZF_Erg(2,X) Spaltenbezeichnung
         'VA_AWG_ZF_Erg(x,1) Spaltenbezeichnung      ,    VA_AWG_ZF_Erg(x,2) ----"-----
         'temp_Dat(x)        Eingabe-Daten Array
-        Dim temp_clspublic_old_int As Integer
-        Dim temp_clspublic_old_int2 As Integer
+        Dim temp_AWS_Anzahl_alt As Integer
+        Dim temp_Spalten_Anzahl_alt As Integer
         Dim temp_Dat_alt(,) As Object
         ReDim temp_Dat_alt(1, 2)
         ' A row with a different parameter count is dropped without notice. temp_Dat(0) holds the
         ' count and temp_Dat(1..n) the values.
         If VA_AWG_ZF_Erg(0, 2) = temp_Dat(0) Then    'Anzahl Spalten gleich ??
-            temp_clspublic_old_int = VA_AWG_ZF_Erg(0, 1)
-            temp_clspublic_old_int2 = VA_AWG_ZF_Erg(0, 2)
-            ReDim temp_Dat_alt(2 + temp_clspublic_old_int, temp_clspublic_old_int2)
+            temp_AWS_Anzahl_alt = VA_AWG_ZF_Erg(0, 1)
+            temp_Spalten_Anzahl_alt = VA_AWG_ZF_Erg(0, 2)
+            ReDim temp_Dat_alt(2 + temp_AWS_Anzahl_alt, temp_Spalten_Anzahl_alt)
             ' Array assignment copies only the reference, and the ReDim below gives VA_AWG_ZF_Erg
             ' a new, empty array. So the old contents survive only through temp_Dat_alt, and the
             ' ReDim just above is thrown away.
             temp_Dat_alt = VA_AWG_ZF_Erg
             ' This adds one extra row. Example: with 4 steps and 5 parameters the new array is (7,
             ' 5) and the new step goes into row 7.
-            ReDim VA_AWG_ZF_Erg(2 + temp_clspublic_old_int + 1, temp_clspublic_old_int2)
+            ReDim VA_AWG_ZF_Erg(2 + temp_AWS_Anzahl_alt + 1, temp_Spalten_Anzahl_alt)
             For i = 1 To 2
-                For ii = 1 To temp_clspublic_old_int2
+                For ii = 1 To temp_Spalten_Anzahl_alt
                     VA_AWG_ZF_Erg(i, ii) = temp_Dat_alt(i, ii)
                 Next ii
             Next i
-            For i = 1 To temp_clspublic_old_int
-                For ii = 1 To temp_clspublic_old_int2
+            For i = 1 To temp_AWS_Anzahl_alt
+                For ii = 1 To temp_Spalten_Anzahl_alt
                     VA_AWG_ZF_Erg(2 + i, ii) = temp_Dat_alt(2 + i, ii)
                 Next ii
             Next i
-            For i = 1 To temp_clspublic_old_int2
-                VA_AWG_ZF_Erg(2 + temp_clspublic_old_int + 1, i) = temp_Dat(i)
+            For i = 1 To temp_Spalten_Anzahl_alt
+                VA_AWG_ZF_Erg(2 + temp_AWS_Anzahl_alt + 1, i) = temp_Dat(i)
             Next i
             ' Only the two counts are restored in row 0; any other row 0 entry of the old array is
             ' lost.
-            VA_AWG_ZF_Erg(0, 1) = temp_clspublic_old_int + 1
-            VA_AWG_ZF_Erg(0, 2) = temp_clspublic_old_int2
+            VA_AWG_ZF_Erg(0, 1) = temp_AWS_Anzahl_alt + 1
+            VA_AWG_ZF_Erg(0, 2) = temp_Spalten_Anzahl_alt
         End If
     End Sub
     ''' <summary>

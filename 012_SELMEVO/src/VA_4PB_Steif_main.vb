@@ -2363,10 +2363,10 @@ Datei_oeffnen:
             z3 = z3 + 1
             ' Numbers become text in the current culture's format, so the decimal separator
             ' follows the system settings.
-            Dim Txt_temp_Meinung As String = temp_HK(i1, 1)
-            Txt_temp_Meinung = Txt_temp_Meinung & vbTab & temp_HK(i1, 2)
-            Txt_temp_Meinung = Txt_temp_Meinung & vbTab & temp_HK(i1, 3) & vbNewLine
-            Txt_std(z3) = Txt_temp_Meinung
+            Dim Txt_Zeile As String = temp_HK(i1, 1)
+            Txt_Zeile = Txt_Zeile & vbTab & temp_HK(i1, 2)
+            Txt_Zeile = Txt_Zeile & vbTab & temp_HK(i1, 3) & vbNewLine
+            Txt_std(z3) = Txt_Zeile
         Next i1
 
         Dim sPath As String
