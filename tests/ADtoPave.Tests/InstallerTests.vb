@@ -33,37 +33,37 @@ Public Class InstallerTests
     End Sub
 
     Private Shared Function Sichtbar(ByVal f As Form, ByVal Name As String) As Boolean
-        Return Txt(f, Name).Visible
+        Return Steuerelement(f, Name).Visible
     End Function
 
     <Fact>
     Public Sub Pages_lead_to_the_licence_page_in_both_languages_after_consent()
         Installer(Sub(f)
                       Assert.Equal(0, Glob("AD_Inst_Index"))
-                      Assert.Equal("Willkommen zur Installation von ADtoPave", Txt(f, "Label_Willkommen").Text)
+                      Assert.Equal("Willkommen zur Installation von ADtoPave", Steuerelement(f, "Label_Willkommen").Text)
                       Klick(Feld(f, "PicBox_ENG"))
-                      Assert.Equal("Welcome to the installation of ADtoPave", Txt(f, "Label_Willkommen").Text)
-                      Assert.Equal("next", Txt(f, "Button_weiter").Text)
+                      Assert.Equal("Welcome to the installation of ADtoPave", Steuerelement(f, "Label_Willkommen").Text)
+                      Assert.Equal("next", Steuerelement(f, "Button_weiter").Text)
                       Weiter(f)
                       Assert.Equal(1, Glob("AD_Inst_Index"))
                       Assert.True(Sichtbar(f, "Panel_Auswahl") And Not Sichtbar(f, "Panel_Start"))
-                      Assert.Equal("Run the first installation of ADtoPave", Txt(f, "Label_Inst1").Text)
+                      Assert.Equal("Run the first installation of ADtoPave", Steuerelement(f, "Label_Inst1").Text)
                       Weiter(f, "Radio_Installation")
                       Assert.Equal(2, Glob("AD_Inst_Index"))
-                      Assert.Equal("Terms of use", Txt(f, "Label_NB").Text)
+                      Assert.Equal("Terms of use", Steuerelement(f, "Label_NB").Text)
                       ' weiter only after consent
-                      Assert.False(Txt(f, "Button_weiter").Enabled)
+                      Assert.False(Steuerelement(f, "Button_weiter").Enabled)
                       CType(Feld(f, "Radio_Liz_ja"), RadioButton).Checked = True
-                      Assert.True(Txt(f, "Button_weiter").Enabled)
+                      Assert.True(Steuerelement(f, "Button_weiter").Enabled)
                       CType(Feld(f, "Radio_Liz_nein"), RadioButton).Checked = True
-                      Assert.False(Txt(f, "Button_weiter").Enabled)
+                      Assert.False(Steuerelement(f, "Button_weiter").Enabled)
                       Klick(Feld(f, "PicBox_GER"))
-                      Assert.Equal("Nutzungsbedingungen", Txt(f, "Label_NB").Text)
-                      Assert.Equal("weiter", Txt(f, "Button_weiter").Text)
+                      Assert.Equal("Nutzungsbedingungen", Steuerelement(f, "Label_NB").Text)
+                      Assert.Equal("weiter", Steuerelement(f, "Button_weiter").Text)
                       Weiter(f, "Radio_Liz_ja")
                       Assert.Equal(3, Glob("AD_Inst_Index"))
                       Assert.True(Sichtbar(f, "Panel_Inst2") And Not Sichtbar(f, "Panel_Inst1"))
-                      Assert.Equal("Lizenz-Key:", Txt(f, "Label_lizKey").Text)
+                      Assert.Equal("Lizenz-Key:", Steuerelement(f, "Label_lizKey").Text)
                   End Sub)
     End Sub
 
@@ -74,17 +74,17 @@ Public Class InstallerTests
                       Weiter(f, "Radio_Installation")
                       Weiter(f, "Radio_Liz_ja")
                       Assert.False(Sichtbar(f, "Label_Liz_pruef_OK"))
-                      Assert.False(Txt(f, "Button_weiter").Enabled)
-                      Txt(f, "TextBox_Inst_Name").Text = "Muster"
+                      Assert.False(Steuerelement(f, "Button_weiter").Enabled)
+                      Steuerelement(f, "TextBox_Inst_Name").Text = "Muster"
                       For i = 1 To 4
-                          Txt(f, "TextBox_InstK_" & i).Text = "ABCD"
+                          Steuerelement(f, "TextBox_InstK_" & i).Text = "ABCD"
                       Next
                       Klick(Feld(f, "Button_Liz_pruef"))
                       Assert.Equal(0, Glob("pruef_key"))
                       Assert.False(Sichtbar(f, "Label_Liz_pruef_OK"))
-                      Assert.False(Txt(f, "Button_weiter").Enabled)
+                      Assert.False(Steuerelement(f, "Button_weiter").Enabled)
                       ' not even an enabled weiter leaves the page without the checked key
-                      Txt(f, "Button_weiter").Enabled = True
+                      Steuerelement(f, "Button_weiter").Enabled = True
                       Weiter(f)
                       Assert.Equal(3, Glob("AD_Inst_Index"))
                   End Sub)
@@ -99,7 +99,7 @@ Public Class InstallerTests
                       Weiter(f, "Radio_Liz_ja")
                       Beantworten("DialogForm", Sub(d) Ordner_waehlen(d, Ziel))
                       Klick(Feld(f, "Button_Inst_Verzeichnis"))
-                      Assert.Equal(Ziel, Txt(f, "TextBox_Inst_Verzeichnis").Text.TrimEnd(Path.DirectorySeparatorChar))
+                      Assert.Equal(Ziel, Steuerelement(f, "TextBox_Inst_Verzeichnis").Text.TrimEnd(Path.DirectorySeparatorChar))
                   End Sub)
     End Sub
 
@@ -113,14 +113,14 @@ Public Class InstallerTests
                           Weiter(f, "Radio_Update")
                           Assert.Equal(10, Glob("AD_Inst_Index"))
                           Assert.True(Sichtbar(f, "Panel_Update"))
-                          Txt(f, "TextBox_Update_Verzeichnis").Text = Ziel
+                          Steuerelement(f, "TextBox_Update_Verzeichnis").Text = Ziel
                           Weiter(f)
                           Assert.Equal(50, Glob("AD_Inst_Index"))
-                          Assert.Contains(Ziel, Txt(f, "Label_Status").Text)
+                          Assert.Contains(Ziel, Steuerelement(f, "Label_Status").Text)
                           Weiter(f)
                           Assert.Equal(51, Glob("AD_Inst_Index"))
                           Assert.True(Sichtbar(f, "Panel_Ende"))
-                          Assert.Equal("Installation erfolgreich abgeschlossen !", Txt(f, "Label_Ende").Text)
+                          Assert.Equal("Installation erfolgreich abgeschlossen !", Steuerelement(f, "Label_Ende").Text)
                       End Sub)
             ' the installer copies the folder it runs from: here the test host's
             Dim Quelle = Application.StartupPath

@@ -33,7 +33,7 @@ Friend Module PV_Hilfe
         End Try
     End Function
 
-    Public Function Txt(ByVal f As Object, ByVal Name As String) As Control
+    Public Function Steuerelement(ByVal f As Object, ByVal Name As String) As Control
         Return CType(Feld(f, Name), Control)
     End Function
 
@@ -111,7 +111,7 @@ Public Class ProgrammTests
     ''' <summary>The project name the main window shows (its default instance belongs to the window thread).</summary>
     Private Function Name_angezeigt() As String
         Dim s = ""
-        Fenster(Sub() s = Txt(Haupt(), "Main_Label_PV_Name2").Text)
+        Fenster(Sub() s = Steuerelement(Haupt(), "Main_Label_PV_Name2").Text)
         Return s
     End Function
 
@@ -147,7 +147,7 @@ Public Class ProgrammTests
             Dim Zeuge As Form = Nothing
             Fenster(Sub()
                         Beantworten("F_AD_NB", Sub(f)
-                                                   Text = Txt(f, "TextBox1").Text
+                                                   Text = Steuerelement(f, "TextBox1").Text
                                                    Klick(Feld(f, "Button_OK"))
                                                End Sub)
                         Rufe("PV_Main", "PV_Prog_NB")
@@ -173,9 +173,9 @@ Public Class ProgrammTests
         Directory.CreateDirectory(Ordner)
         Fenster(Sub()
                     Beantworten("F_PV_anlegen", Sub(f)
-                                                    Txt(f, "PV_Name_txt").Text = "Strasse"
-                                                    Txt(f, "PV_Ordner_txt").Text = Ordner
-                                                    Txt(f, "PV_Beschr_txt").Text = "B 27"
+                                                    Steuerelement(f, "PV_Name_txt").Text = "Strasse"
+                                                    Steuerelement(f, "PV_Ordner_txt").Text = Ordner
+                                                    Steuerelement(f, "PV_Beschr_txt").Text = "B 27"
                                                     Klick(Feld(f, "Button_OK"))
                                                 End Sub)
                     Menue("NeuToolStripMenuItem")
@@ -198,14 +198,14 @@ Public Class ProgrammTests
         Dim Hinweise As New List(Of String)
         Fenster(Sub()
                     Beantworten("F_PV_anlegen", Sub(f)
-                                                    Txt(f, "PV_Name_txt").Text = "Strasse"
-                                                    Txt(f, "PV_Ordner_txt").Text = Ordner
-                                                    Txt(f, "PV_Beschr_txt").Text = "ueberschrieben"
+                                                    Steuerelement(f, "PV_Name_txt").Text = "Strasse"
+                                                    Steuerelement(f, "PV_Ordner_txt").Text = Ordner
+                                                    Steuerelement(f, "PV_Beschr_txt").Text = "ueberschrieben"
                                                     ' every hint is confirmed, for as long as OK runs
                                                     Dim Uhr As New Timer With {.Interval = 100}
                                                     AddHandler Uhr.Tick, Sub()
                                                                              For Each h In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Visible AndAlso x.GetType().Name.EndsWith("F_AD_Hinweis_")).ToList()
-                                                                                 Hinweise.Add(Txt(h, "TextBox").Text)
+                                                                                 Hinweise.Add(Steuerelement(h, "TextBox").Text)
                                                                                  Klick(Feld(h, "Button_OK"))
                                                                              Next
                                                                          End Sub
@@ -304,7 +304,7 @@ Public Class ProgrammTests
         Prog_Projekt_Beschreibung = ""
         Prog_Status = 0
         Fenster(Sub()
-                    Txt(Haupt(), "Main_Label_PV_Name2").Text = ""
+                    Steuerelement(Haupt(), "Main_Label_PV_Name2").Text = ""
                     Rufe("PV_Main", "PV_oeffnen", 2, Ordner & "Strasse.ADP")
                     Application.DoEvents()          ' PV_oeffnen's Application.Exit
                 End Sub)
@@ -321,10 +321,10 @@ Public Class ProgrammTests
         Fenster(Sub()
                     Menue("EnglishToolStripMenuItem")
                     Assert.Equal("Project", CType(Feld(Haupt(), "ProjektToolStripMenuItem"), ToolStripItem).Text)
-                    Assert.Equal("General", Txt(Haupt(), "GroupBox_Allg").Text)
-                    Assert.Equal("Standard User", Txt(Haupt(), "Main_txt_BMod").Text)
+                    Assert.Equal("General", Steuerelement(Haupt(), "GroupBox_Allg").Text)
+                    Assert.Equal("Standard User", Steuerelement(Haupt(), "Main_txt_BMod").Text)
                     Menue("ExperteToolStripMenuItem")
-                    Assert.Equal("Expert", Txt(Haupt(), "Main_txt_BMod").Text)
+                    Assert.Equal("Expert", Steuerelement(Haupt(), "Main_txt_BMod").Text)
                     Prog_SPN_index = 1
                     Prog_Nutzer_Mod = 1
                     Rufe("PV_Main", "PV_Programm_Einst_laden")
@@ -332,7 +332,7 @@ Public Class ProgrammTests
                     Menue("DeutschToolStripMenuItem")
                     Menue("StandardanwenderToolStripMenuItem")
                     Assert.Equal("Projekt", CType(Feld(Haupt(), "ProjektToolStripMenuItem"), ToolStripItem).Text)
-                    Assert.Equal("Standardanwender", Txt(Haupt(), "Main_txt_BMod").Text)
+                    Assert.Equal("Standardanwender", Steuerelement(Haupt(), "Main_txt_BMod").Text)
                     Rufe("PV_Main", "PV_Programm_Einst_laden")
                     Assert.Equal({1, 1}, {Prog_SPN_index, Prog_Nutzer_Mod})
                 End Sub)
@@ -348,7 +348,7 @@ Public Class ProgrammTests
         Dim Logo_gelesen = False
         Fenster(Sub()
                     Beantworten("F_PV_Nutzerdaten", Sub(f)
-                                                        Txt(f, "Text_Bearbeiter").Text = "Firma Muster" & vbCrLf & "Strasse 1"
+                                                        Steuerelement(f, "Text_Bearbeiter").Text = "Firma Muster" & vbCrLf & "Strasse 1"
                                                         Beantworten("DialogForm", Sub(d) Datei_waehlen(d, Png))
                                                         Klick(Feld(f, "PicBox_Add"))
                                                         Klick(Feld(f, "Button_OK"))
@@ -356,7 +356,7 @@ Public Class ProgrammTests
                     Menue("NutzerdatenToolStripMenuItem")
                     Assert.True(File.Exists(Einst & "Firmen_Logo.BLD"))
                     Beantworten("F_PV_Nutzerdaten", Sub(f)
-                                                        Gelesen = Txt(f, "Text_Bearbeiter").Text
+                                                        Gelesen = Steuerelement(f, "Text_Bearbeiter").Text
                                                         Logo_gelesen = CType(Feld(f, "PicBox_Logo"), PictureBox).Image IsNot Nothing
                                                         Klick(Feld(f, "PicBox_Del"))
                                                         Klick(Feld(f, "Button_OK"))
@@ -415,7 +415,7 @@ Public Class ProgrammTests
         Dim Ordner = Verwaltung()
         Dim Hinweise As New List(Of String)
         Dim Antwort = Function(Knopf As String) New Action(Of Form)(Sub(h)
-                                                                        Hinweise.Add(Txt(h, "TextBox").Text)
+                                                                        Hinweise.Add(Steuerelement(h, "TextBox").Text)
                                                                         Klick(Feld(h, Knopf))
                                                                     End Sub)
         Fenster(Sub()
