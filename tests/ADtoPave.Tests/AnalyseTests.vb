@@ -102,7 +102,7 @@ Public Class AnalyseTests
                       Klick(Feld(f, "PicBox_New"))
                       Assert.True(File.Exists(p & "Analyse/Saeule/Saeule.ANA"))
                       Assert.Equal("Saeule", ANA_Name)
-                      Assert.Equal(2, CInt(ANA_Ber_Methode))
+                      Assert.Equal(2, ANA_Ber_Methode)
                       Assert.Equal("Beispiel", CType(Feld(f, "Main_txt_MDB"), TextBox).Text)
                       Assert.Equal(7, CInt(MDB_Daten_Steif(0, 0)))
                       ' the layer dialog's result: 200 mm asphalt on the subgrade
@@ -127,7 +127,7 @@ Public Class AnalyseTests
                                                        End Sub)
                       Klick(Feld(f, "PicBox_open"))
                       Assert.Equal("Saeule", ANA_Name)
-                      Assert.Equal(2, CInt(ANA_Ber_Methode))
+                      Assert.Equal(2, ANA_Ber_Methode)
                       Assert.Equal(2, CType(Feld(f, "DataGrid_KAufbau"), DataGridView).RowCount)
                       Assert.Equal(Sub_, CType(Feld(f, "DataGrid_Subschichten"), DataGridView).RowCount)
                   End Sub)
@@ -262,7 +262,7 @@ Public Class AnalyseTests
         Next
     End Sub
 
-    Private Shared Function Bx(ByVal f As Form, ByVal Name As String) As ComboBox
+    Private Shared Function Combo(ByVal f As Form, ByVal Name As String) As ComboBox
         Return CType(Ctl(f, Name), ComboBox)
     End Function
 
@@ -304,10 +304,10 @@ Public Class AnalyseTests
         Antwort("F_ANA_Gen_Modell_Para_FEM3D_", Sub(d)
                                                     Ctl(d, "ANA2_txt_xMass").Text = "1"
                                                     Ctl(d, "ANA2_txt_yMass").Text = "1"
-                                                    Bx(d, "ANA2_combo_GradVerm").SelectedIndex = 0
-                                                    Bx(d, "ANA2_combo_Raster").SelectedItem = "50"
+                                                    Combo(d, "ANA2_combo_GradVerm").SelectedIndex = 0
+                                                    Combo(d, "ANA2_combo_Raster").SelectedItem = "50"
                                                     Dim Typ = {0, 3, 0, 3, 0, 3, 0}
-                                                    For r = 1 To 6 : Bx(d, If(r = 2, "ANA2_combo_R2", "ANA2_Combo_R" & r)).SelectedIndex = Typ(r) : Next
+                                                    For r = 1 To 6 : Combo(d, If(r = 2, "ANA2_combo_R2", "ANA2_Combo_R" & r)).SelectedIndex = Typ(r) : Next
                                                     Ctl(d, "ANA2_txt_R1_x").Text = "0" : Ctl(d, "ANA2_txt_R1_y").Text = "" : Ctl(d, "ANA2_txt_R1_z").Text = ""
                                                     Ctl(d, "ANA2_txt_R3_x").Text = "" : Ctl(d, "ANA2_txt_R3_y").Text = "0" : Ctl(d, "ANA2_txt_R3_z").Text = ""
                                                     Ctl(d, "ANA2_txt_R5_x").Text = "" : Ctl(d, "ANA2_txt_R5_y").Text = "" : Ctl(d, "ANA2_txt_R5_z").Text = "0"
@@ -319,8 +319,8 @@ Public Class AnalyseTests
                                                                                           Ctl(d, "ANA2_txt_Bez").Text = "Flaeche"
                                                                                           Ctl(d, "ANA2_txt_xBreite").Text = "100"
                                                                                           Ctl(d, "ANA2_txt_yLaenge").Text = "100"
-                                                                                          Bx(d, "ANA2_combo_Raster").SelectedItem = "50"
-                                                                                          Bx(d, "ANA2_Combo_Gew").SelectedIndex = 0
+                                                                                          Combo(d, "ANA2_combo_Raster").SelectedItem = "50"
+                                                                                          Combo(d, "ANA2_Combo_Gew").SelectedIndex = 0
                                                                                           Klick(Ctl(d, "Button1"))
                                                                                       End Sub)
                                                   Klick(Feld(b, "BelastungNeuToolStripMenuItem"))
@@ -329,7 +329,7 @@ Public Class AnalyseTests
                                                   Dim Fak As Integer = 0.8 * Math.Min(pb.Width, pb.Height)
                                                   For k = 1 To 4
                                                       Antwort("F_ANA_Gen_Belastung_Eingabe_", Sub(d)
-                                                                                                  Bx(d, "ANA_ComboBelAusw").SelectedIndex = 0
+                                                                                                  Combo(d, "ANA_ComboBelAusw").SelectedIndex = 0
                                                                                                   Ctl(d, "ANA_txt_xWert").Text = "0"
                                                                                                   Ctl(d, "ANA_txt_yWert").Text = "0"
                                                                                                   Ctl(d, "ANA_txt_zWert").Text = Last
@@ -499,8 +499,8 @@ Public Class AnalyseTests
                                              Assert.Equal(-0.5, ANA_Kompo(1), 3)
                                              Assert.Equal(-0.5, ANA_Kompo(2), 3)
                                              Antwort("F_ANA_3D_Schnitttiefe_", Sub(d)
-                                                                                  Bx(d, "ANA2_Combo_Schnittebene").SelectedIndex = 0
-                                                                                  Bx(d, "ANA2_Combo_BlickR").SelectedIndex = 0
+                                                                                  Combo(d, "ANA2_Combo_Schnittebene").SelectedIndex = 0
+                                                                                  Combo(d, "ANA2_Combo_BlickR").SelectedIndex = 0
                                                                                   Ctl(d, "ANA2_Text_Schnitttiefe").Text = "10"
                                                                                   Klick(Ctl(d, "Button2"))
                                                                               End Sub)
@@ -514,7 +514,7 @@ Public Class AnalyseTests
                                              Klick(Feld(v, "PerspektiveToolStripMenuItem"))
                                              Assert.Equal(100, CInt(ANA_AWinkel(1)))
                                              Antwort("F_ANA_3D_FSkala_", Sub(d)
-                                                                            Bx(d, "ANA2_Combo_Farbe").SelectedIndex = 1
+                                                                            Combo(d, "ANA2_Combo_Farbe").SelectedIndex = 1
                                                                             Klick(Ctl(d, "Button1"))
                                                                         End Sub)
                                              Klick(Feld(v, "SkalaUndFarbgebungToolStripMenuItem"))
@@ -551,7 +551,7 @@ Public Class AnalyseTests
                                              ' a click on the element in the middle of the picture: its sigma_z
                                              Dim Erg As String() = Nothing
                                              Antwort("F_ANA_3D_ErgAus_", Sub(d)
-                                                                            Bx(d, "ComboBox_Komponente").SelectedIndex = 2
+                                                                            Combo(d, "ComboBox_Komponente").SelectedIndex = 2
                                                                             Erg = {Ctl(d, "TextBox_ElTyp").Text, Ctl(d, "TextBox_MinWert").Text, Ctl(d, "TextBox_MaxWert").Text}
                                                                             d.Close()
                                                                         End Sub)
@@ -565,9 +565,9 @@ Public Class AnalyseTests
                                              Maus(pb, pb.Width \ 2, pb.Height \ 2, MouseButtons.Right)
                                              dg = CType(Feld(v, "F_ANA_3D_Diagramm"), Form)
                                              Assert.Equal(1, CType(Ctl(dg, "ANA2_DataGrid"), DataGridView).RowCount)
-                                             Bx(dg, "ANA2_Combo_DEbene").SelectedItem = "y-Achse"
-                                             Bx(dg, "ANA2_Combo_AW1").SelectedItem = "x_min"
-                                             Bx(dg, "ANA2_Combo_Kompo").SelectedIndex = 2
+                                             Combo(dg, "ANA2_Combo_DEbene").SelectedItem = "y-Achse"
+                                             Combo(dg, "ANA2_Combo_AW1").SelectedItem = "x_min"
+                                             Combo(dg, "ANA2_Combo_Kompo").SelectedIndex = 2
                                              Dim Punkte = CType(CObj(Ctl(dg, "ANA2_Chart")).Series(0).Points, IEnumerable).Cast(Of Object).ToList()
                                              Assert.Equal({0, 0.25, 0.5}, Punkte.Select(Function(q) CDbl(q.XValue)))
                                              Assert.All(Punkte, Sub(q) Assert.Equal(-0.5, CDbl(q.YValues(0)), 3))
