@@ -470,8 +470,7 @@ Public Class GrafikModellKuVTests
     Public Sub KuV_gradient_window_shows_the_project_parameters_and_their_temperature_profiles()
         KuV(False, Sub(f)
                        Im("F_KuV_Para_TG_", Sub(g)
-                                                Dim RDO = CType(Feld(g, "DataGrid_Para_RDO09"), DataGridView)
-                                                Assert.Equal(-10.0, CDbl(RDO.Rows(13).Cells(1).Value))
+                                                Assert.Equal(-10.0, CDbl(CType(Feld(g, "DataGrid_Para_RDO09"), DataGridView).Rows(13).Cells(1).Value))
                                                 Assert.Equal(-0.5, CDbl(CType(Feld(g, "DataGrid_Para_ncT"), DataGridView).Rows(1).Cells(1).Value))
                                                 ' T = TOF + a lg(s + 1): 47,5 °C, a = -10, 35 cm
                                                 Dim c1 = CType(Feld(g, "Chart_Temp_RDO09"), Chart)

@@ -49,8 +49,7 @@ Public Class QuadavanRDOTests
 
     ' Thickness [mm] of the ATS in the layer table as shown.
     Private Shared Function ATS_Dicke(ByVal f As Form) As Double
-        Dim G = CType(Feld(f, "DataGrid_KAufbau"), DataGridView)
-        Return Str2Val(G.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(2).Value) = "ATS").Cells(3).Value)
+        Return Str2Val(CType(Feld(f, "DataGrid_KAufbau"), DataGridView).Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(2).Value) = "ATS").Cells(3).Value)
     End Function
 
     <Fact>
