@@ -29,8 +29,7 @@ Module AD_RSO_A_Main
                 'Diskrete Variablen
                 'Sonderfall Dickenbemessung
                 For K1 = 1 To Prob_Mat_Diskr(I, 4)
-                    Dim item As String = Str2ValStr(CStr(K1))
-                    DirectCast(F_RDO_Main.Prob_Erg_DataGrid_MasterE.Rows(I - 1).Cells(3), DataGridViewComboBoxCell).Items.Add(item)
+                    DirectCast(F_RDO_Main.Prob_Erg_DataGrid_MasterE.Rows(I - 1).Cells(3), DataGridViewComboBoxCell).Items.Add(Str2ValStr(CStr(K1)))
                 Next
                 F_RDO_Main.Prob_Erg_DataGrid_MasterE.Rows(I - 1).Cells(3).Value = "1"
                 F_RDO_Main.Prob_Erg_DataGrid_MasterE.Rows(I - 1).Cells(3).ReadOnly = False
@@ -84,8 +83,7 @@ Module AD_RSO_A_Main
             If Prob_Mat_Diskr(K2, 6) = 1 Then
                 'Diskrete Variablen
                 For K1 = 1 To Prob_Mat_Diskr(K2, 7)
-                    Dim item As String = Str2ValStr(CStr(K1))
-                    DirectCast(F_RDO_Main.Prob_Erg_DataGrid_Erm.Rows(0).Cells(3), DataGridViewComboBoxCell).Items.Add(item)
+                    DirectCast(F_RDO_Main.Prob_Erg_DataGrid_Erm.Rows(0).Cells(3), DataGridViewComboBoxCell).Items.Add(Str2ValStr(CStr(K1)))
                 Next
                 F_RDO_Main.Prob_Erg_DataGrid_Erm.Rows(0).Cells(3).Value = "1"
                 F_RDO_Main.Prob_Erg_DataGrid_Erm.Rows(0).Cells(3).ReadOnly = False
@@ -108,8 +106,7 @@ Module AD_RSO_A_Main
                 '######################################
                 'Bemessung von Asphaltdicken als Ausgangswerte hier als diskrete Variablen
                 For K1 = 1 To Prob_SDicke_Diskr(1, 3)
-                    Dim item As String = Str2ValStr(CStr(K1))
-                    DirectCast(F_RDO_Main.Prob_Erg_DataGrid_SDicke.Rows(0).Cells(1), DataGridViewComboBoxCell).Items.Add(item)
+                    DirectCast(F_RDO_Main.Prob_Erg_DataGrid_SDicke.Rows(0).Cells(1), DataGridViewComboBoxCell).Items.Add(Str2ValStr(CStr(K1)))
                 Next
                 F_RDO_Main.Prob_Erg_DataGrid_SDicke.Rows(0).Cells(1).Value = "1"
                 F_RDO_Main.Prob_Erg_DataGrid_SDicke.Rows(0).Cells(1).ReadOnly = False

@@ -689,7 +689,7 @@ Module Mod_Konstruktionsaufbau
             ' Status 3 and 19 write only to temp_Aufbau_Sub, and only when temp_index is not 0.
             If Prog_Tool_Status <= 2 Or Prog_Tool_Status = 13 Then
                 'Kein Neuberechnen der Subschichten notwendig für Vers.modul 1020 und Kundenmodul 
-                F_RDO_Main.DataGrid_Subschichten.RowCount = CInt(AnzSubSchichten)
+                F_RDO_Main.DataGrid_Subschichten.RowCount = AnzSubSchichten
                 For i = 1 To AnzSubSchichten Step 1
                     F_RDO_Main.DataGrid_Subschichten.Rows(i - 1).Cells(0).Value = temp_dat_Aufbau_Sub(i, 1)
                     F_RDO_Main.DataGrid_Subschichten.Rows(i - 1).Cells(1).Value = temp_dat_Aufbau_Sub(i, 2)

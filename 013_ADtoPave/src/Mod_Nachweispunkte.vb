@@ -702,7 +702,7 @@ Ende:
             ' shows no layers.
             m = CInt(Prog_Aufbau(0, 0))
             ReDim aufbau_lok(m, 7)
-            For j = 1 To CInt(m)
+            For j = 1 To m
                 For k = 1 To 7
                     aufbau_lok(j, k) = Prog_Aufbau(j, k)
                 Next
@@ -711,7 +711,7 @@ Ende:
 
         ' Übertragen der Schichtenstruktur
         F_NP_Modell_Auswahl.NP_DataGridView_SubSchichten.RowCount = m
-        For j = 1 To CInt(m)
+        For j = 1 To m
             For k = 1 To 5
                 F_NP_Modell_Auswahl.NP_DataGridView_SubSchichten.Rows.Item(j - 1).Cells(k - 1).Value = aufbau_lok(j, k)
             Next
@@ -744,7 +744,7 @@ Ende:
         F_NP_Modell_Auswahl.ShowDialog()
 
         If Prog_Abfrage <> 0 Then
-            kfh = CInt(Prog_Abfrage)
+            kfh = Prog_Abfrage
             neue_Pos = CStr(aufbau_lok(kfh, 3))
 
             Prog_Abfrage = 0
