@@ -17,7 +17,7 @@ Public Class F_RStO_DTV
 
     End Sub
 
-    Private Sub TextBox2_TextChanged(sender As Object, e As EventArgs) Handles TextBox_SV.TextChanged
+    Private Sub TextBox_SV_TextChanged(sender As Object, e As EventArgs) Handles TextBox_SV.TextChanged
         Dim DTV As Double = Str2Val(TextBox_DTV.Text)
         Dim SV As Double = Str2Val(TextBox_SV.Text)
         ' Rounds to whole vehicles, midpoint to even: 12000 at 8.5 % gives 1020, and 50 at 5 %
