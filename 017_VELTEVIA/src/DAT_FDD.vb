@@ -114,7 +114,7 @@ Module DAT_FDD
         FileClose(1)
 
         ' SNN is reallocated to cover numbers up to 99999 (or the line count if larger).
-        ReDim SNN(Math.Max(anz_z, 99999))
+        ReDim SNN(Math.Max(anz_z, MaxElKn))
         For z = 1 To anz_z
             KS = Str2Val(Mid$(txt_line(z), 1, 5))
             ' Zero or blank first fields are skipped. The stored value is the second field minus

@@ -100,7 +100,7 @@ Module DAT_KLD
         FileClose(1)
         ' SNN is reallocated to cover node numbers up to 99999 (or the line count if larger),
         ' dropping earlier contents, and SNN(0) holds the line count.
-        ReDim SNN(0 To Math.Max(ZS, 99999))
+        ReDim SNN(0 To Math.Max(ZS, MaxElKn))
         SNN(0) = ZS
         For i = 1 To ZS
             NKn = Str2Val(Mid$(sa(i), 1, 5))

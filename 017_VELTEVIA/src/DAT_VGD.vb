@@ -90,7 +90,7 @@ Module DAT_VGD
 
         ' A missing file zeroes SNN(1..99999), growing SNN to span that range first if needed.
         If Not System.IO.File.Exists(NFile) Then
-            If SNN Is Nothing OrElse UBound(SNN) < 99999 Then ReDim Preserve SNN(99999)
+            If SNN Is Nothing OrElse UBound(SNN) < MaxElKn Then ReDim Preserve SNN(MaxElKn)
             For i = 1 To 99999
                 SNN(i) = 0
             Next
@@ -109,7 +109,7 @@ Module DAT_VGD
         LiNum = LiNum - 1
         ' ReDim drops all earlier entries and covers node numbers up to 99999 (or the line count if
         ' larger); SNN(0) holds the line count.
-        ReDim SNN(Math.Max(LiNum, 99999))
+        ReDim SNN(Math.Max(LiNum, MaxElKn))
         SNN(0) = LiNum
         ReDim Line(LiNum)
         'Line() einlesen:
