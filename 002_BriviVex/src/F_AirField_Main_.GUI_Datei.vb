@@ -240,7 +240,7 @@ Partial Public Class F_AirField_Main_
         End If
     End Sub
 
-    ' Sicherheitsbeiwerte: SoB (AirField_AF(4)), HGT (5) und Boden/Planum (6), Auswahl wie in 011 QUADAVAN_RSO_AF.
+    ' Sicherheitsbeiwerte: SoB (AirField_AF(4)), HGT (5) und Boden/Planum (6), Auswahl in QUADAVAN_RSO_AF.
     Private Sub Button_F_SoB_Click(sender As Object, e As EventArgs) Handles Button_F_SoB.Click
         Dim f As Double = QUADAVAN.QUADAVAN_RSO_AF.QUADAVAN_RSO_AF_SoB()
         If Prog_Abfrage = 1 Then
