@@ -87,20 +87,17 @@ Public Class F_ANA_3D_ErgVisual_
     ''' stresses, -51 to -59 for strains.
     ''' </summary>
     Private Sub V1ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles V1ToolStripMenuItem.Click
-        Dim Pos As Integer = -101
-        ANA_Kompo(0) = Pos
+        ANA_Kompo(0) = -101
         SELVALIO_3D_Darstellung_akt(0, Me)
     End Sub
 
     Private Sub V2ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles V2ToolStripMenuItem.Click
-        Dim Pos As Integer = -102
-        ANA_Kompo(0) = Pos
+        ANA_Kompo(0) = -102
         SELVALIO_3D_Darstellung_akt(0, Me)
     End Sub
 
     Private Sub V3ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles V3ToolStripMenuItem.Click
-        Dim Pos As Integer = -103
-        ANA_Kompo(0) = Pos
+        ANA_Kompo(0) = -103
         SELVALIO_3D_Darstellung_akt(0, Me)
     End Sub
 
@@ -109,109 +106,91 @@ Public Class F_ANA_3D_ErgVisual_
     ''' principal 1 to 3. -1 here pairs with -51 for strain.
     ''' </summary>
     Private Sub Sig1ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles Sig1ToolStripMenuItem.Click
-        Dim Pos As Integer = -1
-        ANA_Kompo(0) = Pos
+        ANA_Kompo(0) = -1
         SELVALIO_3D_Darstellung_akt(0, Me)
     End Sub
 
     Private Sub Sig2ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles Sig2ToolStripMenuItem.Click
-        Dim Pos As Integer = -2
-        ANA_Kompo(0) = Pos
+        ANA_Kompo(0) = -2
         SELVALIO_3D_Darstellung_akt(0, Me)
     End Sub
 
     Private Sub Sig3ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles Sig3ToolStripMenuItem.Click
-        Dim Pos As Integer = -3
-        ANA_Kompo(0) = Pos
+        ANA_Kompo(0) = -3
         SELVALIO_3D_Darstellung_akt(0, Me)
     End Sub
 
     Private Sub Sig4ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles Sig4ToolStripMenuItem.Click
-        Dim Pos As Integer = -4
-        ANA_Kompo(0) = Pos
+        ANA_Kompo(0) = -4
         SELVALIO_3D_Darstellung_akt(0, Me)
     End Sub
 
     Private Sub Sig5ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles Sig5ToolStripMenuItem.Click
-        Dim Pos As Integer = -5
-        ANA_Kompo(0) = Pos
+        ANA_Kompo(0) = -5
         SELVALIO_3D_Darstellung_akt(0, Me)
     End Sub
 
     Private Sub Sig6ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles Sig6ToolStripMenuItem.Click
-        Dim Pos As Integer = -6
-        ANA_Kompo(0) = Pos
+        ANA_Kompo(0) = -6
         SELVALIO_3D_Darstellung_akt(0, Me)
     End Sub
     Private Sub Sig11ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles Sig11ToolStripMenuItem.Click
-        Dim Pos As Integer = -7
-        ANA_Kompo(0) = Pos
+        ANA_Kompo(0) = -7
         SELVALIO_3D_Darstellung_akt(0, Me)
     End Sub
 
     Private Sub Sig22ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles Sig22ToolStripMenuItem.Click
-        Dim Pos As Integer = -8
-        ANA_Kompo(0) = Pos
+        ANA_Kompo(0) = -8
         SELVALIO_3D_Darstellung_akt(0, Me)
     End Sub
 
     Private Sub Sig33ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles Sig33ToolStripMenuItem.Click
-        Dim Pos As Integer = -9
-        ANA_Kompo(0) = Pos
+        ANA_Kompo(0) = -9
         SELVALIO_3D_Darstellung_akt(0, Me)
     End Sub
 
     Private Sub Eps1ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles Eps1ToolStripMenuItem.Click
-        Dim Pos As Integer = -51
-        ANA_Kompo(0) = Pos
+        ANA_Kompo(0) = -51
         SELVALIO_3D_Darstellung_akt(0, Me)
     End Sub
 
     Private Sub Eps2ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles Eps2ToolStripMenuItem.Click
-        Dim Pos As Integer = -52
-        ANA_Kompo(0) = Pos
+        ANA_Kompo(0) = -52
         SELVALIO_3D_Darstellung_akt(0, Me)
     End Sub
 
     Private Sub Eps3ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles Eps3ToolStripMenuItem.Click
-        Dim Pos As Integer = -53
-        ANA_Kompo(0) = Pos
+        ANA_Kompo(0) = -53
         SELVALIO_3D_Darstellung_akt(0, Me)
     End Sub
 
     Private Sub Eps4ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles Eps4ToolStripMenuItem.Click
-        Dim Pos As Integer = -54
-        ANA_Kompo(0) = Pos
+        ANA_Kompo(0) = -54
         SELVALIO_3D_Darstellung_akt(0, Me)
     End Sub
 
     Private Sub Eps5ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles Eps5ToolStripMenuItem.Click
-        Dim Pos As Integer = -55
-        ANA_Kompo(0) = Pos
+        ANA_Kompo(0) = -55
         SELVALIO_3D_Darstellung_akt(0, Me)
     End Sub
 
     Private Sub Eps6ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles Eps6ToolStripMenuItem.Click
-        Dim Pos As Integer = -56
-        ANA_Kompo(0) = Pos
+        ANA_Kompo(0) = -56
         SELVALIO_3D_Darstellung_akt(0, Me)
     End Sub
 
     Private Sub Eps11ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles Eps11ToolStripMenuItem.Click
-        Dim Pos As Integer = -57
-        ANA_Kompo(0) = Pos
+        ANA_Kompo(0) = -57
         SELVALIO_3D_Darstellung_akt(0, Me)
     End Sub
 
     Private Sub Eps22ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles Eps22ToolStripMenuItem.Click
-        Dim Pos As Integer = -58
-        ANA_Kompo(0) = Pos
+        ANA_Kompo(0) = -58
         SELVALIO_3D_Darstellung_akt(0, Me)
     End Sub
 
     Private Sub Eps33ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles Eps33ToolStripMenuItem.Click
-        Dim Pos As Integer = -59
-        ANA_Kompo(0) = Pos
+        ANA_Kompo(0) = -59
         SELVALIO_3D_Darstellung_akt(0, Me)
     End Sub
 
