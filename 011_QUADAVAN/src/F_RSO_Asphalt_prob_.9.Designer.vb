@@ -1,4 +1,0 @@
-Partial Class F_RSO_Asphalt_prob_
-    Inherits System.Windows.Forms.Form
-
-End Class
