@@ -90,20 +90,18 @@ Public Class F_RStO_qBM_
                 ' Per row, H_ALK(row, 0, 1) holds the number of steps to sum.
                 Dim codeMax As Integer = H_ALK(ZeilNr, 0, 1)
 
-                Dim psxr As Double = 0
-                Dim fkinter As Double
-                Dim hinter As Double
+                Dim q_Summe As Double = 0
+                Dim Lastfaktor As Double
                 Dim code As Integer
 
                 For code = 1 To codeMax
                     ' Each step adds (H_ALK(.,.,1)/10)^4 weighted by H_ALK(.,.,2); e.g. a value of
                     ' 11.5 with weight 0.2 adds 1.15^4 × 0.2 ≈ 0.350.
-                    fkinter = (H_ALK(ZeilNr, code, 1) / 10) ^ 4
-                    psxr = psxr + fkinter * H_ALK(ZeilNr, code, 2)
+                    Lastfaktor = (H_ALK(ZeilNr, code, 1) / 10) ^ 4
+                    q_Summe = q_Summe + Lastfaktor * H_ALK(ZeilNr, code, 2)
                 Next
 
-                hinter = psxr
-                TextBox4.Text = hinter.ToString("n3")
+                TextBox4.Text = q_Summe.ToString("n3")
 
             End If
             '########
