@@ -1032,9 +1032,9 @@ Module QUADAVAN_Asphalt_Q_Ber
 
                 Dim temp_Index() As Integer
                 ReDim temp_Index(2)
-                Dim temp_MinPicKoord_Velnonex(2) As Integer
-                Dim temp_MaxLength_Velnonex As Double
-                Dim temp_MinLength_Velnonex As Double
+                Dim temp_MinPicKoord(2) As Integer
+                Dim temp_MaxLength As Double
+                Dim temp_MinLength As Double
                 Dim Temp_TBW As Integer
                 Dim Temp_TBH As Integer
 
@@ -1056,22 +1056,22 @@ Module QUADAVAN_Asphalt_Q_Ber
                 ' is 1500 instead of 1000. The vertical scale divides by the z of the last node,
                 ' which is the lower-right corner of the last strip.
                 If Mod_1.RDO_Q_Skala_Optionen(6) = 1 Then
-                    temp_MaxLength_Velnonex = (temp_PicBox_Size_x - 100) / 1500
-                    temp_MinLength_Velnonex = (temp_PicBox_Size_y - 250) / (-Mod_1.RDO_Q_KoordKn(Mod_1.RDO_Q_KoordKn(0, 0), 2))
-                    temp_MinPicKoord_Velnonex(1) = 20
-                    temp_MinPicKoord_Velnonex(2) = 50
+                    temp_MaxLength = (temp_PicBox_Size_x - 100) / 1500
+                    temp_MinLength = (temp_PicBox_Size_y - 250) / (-Mod_1.RDO_Q_KoordKn(Mod_1.RDO_Q_KoordKn(0, 0), 2))
+                    temp_MinPicKoord(1) = 20
+                    temp_MinPicKoord(2) = 50
                 Else
-                    temp_MaxLength_Velnonex = (temp_PicBox_Size_x - 100) / 1000
-                    temp_MinLength_Velnonex = (temp_PicBox_Size_y - 250) / (-Mod_1.RDO_Q_KoordKn(Mod_1.RDO_Q_KoordKn(0, 0), 2))
-                    temp_MinPicKoord_Velnonex(1) = 50
-                    temp_MinPicKoord_Velnonex(2) = 50
+                    temp_MaxLength = (temp_PicBox_Size_x - 100) / 1000
+                    temp_MinLength = (temp_PicBox_Size_y - 250) / (-Mod_1.RDO_Q_KoordKn(Mod_1.RDO_Q_KoordKn(0, 0), 2))
+                    temp_MinPicKoord(1) = 50
+                    temp_MinPicKoord(2) = 50
                 End If
 
                 ' The smaller scale is used in both directions, so the section keeps its
                 ' proportions. Example: 1100 × 600 px with model depth 400 gives (1100 − 100) /
                 ' 1000 = 1.0 and (600 − 250) / 400 = 0.875, so 0.875 is used.
-                If temp_MaxLength_Velnonex > temp_MinLength_Velnonex Then
-                    temp_MaxLength_Velnonex = temp_MinLength_Velnonex
+                If temp_MaxLength > temp_MinLength Then
+                    temp_MaxLength = temp_MinLength
                 End If
 
                 Dim temp_RandNr() As Integer
@@ -1093,8 +1093,8 @@ Module QUADAVAN_Asphalt_Q_Ber
                 temp_RandPkt_y_z_sc(4, 1) = Mod_1.RDO_Q_KoordKn(temp_RandNr(4), 1)
                 temp_RandPkt_y_z_sc(4, 2) = Mod_1.RDO_Q_KoordKn(temp_RandNr(4), 2)
                 ' Lage und Startwert anpassen:
-                Temp_TBW = temp_RandPkt_y_z_sc(4, 2) * temp_MaxLength_Velnonex * (-1) + 10
-                Temp_TBH = temp_RandPkt_y_z_sc(4, 1) * temp_MaxLength_Velnonex + 10
+                Temp_TBW = temp_RandPkt_y_z_sc(4, 2) * temp_MaxLength * (-1) + 10
+                Temp_TBH = temp_RandPkt_y_z_sc(4, 1) * temp_MaxLength + 10
                 Dim Bild As New Bitmap(temp_PicBox_Size_x, temp_PicBox_Size_y)
                 Dim G As Graphics = Graphics.FromImage(Bild)
 
@@ -1115,34 +1115,34 @@ Module QUADAVAN_Asphalt_Q_Ber
                 Dim temp_Versatz(3, 2) As Integer
 
                 ' Modell zeichnen:
-                Dim Bild_HModell As Bitmap = QUADAVAN_A_Q_Visualisierung_HModell(Temp_TBH, Temp_TBW, temp_MaxLength_Velnonex, Leg_Max)
+                Dim Bild_HModell As Bitmap = QUADAVAN_A_Q_Visualisierung_HModell(Temp_TBH, Temp_TBW, temp_MaxLength, Leg_Max)
                 If Mod_1.RDO_Q_Skala_Optionen(6) = 1 Then
                     ' The unflipped half starts at the centre. Before flipping, y = 0 sits 1 px
                     ' into the bitmap, and after flipping it sits at width − 2. The +3 shift puts
-                    ' that edge at temp_Index(1) + temp_MinPicKoord_Velnonex(1) + 1, the same x as
+                    ' that edge at temp_Index(1) + temp_MinPicKoord(1) + 1, the same x as
                     ' the symmetry line.
-                    G.DrawImage(Bild_HModell, temp_Index(1) + temp_MinPicKoord_Velnonex(1), temp_MinPicKoord_Velnonex(2))
+                    G.DrawImage(Bild_HModell, temp_Index(1) + temp_MinPicKoord(1), temp_MinPicKoord(2))
                     ' From here Temp_TBW is the picture y of the model's lower edge; the scale is
                     ' placed 10 px below it.
-                    Temp_TBW = Temp_TBW + temp_MinPicKoord_Velnonex(2)
+                    Temp_TBW = Temp_TBW + temp_MinPicKoord(2)
                     ' gespiegelte Hälfte zeichnen:
                     Bild_HModell.RotateFlip(RotateFlipType.RotateNoneFlipX)
-                    G.DrawImage(Bild_HModell, temp_Index(1) + temp_MinPicKoord_Velnonex(1) - Temp_TBH + 3, temp_MinPicKoord_Velnonex(2))
-                    G.DrawLine(beBrushES, temp_Index(1) + temp_MinPicKoord_Velnonex(1) + 1, temp_MinPicKoord_Velnonex(2) - 30, temp_Index(1) + temp_MinPicKoord_Velnonex(1) + 1, Temp_TBW + 10)
+                    G.DrawImage(Bild_HModell, temp_Index(1) + temp_MinPicKoord(1) - Temp_TBH + 3, temp_MinPicKoord(2))
+                    G.DrawLine(beBrushES, temp_Index(1) + temp_MinPicKoord(1) + 1, temp_MinPicKoord(2) - 30, temp_Index(1) + temp_MinPicKoord(1) + 1, Temp_TBW + 10)
                 Else
-                    G.DrawImage(Bild_HModell, temp_MinPicKoord_Velnonex(1), temp_MinPicKoord_Velnonex(2))
-                    Temp_TBW = Temp_TBW + temp_MinPicKoord_Velnonex(2)
-                    G.DrawLine(beBrushES, temp_MinPicKoord_Velnonex(1) + 1, temp_MinPicKoord_Velnonex(2) - 30, temp_MinPicKoord_Velnonex(1) + 1, Temp_TBW + 10)
+                    G.DrawImage(Bild_HModell, temp_MinPicKoord(1), temp_MinPicKoord(2))
+                    Temp_TBW = Temp_TBW + temp_MinPicKoord(2)
+                    G.DrawLine(beBrushES, temp_MinPicKoord(1) + 1, temp_MinPicKoord(2) - 30, temp_MinPicKoord(1) + 1, Temp_TBW + 10)
                 End If
 
                 ' Skala zeichnen:
                 Dim Bild_Skala As Bitmap
                 If Mod_1.RDO_Q_Skala_Optionen(6) = 1 Then
-                    Bild_Skala = QUADAVAN_Asphalt_Q_Visualisierung_Skala_darstellen(temp_MaxLength_Velnonex)
-                    G.DrawImage(Bild_Skala, temp_Index(1) + temp_MinPicKoord_Velnonex(1), Temp_TBW + 10)
+                    Bild_Skala = QUADAVAN_Asphalt_Q_Visualisierung_Skala_darstellen(temp_MaxLength)
+                    G.DrawImage(Bild_Skala, temp_Index(1) + temp_MinPicKoord(1), Temp_TBW + 10)
                 Else
-                    Bild_Skala = QUADAVAN_Asphalt_Q_Visualisierung_Skala_darstellen(temp_MaxLength_Velnonex)
-                    G.DrawImage(Bild_Skala, temp_MinPicKoord_Velnonex(1), Temp_TBW + 10)
+                    Bild_Skala = QUADAVAN_Asphalt_Q_Visualisierung_Skala_darstellen(temp_MaxLength)
+                    G.DrawImage(Bild_Skala, temp_MinPicKoord(1), Temp_TBW + 10)
                 End If
 
                 ' Legende anzeigen:
