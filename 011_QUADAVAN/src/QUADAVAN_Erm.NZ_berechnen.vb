@@ -965,7 +965,7 @@ Partial Public Class QUADAVAN_Erm
         Dim temp_Kaelte_Faktoren As Integer
         Dim temp_Kalte(5) As Double
         Dim temp_Erm_Para(2) As Double
-        Dim step_wert_TowNolv As Integer
+        Dim step_wert_ALK As Integer
         Dim temp_ALK_Faktor As Double
 
         '****** Bestimmung der Parameter *******
@@ -990,7 +990,7 @@ Partial Public Class QUADAVAN_Erm
         End If
         ' Entry (set, 0, 1) is the number of load classes, and column 1 of each class scales the
         ' loads computed for 10.
-        step_wert_TowNolv = temp_H_ALK(temp_Para_BerOpt(6), 0, 1)
+        step_wert_ALK = temp_H_ALK(temp_Para_BerOpt(6), 0, 1)
 
         If temp_Para_BerOpt(2) = 1 Then
             bezugsknoten_TOF = temp_TOF_zuord(temp_BZ, 1)
@@ -1003,7 +1003,7 @@ Partial Public Class QUADAVAN_Erm
         Belastungswert = temp_Daten_T(temp_KoordKn(temp_NP, 3), temp_BZ)
         temp_Minersumme = 0
 
-        For Schritt_i = 1 To step_wert_TowNolv Step 1
+        For Schritt_i = 1 To step_wert_ALK Step 1
 
             temp_last_sum = 0
             temp_ALK_Faktor = temp_H_ALK(temp_Para_BerOpt(6), Schritt_i, 1)
@@ -1134,7 +1134,7 @@ Partial Public Class QUADAVAN_Erm
         Dim temp_Kaelte_Faktoren As Integer
         Dim temp_Kalte(5) As Double
         Dim temp_Erm_Para(2) As Double
-        Dim step_wert_TowNolv As Integer
+        Dim step_wert_ALK As Integer
 
         '****** Bestimmung der Parameter *******
         Select Case CStr(temp_MDB_Daten_Steif(mat_aktuell, 2))
@@ -1171,7 +1171,7 @@ Partial Public Class QUADAVAN_Erm
                 temp_Erm_Para(1) = temp_MDB_Daten_Ermued(mat_aktuell, 3)
                 temp_Erm_Para(2) = temp_MDB_Daten_Ermued(mat_aktuell, 4)
             End If
-            step_wert_TowNolv = temp_H_ALK(temp_Para_BerOpt(6), 0, 1)
+            step_wert_ALK = temp_H_ALK(temp_Para_BerOpt(6), 0, 1)
 
             ' In mode 1, temp_TOF_zuord maps the step to a node and a column of the ncT table. In
             ' mode 2, the step index is the column of the RDO table.
@@ -1188,7 +1188,7 @@ Partial Public Class QUADAVAN_Erm
             Belastungswert = temp_Daten_T(temp_KoordKn(temp_NP, 3), temp_BZ)
             temp_Minersumme = 0
 
-            For Schritt_i = 1 To step_wert_TowNolv Step 1
+            For Schritt_i = 1 To step_wert_ALK Step 1
 
                 temp_last_sum = 0
                 temp_ALK_Faktor = temp_H_ALK(temp_Para_BerOpt(6), Schritt_i, 1)
@@ -1313,7 +1313,7 @@ Partial Public Class QUADAVAN_Erm
                 temp_Q_Faktor = temp_Para_RDO_RSO(5)
             End If
 
-            step_wert_TowNolv = temp_H_ALK(temp_Para_BerOpt(6), 0, 1)
+            step_wert_ALK = temp_H_ALK(temp_Para_BerOpt(6), 0, 1)
 
             If temp_Para_BerOpt(2) = 1 Then
                 bezugsknoten_TOF = temp_TOF_zuord(temp_BZ, 1)
@@ -1326,7 +1326,7 @@ Partial Public Class QUADAVAN_Erm
             Belastungswert = temp_Daten_T(temp_KoordKn(temp_NP, 3), temp_BZ)
             temp_Minersumme = 0
 
-            For Schritt_i = 1 To step_wert_TowNolv Step 1
+            For Schritt_i = 1 To step_wert_ALK Step 1
 
                 temp_Steifigkeit = temp_MDB_Daten_Steif(mat_aktuell, 3)
                 temp_ALK_Faktor = temp_H_ALK(temp_Para_BerOpt(6), Schritt_i, 1)
@@ -1385,10 +1385,10 @@ Partial Public Class QUADAVAN_Erm
                 temp_Daten_T_Jahr = temp_BZ
             End If
 
-            step_wert_TowNolv = temp_H_ALK(temp_Para_BerOpt(6), 0, 1)
+            step_wert_ALK = temp_H_ALK(temp_Para_BerOpt(6), 0, 1)
             temp_Minersumme = 0
 
-            For Schritt_i = 1 To step_wert_TowNolv Step 1
+            For Schritt_i = 1 To step_wert_ALK Step 1
 
                 temp_ALK_Faktor = temp_H_ALK(temp_Para_BerOpt(6), Schritt_i, 1)
                 ' Column 1 is doubled and then scaled by class value / 10.
