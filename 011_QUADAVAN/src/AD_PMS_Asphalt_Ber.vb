@@ -112,17 +112,17 @@ Module AD_PMS_Asphalt_Ber
         Dim F_Progress_Thread As Thread
         Dim StartDateTime, TimeNow As DateTime
         Dim progress_Text As String
-        Dim F_Progress_Pudding As New F_AD_Progress_mitText_
+        Dim F_Progress As New F_AD_Progress_mitText_
 
         StartDateTime = DateTime.Now
         TimeNow = DateTime.Now
 
-        F_Progress_Pudding.Time_Beginn.Text = DateTime.Now.ToShortTimeString
-        F_Progress_Pudding.Time_Dauer.Text = DateDiff(DateInterval.Minute, StartDateTime, TimeNow)
-        F_Progress_Pudding.ProgressBar.Value = 0
+        F_Progress.Time_Beginn.Text = DateTime.Now.ToShortTimeString
+        F_Progress.Time_Dauer.Text = DateDiff(DateInterval.Minute, StartDateTime, TimeNow)
+        F_Progress.ProgressBar.Value = 0
         PMS_Progress = 0
-        F_Progress_Pudding.Status.Text = "0"
-        F_Progress_Pudding.Show()
+        F_Progress.Status.Text = "0"
+        F_Progress.Show()
 
         progress_Text = ""
         Select Case Prog_SPN_index
@@ -131,9 +131,9 @@ Module AD_PMS_Asphalt_Ber
             Case 2
                 progress_Text = "Calculations in process!" + vbCrLf + "Count: " & PMS_EinDaten(0, 0)
         End Select
-        F_Progress_Pudding.TextBox_Status.Text = progress_Text
-        F_Progress_Pudding.TextBox_Status.ScrollToCaret()
-        F_Progress_Pudding.TextBox_Status.Refresh()
+        F_Progress.TextBox_Status.Text = progress_Text
+        F_Progress.TextBox_Status.ScrollToCaret()
+        F_Progress.TextBox_Status.Refresh()
 
         System.Windows.Forms.Application.DoEvents()
         Prog_Abort = 0
@@ -146,10 +146,10 @@ Module AD_PMS_Asphalt_Ber
         ' This polls PMS_Progress, which the worker thread writes as 0 to 100. DoEvents keeps the
         ' window responsive, so an abort request can set Prog_Abort while the loop runs.
         Do
-            F_Progress_Pudding.ProgressBar.Value = PMS_Progress
-            F_Progress_Pudding.Status.Text = Math.Round(PMS_Progress, 0)
+            F_Progress.ProgressBar.Value = PMS_Progress
+            F_Progress.Status.Text = Math.Round(PMS_Progress, 0)
             TimeNow = DateTime.Now
-            F_Progress_Pudding.Time_Dauer.Text = DateDiff(DateInterval.Minute, StartDateTime, TimeNow)
+            F_Progress.Time_Dauer.Text = DateDiff(DateInterval.Minute, StartDateTime, TimeNow)
             System.Windows.Forms.Application.DoEvents()
             If Prog_Abort = 1 Then
                 F_Progress_Thread.Abort()
@@ -180,7 +180,7 @@ Module AD_PMS_Asphalt_Ber
 
         QUADAVAN_DV.PMS_AusDaten_speichern(1, PMS_Name, PMS_AusDaten, 1)
 
-        F_Progress_Pudding.Close()
+        F_Progress.Close()
         F_PMS_Main.ProgressBar1.Value = 0
 
     End Sub
@@ -189,7 +189,7 @@ Module AD_PMS_Asphalt_Ber
         Dim F_Progress_Thread As Thread
         Dim StartDateTime, TimeNow As DateTime
         Dim progress_Text As String
-        Dim F_Progress_Pudding As New F_AD_Progress_mitText_
+        Dim F_Progress As New F_AD_Progress_mitText_
         Dim F_PMS_ParaProb As New F_PMS_ParaProb_
 
         Dim PMS_Func_control_Ausf As Integer
@@ -214,12 +214,12 @@ Module AD_PMS_Asphalt_Ber
             StartDateTime = DateTime.Now
             TimeNow = DateTime.Now
 
-            F_Progress_Pudding.Time_Beginn.Text = DateTime.Now.ToShortTimeString
-            F_Progress_Pudding.Time_Dauer.Text = DateDiff(DateInterval.Minute, StartDateTime, TimeNow)
-            F_Progress_Pudding.ProgressBar.Value = 0
+            F_Progress.Time_Beginn.Text = DateTime.Now.ToShortTimeString
+            F_Progress.Time_Dauer.Text = DateDiff(DateInterval.Minute, StartDateTime, TimeNow)
+            F_Progress.ProgressBar.Value = 0
             PMS_Progress = 0
-            F_Progress_Pudding.Status.Text = "0"
-            F_Progress_Pudding.Show()
+            F_Progress.Status.Text = "0"
+            F_Progress.Show()
 
             progress_Text = ""
             Select Case Prog_SPN_index
@@ -228,9 +228,9 @@ Module AD_PMS_Asphalt_Ber
                 Case 2
                     progress_Text = "Calculations in process!" + vbCrLf + "Count: " & PMS_EinDaten(0, 0)
             End Select
-            F_Progress_Pudding.TextBox_Status.Text = progress_Text
-            F_Progress_Pudding.TextBox_Status.ScrollToCaret()
-            F_Progress_Pudding.TextBox_Status.Refresh()
+            F_Progress.TextBox_Status.Text = progress_Text
+            F_Progress.TextBox_Status.ScrollToCaret()
+            F_Progress.TextBox_Status.Refresh()
 
             System.Windows.Forms.Application.DoEvents()
             Prog_Abort = 0
@@ -239,10 +239,10 @@ Module AD_PMS_Asphalt_Ber
             F_Progress_Thread.IsBackground = True
             F_Progress_Thread.Start()
             Do
-                F_Progress_Pudding.ProgressBar.Value = PMS_Progress
-                F_Progress_Pudding.Status.Text = Math.Round(PMS_Progress, 0)
+                F_Progress.ProgressBar.Value = PMS_Progress
+                F_Progress.Status.Text = Math.Round(PMS_Progress, 0)
                 TimeNow = DateTime.Now
-                F_Progress_Pudding.Time_Dauer.Text = DateDiff(DateInterval.Minute, StartDateTime, TimeNow)
+                F_Progress.Time_Dauer.Text = DateDiff(DateInterval.Minute, StartDateTime, TimeNow)
                 System.Windows.Forms.Application.DoEvents()
                 If Prog_Abort = 1 Then
                     F_Progress_Thread.Abort()
@@ -271,7 +271,7 @@ Module AD_PMS_Asphalt_Ber
             QUADAVAN_DV.PMS_AusDaten_speichern(1, PMS_Name, PMS_AusDaten, 2)
         End If
 
-        F_Progress_Pudding.Close()
+        F_Progress.Close()
         F_PMS_Main.ProgressBar1.Value = 0
     End Sub
 
@@ -279,17 +279,17 @@ Module AD_PMS_Asphalt_Ber
         Dim F_Progress_Thread As Thread
         Dim StartDateTime, TimeNow As DateTime
         Dim progress_Text As String
-        Dim F_Progress_Pudding As New F_AD_Progress_mitText_
+        Dim F_Progress As New F_AD_Progress_mitText_
 
         StartDateTime = DateTime.Now
         TimeNow = DateTime.Now
 
-        F_Progress_Pudding.Time_Beginn.Text = DateTime.Now.ToShortTimeString
-        F_Progress_Pudding.Time_Dauer.Text = DateDiff(DateInterval.Minute, StartDateTime, TimeNow)
-        F_Progress_Pudding.ProgressBar.Value = 0
+        F_Progress.Time_Beginn.Text = DateTime.Now.ToShortTimeString
+        F_Progress.Time_Dauer.Text = DateDiff(DateInterval.Minute, StartDateTime, TimeNow)
+        F_Progress.ProgressBar.Value = 0
         PMS_Progress = 0
-        F_Progress_Pudding.Status.Text = "0"
-        F_Progress_Pudding.Show()
+        F_Progress.Status.Text = "0"
+        F_Progress.Show()
 
         progress_Text = ""
         Select Case Prog_SPN_index
@@ -298,9 +298,9 @@ Module AD_PMS_Asphalt_Ber
             Case 2
                 progress_Text = "Calculations in process!" + vbCrLf + "Count: " & PMS_EinDaten(0, 0)
         End Select
-        F_Progress_Pudding.TextBox_Status.Text = progress_Text
-        F_Progress_Pudding.TextBox_Status.ScrollToCaret()
-        F_Progress_Pudding.TextBox_Status.Refresh()
+        F_Progress.TextBox_Status.Text = progress_Text
+        F_Progress.TextBox_Status.ScrollToCaret()
+        F_Progress.TextBox_Status.Refresh()
 
         System.Windows.Forms.Application.DoEvents()
         Prog_Abort = 0
@@ -309,10 +309,10 @@ Module AD_PMS_Asphalt_Ber
         F_Progress_Thread.IsBackground = True
         F_Progress_Thread.Start()
         Do
-            F_Progress_Pudding.ProgressBar.Value = PMS_Progress
-            F_Progress_Pudding.Status.Text = Math.Round(PMS_Progress, 0)
+            F_Progress.ProgressBar.Value = PMS_Progress
+            F_Progress.Status.Text = Math.Round(PMS_Progress, 0)
             TimeNow = DateTime.Now
-            F_Progress_Pudding.Time_Dauer.Text = DateDiff(DateInterval.Minute, StartDateTime, TimeNow)
+            F_Progress.Time_Dauer.Text = DateDiff(DateInterval.Minute, StartDateTime, TimeNow)
             System.Windows.Forms.Application.DoEvents()
             If Prog_Abort = 1 Then
                 F_Progress_Thread.Abort()
@@ -334,7 +334,7 @@ Module AD_PMS_Asphalt_Ber
 
         QUADAVAN_DV.PMS_AusDaten_RDO_Q_speichern(1, PMS_Name, PMS_AusDaten, 1)
 
-        F_Progress_Pudding.Close()
+        F_Progress.Close()
         F_PMS_Main.ProgressBar1.Value = 0
 
     End Sub
