@@ -289,7 +289,7 @@ Fehlerbehandlung:
         Dim RSO_IB_Modell As Double
         Dim RSO_Modell_Jahr_AP As Double() = New Double(2) {}
         Dim TOF_Aktiv As Double, Temp As Double
-        Dim Mat_Nr_TOF_Aktiv As Integer, Mat_Nr As Integer, RiskLag_ncT As Double
+        Dim Mat_Nr_TOF_Aktiv As Integer, Mat_Nr As Integer, T_Oberflaeche As Double
         Dim RDO09_aktiv As Double, RDO09_dE As Double
         Dim Temp_ncT_Aktiv As Double
         Dim ErmParaRDO As Double() = New Double(6) {}
@@ -308,7 +308,7 @@ Fehlerbehandlung:
             If temp_Prog_Para_BerOpt(2) = 1 Then
                 'Bei ncT --> Temperatur ist bekannt
                 TOF_Aktiv = temp_Prog_ID(Temp, 2)
-                RiskLag_ncT = temp_Prog_ID(Temp, 3)
+                T_Oberflaeche = temp_Prog_ID(Temp, 3)
 
                 If temp_Prog_Para_BerOpt(13) = 1 Then
                     'Wenn O-Diagnose/Prüfung einrechnen
@@ -325,7 +325,7 @@ Fehlerbehandlung:
             If temp_Prog_Para_BerOpt(2) = 2 Then
                 'Bei RDO --> Temperatur ist unbekannt
                 RDO09_aktiv = temp_Prog_ID(Temp, 2)
-                RiskLag_ncT = temp_Prog_ID(Temp, 3)
+                T_Oberflaeche = temp_Prog_ID(Temp, 3)
             End If
 
             Mat_Nr = temp_Prog_ID(Temp, 1)
@@ -346,9 +346,9 @@ Fehlerbehandlung:
                 ' becomes 40, which is limited to 35.
                 SDicke = SDicke / 10
                 If SDicke > 35 Then
-                    Temp_ncT_Aktiv = Func_T_ncT(TOF_Aktiv, RiskLag_ncT, 35, temp_Para_ncT_TG)
+                    Temp_ncT_Aktiv = Func_T_ncT(TOF_Aktiv, T_Oberflaeche, 35, temp_Para_ncT_TG)
                 Else
-                    Temp_ncT_Aktiv = Func_T_ncT(TOF_Aktiv, RiskLag_ncT, SDicke, temp_Para_ncT_TG)
+                    Temp_ncT_Aktiv = Func_T_ncT(TOF_Aktiv, T_Oberflaeche, SDicke, temp_Para_ncT_TG)
                 End If
                 ' The lower limit of -20 matches the reference temperature used for MBA.
                 If Temp_ncT_Aktiv < -20 Then
@@ -357,7 +357,7 @@ Fehlerbehandlung:
             End If
             If temp_Prog_Para_BerOpt(2) = 2 Then
                 ' In RDO mode the depth is passed without the division by 10.
-                Temp_ncT_Aktiv = Func_T_RDO(temp_Para_RDO09_TG(RDO09_aktiv), RiskLag_ncT, SDicke)
+                Temp_ncT_Aktiv = Func_T_RDO(temp_Para_RDO09_TG(RDO09_aktiv), T_Oberflaeche, SDicke)
             End If
             G_RDO_Aktiv = temp_Prog_Daten_Ber(temp_ID_KAufbau, Temp, 1)
             ' A non-positive G_RDO gives zero damage. This also keeps Log10 below away from
@@ -441,8 +441,8 @@ Fehlerbehandlung:
                     'Berechnung Punkt2 Norm.WK
                     RDO09_dE = 1
                     ' Row 0 of the ncT table holds the lag values as headers. The column is
-                    ' found by exact equality with RiskLag_ncT.
-                    While RiskLag_ncT <> temp_H_T_ncT(temp_Prog_Para_BerOpt(4), 0, RDO09_dE)
+                    ' found by exact equality with T_Oberflaeche.
+                    While T_Oberflaeche <> temp_H_T_ncT(temp_Prog_Para_BerOpt(4), 0, RDO09_dE)
                         RDO09_dE += 1
                     End While
                     ' Frequency-weighted load count of this class: Norm_IB times the load
