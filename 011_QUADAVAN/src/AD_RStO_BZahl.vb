@@ -452,7 +452,7 @@ Public Class AD_RStO_BZahl
             'DTV-Überlagerung
             temp_AUE_Zahl_pG = 0d
             temp_AUE_Zahl_Ges = 0d
-            ' The loop now runs over the number of table periods, but the array was sized from
+            ' The loop runs over the number of table periods, but the array was sized from
             ' Prog_Para_RDO_RSO(6). The table must not hold more periods than that, or the row
             ' index runs past the upper bound.
             P_Zeit = AD_0.Mod_1.Prog_DTV_variabel(0, 0)                   'Anzahl von DTV-Zeiträumen innerhalb Zeitintervall

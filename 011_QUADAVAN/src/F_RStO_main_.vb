@@ -162,7 +162,7 @@ Partial Public Class F_RStO_main_
     Private Sub F_RStO_main__Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' The name is cleared before AD_RStO_GUI_einrichten runs, so setup never sees a name left
-        ' over from an earlier session.
+        ' over from an earlier use of the window.
         RStO_Name = ""
         AD_RStO_GUI_einrichten()
 
