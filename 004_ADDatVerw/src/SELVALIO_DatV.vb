@@ -44,11 +44,11 @@ Public Class SELVALIO_DatV
             Dim diInfo() As System.IO.FileInfo
             ' im aktuellen Verzeichnis nach ANA Dateien finden
             diInfo = temp_dat.GetFiles("*.ANA")
-            For Each fraskus In diInfo
+            For Each finfo In diInfo
                 'Suchen nach *.ANA Dateien mit Strukturanalyse im aktuellen Verzeichnis
-                temp_Len = Len(fraskus.Name)
+                temp_Len = Len(finfo.Name)
                 ' Drops the four-character extension, e.g. "Test.ANA" (length 8) gives "Test".
-                temp_Bez = Mid(fraskus.Name, 1, temp_Len - 4)
+                temp_Bez = Mid(finfo.Name, 1, temp_Len - 4)
                 temp_Datei = temp_SpA + "\" + temp_Bez + ".ANA"
 
                 'Datei einlesen und Berechnungsart ermitteln
