@@ -209,8 +209,8 @@ Public Class F_MDB_Material_Para_Stuetzstellen_
     End Sub
 
     Private Sub Para_E_T_bestimmen()
-        Dim Mat_Radau_a(1) As Double
-        Dim Mat_Radau_f(1) As Double
+        Dim Mat_Stuetz_a(1) As Double
+        Dim Mat_Stuetz_f(1) As Double
         Dim Mat_f_Poly(1) As Double
         Dim Anz_P As Integer
         Dim a(6) As Double
@@ -224,22 +224,22 @@ Public Class F_MDB_Material_Para_Stuetzstellen_
 
         ' One spare slot beyond Anz_P holds the extra point at 42.5 °C. Index 0 is not a support
         ' point and is used as scratch when plotting.
-        ReDim Mat_Radau_f(Anz_P + 1)
-        ReDim Mat_Radau_a(Anz_P + 1)
+        ReDim Mat_Stuetz_f(Anz_P + 1)
+        ReDim Mat_Stuetz_a(Anz_P + 1)
         ReDim Mat_f_Poly(Anz_P + 1)
 
         For i1 As Integer = 1 To Anz_P
             ' An empty cell converts to 0 and passes the check below.
             Try
-                Mat_Radau_f(i1) = CDbl(Me.DataGridView1.Rows.Item(1).Cells(i1).Value)
+                Mat_Stuetz_f(i1) = CDbl(Me.DataGridView1.Rows.Item(1).Cells(i1).Value)
             Catch ex As InvalidCastException
                 MessageBox.Show("Fehler in Eingabedaten!")
                 Exit Sub
             End Try
-            Mat_Radau_a(i1) = CDbl(Me.DataGridView1.Rows.Item(0).Cells(i1).Value)
+            Mat_Stuetz_a(i1) = CDbl(Me.DataGridView1.Rows.Item(0).Cells(i1).Value)
             ' A negative value stops before any fit. The chart stays cleared and DataGrid_Para
             ' keeps its earlier values.
-            If Mat_Radau_f(i1) < 0 Then
+            If Mat_Stuetz_f(i1) < 0 Then
                 MessageBox.Show("Fehler in Eingabedaten!")
                 Exit Sub
             End If
@@ -251,13 +251,13 @@ Public Class F_MDB_Material_Para_Stuetzstellen_
         Do
             ' Degree 5 gives six coefficients, a(1) to a(6). These match the rows a₁ to a₆ built
             ' in Load.
-            Reg_Poly(Anz_P, 5, Mat_Radau_a, Mat_Radau_f, a)
+            Reg_Poly(Anz_P, 5, Mat_Stuetz_a, Mat_Stuetz_f, a)
             For i2 As Integer = 1 To Anz_P
-                Mat_f_Poly(i2) = func_poly(5, Mat_Radau_a(i2), a)
+                Mat_f_Poly(i2) = func_poly(5, Mat_Stuetz_a(i2), a)
             Next i2
 
             ' On the second pass Anz_P includes the added point, so R² covers it too.
-            R_Quad_Wert = R_quad(Mat_Radau_f, Mat_f_Poly, Anz_P)
+            R_Quad_Wert = R_quad(Mat_Stuetz_f, Mat_f_Poly, Anz_P)
             For i1 As Integer = 1 To 6
                 ' The grid shows values rounded to 8 decimal places, and R² is rounded to 3.
                 Me.DataGrid_Para.Rows.Item(i1 - 1).Cells(1).Value = System.Math.Round(a(i1), 8)
@@ -275,10 +275,10 @@ Public Class F_MDB_Material_Para_Stuetzstellen_
                     Anz_P += 1
                     ' 42.5 is the midpoint of the 35 and 50 °C columns. Its value is the mean of
                     ' the values entered there, e.g. 200 and 100 give (42.5, 150).
-                    Mat_Radau_a(Anz_P) = 42.5
+                    Mat_Stuetz_a(Anz_P) = 42.5
                     ' Indices 7 and 8 are the 35 and 50 °C columns of the E layout built in Load,
                     ' so this line must follow any change to those columns.
-                    Mat_Radau_f(Anz_P) = (Mat_Radau_f(7) + Mat_Radau_f(8)) / 2
+                    Mat_Stuetz_f(Anz_P) = (Mat_Stuetz_f(7) + Mat_Stuetz_f(8)) / 2
                     ab = 2
                     Exit Do
                 End If
@@ -297,7 +297,7 @@ Public Class F_MDB_Material_Para_Stuetzstellen_
         Me.Chart1.Series.Item(0).Name = "Stützstellen"
         ' When the refit ran, this also plots the added 42.5 °C point.
         For i1 As Integer = 1 To Anz_P
-            Me.Chart1.Series.Item(0).Points.AddXY(Mat_Radau_a(i1), Mat_Radau_f(i1))
+            Me.Chart1.Series.Item(0).Points.AddXY(Mat_Stuetz_a(i1), Mat_Stuetz_f(i1))
         Next i1
         'FUNKTION
         Me.Chart1.Series.Add(1)
@@ -314,8 +314,8 @@ Public Class F_MDB_Material_Para_Stuetzstellen_
     End Sub
 
     Private Sub Para_Kaelte_bestimmen()
-        Dim Mat_Radau_a(1) As Double
-        Dim Mat_Radau_f(1) As Double
+        Dim Mat_Stuetz_a(1) As Double
+        Dim Mat_Stuetz_f(1) As Double
         Dim Mat_f_Poly(1) As Double
         Dim Anz_P As Integer
         Dim a(5) As Double
@@ -326,19 +326,19 @@ Public Class F_MDB_Material_Para_Stuetzstellen_
         ' point.
         Anz_P = Me.DataGridView1.ColumnCount - 1
 
-        ReDim Mat_Radau_f(Anz_P)
-        ReDim Mat_Radau_a(Anz_P)
+        ReDim Mat_Stuetz_f(Anz_P)
+        ReDim Mat_Stuetz_a(Anz_P)
         ReDim Mat_f_Poly(Anz_P)
 
         For i1 As Integer = 1 To Anz_P
             Try
-                Mat_Radau_f(i1) = CDbl(Me.DataGridView1.Rows.Item(1).Cells(i1).Value)
+                Mat_Stuetz_f(i1) = CDbl(Me.DataGridView1.Rows.Item(1).Cells(i1).Value)
             Catch ex As InvalidCastException
                 MessageBox.Show("Fehler in Eingabedaten!")
                 Exit Sub
             End Try
-            Mat_Radau_a(i1) = CDbl(Me.DataGridView1.Rows.Item(0).Cells(i1).Value)
-            If Mat_Radau_f(i1) < 0 Then
+            Mat_Stuetz_a(i1) = CDbl(Me.DataGridView1.Rows.Item(0).Cells(i1).Value)
+            If Mat_Stuetz_f(i1) < 0 Then
                 MessageBox.Show("Fehler in Eingabedaten!")
                 Exit Sub
             End If
@@ -346,13 +346,13 @@ Public Class F_MDB_Material_Para_Stuetzstellen_
 
         ' Degree 4 gives five coefficients, a(1) to a(5), shown as b₁ to b₅. There is no
         ' positivity check and no refit here.
-        Reg_Poly(Anz_P, 4, Mat_Radau_a, Mat_Radau_f, a)
+        Reg_Poly(Anz_P, 4, Mat_Stuetz_a, Mat_Stuetz_f, a)
         For i2 As Integer = 1 To Anz_P
-            Mat_f_Poly(i2) = func_poly(4, Mat_Radau_a(i2), a)
+            Mat_f_Poly(i2) = func_poly(4, Mat_Stuetz_a(i2), a)
         Next i2
 
         Dim R_Quad_Wert As Double
-        R_Quad_Wert = R_quad(Mat_Radau_f, Mat_f_Poly, Anz_P)
+        R_Quad_Wert = R_quad(Mat_Stuetz_f, Mat_f_Poly, Anz_P)
         For i1 As Integer = 1 To 5
             Me.DataGrid_Para.Rows.Item(i1 - 1).Cells(1).Value = System.Math.Round(a(i1), 8)
         Next i1
@@ -367,7 +367,7 @@ Public Class F_MDB_Material_Para_Stuetzstellen_
         Me.Chart1.Series.Item(0).BorderWidth = 1
         Me.Chart1.Series.Item(0).Name = "Stützstellen"
         For i1 As Integer = 1 To Anz_P
-            Me.Chart1.Series.Item(0).Points.AddXY(Mat_Radau_a(i1), Mat_Radau_f(i1))
+            Me.Chart1.Series.Item(0).Points.AddXY(Mat_Stuetz_a(i1), Mat_Stuetz_f(i1))
         Next i1
         'FUNKTION
         Me.Chart1.Series.Add(1)
