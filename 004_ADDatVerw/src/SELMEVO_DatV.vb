@@ -202,7 +202,7 @@ Fehler:
 
         Dim temp_lng As Long
         Dim temp_ZeilenNr, temp_SpaltenNr As Integer
-        Dim temp_n_Daten_in_ger_DatenStr, temp_n_Daten_in_hor_DatenStr As Integer
+        Dim temp_n_Daten_in_ver_DatenStr, temp_n_Daten_in_hor_DatenStr As Integer
         Dim temp_in_txt_Zeile As String
         Dim temp_Trenn_ZeigNr, temp_Trenn_ZeigNr_2 As Integer
         Dim temp_in_txt(1) As String
@@ -221,10 +221,10 @@ Fehler:
 
         ' Bestimme die Anzahl der Spalten und Zeilen der Datei
         temp_n_Daten_in_hor_DatenStr = CInt(Str2Val(Mid(temp_in_txt(2), 17, 3)))
-        temp_n_Daten_in_ger_DatenStr = CInt(Str2Val(Mid(temp_in_txt(3), 16, 3))) 'Anzahl der Zeilen
+        temp_n_Daten_in_ver_DatenStr = CInt(Str2Val(Mid(temp_in_txt(3), 16, 3))) 'Anzahl der Zeilen
 
         ' redemtsionieren der Ergebnismatrizes
-        ReDim temp_VA_AWG_ZF_Erg(temp_n_Daten_in_ger_DatenStr + 2, temp_n_Daten_in_hor_DatenStr)
+        ReDim temp_VA_AWG_ZF_Erg(temp_n_Daten_in_ver_DatenStr + 2, temp_n_Daten_in_hor_DatenStr)
 
         ' einlesen des Zeilenkopf
         temp_ZeilenNr = 4
@@ -272,7 +272,7 @@ Fehler:
         temp_ZeilenNr = temp_ZeilenNr + 1
 
         ' einlesen der Werte
-        For temp_SpaltenNr = 1 To temp_n_Daten_in_ger_DatenStr
+        For temp_SpaltenNr = 1 To temp_n_Daten_in_ver_DatenStr
             temp_in_txt_Zeile = ""
             temp_ZeilenNr = temp_ZeilenNr + 1
             temp_Trenn_ZeigNr = 1
@@ -304,7 +304,7 @@ Fehler:
 
         Next temp_SpaltenNr
         ' Achtung der Kopf muss im Ergebnismatrix aufgefüllt werden z.B ID-Nr == Spaltenanzahl 
-        temp_VA_AWG_ZF_Erg(0, 1) = temp_n_Daten_in_ger_DatenStr
+        temp_VA_AWG_ZF_Erg(0, 1) = temp_n_Daten_in_ver_DatenStr
         temp_VA_AWG_ZF_Erg(0, 2) = temp_n_Daten_in_hor_DatenStr
 
         Exit Sub
