@@ -15,7 +15,7 @@ Partial Public Class QUADAVAN_DV
         Dim STR_F_DSK_SDicke(1) As String
 
         Dim DSK_i_Klasse As Integer         ' Laufvariable Klasse
-        Dim DSK_j_Substrucht As Object      ' Laufvariable Subschicht
+        Dim DSK_j_Subschicht As Object      ' Laufvariable Subschicht
         Dim DSK_k_Antw As Integer           ' Laufvariable Spalte
 
         Dim DSK_Zeile As Integer
@@ -67,21 +67,21 @@ Partial Public Class QUADAVAN_DV
 
             ' With a sub-layer count of 0 the loop is skipped and the class shows only its
             ' headings and closing rule.
-            For DSK_j_Substrucht = 1 To temp_Prob_Gen_Aufbau(DSK_i_Klasse, 0, 1)
+            For DSK_j_Subschicht = 1 To temp_Prob_Gen_Aufbau(DSK_i_Klasse, 0, 1)
 
                 DSK_Zeile = DSK_Zeile + 1
                 ' Columns 1 to 7 of the sub-layer entry, tab separated, line up with the seven
                 ' column titles above.
-                DSK_Strin = CStr(temp_Prob_Gen_Aufbau(DSK_i_Klasse, DSK_j_Substrucht, 1))
+                DSK_Strin = CStr(temp_Prob_Gen_Aufbau(DSK_i_Klasse, DSK_j_Subschicht, 1))
                 For DSK_k_Antw = 2 To 6
                     ' + joins only the two strings here, since it binds tighter than &, and the
                     ' Object cell is appended by &.
-                    DSK_Strin = DSK_Strin + vbTab & temp_Prob_Gen_Aufbau(DSK_i_Klasse, DSK_j_Substrucht, DSK_k_Antw)
+                    DSK_Strin = DSK_Strin + vbTab & temp_Prob_Gen_Aufbau(DSK_i_Klasse, DSK_j_Subschicht, DSK_k_Antw)
                 Next DSK_k_Antw
-                DSK_Strin = DSK_Strin + vbTab & temp_Prob_Gen_Aufbau(DSK_i_Klasse, DSK_j_Substrucht, 7) & vbCrLf
+                DSK_Strin = DSK_Strin + vbTab & temp_Prob_Gen_Aufbau(DSK_i_Klasse, DSK_j_Subschicht, 7) & vbCrLf
                 STR_F_DSK_SDicke(DSK_Zeile) = DSK_Strin
 
-            Next DSK_j_Substrucht
+            Next DSK_j_Subschicht
 
             DSK_Zeile = DSK_Zeile + 1
             STR_F_DSK_SDicke(DSK_Zeile) = "-----------------------------------------------------------------------------------------------------------------" + vbCrLf
@@ -121,7 +121,7 @@ Partial Public Class QUADAVAN_DV
         Dim STR_Datei_Name_Objekt_Klasse As String
         Dim STR_F_DSK_ZW_Wert(1) As String
 
-        Dim DSK_i_Schicht_Materialuppcode As Integer
+        Dim DSK_i_Schicht As Integer
         Dim DSK_j_Materialtyp As Object
         Dim DSK_k_weibull As Integer
 
@@ -143,16 +143,16 @@ Partial Public Class QUADAVAN_DV
         DSK_Zeile = 5
         ' temp_Prog_Aufbau(0, 0) is the layer count, and columns 2 and 3 of each layer hold the
         ' designation and identifier.
-        For DSK_i_Schicht_Materialuppcode = 1 To temp_Prog_Aufbau(0, 0)
+        For DSK_i_Schicht = 1 To temp_Prog_Aufbau(0, 0)
 
             DSK_Zeile = DSK_Zeile + 1
-            STR_F_DSK_ZW_Wert(DSK_Zeile) = "Schicht-Nr. " & CStr(DSK_i_Schicht_Materialuppcode) + vbCrLf      'Index
+            STR_F_DSK_ZW_Wert(DSK_Zeile) = "Schicht-Nr. " & CStr(DSK_i_Schicht) + vbCrLf      'Index
 
             DSK_Zeile = DSK_Zeile + 1
-            STR_F_DSK_ZW_Wert(DSK_Zeile) = ("Materialbezeichung: " & temp_Prog_Aufbau(DSK_i_Schicht_Materialuppcode, 2)) & vbCrLf
+            STR_F_DSK_ZW_Wert(DSK_Zeile) = ("Materialbezeichung: " & temp_Prog_Aufbau(DSK_i_Schicht, 2)) & vbCrLf
 
             DSK_Zeile = DSK_Zeile + 1
-            STR_F_DSK_ZW_Wert(DSK_Zeile) = ("Materialkennung: " & temp_Prog_Aufbau(DSK_i_Schicht_Materialuppcode, 3)) & vbCrLf
+            STR_F_DSK_ZW_Wert(DSK_Zeile) = ("Materialkennung: " & temp_Prog_Aufbau(DSK_i_Schicht, 3)) & vbCrLf
 
             DSK_Zeile = DSK_Zeile + 1
             STR_F_DSK_ZW_Wert(DSK_Zeile) = "-----------------------------------------------------------------------------------------------------------------" + vbCrLf
@@ -165,11 +165,11 @@ Partial Public Class QUADAVAN_DV
 
             ' Fields 1 to 5 of row 0 match the five column titles. Field 2 is the class count n,
             ' which bounds every loop below.
-            DSK_Strin = CStr(temp_Prob_Gen_Mat_MasterE(DSK_i_Schicht_Materialuppcode, 0, 1))
+            DSK_Strin = CStr(temp_Prob_Gen_Mat_MasterE(DSK_i_Schicht, 0, 1))
             For DSK_k_weibull = 2 To 4
-                DSK_Strin = DSK_Strin + vbTab & temp_Prob_Gen_Mat_MasterE(DSK_i_Schicht_Materialuppcode, 0, DSK_k_weibull)
+                DSK_Strin = DSK_Strin + vbTab & temp_Prob_Gen_Mat_MasterE(DSK_i_Schicht, 0, DSK_k_weibull)
             Next DSK_k_weibull
-            DSK_Strin = DSK_Strin + vbTab & temp_Prob_Gen_Mat_MasterE(DSK_i_Schicht_Materialuppcode, 0, 5) & vbCrLf
+            DSK_Strin = DSK_Strin + vbTab & temp_Prob_Gen_Mat_MasterE(DSK_i_Schicht, 0, 5) & vbCrLf
             DSK_Zeile = DSK_Zeile + 1
             STR_F_DSK_ZW_Wert(DSK_Zeile) = DSK_Strin
 
@@ -182,19 +182,19 @@ Partial Public Class QUADAVAN_DV
             ' The index row is 1..n, built as a fixed first column, a loop over 2..n-1 and a fixed
             ' last column. With n = 1 the loop is empty and both ends read 1.
             DSK_Strin = CStr(1)
-            For DSK_j_Materialtyp = 2 To temp_Prob_Gen_Mat_MasterE(DSK_i_Schicht_Materialuppcode, 0, 2) - 1
+            For DSK_j_Materialtyp = 2 To temp_Prob_Gen_Mat_MasterE(DSK_i_Schicht, 0, 2) - 1
                 DSK_Strin = DSK_Strin + vbTab & DSK_j_Materialtyp
             Next DSK_j_Materialtyp
-            DSK_Strin = DSK_Strin + vbTab & temp_Prob_Gen_Mat_MasterE(DSK_i_Schicht_Materialuppcode, 0, 2) & vbCrLf
+            DSK_Strin = DSK_Strin + vbTab & temp_Prob_Gen_Mat_MasterE(DSK_i_Schicht, 0, 2) & vbCrLf
             DSK_Zeile = DSK_Zeile + 1
             STR_F_DSK_ZW_Wert(DSK_Zeile) = DSK_Strin
 
             ' Probabilities are stored 1-based in row 1, at columns 1..n.
-            DSK_Strin = CStr(temp_Prob_Gen_Mat_MasterE(DSK_i_Schicht_Materialuppcode, 1, 1))
-            For DSK_j_Materialtyp = 2 To temp_Prob_Gen_Mat_MasterE(DSK_i_Schicht_Materialuppcode, 0, 2) - 1
-                DSK_Strin = DSK_Strin + vbTab & temp_Prob_Gen_Mat_MasterE(DSK_i_Schicht_Materialuppcode, 1, DSK_j_Materialtyp)
+            DSK_Strin = CStr(temp_Prob_Gen_Mat_MasterE(DSK_i_Schicht, 1, 1))
+            For DSK_j_Materialtyp = 2 To temp_Prob_Gen_Mat_MasterE(DSK_i_Schicht, 0, 2) - 1
+                DSK_Strin = DSK_Strin + vbTab & temp_Prob_Gen_Mat_MasterE(DSK_i_Schicht, 1, DSK_j_Materialtyp)
             Next DSK_j_Materialtyp
-            DSK_Strin = DSK_Strin + vbTab & temp_Prob_Gen_Mat_MasterE(DSK_i_Schicht_Materialuppcode, 1, temp_Prob_Gen_Mat_MasterE(DSK_i_Schicht_Materialuppcode, 0, 2)) & vbCrLf
+            DSK_Strin = DSK_Strin + vbTab & temp_Prob_Gen_Mat_MasterE(DSK_i_Schicht, 1, temp_Prob_Gen_Mat_MasterE(DSK_i_Schicht, 0, 2)) & vbCrLf
             DSK_Zeile = DSK_Zeile + 1
             STR_F_DSK_ZW_Wert(DSK_Zeile) = DSK_Strin
 
@@ -207,26 +207,26 @@ Partial Public Class QUADAVAN_DV
             ' Quantiles have one more entry than probabilities, so this index row runs 0..n, e.g.
             ' n = 5 gives six columns 0 to 5.
             DSK_Strin = CStr(0)
-            For DSK_j_Materialtyp = 1 To temp_Prob_Gen_Mat_MasterE(DSK_i_Schicht_Materialuppcode, 0, 2) - 1
+            For DSK_j_Materialtyp = 1 To temp_Prob_Gen_Mat_MasterE(DSK_i_Schicht, 0, 2) - 1
                 DSK_Strin = DSK_Strin + vbTab & DSK_j_Materialtyp
             Next DSK_j_Materialtyp
-            DSK_Strin = DSK_Strin + vbTab & temp_Prob_Gen_Mat_MasterE(DSK_i_Schicht_Materialuppcode, 0, 2) & vbCrLf
+            DSK_Strin = DSK_Strin + vbTab & temp_Prob_Gen_Mat_MasterE(DSK_i_Schicht, 0, 2) & vbCrLf
             DSK_Zeile = DSK_Zeile + 1
             STR_F_DSK_ZW_Wert(DSK_Zeile) = DSK_Strin
 
             ' Quantiles are stored 0-based in row 2, at columns 0..n.
-            DSK_Strin = CStr(temp_Prob_Gen_Mat_MasterE(DSK_i_Schicht_Materialuppcode, 2, 0))
-            For DSK_j_Materialtyp = 1 To temp_Prob_Gen_Mat_MasterE(DSK_i_Schicht_Materialuppcode, 0, 2) - 1
-                DSK_Strin = DSK_Strin + vbTab & temp_Prob_Gen_Mat_MasterE(DSK_i_Schicht_Materialuppcode, 2, DSK_j_Materialtyp)
+            DSK_Strin = CStr(temp_Prob_Gen_Mat_MasterE(DSK_i_Schicht, 2, 0))
+            For DSK_j_Materialtyp = 1 To temp_Prob_Gen_Mat_MasterE(DSK_i_Schicht, 0, 2) - 1
+                DSK_Strin = DSK_Strin + vbTab & temp_Prob_Gen_Mat_MasterE(DSK_i_Schicht, 2, DSK_j_Materialtyp)
             Next DSK_j_Materialtyp
-            DSK_Strin = DSK_Strin + vbTab & temp_Prob_Gen_Mat_MasterE(DSK_i_Schicht_Materialuppcode, 2, temp_Prob_Gen_Mat_MasterE(DSK_i_Schicht_Materialuppcode, 0, 2)) & vbCrLf
+            DSK_Strin = DSK_Strin + vbTab & temp_Prob_Gen_Mat_MasterE(DSK_i_Schicht, 2, temp_Prob_Gen_Mat_MasterE(DSK_i_Schicht, 0, 2)) & vbCrLf
             DSK_Zeile = DSK_Zeile + 1
             STR_F_DSK_ZW_Wert(DSK_Zeile) = DSK_Strin
 
             DSK_Zeile = DSK_Zeile + 1
             STR_F_DSK_ZW_Wert(DSK_Zeile) = "-----------------------------------------------------------------------------------------------------------------" + vbCrLf
 
-        Next DSK_i_Schicht_Materialuppcode
+        Next DSK_i_Schicht
 
         ' Same path rule as the structure report: the project path needs a trailing separator, and
         ' the target folder must exist.
@@ -235,9 +235,9 @@ Partial Public Class QUADAVAN_DV
         FileOpen(STR_Datei_Objekt_Index, STR_Datei_Name_Objekt_Klasse, OpenMode.Output)
         STR_Datei_DSK_Ze_max = DSK_Zeile
 
-        For DSK_i_Schicht_Materialuppcode = 1 To STR_Datei_DSK_Ze_max
-            Print(STR_Datei_Objekt_Index, STR_F_DSK_ZW_Wert(DSK_i_Schicht_Materialuppcode))     'Angabe welcher Datei eine Zeile übergeben werden soll
-        Next DSK_i_Schicht_Materialuppcode
+        For DSK_i_Schicht = 1 To STR_Datei_DSK_Ze_max
+            Print(STR_Datei_Objekt_Index, STR_F_DSK_ZW_Wert(DSK_i_Schicht))     'Angabe welcher Datei eine Zeile übergeben werden soll
+        Next DSK_i_Schicht
 
         FileClose(STR_Datei_Objekt_Index)
 
@@ -256,7 +256,7 @@ Partial Public Class QUADAVAN_DV
         Dim STR_Datei_Name_Objekt_Klasse As String
         Dim STR_F_DSK_ZW_Wert(1) As String
 
-        Dim DSK_i_Schicht_Materialuppcode As Integer
+        Dim DSK_i_Schicht As Integer
         Dim DSK_j_Materialtyp As Object
         Dim DSK_k_weibull As Integer
 
@@ -274,16 +274,16 @@ Partial Public Class QUADAVAN_DV
         STR_F_DSK_ZW_Wert(5) = "-----------------------------------------------------------------------------------------------------------------" + vbCrLf
 
         DSK_Zeile = 5
-        For DSK_i_Schicht_Materialuppcode = 1 To temp_Prog_Aufbau(0, 0)
+        For DSK_i_Schicht = 1 To temp_Prog_Aufbau(0, 0)
 
             DSK_Zeile = DSK_Zeile + 1
-            STR_F_DSK_ZW_Wert(DSK_Zeile) = "Schicht-Nr. " & CStr(DSK_i_Schicht_Materialuppcode) + vbCrLf      'Index
+            STR_F_DSK_ZW_Wert(DSK_Zeile) = "Schicht-Nr. " & CStr(DSK_i_Schicht) + vbCrLf      'Index
 
             DSK_Zeile = DSK_Zeile + 1
-            STR_F_DSK_ZW_Wert(DSK_Zeile) = ("Materialbezeichung: " & temp_Prog_Aufbau(DSK_i_Schicht_Materialuppcode, 2)) & vbCrLf
+            STR_F_DSK_ZW_Wert(DSK_Zeile) = ("Materialbezeichung: " & temp_Prog_Aufbau(DSK_i_Schicht, 2)) & vbCrLf
 
             DSK_Zeile = DSK_Zeile + 1
-            STR_F_DSK_ZW_Wert(DSK_Zeile) = ("Materialkennung: " & temp_Prog_Aufbau(DSK_i_Schicht_Materialuppcode, 3)) & vbCrLf
+            STR_F_DSK_ZW_Wert(DSK_Zeile) = ("Materialkennung: " & temp_Prog_Aufbau(DSK_i_Schicht, 3)) & vbCrLf
 
             DSK_Zeile = DSK_Zeile + 1
             STR_F_DSK_ZW_Wert(DSK_Zeile) = "-----------------------------------------------------------------------------------------------------------------" + vbCrLf
@@ -294,11 +294,11 @@ Partial Public Class QUADAVAN_DV
             DSK_Zeile = DSK_Zeile + 1
             STR_F_DSK_ZW_Wert(DSK_Zeile) = "-----------------------------------------------------------------------------------------------------------------" + vbCrLf
 
-            DSK_Strin = CStr(temp_Prob_Gen_Mat_Erm(DSK_i_Schicht_Materialuppcode, 0, 1))
+            DSK_Strin = CStr(temp_Prob_Gen_Mat_Erm(DSK_i_Schicht, 0, 1))
             For DSK_k_weibull = 2 To 4
-                DSK_Strin = DSK_Strin + vbTab & temp_Prob_Gen_Mat_Erm(DSK_i_Schicht_Materialuppcode, 0, DSK_k_weibull)
+                DSK_Strin = DSK_Strin + vbTab & temp_Prob_Gen_Mat_Erm(DSK_i_Schicht, 0, DSK_k_weibull)
             Next DSK_k_weibull
-            DSK_Strin = DSK_Strin + vbTab & temp_Prob_Gen_Mat_Erm(DSK_i_Schicht_Materialuppcode, 0, 5) & vbCrLf
+            DSK_Strin = DSK_Strin + vbTab & temp_Prob_Gen_Mat_Erm(DSK_i_Schicht, 0, 5) & vbCrLf
             DSK_Zeile = DSK_Zeile + 1
             STR_F_DSK_ZW_Wert(DSK_Zeile) = DSK_Strin
 
@@ -309,20 +309,20 @@ Partial Public Class QUADAVAN_DV
             DSK_Zeile = DSK_Zeile + 1
             STR_F_DSK_ZW_Wert(DSK_Zeile) = "-----------------------------------------------------------------------------------------------------------------" + vbCrLf
             DSK_Strin = CStr(1)
-            For DSK_j_Materialtyp = 2 To temp_Prob_Gen_Mat_Erm(DSK_i_Schicht_Materialuppcode, 0, 2) - 1
+            For DSK_j_Materialtyp = 2 To temp_Prob_Gen_Mat_Erm(DSK_i_Schicht, 0, 2) - 1
                 DSK_Strin = DSK_Strin + vbTab & DSK_j_Materialtyp
             Next DSK_j_Materialtyp
-            DSK_Strin = DSK_Strin + vbTab & temp_Prob_Gen_Mat_Erm(DSK_i_Schicht_Materialuppcode, 0, 2) & vbCrLf
+            DSK_Strin = DSK_Strin + vbTab & temp_Prob_Gen_Mat_Erm(DSK_i_Schicht, 0, 2) & vbCrLf
             DSK_Zeile = DSK_Zeile + 1
             STR_F_DSK_ZW_Wert(DSK_Zeile) = DSK_Strin
 
             ' Probabilities are 1-based in row 1, and the quantiles below are 0-based in row 2
             ' with n+1 entries.
-            DSK_Strin = CStr(temp_Prob_Gen_Mat_Erm(DSK_i_Schicht_Materialuppcode, 1, 1))
-            For DSK_j_Materialtyp = 2 To temp_Prob_Gen_Mat_Erm(DSK_i_Schicht_Materialuppcode, 0, 2) - 1
-                DSK_Strin = DSK_Strin + vbTab & temp_Prob_Gen_Mat_Erm(DSK_i_Schicht_Materialuppcode, 1, DSK_j_Materialtyp)
+            DSK_Strin = CStr(temp_Prob_Gen_Mat_Erm(DSK_i_Schicht, 1, 1))
+            For DSK_j_Materialtyp = 2 To temp_Prob_Gen_Mat_Erm(DSK_i_Schicht, 0, 2) - 1
+                DSK_Strin = DSK_Strin + vbTab & temp_Prob_Gen_Mat_Erm(DSK_i_Schicht, 1, DSK_j_Materialtyp)
             Next DSK_j_Materialtyp
-            DSK_Strin = DSK_Strin + vbTab & temp_Prob_Gen_Mat_Erm(DSK_i_Schicht_Materialuppcode, 1, temp_Prob_Gen_Mat_Erm(DSK_i_Schicht_Materialuppcode, 0, 2)) & vbCrLf
+            DSK_Strin = DSK_Strin + vbTab & temp_Prob_Gen_Mat_Erm(DSK_i_Schicht, 1, temp_Prob_Gen_Mat_Erm(DSK_i_Schicht, 0, 2)) & vbCrLf
             DSK_Zeile = DSK_Zeile + 1
             STR_F_DSK_ZW_Wert(DSK_Zeile) = DSK_Strin
 
@@ -333,34 +333,34 @@ Partial Public Class QUADAVAN_DV
             DSK_Zeile = DSK_Zeile + 1
             STR_F_DSK_ZW_Wert(DSK_Zeile) = "-----------------------------------------------------------------------------------------------------------------" + vbCrLf
             DSK_Strin = CStr(0)
-            For DSK_j_Materialtyp = 1 To temp_Prob_Gen_Mat_Erm(DSK_i_Schicht_Materialuppcode, 0, 2) - 1
+            For DSK_j_Materialtyp = 1 To temp_Prob_Gen_Mat_Erm(DSK_i_Schicht, 0, 2) - 1
                 DSK_Strin = DSK_Strin + vbTab & DSK_j_Materialtyp
             Next DSK_j_Materialtyp
-            DSK_Strin = DSK_Strin + vbTab & temp_Prob_Gen_Mat_Erm(DSK_i_Schicht_Materialuppcode, 0, 2) & vbCrLf
+            DSK_Strin = DSK_Strin + vbTab & temp_Prob_Gen_Mat_Erm(DSK_i_Schicht, 0, 2) & vbCrLf
             DSK_Zeile = DSK_Zeile + 1
             STR_F_DSK_ZW_Wert(DSK_Zeile) = DSK_Strin
 
-            DSK_Strin = CStr(temp_Prob_Gen_Mat_Erm(DSK_i_Schicht_Materialuppcode, 2, 0))
-            For DSK_j_Materialtyp = 1 To temp_Prob_Gen_Mat_Erm(DSK_i_Schicht_Materialuppcode, 0, 2) - 1
-                DSK_Strin = DSK_Strin + vbTab & temp_Prob_Gen_Mat_Erm(DSK_i_Schicht_Materialuppcode, 2, DSK_j_Materialtyp)
+            DSK_Strin = CStr(temp_Prob_Gen_Mat_Erm(DSK_i_Schicht, 2, 0))
+            For DSK_j_Materialtyp = 1 To temp_Prob_Gen_Mat_Erm(DSK_i_Schicht, 0, 2) - 1
+                DSK_Strin = DSK_Strin + vbTab & temp_Prob_Gen_Mat_Erm(DSK_i_Schicht, 2, DSK_j_Materialtyp)
             Next DSK_j_Materialtyp
-            DSK_Strin = DSK_Strin + vbTab & temp_Prob_Gen_Mat_Erm(DSK_i_Schicht_Materialuppcode, 2, temp_Prob_Gen_Mat_Erm(DSK_i_Schicht_Materialuppcode, 0, 2)) & vbCrLf
+            DSK_Strin = DSK_Strin + vbTab & temp_Prob_Gen_Mat_Erm(DSK_i_Schicht, 2, temp_Prob_Gen_Mat_Erm(DSK_i_Schicht, 0, 2)) & vbCrLf
             DSK_Zeile = DSK_Zeile + 1
             STR_F_DSK_ZW_Wert(DSK_Zeile) = DSK_Strin
 
             DSK_Zeile = DSK_Zeile + 1
             STR_F_DSK_ZW_Wert(DSK_Zeile) = "-----------------------------------------------------------------------------------------------------------------" + vbCrLf
 
-        Next DSK_i_Schicht_Materialuppcode
+        Next DSK_i_Schicht
 
         STR_Datei_Name_Objekt_Klasse = AD_0.Mod_0.Prog_Projekt_Pfad + "RDO-P\" + temp_Prog_RDO_RSO_Name + "\" + temp_Prog_RDO_RSO_Name + "_Mat_Erm" + ".DSK"
         STR_Datei_Objekt_Index = FreeFile()
         FileOpen(STR_Datei_Objekt_Index, STR_Datei_Name_Objekt_Klasse, OpenMode.Output)
         STR_Datei_DSK_Ze_max = DSK_Zeile
 
-        For DSK_i_Schicht_Materialuppcode = 1 To STR_Datei_DSK_Ze_max
-            Print(STR_Datei_Objekt_Index, STR_F_DSK_ZW_Wert(DSK_i_Schicht_Materialuppcode))     'Angabe welcher Datei eine Zeile übergeben werden soll
-        Next DSK_i_Schicht_Materialuppcode
+        For DSK_i_Schicht = 1 To STR_Datei_DSK_Ze_max
+            Print(STR_Datei_Objekt_Index, STR_F_DSK_ZW_Wert(DSK_i_Schicht))     'Angabe welcher Datei eine Zeile übergeben werden soll
+        Next DSK_i_Schicht
 
         FileClose(STR_Datei_Objekt_Index)
 
