@@ -111,16 +111,16 @@ Partial Public Class QUADAVAN_DV
         Dim Datei_RDO_Querschnitt As String
         Datei_RDO_Querschnitt = Prog_Projekt_Pfad & "RDO\" & temp_Name & "\"
 
-        Dim Dateinummer_SePEC As Integer
-        Dateinummer_SePEC = FreeFile()
+        Dim Dateinummer As Integer
+        Dateinummer = FreeFile()
         ' OpenMode.Output replaces an existing file of the same name.
-        FileOpen(Dateinummer_SePEC, Datei_RDO_Querschnitt & temp_Name & ".SPE", OpenMode.Output)
+        FileOpen(Dateinummer, Datei_RDO_Querschnitt & temp_Name & ".SPE", OpenMode.Output)
 
         For k = 1 To l
-            Print(Dateinummer_SePEC, VZ(k))
+            Print(Dateinummer, VZ(k))
         Next
 
-        FileClose(Dateinummer_SePEC)
+        FileClose(Dateinummer)
 
 
     End Sub
@@ -215,15 +215,15 @@ Partial Public Class QUADAVAN_DV
         Dim Datei_RDO_Querschnitt As String
         Datei_RDO_Querschnitt = Prog_Projekt_Pfad & "RDO\" & temp_Name & "\"
 
-        Dim Dateinummer_SePEC As Integer
-        Dateinummer_SePEC = FreeFile()
-        FileOpen(Dateinummer_SePEC, Datei_RDO_Querschnitt & temp_Name & ".SPK", OpenMode.Output)
+        Dim Dateinummer As Integer
+        Dateinummer = FreeFile()
+        FileOpen(Dateinummer, Datei_RDO_Querschnitt & temp_Name & ".SPK", OpenMode.Output)
 
         For k = 1 To l
-            Print(Dateinummer_SePEC, VZ(k))
+            Print(Dateinummer, VZ(k))
         Next
 
-        FileClose(Dateinummer_SePEC)
+        FileClose(Dateinummer)
 
 
     End Sub
@@ -414,7 +414,7 @@ Partial Public Class QUADAVAN_DV
     Public Shared Sub RDO_A_Q_Erg_ausgeben(temp_Prog_RDO_RSO_Name As String, temp_Prog_Para_RDO_RSO() As Object, temp_KoordKn(,) As Integer, temp_Prog_Para_BerOpt() As Object, temp_Prog_RDO_Erg(,,) As Double, temp_index As Integer)
 
         Dim i As Long
-        Dim schutzzeiger As Long
+        Dim schreibzeiger As Long
 
         Dim VZ(1) As String
         Dim Jahresbereich_temp As Integer
@@ -470,8 +470,8 @@ Partial Public Class QUADAVAN_DV
         End If
 
 
-        For schutzzeiger = 1 To i
-            Print(Temp_Dateinr, VZ(schutzzeiger))
+        For schreibzeiger = 1 To i
+            Print(Temp_Dateinr, VZ(schreibzeiger))
         Next
 
         FileClose(Temp_Dateinr)
