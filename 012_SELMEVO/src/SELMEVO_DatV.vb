@@ -444,7 +444,7 @@ L0:
         Dim Datei_Pfad As String
         Dim Anfang As Integer
         Dim Zeichen As String
-        Dim Konfi_tempa_ref_SG As Integer
+        Dim temp_confignr As Integer
         Dim temp_Datei As Integer
         Dim temp_Pfad As String
 
@@ -476,7 +476,7 @@ L0:
         VA_PM_config(0, 0) = Konfi_Name_ref_Anzahl
         If Konfi_Name_ref_Anzahl > 0 Then
             temp_Datei = 7
-            For Konfi_tempa_ref_SG = 1 To Konfi_Name_ref_Anzahl
+            For temp_confignr = 1 To Konfi_Name_ref_Anzahl
                 Daten_fert = ""
                 temp_Datei = temp_Datei + 1
                 cou_liz = 1
@@ -487,7 +487,7 @@ L0:
 
                 ' Column 1, the name, is kept as text. Columns 2 to 10 are read up to the next
                 ' tab, and column 11 is the rest of the line, at most 10 characters.
-                VA_PM_config(Konfi_tempa_ref_SG, 1) = Mid(Dat_txt_KopfDat(temp_Datei), 1, (cou_liz - 2))
+                VA_PM_config(temp_confignr, 1) = Mid(Dat_txt_KopfDat(temp_Datei), 1, (cou_liz - 2))
                 For cou_liz4 = 2 To 10
                     Anfang = cou_liz
                     Daten_fert = ""
@@ -495,9 +495,9 @@ L0:
                         Daten_fert = Mid(Dat_txt_KopfDat(temp_Datei), cou_liz, 1)
                         cou_liz = cou_liz + 1
                     Loop
-                    VA_PM_config(Konfi_tempa_ref_SG, cou_liz4) = Str2Val(Mid(Dat_txt_KopfDat(temp_Datei), Anfang, (cou_liz - Anfang - 1)))
+                    VA_PM_config(temp_confignr, cou_liz4) = Str2Val(Mid(Dat_txt_KopfDat(temp_Datei), Anfang, (cou_liz - Anfang - 1)))
                 Next
-                VA_PM_config(Konfi_tempa_ref_SG, 11) = Str2Val(Mid(Dat_txt_KopfDat(temp_Datei), cou_liz, 10))
+                VA_PM_config(temp_confignr, 11) = Str2Val(Mid(Dat_txt_KopfDat(temp_Datei), cou_liz, 10))
             Next
 
         End If
@@ -514,7 +514,7 @@ L0:
         Dim Datei_Pfad As String
         Dim Anfang As Integer
         Dim Zeichen As String
-        Dim Konfi_tempa_ref_SG As Integer
+        Dim temp_confignr As Integer
         Dim temp_Datei As Integer
         Dim temp_Pfad As String
 
@@ -544,7 +544,7 @@ L0:
         ReDim VA_PM_config_Zuordnung(Konfi_Name_ref_Anzahl, 20, 2)
         If Konfi_Name_ref_Anzahl > 0 Then
             temp_Datei = 7
-            For Konfi_tempa_ref_SG = 1 To Konfi_Name_ref_Anzahl
+            For temp_confignr = 1 To Konfi_Name_ref_Anzahl
                 Daten_fert = ""
                 temp_Datei = temp_Datei + 1
                 cou_liz = 1
@@ -553,7 +553,7 @@ L0:
                     cou_liz = cou_liz + 1
                 Loop
 
-                VA_PM_config_Zuordnung(Konfi_tempa_ref_SG, 1, 1) = Str2Val(Mid(Dat_txt_KopfDat(temp_Datei), 1, (cou_liz - 2)))
+                VA_PM_config_Zuordnung(temp_confignr, 1, 1) = Str2Val(Mid(Dat_txt_KopfDat(temp_Datei), 1, (cou_liz - 2)))
                 For cou_liz4 = 2 To 19
                     Anfang = cou_liz
                     Daten_fert = ""
@@ -561,11 +561,11 @@ L0:
                         Daten_fert = Mid(Dat_txt_KopfDat(temp_Datei), cou_liz, 1)
                         cou_liz = cou_liz + 1
                     Loop
-                    VA_PM_config_Zuordnung(Konfi_tempa_ref_SG, cou_liz4, 1) = Str2Val(Mid(Dat_txt_KopfDat(temp_Datei), Anfang, (cou_liz - Anfang - 1)))
+                    VA_PM_config_Zuordnung(temp_confignr, cou_liz4, 1) = Str2Val(Mid(Dat_txt_KopfDat(temp_Datei), Anfang, (cou_liz - Anfang - 1)))
                 Next
                 ' The 20th value has no closing tab, so it is read as at most 10 characters after
                 ' the last tab.
-                VA_PM_config_Zuordnung(Konfi_tempa_ref_SG, 20, 1) = Str2Val(Mid(Dat_txt_KopfDat(temp_Datei), cou_liz, 10))
+                VA_PM_config_Zuordnung(temp_confignr, 20, 1) = Str2Val(Mid(Dat_txt_KopfDat(temp_Datei), cou_liz, 10))
 
                 Daten_fert = ""
                 temp_Datei = temp_Datei + 1
@@ -575,7 +575,7 @@ L0:
                     cou_liz = cou_liz + 1
                 Loop
 
-                VA_PM_config_Zuordnung(Konfi_tempa_ref_SG, 1, 2) = Str2Val(Mid(Dat_txt_KopfDat(temp_Datei), 1, (cou_liz - 2)))
+                VA_PM_config_Zuordnung(temp_confignr, 1, 2) = Str2Val(Mid(Dat_txt_KopfDat(temp_Datei), 1, (cou_liz - 2)))
                 For cou_liz4 = 2 To 19
                     Anfang = cou_liz
                     Daten_fert = ""
@@ -583,9 +583,9 @@ L0:
                         Daten_fert = Mid(Dat_txt_KopfDat(temp_Datei), cou_liz, 1)
                         cou_liz = cou_liz + 1
                     Loop
-                    VA_PM_config_Zuordnung(Konfi_tempa_ref_SG, cou_liz4, 2) = Str2Val(Mid(Dat_txt_KopfDat(temp_Datei), Anfang, (cou_liz - Anfang - 1)))
+                    VA_PM_config_Zuordnung(temp_confignr, cou_liz4, 2) = Str2Val(Mid(Dat_txt_KopfDat(temp_Datei), Anfang, (cou_liz - Anfang - 1)))
                 Next
-                VA_PM_config_Zuordnung(Konfi_tempa_ref_SG, 20, 2) = Str2Val(Mid(Dat_txt_KopfDat(temp_Datei), cou_liz, 10))
+                VA_PM_config_Zuordnung(temp_confignr, 20, 2) = Str2Val(Mid(Dat_txt_KopfDat(temp_Datei), cou_liz, 10))
             Next
 
         End If
