@@ -623,7 +623,7 @@ Partial Public Class QUADAVAN_Erm
         Dim Zaehler As Integer
         Dim temp_Fkt_Variable As Double
         Dim temp_d_VH As Double
-        Dim temp_Lordung_2 As Double
+        Dim temp_sigma_RK_2 As Double
         Dim temp_Steifigkeit As Double = CDbl(temp_MDB_Daten_Steif(mat_aktuell, 3))
 
         Dim temp_Q_Faktor As Double
@@ -658,7 +658,7 @@ Partial Public Class QUADAVAN_Erm
         If temp_Belastung_2 = 0 Then
             temp_Fkt_Variable = 0
         Else
-            temp_Lordung_2 = 0.00875 * temp_Steifigkeit / ((1 + 0.7 * Math.Log(temp_Belastung_2)) * temp_Q_Faktor)
+            temp_sigma_RK_2 = 0.00875 * temp_Steifigkeit / ((1 + 0.7 * Math.Log(temp_Belastung_2)) * temp_Q_Faktor)
             ' 1.4285714285714286 is 1 / 0.7. Exponents above 300 are capped at 10^300, since 10^x
             ' above about 308 no longer fits a Double.
             If 1.4285714285714286 * (0.00875 * temp_Steifigkeit / (temp_d_VH * temp_Q_Faktor) - 1) > 300 Then
@@ -686,8 +686,8 @@ Partial Public Class QUADAVAN_Erm
         Dim Para_VB_akt_Ber_1 As Double
         Dim Para_VB_akt_Ber_2_70 As Double
         Dim Schritt_BZ_temp As Integer
-        Dim Lordung_temporaer As Double = 0
-        Dim Lordungsdifferenz As Double
+        Dim Schaden_temporaer As Double = 0
+        Dim p_punkt_temporaer As Double
         Dim X_Wert_Exp As Double
 
         Dim Ermued_Exp_max As Double = CDbl(temp_Para_RDO_RSO(4)) '*** Exponent des größten Exponential-Bereiches ermitteln
@@ -699,12 +699,12 @@ Partial Public Class QUADAVAN_Erm
         Para_VB_akt_Ber_1 = temp_Daten_Ber(temp_BZ, temp_NP, 3)
         Para_VB_akt_Ber_2_70 = temp_Daten_Ber(temp_BZ, temp_NP, 4)
 
-        Lordungsdifferenz = CDbl(temp_Daten_Ber_HGT(temp_BZ, temp_NP, 12))
+        p_punkt_temporaer = CDbl(temp_Daten_Ber_HGT(temp_BZ, temp_NP, 12))
 
         ' A negative value gives zero damage for this step.
-        If Lordungsdifferenz < 0 Then
-            Lordungsdifferenz = 0
-            Lordung_temporaer = 0
+        If p_punkt_temporaer < 0 Then
+            p_punkt_temporaer = 0
+            Schaden_temporaer = 0
         Else
             If temp_Para_BerOpt(2) = 1 Then
 
@@ -729,7 +729,7 @@ Partial Public Class QUADAVAN_Erm
 
             If temp_Para_RDO_RSO(9) = 1 Then
 
-                t_Minersum_Temp = 0.2 * (84 - 100 * Ermued_Exp_max * Lordungsdifferenz / X_Wert_Exp)
+                t_Minersum_Temp = 0.2 * (84 - 100 * Ermued_Exp_max * p_punkt_temporaer / X_Wert_Exp)
                 If t_Minersum_Temp > 300 Then
                     Achslast_temporaer = 1.0 * 10 ^ 300
                 Else
@@ -739,7 +739,7 @@ Partial Public Class QUADAVAN_Erm
             End If
             If temp_Para_RDO_RSO(9) = 2 Then
 
-                t_Minersum_Temp = 0.2 * (84 - 100 * Lordungsdifferenz / X_Wert_Exp)
+                t_Minersum_Temp = 0.2 * (84 - 100 * p_punkt_temporaer / X_Wert_Exp)
                 If t_Minersum_Temp > 300 Then
                     Achslast_temporaer = 1.0 * 10 ^ 300
                 Else
@@ -751,10 +751,10 @@ Partial Public Class QUADAVAN_Erm
             End If
 
             '*** Auswertung
-            Lordung_temporaer = Belastung_temporaer / Achslast_temporaer
+            Schaden_temporaer = Belastung_temporaer / Achslast_temporaer
         End If
 
-        Return Lordung_temporaer
+        Return Schaden_temporaer
 
     End Function
 
@@ -951,7 +951,7 @@ Partial Public Class QUADAVAN_Erm
         Dim temp_AUE_Bemessung As Double
         Dim bezugsknoten_TOF As Integer
         Dim temp_Daten_T_Jahr As Integer
-        Dim temp_p_punkt_herz As Double
+        Dim temp_p_punkt As Double
         Dim Para_VB_E_Modul_Typ_0 As Double
         Dim Para_VB_E_Modul_Typ_20 As Double
         Dim Q_zaehler As Integer
@@ -1011,19 +1011,19 @@ Partial Public Class QUADAVAN_Erm
             '*** Bestimmung Belastung ***
             If temp_Q_AF(0) = 2 Then
                 ' For example, a class value of 11.5 multiplies the stored value by 1.15.
-                temp_p_punkt_herz = temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 16) * (temp_ALK_Faktor / 10)
+                temp_p_punkt = temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 16) * (temp_ALK_Faktor / 10)
             End If
 
             If temp_Q_AF(0) = 1 Then
                 'Belastung für das aktuelle Material
                 If temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 10) >= temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 11) And temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 10) >= temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 12) Then
-                    temp_p_punkt_herz = temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 10) * (temp_ALK_Faktor / 10)
+                    temp_p_punkt = temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 10) * (temp_ALK_Faktor / 10)
                 End If
                 If temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 11) >= temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 10) And temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 11) >= temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 12) Then
-                    temp_p_punkt_herz = temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 11) * (temp_ALK_Faktor / 10)
+                    temp_p_punkt = temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 11) * (temp_ALK_Faktor / 10)
                 End If
                 If temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 12) >= temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 10) And temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 12) >= temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 11) Then
-                    temp_p_punkt_herz = temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 12) * (temp_ALK_Faktor / 10)
+                    temp_p_punkt = temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 12) * (temp_ALK_Faktor / 10)
                 End If
             End If
 
@@ -1067,12 +1067,12 @@ Partial Public Class QUADAVAN_Erm
             End If
 
             '*** Berechnung der maximalen ertragbaren Achslast **********
-            If temp_p_punkt_herz > 0 Then
+            If temp_p_punkt > 0 Then
 
                 '*** Wurzelexponentenfunktion ********************
                 If temp_Para_BerOpt(15) = 0 Then
-                    temp_Minersumme_2(1) = temp_Q_AF(Q_zaehler) * temp_Erm_Para(1) * temp_p_punkt_herz ^ temp_Erm_Para(2)
-                    temp_Minersumme_2(2) = temp_Q_AF(Q_zaehler) * temp_Erm_Para(1) * (temp_p_punkt_herz + Kaelte_Produkt) ^ temp_Erm_Para(2)
+                    temp_Minersumme_2(1) = temp_Q_AF(Q_zaehler) * temp_Erm_Para(1) * temp_p_punkt ^ temp_Erm_Para(2)
+                    temp_Minersumme_2(2) = temp_Q_AF(Q_zaehler) * temp_Erm_Para(1) * (temp_p_punkt + Kaelte_Produkt) ^ temp_Erm_Para(2)
                 End If
 
                 '*** Erm-Gruppen-Funktion **************************
@@ -1080,9 +1080,9 @@ Partial Public Class QUADAVAN_Erm
                     'Schaden in Abhängigkeit von der maximal ertragbaren Achslast [1]
                     Dim y_Erm As Double
                     Dim temp_TMean As Double = 20 'Temperatur mit der gerechnet werden soll
-                    y_Erm = 0.074555 * Math.Log10(temp_p_punkt_herz) * temp_TMean - 4.638999 * Math.Log10(temp_p_punkt_herz) + 0.053913 * temp_TMean - 0.81467
+                    y_Erm = 0.074555 * Math.Log10(temp_p_punkt) * temp_TMean - 4.638999 * Math.Log10(temp_p_punkt) + 0.053913 * temp_TMean - 0.81467
                     temp_Minersumme_2(1) = temp_Q_AF(Q_zaehler) * 10 ^ (y_Erm)
-                    y_Erm = 0.074555 * Math.Log10(temp_p_punkt_herz + Kaelte_Produkt) * temp_TMean - 4.638999 * Math.Log10(temp_p_punkt_herz + Kaelte_Produkt) + 0.053913 * temp_TMean - 0.81467
+                    y_Erm = 0.074555 * Math.Log10(temp_p_punkt + Kaelte_Produkt) * temp_TMean - 4.638999 * Math.Log10(temp_p_punkt + Kaelte_Produkt) + 0.053913 * temp_TMean - 0.81467
                     temp_Minersumme_2(2) = temp_Q_AF(Q_zaehler) * 10 ^ (y_Erm)
                 End If
             Else
@@ -1119,7 +1119,7 @@ Partial Public Class QUADAVAN_Erm
         Dim temp_AUE_Bemessung As Double
         Dim bezugsknoten_TOF As Integer
         Dim temp_Daten_T_Jahr As Integer
-        Dim temp_p_punkt_herz As Double
+        Dim temp_p_punkt As Double
         Dim temp_Minersumme As Double
         Dim Para_VB_E_Modul_Typ_0 As Double
         Dim Para_VB_E_Modul_Typ_20 As Double
@@ -1195,7 +1195,7 @@ Partial Public Class QUADAVAN_Erm
 
                 '*** Bestimmung Belastung ***
                 If temp_Q_AF(0) = 2 Then
-                    temp_p_punkt_herz = temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 16) * (temp_ALK_Faktor / 10)
+                    temp_p_punkt = temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 16) * (temp_ALK_Faktor / 10)
                 End If
 
                 ' temp_Q_AF(0) = 1 takes the largest of columns 10, 11 and 12, and temp_Q_AF(0) =
@@ -1203,13 +1203,13 @@ Partial Public Class QUADAVAN_Erm
                 If temp_Q_AF(0) = 1 Then
                     'Belastung für das aktuelle Material
                     If temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 10) >= temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 11) And temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 10) >= temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 12) Then
-                        temp_p_punkt_herz = temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 10) * (temp_ALK_Faktor / 10)
+                        temp_p_punkt = temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 10) * (temp_ALK_Faktor / 10)
                     End If
                     If temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 11) >= temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 10) And temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 11) >= temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 12) Then
-                        temp_p_punkt_herz = temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 11) * (temp_ALK_Faktor / 10)
+                        temp_p_punkt = temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 11) * (temp_ALK_Faktor / 10)
                     End If
                     If temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 12) >= temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 10) And temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 12) >= temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 11) Then
-                        temp_p_punkt_herz = temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 12) * (temp_ALK_Faktor / 10)
+                        temp_p_punkt = temp_Q_Daten_Ber_10t(temp_NP, temp_BZ, 12) * (temp_ALK_Faktor / 10)
                     End If
                 End If
 
@@ -1253,14 +1253,14 @@ Partial Public Class QUADAVAN_Erm
                 End If
 
                 '*** Berechnung der maximalen ertragbaren Achslast **********
-                If temp_p_punkt_herz > 0 Then
+                If temp_p_punkt > 0 Then
 
                     '*** Wurzelexponentenfunktion ********************
                     If temp_Para_BerOpt(15) = 0 Then
                         ' Same N1 and N2 as the road asphalt case, with temp_Q_AF(Q_zaehler) as
                         ' the factor.
-                        temp_Minersumme_2(1) = temp_Q_AF(Q_zaehler) * temp_Erm_Para(1) * temp_p_punkt_herz ^ temp_Erm_Para(2)
-                        temp_Minersumme_2(2) = temp_Q_AF(Q_zaehler) * temp_Erm_Para(1) * (temp_p_punkt_herz + Kaelte_Produkt) ^ temp_Erm_Para(2)
+                        temp_Minersumme_2(1) = temp_Q_AF(Q_zaehler) * temp_Erm_Para(1) * temp_p_punkt ^ temp_Erm_Para(2)
+                        temp_Minersumme_2(2) = temp_Q_AF(Q_zaehler) * temp_Erm_Para(1) * (temp_p_punkt + Kaelte_Produkt) ^ temp_Erm_Para(2)
                     End If
 
                     '*** Erm-Gruppen-Funktion **************************
@@ -1268,9 +1268,9 @@ Partial Public Class QUADAVAN_Erm
                         'Schaden in Abhängigkeit von der maximal ertragbaren Achslast [1]
                         Dim y_Erm As Double
                         Dim temp_TMean As Double = 20 'Temperatur mit der gerechnet werden soll
-                        y_Erm = 0.074555 * Math.Log10(temp_p_punkt_herz) * temp_TMean - 4.638999 * Math.Log10(temp_p_punkt_herz) + 0.053913 * temp_TMean - 0.81467
+                        y_Erm = 0.074555 * Math.Log10(temp_p_punkt) * temp_TMean - 4.638999 * Math.Log10(temp_p_punkt) + 0.053913 * temp_TMean - 0.81467
                         temp_Minersumme_2(1) = temp_Q_AF(Q_zaehler) * 10 ^ (y_Erm)
-                        y_Erm = 0.074555 * Math.Log10(temp_p_punkt_herz + Kaelte_Produkt) * temp_TMean - 4.638999 * Math.Log10(temp_p_punkt_herz + Kaelte_Produkt) + 0.053913 * temp_TMean - 0.81467
+                        y_Erm = 0.074555 * Math.Log10(temp_p_punkt + Kaelte_Produkt) * temp_TMean - 4.638999 * Math.Log10(temp_p_punkt + Kaelte_Produkt) + 0.053913 * temp_TMean - 0.81467
                         temp_Minersumme_2(2) = temp_Q_AF(Q_zaehler) * 10 ^ (y_Erm)
                     End If
                 Else
@@ -1817,7 +1817,7 @@ Partial Public Class QUADAVAN_Erm
         If Q_zaehler = 5 Then
 
             Dim X_Wert_Exp As Double = 1.25
-            Dim temp_Boden_Lordung_H As Double
+            Dim temp_p_punkt_5 As Double
 
             temp_Q_zulauf = temp_Q_AF(Q_zaehler)
 
@@ -1844,14 +1844,14 @@ Partial Public Class QUADAVAN_Erm
             For Schritt_i = 1 To temp_Air_Craft_Akt_Ber
 
                 ' Column 1 is doubled before the weighting.
-                temp_Boden_Lordung_H = 2 * temp_AirField_Daten_Ber_AirCraft(Schritt_i, temp_NP, temp_BZ, 1)
+                temp_p_punkt_5 = 2 * temp_AirField_Daten_Ber_AirCraft(Schritt_i, temp_NP, temp_BZ, 1)
 
-                If temp_Boden_Lordung_H < 0 Then
-                    temp_Boden_Lordung_H = 0
+                If temp_p_punkt_5 < 0 Then
+                    temp_p_punkt_5 = 0
                     temp_Schaden_Schritt = 0
                 Else
 
-                    temp_Boden_Lordung_H = temp_Boden_Lordung_H * temp_Gew_Faktor
+                    temp_p_punkt_5 = temp_p_punkt_5 * temp_Gew_Faktor
 
                     temp_Belastung_2 = temp_AirField_AirCraft_Daten(Schritt_i, 0, 1)
 
@@ -1863,7 +1863,7 @@ Partial Public Class QUADAVAN_Erm
                         temp_AUE_Bemessung = (temp_Flugbewegungen * temp_Belastung_2) * temp_H_T_RDO(temp_Para_BerOpt(4), temp_Daten_T_Jahr)
                     End If
 
-                    t_Minersum_Temp = 0.2 * (84 - 100 * temp_Boden_Lordung_H / X_Wert_Exp)
+                    t_Minersum_Temp = 0.2 * (84 - 100 * temp_p_punkt_5 / X_Wert_Exp)
 
                     If t_Minersum_Temp > 300 Then
                         temp_Minersumme_2(1) = 1.0 * 10 ^ 300
