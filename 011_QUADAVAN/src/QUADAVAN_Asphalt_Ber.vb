@@ -16,16 +16,16 @@ Module QUADAVAN_Asphalt_Ber
 
     ''' <summary>
     ''' Runs the multilayer tool and moves its results into the Prog arrays. Element (0, 0, 0) holds
-    ''' the number of BK-TuE combinations. A second pass for tectonics fills only
+    ''' the number of BK-TuE combinations. A second pass for HGT fills only
     ''' Prog_Daten_Ber_HGT.
     ''' </summary>
     Public Sub QUADAVAN_Asphalt_Berechnung_Beanspruchungen_thread()
 
-        ' Integer initialised from False, i.e. 0, so the first pass runs without tectonics.
-        Dim temp_tektonik As Integer = False
+        ' Integer initialised from False, i.e. 0, so the first pass runs without HGT.
+        Dim temp_HGT As Integer = False
         ' ----------------------------------------------------------------------------------------------
         ' Multilayertool initiieren
-        AD_MLT.AD_MLT_DET.AD_MLT_det(Prog_Aufbau, Prog_Para_KontaktSp, Prog_BerPunkte, Prog_SModul_MDB, temp_tektonik, Prog_Para_BerOpt,
+        AD_MLT.AD_MLT_DET.AD_MLT_det(Prog_Aufbau, Prog_Para_KontaktSp, Prog_BerPunkte, Prog_SModul_MDB, temp_HGT, Prog_Para_BerOpt,
                               MDB_Daten_Steif, Para_ncT_TG, Para_RDO09_TG, H_ALK, H_T_ncT, H_T_RDO, Prog_TOF_zuord, Prog_ID)
 
         ' BK - TuE - Kombinationen zu berechnen
@@ -40,7 +40,7 @@ Module QUADAVAN_Asphalt_Ber
         Prog_Daten_Ber = MLT_Daten_Ber
 
         ' MLT_Daten_Ber_TuE is not re-dimensioned in this pass, so both names share the array
-        ' until the tectonic pass gives MLT_Daten_Ber_TuE a new one.
+        ' until the HGT pass gives MLT_Daten_Ber_TuE a new one.
         Prog_Daten_Ber_TuE = MLT_Daten_Ber_TuE
 
         ' Extras
@@ -54,15 +54,15 @@ Module QUADAVAN_Asphalt_Ber
         ReDim MLT_Daten_Ber_extra(0, 0, 0)
         ReDim MLT_Daten_Ber_extra_10t(0, 0, 0)
 
-        ' bei Tektonik - berechnen
+        ' bei HGT - berechnen
         If Prog_BerPunkte(0, 2) = 1 Then
             ' Only the HGT results are taken from this pass. TuE and extras stay from the first
             ' pass.
-            temp_tektonik = 1
+            temp_HGT = 1
 
             ' ----------------------------------------------------------------------------------------------
             ' Multilayertool initiieren
-            AD_MLT.AD_MLT_DET.AD_MLT_det(Prog_Aufbau, Prog_Para_KontaktSp, Prog_BerPunkte, Prog_SModul_MDB, temp_tektonik, Prog_Para_BerOpt,
+            AD_MLT.AD_MLT_DET.AD_MLT_det(Prog_Aufbau, Prog_Para_KontaktSp, Prog_BerPunkte, Prog_SModul_MDB, temp_HGT, Prog_Para_BerOpt,
                                   MDB_Daten_Steif, Para_ncT_TG, Para_RDO09_TG, H_ALK, H_T_ncT, H_T_RDO, Prog_TOF_zuord, Prog_ID)
 
             ' BK - TuE - Kombinationen zu berechnen
