@@ -15,7 +15,7 @@ Partial Module AD_PMS_Asphalt_Ber
     Sub AD_PMS_Berechnung_thread()
         Dim PMS_Anz As Integer
         Dim PMS_akt_Modell_Pfad As String
-        Dim temp_Boden_45 As Integer
+        Dim temp_Error As Integer
         Dim temp_BK As Double
         Dim temp_0 As Integer
         Dim temp_Baujahr As Integer
@@ -53,14 +53,14 @@ Partial Module AD_PMS_Asphalt_Ber
                 Prog_Para_RDO_RSO(2) = QUADAVAN_RSO_AF.QUADAVAN_RSO_AF_Aufbau(10, Prog_Aufbau, temp_BK, Prog_Ber_Methode, temp_0, temp_0)
             End If
 
-            temp_Boden_45 = 0
-            QUADAVAN_DV.RDO_A_txt_schreiben(Prog_RDO_RSO_Name, Prog_Aufbau, Prog_Ber_Methode, Prog_BerPunkte, Prog_Para_KontaktSp, Prog_Para_BerOpt, Prog_Para_VB, Prog_Para_RDO_RSO, temp_Boden_45)
-            QUADAVAN_DV.RDO_A_RGW_txt_schreiben(Prog_RDO_RSO_Name, Prog_Para_RDO_RSO, temp_Boden_45, Prog_Ber_Methode)
+            temp_Error = 0
+            QUADAVAN_DV.RDO_A_txt_schreiben(Prog_RDO_RSO_Name, Prog_Aufbau, Prog_Ber_Methode, Prog_BerPunkte, Prog_Para_KontaktSp, Prog_Para_BerOpt, Prog_Para_VB, Prog_Para_RDO_RSO, temp_Error)
+            QUADAVAN_DV.RDO_A_RGW_txt_schreiben(Prog_RDO_RSO_Name, Prog_Para_RDO_RSO, temp_Error, Prog_Ber_Methode)
 
             AD_PMS_ncT_Zuordnung()
 
-            DALRODOR.DALRODOR_SModul.MDB_SModul_anpassen(temp_Boden_45, Prog_Para_BerOpt, Prog_SModul_MDB, Prog_Aufbau)
-            If temp_Boden_45 > 0 Then GoTo L0
+            DALRODOR.DALRODOR_SModul.MDB_SModul_anpassen(temp_Error, Prog_Para_BerOpt, Prog_SModul_MDB, Prog_Aufbau)
+            If temp_Error > 0 Then GoTo L0
 
             QUADAVAN_Asphalt_Berechnung_Beanspruchungen_thread()
             QUADAVAN_Asphalt_Erm_Thread()

@@ -342,7 +342,7 @@ Module AD_PMS_Asphalt_Ber
         Dim PMS_Anz As Integer
         Dim PMS_akt_Modell As String
         Dim PMS_akt_Modell_Pfad As String
-        Dim temp_Boden_45 As Integer
+        Dim temp_Error As Integer
         Dim F_PMS_AusFall As New F_PMS_AF_
 
         PMS_Anz = PMS_EinDaten(0, 0)
@@ -423,9 +423,9 @@ Module AD_PMS_Asphalt_Ber
             Prog_Para_BerOpt(7) = 0 'Prüfung Standzeitberechnung
             Prog_Para_BerOpt(8) = 10    'Anzahl Laengsmerkmale
 
-            temp_Boden_45 = 0
-            RDO_A_txt_schreiben(Prog_RDO_RSO_Name, Prog_Aufbau, Prog_Ber_Methode, Prog_BerPunkte, Prog_Para_KontaktSp, Prog_Para_BerOpt, Prog_Para_VB, Prog_Para_RDO_RSO, temp_Boden_45)
-            RDO_A_RGW_txt_schreiben(Prog_RDO_RSO_Name, Prog_Para_RDO_RSO, temp_Boden_45, Prog_Ber_Methode)
+            temp_Error = 0
+            RDO_A_txt_schreiben(Prog_RDO_RSO_Name, Prog_Aufbau, Prog_Ber_Methode, Prog_BerPunkte, Prog_Para_KontaktSp, Prog_Para_BerOpt, Prog_Para_VB, Prog_Para_RDO_RSO, temp_Error)
+            RDO_A_RGW_txt_schreiben(Prog_RDO_RSO_Name, Prog_Para_RDO_RSO, temp_Error, Prog_Ber_Methode)
 
             QUADAVAN_Asphalt_Q_Modell_generieren_Thread()
             RDO_A_Q_Mod_ElementListe_speichern(Prog_RDO_RSO_Name, RDO_Q_ElNrZuord)
@@ -443,13 +443,13 @@ Module AD_PMS_Asphalt_Ber
             Dim PMS_RDO_Anz_QV As Integer
             PMS_RDO_Anz_QV = PMS_EinDaten(i, 52)
             Dim PMS_uW As Double = 0
-            AD_PMS_RDO_Asphalt_Q_QV_berechnen(PMS_RDO_Anz_QV, PMS_uW, PMS_Akt_qu, PMS_Akt_qo, temp_Boden_45)
+            AD_PMS_RDO_Asphalt_Q_QV_berechnen(PMS_RDO_Anz_QV, PMS_uW, PMS_Akt_qu, PMS_Akt_qo, temp_Error)
             RDO_A_Q_QV_speichern(Prog_RDO_RSO_Name, RDO_Q_Gen_QV)
             '*************************************************************************************************
 
             AD_PMS_ncT_Zuordnung()
 
-            MDB_SModul_anpassen(temp_Boden_45, Prog_Para_BerOpt, Prog_SModul_MDB, Prog_Aufbau)
+            MDB_SModul_anpassen(temp_Error, Prog_Para_BerOpt, Prog_SModul_MDB, Prog_Aufbau)
 
             QUADAVAN_Asphalt_Q_Ber_Beanspruchungen_Thread()
             RDO_A_Q_Beanspruch_10t_speichern(Prog_RDO_RSO_Name, RDO_Q_Daten_Ber_10t)
@@ -499,7 +499,7 @@ L1:
     End Function
 
     Sub AD_PMS_RDO_Asphalt_Q_QV_berechnen(ByVal temp_KlBreite As Integer, ByVal temp_MittelWert As Double, ByVal temp_St_Abw As Double, ByVal temp_UnterW As Double, ByRef temp_Error As Integer)
-        Dim temp_GoQ As Integer
+        Dim temp_AnzKl As Integer
         Dim temp_untGrenze As Double
         Dim temp_flaeche(1) As Double
         Dim temp_zw_ug_uw As Double
@@ -507,11 +507,11 @@ L1:
         ' A zero class width would divide by zero in the class count below. Instead, one class is
         ' written and RDO_Q_Gen_QV(1, 0) = 0 marks that no distribution was built.
         If temp_KlBreite = 0 Then
-            temp_GoQ = 1
+            temp_AnzKl = 1
 
             'Ausgabe
             ReDim RDO_Q_Gen_QV(1, 4)
-            RDO_Q_Gen_QV(0, 0) = temp_GoQ
+            RDO_Q_Gen_QV(0, 0) = temp_AnzKl
             RDO_Q_Gen_QV(1, 0) = 0
             Exit Sub
         End If
@@ -527,20 +527,20 @@ L1:
             ' width, such as 1.999 with width 2, counts as an exact multiple. For example, if
             ' Prob_StandardNormInv returns -2 with mean 20, St_Abw 5 and width 2, the bound is 10
             ' and 10 Mod 2 = 0, giving 2 * 5 = 10.
-            temp_GoQ = 2 * (Math.Abs(Math.Round(temp_untGrenze) \ temp_KlBreite))
+            temp_AnzKl = 2 * (Math.Abs(Math.Round(temp_untGrenze) \ temp_KlBreite))
         Else
             ' The bound is not a whole multiple, so one more class is added on each side. For
             ' example, a bound of 11 with width 2 gives 2 * (5 + 1) = 12.
-            temp_GoQ = 2 * (Math.Abs(Math.Round(temp_untGrenze) \ temp_KlBreite) + 1)
+            temp_AnzKl = 2 * (Math.Abs(Math.Round(temp_untGrenze) \ temp_KlBreite) + 1)
         End If
 
         ' The extra centre class makes the count odd, so the grid lies symmetric around the mean.
         ' For example, 10 becomes 11 and 12 becomes 13.
-        temp_GoQ = temp_GoQ + 1
+        temp_AnzKl = temp_AnzKl + 1
 
         ' The lower bound is recomputed from the grid itself. For example, 20 - (13 - 1) / 2 * 2 =
         ' 8.
-        temp_untGrenze = temp_MittelWert - (temp_GoQ - 1) / 2 * temp_KlBreite
+        temp_untGrenze = temp_MittelWert - (temp_AnzKl - 1) / 2 * temp_KlBreite
         temp_zw_ug_uw = (temp_untGrenze - temp_MittelWert) / temp_St_Abw
         ' temp_UnterW is ByVal, so this probability of the grid's lower edge only reaches
         ' RDO_Q_Gen_QV(0, 4) and never the caller. Rounding to 10 digits keeps the stored value
@@ -549,16 +549,16 @@ L1:
 
         ' Row 0 holds count, mean, width, St_Abw and lower probability. Row 1, columns 1 to count,
         ' hold the class areas. (1, 0) = 1 marks a built distribution.
-        ReDim RDO_Q_Gen_QV(1, temp_GoQ)
+        ReDim RDO_Q_Gen_QV(1, temp_AnzKl)
 
-        RDO_Q_Gen_QV(0, 0) = temp_GoQ
+        RDO_Q_Gen_QV(0, 0) = temp_AnzKl
         RDO_Q_Gen_QV(0, 1) = temp_MittelWert
         RDO_Q_Gen_QV(0, 2) = temp_KlBreite
         RDO_Q_Gen_QV(0, 3) = temp_St_Abw
         RDO_Q_Gen_QV(0, 4) = temp_UnterW
-        ReDim temp_flaeche(temp_GoQ)
-        For i = 1 To temp_GoQ
-            temp_flaeche(i) = Prob_StandardNormWahr(temp_UnterW, temp_GoQ, i)
+        ReDim temp_flaeche(temp_AnzKl)
+        For i = 1 To temp_AnzKl
+            temp_flaeche(i) = Prob_StandardNormWahr(temp_UnterW, temp_AnzKl, i)
             RDO_Q_Gen_QV(1, i) = temp_flaeche(i)
         Next i
         RDO_Q_Gen_QV(1, 0) = 1
