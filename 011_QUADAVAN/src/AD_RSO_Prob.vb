@@ -207,7 +207,7 @@ Error_type1:
     Public Shared Sub Prob_Diskr_Mat_Kl_W_MasterE(temp_Schicht_Nr As Integer, temp_Prob_Mat_MW_Para() As Double, ByRef temp_Prob_Mat_VD As Object(,),
                                                   ByRef temp_Prob_Pj() As Double, ByRef temp_Prob_sigma_R_dach As Double, ByRef temp_Prob_x_Mittel As Double,
                                                   ByRef temp_Prob_summe_xi_x_dach As Double, ByRef temp_Prob_F() As Double, ByRef temp_Prob_k As Integer, ByRef temp_Error As Integer)
-        Dim bez_heat As Integer
+        Dim bez_Zeile As Integer
         Dim Mat_Bez As String
         Dim pj_min, ui_min, delta_ui As Double
         Dim u_iab(), S_iab(), x_iab(), Pui_ab(), P_ui_ab1() As Double
@@ -268,10 +268,10 @@ Error_type1:
         If AD_0.Mod_3.MDB_Daten_Steif(0, 1) = 3 Then
             'Auslesen der schicht-bez und Bereitstellung der nötigen Parameter
             Mat_Bez = AD_0.Mod_1.Prog_Aufbau(temp_Schicht_Nr, 2) 'möglicherweise schicht-bez geändert, dann andere Nr
-            ' The last matching row wins. Without a match bez_heat stays 0 and row 0 is read.
+            ' The last matching row wins. Without a match bez_Zeile stays 0 and row 0 is read.
             For i = 1 To AD_0.Mod_3.MDB_Daten_Steif(0, 0)
                 If Mat_Bez = AD_0.Mod_3.MDB_Daten_Steif(i, 1) Then
-                    bez_heat = i
+                    bez_Zeile = i
                 End If
             Next
 
@@ -279,10 +279,10 @@ Error_type1:
             ' for the degrees of freedom.
             ReDim temp_Prob_Mat_VD(0, 1)
 
-            temp_Prob_Mat_VD(0, 1) = AD_0.Mod_3.MDB_Daten_prob(bez_heat, 1) 'Materialbezeichung
-            temp_Prob_sigma_R_dach = AD_0.Mod_3.MDB_Daten_prob(bez_heat, 2) 'sigma-R-dach
-            temp_Prob_x_Mittel = AD_0.Mod_3.MDB_Daten_prob(bez_heat, 3) 'Mittelwert x-dach
-            temp_Prob_summe_xi_x_dach = AD_0.Mod_3.MDB_Daten_prob(bez_heat, 4) 'Summe (xi-x-dach) ^ 2
+            temp_Prob_Mat_VD(0, 1) = AD_0.Mod_3.MDB_Daten_prob(bez_Zeile, 1) 'Materialbezeichung
+            temp_Prob_sigma_R_dach = AD_0.Mod_3.MDB_Daten_prob(bez_Zeile, 2) 'sigma-R-dach
+            temp_Prob_x_Mittel = AD_0.Mod_3.MDB_Daten_prob(bez_Zeile, 3) 'Mittelwert x-dach
+            temp_Prob_summe_xi_x_dach = AD_0.Mod_3.MDB_Daten_prob(bez_Zeile, 4) 'Summe (xi-x-dach) ^ 2
         End If
 
         ReDim P_ui_ab1(temp_Prob_k)
@@ -314,7 +314,7 @@ Error_type1:
                                               ByRef temp_Prob_Pj() As Double, ByRef temp_Prob_sigma_R_dach As Double, ByRef temp_Prob_x_Mittel As Double,
                                               ByRef temp_Prob_summe_xi_x_dach As Double, ByRef temp_Prob_F() As Double, ByRef temp_Prob_k As Integer, ByRef temp_Error As Integer)
 
-        Dim bez_heat As Integer
+        Dim bez_Zeile As Integer
         Dim Mat_Bez As String
         Dim u_ab, ui_min, delta_ui As Double
         Dim u_iab(), eta_iab(), x_iab(), Pui_ab(), P_ui_ab1() As Double
@@ -380,16 +380,16 @@ Error_type1:
             Mat_Bez = AD_0.Mod_1.Prog_Aufbau(temp_Schicht_Nr, 2) 'möglicherweise schicht-bez geändert, dann andere Nr
             For i = 1 To AD_0.Mod_3.MDB_Daten_Steif(0, 0)
                 If Mat_Bez = AD_0.Mod_3.MDB_Daten_Steif(i, 1) Then
-                    bez_heat = i
+                    bez_Zeile = i
                 End If
             Next
 
             ' As in the master-curve routine, only cell (0,1) is kept and used as n below.
             ReDim temp_Prob_Mat_VD(0, 1)
-            temp_Prob_Mat_VD(0, 1) = AD_0.Mod_3.MDB_Daten_prob(bez_heat, 5) 'Materialbezeichung
-            temp_Prob_sigma_R_dach = AD_0.Mod_3.MDB_Daten_prob(bez_heat, 6) 'sigma-R-dach
-            temp_Prob_x_Mittel = AD_0.Mod_3.MDB_Daten_prob(bez_heat, 7) 'Mittelwert x-dach
-            temp_Prob_summe_xi_x_dach = AD_0.Mod_3.MDB_Daten_prob(bez_heat, 8) 'Summe (xi-x-dach) ^ 2
+            temp_Prob_Mat_VD(0, 1) = AD_0.Mod_3.MDB_Daten_prob(bez_Zeile, 5) 'Materialbezeichung
+            temp_Prob_sigma_R_dach = AD_0.Mod_3.MDB_Daten_prob(bez_Zeile, 6) 'sigma-R-dach
+            temp_Prob_x_Mittel = AD_0.Mod_3.MDB_Daten_prob(bez_Zeile, 7) 'Mittelwert x-dach
+            temp_Prob_summe_xi_x_dach = AD_0.Mod_3.MDB_Daten_prob(bez_Zeile, 8) 'Summe (xi-x-dach) ^ 2
         End If
 
         ReDim P_ui_ab1(temp_Prob_k)
