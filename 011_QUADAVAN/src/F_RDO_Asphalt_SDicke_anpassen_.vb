@@ -26,9 +26,9 @@ Public Class F_RDO_Asphalt_SDicke_anpassen_
 
     Private Sub Button_OK_Click(sender As Object, e As EventArgs) Handles Button_OK.Click
 
-        Dim myAlphaObj As Integer
+        Dim temp_ErmStatus As Integer
         Try
-            myAlphaObj = CInt(TextBox_ErmStatus.Text)
+            temp_ErmStatus = CInt(TextBox_ErmStatus.Text)
         Catch ex As InvalidCastException
             Exit Sub
         Catch ex As OverflowException
@@ -36,7 +36,7 @@ Public Class F_RDO_Asphalt_SDicke_anpassen_
         End Try
 
         ' Outside 1 to 100 the dialog stays open and shows no message.
-        If myAlphaObj > 0 And myAlphaObj <= 100 Then
+        If temp_ErmStatus > 0 And temp_ErmStatus <= 100 Then
             Prog_Abfrage = 1
             Me.Close()
 
