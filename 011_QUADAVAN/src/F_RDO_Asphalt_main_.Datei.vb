@@ -105,8 +105,8 @@ Partial Public Class F_RDO_Asphalt_main_
             Main_txt_MDB.Text = MDB_Name
             Main_txt_Proj_akt.Text = Prog_RDO_RSO_Name
             '   Einlesen des Regelwerks in Grafikgruppe1_Dim...
-            Dim FormNeuWinkel As New F_RDO_Auswahl_RW_()
-            FormNeuWinkel.ShowDialog()
+            Dim Form_RDO_Auswahl_RW As New F_RDO_Auswahl_RW_()
+            Form_RDO_Auswahl_RW.ShowDialog()
             '   Folgende Werte könnten im Rahmen der MDB-Überarbeitung bzw. Ergänzung anders ermittelt werden..
             If Prog_Para_RDO_RSO(9) = 1 Then Main_TextBox_RDO_Version.Text = "RDO Asphalt 09"
             If Prog_Para_RDO_RSO(9) = 2 Then Main_TextBox_RDO_Version.Text = "RDO Asphalt 09/24"
