@@ -673,7 +673,7 @@ Module AD_PMS_main
 
         End If
 
-        Dim temp_Icht As Double = 0
+        Dim temp_Schicht_uK As Double = 0
         Dim temp_i As Integer
 
         For temp_i = 1 To temp_Nrp
@@ -696,10 +696,10 @@ Module AD_PMS_main
                 temp_Aufbau(temp_i, 4) = PMS_EinDaten(temp_akt_Ber, 12 + ((temp_i - 1) * 3 + 2))
                 ' Column 5 is the running sum of thicknesses. For example, thicknesses of 40 and
                 ' 80 give 40 and 120.
-                temp_Icht = temp_Icht + temp_Aufbau(temp_i, 4)
+                temp_Schicht_uK = temp_Schicht_uK + temp_Aufbau(temp_i, 4)
 
                 'Schichtunterkante
-                temp_Aufbau(temp_i, 5) = temp_Icht
+                temp_Aufbau(temp_i, 5) = temp_Schicht_uK
 
             End If
 
