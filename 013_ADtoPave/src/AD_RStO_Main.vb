@@ -415,7 +415,7 @@ Module AD_RStO_Main
         Dim Para_BZahl(12), Para_mMF(13) As Object
         Dim Para_DataGrid_BZahl_M22(1, 4) As Object
         Dim Para_Daten_mDicke(14) As Object
-        Dim Para_Daten_Kapf(4) As Object
+        Dim Para_Daten_KAufbau(4) As Object
 
         Dim temp_Part As String
 
@@ -579,13 +579,13 @@ Module AD_RStO_Main
         Para_Daten_mDicke(14) = F_RDO_Main.RStO_txt_MinDicke.Text
 
         '*** Konstruktionsaufbau
-        Para_Daten_Kapf(1) = F_RDO_Main.RSTO_Combo_Auswahl_BW.SelectedItem
-        Para_Daten_Kapf(2) = F_RDO_Main.RSTO_Combo_Auswahl_BK.SelectedItem
-        Para_Daten_Kapf(3) = F_RDO_Main.RSTO_Combo_Auswahl_wKS.SelectedItem
-        Para_Daten_Kapf(4) = F_RDO_Main.RSTO_txt_Dicke_FSO.Text
+        Para_Daten_KAufbau(1) = F_RDO_Main.RSTO_Combo_Auswahl_BW.SelectedItem
+        Para_Daten_KAufbau(2) = F_RDO_Main.RSTO_Combo_Auswahl_BK.SelectedItem
+        Para_Daten_KAufbau(3) = F_RDO_Main.RSTO_Combo_Auswahl_wKS.SelectedItem
+        Para_Daten_KAufbau(4) = F_RDO_Main.RSTO_txt_Dicke_FSO.Text
 
 
-        AD_RStO_DV.RStO_txt_speichern(RStO_Name, Para_BZahl, Para_mMF, Para_DataGrid_BZahl_M22, Para_Daten_mDicke, Para_Daten_Kapf)
+        AD_RStO_DV.RStO_txt_speichern(RStO_Name, Para_BZahl, Para_mMF, Para_DataGrid_BZahl_M22, Para_Daten_mDicke, Para_Daten_KAufbau)
 
         ' The year-by-year DTV table is written only in that mode, by a call of its own after the
         ' main data.
@@ -613,7 +613,7 @@ Module AD_RStO_Main
         Dim Para_FSO(13) As Object
         Dim Para_DataGrid_BZahl_M22(1, 4) As Object
         Dim Para_mFSO(14) As Object
-        Dim Para_Daten_Kapf(4) As Object
+        Dim Para_Daten_KAufbau(4) As Object
 
 
         ' Auslesen aller vorhandenen Rechnungsvorgänge
@@ -642,7 +642,7 @@ Module AD_RStO_Main
             Dim temp_RStO_Name As String = CType(F_RStO_Datei_oeffnen.ComboBox1.SelectedItem, String)
             Dim Fehler As Integer = 0
 
-            Call AD_RStO_DV.RStO_txt_oeffnen(temp_RStO_Name, Para_BZahl, Para_FSO, Para_DataGrid_BZahl_M22, Para_mFSO, Para_Daten_Kapf, Fehler)
+            Call AD_RStO_DV.RStO_txt_oeffnen(temp_RStO_Name, Para_BZahl, Para_FSO, Para_DataGrid_BZahl_M22, Para_mFSO, Para_Daten_KAufbau, Fehler)
 
             ' RStO_neu is called only after a successful read. It clears every field and the
             ' project name before the stored values are put back, so a failed read leaves the form
@@ -806,22 +806,22 @@ Module AD_RStO_Main
 
 
                 '*** Konstruktionsaufbau
-                F_RDO_Main.RSTO_txt_Dicke_FSO.Text = Para_Daten_Kapf(4)
+                F_RDO_Main.RSTO_txt_Dicke_FSO.Text = Para_Daten_KAufbau(4)
 
-                If Not Para_Daten_Kapf(1) = "" Then
-                    F_RDO_Main.RSTO_Combo_Auswahl_BW.SelectedItem = Para_Daten_Kapf(1)
+                If Not Para_Daten_KAufbau(1) = "" Then
+                    F_RDO_Main.RSTO_Combo_Auswahl_BW.SelectedItem = Para_Daten_KAufbau(1)
                 Else
                     F_RDO_Main.RSTO_Combo_Auswahl_BW.SelectedIndex = -1
                 End If
 
-                If Not Para_Daten_Kapf(2) = "" Then
-                    F_RDO_Main.RSTO_Combo_Auswahl_BK.SelectedItem = Para_Daten_Kapf(2)
+                If Not Para_Daten_KAufbau(2) = "" Then
+                    F_RDO_Main.RSTO_Combo_Auswahl_BK.SelectedItem = Para_Daten_KAufbau(2)
                 Else
                     F_RDO_Main.RSTO_Combo_Auswahl_BK.SelectedIndex = -1
                 End If
 
-                If Not Para_Daten_Kapf(3) = "" Then
-                    F_RDO_Main.RSTO_Combo_Auswahl_wKS.SelectedItem = Para_Daten_Kapf(3)
+                If Not Para_Daten_KAufbau(3) = "" Then
+                    F_RDO_Main.RSTO_Combo_Auswahl_wKS.SelectedItem = Para_Daten_KAufbau(3)
                 Else
                     F_RDO_Main.RSTO_Combo_Auswahl_wKS.SelectedIndex = -1
                 End If
@@ -1337,7 +1337,7 @@ Module AD_RStO_Main
 
         Dim Bauweise, BKL, wKS As Integer
 
-        Dim Para_Grafik_Kapf(1, 7) As Object
+        Dim Para_Grafik_KAufbau(1, 7) As Object
         Dim tempDicke_FSO As Integer
 
         Dim Bild_Vorschau As New Bitmap(550, 550)
@@ -1363,21 +1363,21 @@ Module AD_RStO_Main
                     If tempDicke_FSO > 0 Then
 
                         ' The generator takes wKS before BKL.
-                        Call AD_RStO_KAufbau_gen(Bauweise, wKS, BKL, tempDicke_FSO, Para_Grafik_Kapf)
+                        Call AD_RStO_KAufbau_gen(Bauweise, wKS, BKL, tempDicke_FSO, Para_Grafik_KAufbau)
 
                         ' Slot (0, 0) is the number of entries produced, and 0 clears the preview.
-                        If Para_Grafik_Kapf(0, 0) = 0 Then
+                        If Para_Grafik_KAufbau(0, 0) = 0 Then
                             F_RDO_Main.RStO_PicBox_Vorschau.Image = Nothing
                         Else
-                            Para_Grafik_Kapf(0, 4) = Para_Grafik_Kapf(Para_Grafik_Kapf(0, 0) - 1, 5)
+                            Para_Grafik_KAufbau(0, 4) = Para_Grafik_KAufbau(Para_Grafik_KAufbau(0, 0) - 1, 5)
 
                             If temp_index = 2 Then
                                 ' text
-                                Bild_Vorschau = AD_Grafik_Bef_Aufbau(Para_Grafik_Kapf, 2)
+                                Bild_Vorschau = AD_Grafik_Bef_Aufbau(Para_Grafik_KAufbau, 2)
 
                             Else
                                 'KBZahlen
-                                Bild_Vorschau = AD_Grafik_Bef_Aufbau(Para_Grafik_Kapf, 1)
+                                Bild_Vorschau = AD_Grafik_Bef_Aufbau(Para_Grafik_KAufbau, 1)
 
                             End If
 
