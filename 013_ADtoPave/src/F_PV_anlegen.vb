@@ -33,14 +33,14 @@ Public Class F_PV_anlegen
     ''' The save dialog only picks name and folder; no file is written here.
     ''' </summary>
     Private Sub Button_Pfad_Click(sender As Object, e As EventArgs) Handles Button_Pfad.Click
-        Dim Datei As String, Pfad As String, Name As String, Prgroot As String
+        Dim Datei As String, Pfad As String, Name As String, Endung As String
         Dim FBD As New SaveFileDialog
 
         Datei = PV_Name_txt.Text
 
         Pfad = ""
         Name = ""
-        Prgroot = ""
+        Endung = ""
 
         With FBD
             .Filter = "Projektdatei (*.ADP)|*.ADP"
@@ -48,7 +48,7 @@ Public Class F_PV_anlegen
 
             If .ShowDialog() = System.Windows.Forms.DialogResult.OK AndAlso .FileName <> "" Then
                 Datei = .FileName
-                PV_GetFilePath(Datei, Pfad, Name, Prgroot)
+                PV_GetFilePath(Datei, Pfad, Name, Endung)
                 PV_Name_txt.Text = Name
                 PV_Ordner_txt.Text = Pfad
             End If
