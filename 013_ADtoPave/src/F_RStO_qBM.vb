@@ -111,7 +111,7 @@ Public Class F_RStO_qBM
 
             If NS > 0 Then
                 Dim uX As Integer = H_ALK(NS, 0, 1)
-                Dim ANZ, ANZ_ges, Lm As Double
+                Dim ANZ, ANZ_ges As Double
                 ANZ_ges = 0
 
                 For i As Integer = 1 To uX
@@ -121,10 +121,9 @@ Public Class F_RStO_qBM
                     ANZ = (H_ALK(NS, i, 1) / 10) ^ 4
                     ANZ_ges += ANZ * H_ALK(NS, i, 2)
                 Next
-                Lm = ANZ_ges
 
                 'q - Faktor 
-                Me.TextBox4.Text = Lm.ToString("n3")
+                Me.TextBox4.Text = ANZ_ges.ToString("n3")
             End If
         End If
 
