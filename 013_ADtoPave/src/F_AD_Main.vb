@@ -57,7 +57,7 @@ Public Class F_AD_Main
     End Sub
 
     Private Sub NutzerdatenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NutzerdatenToolStripMenuItem.Click
-        PV_Nutzerdaten_From_laden()
+        PV_Nutzerdaten_Form_laden()
     End Sub
 
     Private Sub BeendenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BeendenToolStripMenuItem.Click

@@ -1,5 +1,5 @@
 Module PV_Nutzerdaten
-    Public Sub PV_Nutzerdaten_From_laden()
+    Public Sub PV_Nutzerdaten_Form_laden()
 
         ' Modal: returns only after F_PV_Nutzerdaten is closed.
         F_PV_Nutzerdaten.ShowDialog()
