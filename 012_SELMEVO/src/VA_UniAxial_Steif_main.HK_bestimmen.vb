@@ -197,7 +197,7 @@ Partial Module VA_UniAxial_Steif_main
             Dim toleranz_koeff As Double
             Dim START_parameter As Double
             Dim Summe_Gradient As Double
-            Dim temp_principal As Integer = 1
+            Dim temp_func_index As Integer = 1
             Anzahl_regulierter_Koeff = 0
             tempZaehlerRegKoeff = 0
             '### Parameterwerte für Optimierung definieren: ######################################################################
@@ -249,8 +249,8 @@ Partial Module VA_UniAxial_Steif_main
             Do
                 ' Each pass does one Newton step. matrix_dummy receives the gradient, and matrix
                 ' receives the system that becomes the left part of the augmented matrix.
-                reg_gradient_multi(Anzahl_regulierter_Koeff, temp_Anz_Dat, temp_X, temp_Y, temp_Emodul_Typ1, Wert, matrix_dummy, koeffizient, Regler, temp_principal, suchbreite_koeff, START_parameter)
-                reg_matrix_multi(Anzahl_regulierter_Koeff, temp_Anz_Dat, temp_X, temp_Y, temp_Emodul_Typ1, Wert, matrix_dummy, matrix, koeffizient, Regler, temp_principal, suchbreite_koeff, START_parameter)
+                reg_gradient_multi(Anzahl_regulierter_Koeff, temp_Anz_Dat, temp_X, temp_Y, temp_Emodul_Typ1, Wert, matrix_dummy, koeffizient, Regler, temp_func_index, suchbreite_koeff, START_parameter)
+                reg_matrix_multi(Anzahl_regulierter_Koeff, temp_Anz_Dat, temp_X, temp_Y, temp_Emodul_Typ1, Wert, matrix_dummy, matrix, koeffizient, Regler, temp_func_index, suchbreite_koeff, START_parameter)
                 For temp_d = 1 To Anzahl_regulierter_Koeff
                     ' Column n+1 of the augmented matrix carries the gradient as the right-hand
                     ' side for gauss.
