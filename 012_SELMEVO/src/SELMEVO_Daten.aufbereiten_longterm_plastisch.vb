@@ -348,7 +348,7 @@ Partial Module SELMEVO_Daten
                         Case 1
                             If System.Diagnostics.Debugger.IsAttached Then System.Diagnostics.Debugger.Break()
                             VA_MWD_Daten_long(i_tempw, 2) = -(Dstart - Dstop)
-                            Dim mühlhan As Double = 0.15 + 0.35 / (1 + Math.Exp(3.1849 - 0.04233 * (1.8 * VA_MWD_Daten_long(i_tempw, 6) + 32)))
+                            Dim mu As Double = 0.15 + 0.35 / (1 + Math.Exp(3.1849 - 0.04233 * (1.8 * VA_MWD_Daten_long(i_tempw, 6) + 32)))
                             VA_MWD_Daten_long(i_tempw, 3) = 2 * VA_MWD_Daten_long(i_tempw, 2) / (PI * DBohr * rMan_neg)
                             Select Case VA_AWG_config(2, 2)
                                 Case 3
@@ -360,8 +360,8 @@ Partial Module SELMEVO_Daten
                             End Select
 
                             VA_MWD_Daten_long(i_tempw, 4) = maxTiefe
-                            Dim qstat As Double = VA_MWD_Daten_long(i_tempw, 2) * (0.274 + mühlhan) / (DBohr * maxTiefe)
-                            Dim Ksstat As Double = VA_MWD_Daten_long(i_tempw, 3) * (1 + 3 * mühlhan) / qstat
+                            Dim qstat As Double = VA_MWD_Daten_long(i_tempw, 2) * (0.274 + mu) / (DBohr * maxTiefe)
+                            Dim Ksstat As Double = VA_MWD_Daten_long(i_tempw, 3) * (1 + 3 * mu) / qstat
                             VA_MWD_Daten_long(i_tempw, 5) = Ksstat * 1000
                         Case 2
                             VA_MWD_Daten_long(i_tempw, 2) = Dstop
