@@ -28,7 +28,7 @@ Public Class AD_MLT_DET
         Dim MLT_ges_Termine As Long
         Dim MLT_act_ID As Long
 
-        Dim MLT_data_Slaps(1, 1) As Object
+        Dim MLT_ID_Kopie(1, 1) As Object
         MLT_Error = 0
 
         Dim MLT_Anz_Zeiten As Integer
@@ -78,11 +78,11 @@ Public Class AD_MLT_DET
         ' needs only 3 columns.
         If MLT_Para_BerOpt(2) = 1 Then
             ReDim MLT_ID(MLT_ges_Termine, 4)
-            ReDim MLT_data_Slaps(MLT_ges_Termine, 4)
+            ReDim MLT_ID_Kopie(MLT_ges_Termine, 4)
         End If
         If MLT_Para_BerOpt(2) = 2 Then
             ReDim MLT_ID(MLT_ges_Termine, 3)
-            ReDim MLT_data_Slaps(MLT_ges_Termine, 3)
+            ReDim MLT_ID_Kopie(MLT_ges_Termine, 3)
         End If
 
         ' Cases are numbered time-major: index = (time - 1) * rows + row. With 3 rows, time 2 and
@@ -99,10 +99,10 @@ Public Class AD_MLT_DET
                     MLT_ID(MLT_Index, 3) = MLT_TOF_zuord(MLT_TOF, 3)
                     MLT_ID(MLT_Index, 4) = MLT_TOF
 
-                    MLT_data_Slaps(MLT_Index, 1) = MLT_IDa
-                    MLT_data_Slaps(MLT_Index, 2) = MLT_TOF_zuord(MLT_TOF, 1)
-                    MLT_data_Slaps(MLT_Index, 3) = MLT_TOF_zuord(MLT_TOF, 3)
-                    MLT_data_Slaps(MLT_Index, 4) = MLT_TOF
+                    MLT_ID_Kopie(MLT_Index, 1) = MLT_IDa
+                    MLT_ID_Kopie(MLT_Index, 2) = MLT_TOF_zuord(MLT_TOF, 1)
+                    MLT_ID_Kopie(MLT_Index, 3) = MLT_TOF_zuord(MLT_TOF, 3)
+                    MLT_ID_Kopie(MLT_Index, 4) = MLT_TOF
                 Next
             End If
 
@@ -113,9 +113,9 @@ Public Class AD_MLT_DET
                     MLT_ID(MLT_Index, 2) = MLT_TOF_zuord(MLT_RDO, 1)
                     MLT_ID(MLT_Index, 3) = MLT_TOF_zuord(MLT_RDO, 2)
 
-                    MLT_data_Slaps(MLT_Index, 1) = MLT_IDa
-                    MLT_data_Slaps(MLT_Index, 2) = MLT_TOF_zuord(MLT_RDO, 1)
-                    MLT_data_Slaps(MLT_Index, 3) = MLT_TOF_zuord(MLT_RDO, 2)
+                    MLT_ID_Kopie(MLT_Index, 1) = MLT_IDa
+                    MLT_ID_Kopie(MLT_Index, 2) = MLT_TOF_zuord(MLT_RDO, 1)
+                    MLT_ID_Kopie(MLT_Index, 3) = MLT_TOF_zuord(MLT_RDO, 2)
                 Next
             End If
         Next
@@ -135,7 +135,7 @@ Public Class AD_MLT_DET
                             pProgress(i) = AD_MLT_det_calc(MLT_Aufbau, MLT_Para_KontaktSp, MLT_BerPunkte, MLT_SModul_MDB, MLT_HGT,
                                                                       MLT_Para_BerOpt, MLT_MDB_Daten_Steif, MLT_Para_ncT_TG, MLT_Para_RDO09_TG,
                                                                       MLT_H_ALK, MLT_H_T_ncT, MLT_H_T_RDO, MLT_TOF_zuord,
-                                                                      MLT_data_Slaps, i)
+                                                                      MLT_ID_Kopie, i)
                             System.Threading.Interlocked.Increment(pCount)
                             ' Percent of cases done: 50 of 200 gives 25.
                             MLT_Progress = CInt(pCount / MLT_ges_Termine * 100)
@@ -160,7 +160,7 @@ Public Class AD_MLT_DET
                             pProgress(i) = AD_MLT_det_calc(MLT_Aufbau, MLT_Para_KontaktSp, MLT_BerPunkte, MLT_SModul_MDB, MLT_HGT,
                                                                       MLT_Para_BerOpt, MLT_MDB_Daten_Steif, MLT_Para_ncT_TG, MLT_Para_RDO09_TG,
                                                                       MLT_H_ALK, MLT_H_T_ncT, MLT_H_T_RDO, MLT_TOF_zuord,
-                                                                      MLT_data_Slaps, i)
+                                                                      MLT_ID_Kopie, i)
                             System.Threading.Interlocked.Increment(pCount)
                             MLT_Progress = CInt(pCount / MLT_act_ID * 100)
 
