@@ -13,7 +13,7 @@ Partial Module P_ZALDETEC_RDO_RSO_Det
 
         Dim Form_Print_Main As New F_Print_Main
         Dim PrintDokument As New PrintDocument
-        Dim PrinterFonds As String
+        Dim strPrinter As String
         ' Replaced by the loaded logo when the logo file exists.
         Dim Bild As Bitmap = New Bitmap(150, 150)
 
@@ -92,8 +92,8 @@ Partial Module P_ZALDETEC_RDO_RSO_Det
 
         Form_Print_Main.TextDatum.Text = Date.Today
 
-        For Each PrinterFonds In PrinterSettings.InstalledPrinters
-            Form_Print_Main.Combo_Printer_Auswahl.Items.Add(PrinterFonds)
+        For Each strPrinter In PrinterSettings.InstalledPrinters
+            Form_Print_Main.Combo_Printer_Auswahl.Items.Add(strPrinter)
         Next
 
         ' A new PrintDocument starts with the default printer, so that printer is preselected.

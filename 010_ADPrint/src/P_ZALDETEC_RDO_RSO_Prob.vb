@@ -61,8 +61,8 @@ Module P_ZALDETEC_RDO_RSO_Prob
         End If
 
         Form_Print_Main.TextDatum.Text = Date.Today
-        For Each PrinterFonds As String In PrinterSettings.InstalledPrinters
-            Form_Print_Main.Combo_Printer_Auswahl.Items.Add(PrinterFonds)
+        For Each strPrinter As String In PrinterSettings.InstalledPrinters
+            Form_Print_Main.Combo_Printer_Auswahl.Items.Add(strPrinter)
         Next
         Form_Print_Main.Combo_Printer_Auswahl.SelectedItem = PrintDokument.PrinterSettings.PrinterName
         Prog_Abfrage = 0
