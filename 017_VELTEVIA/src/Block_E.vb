@@ -576,60 +576,60 @@ Module Block_E
 			Next i
 		Next j
 		
-        Dim Olankei As Double
-        Dim Orankei As Double
+        Dim KnX_max As Double
+        Dim KnY_max As Double
 		
-		Olankei = -1000000000
-		Orankei = -1000000000
-        Dim Ounkei As Double
+		KnX_max = -1000000000
+		KnY_max = -1000000000
+        Dim KnZ_max As Double
 
-        Ounkei = -1000000000
+        KnZ_max = -1000000000
 		
-        Dim Ulankei As Double
-        Dim Urankei As Double
-        Dim Uunkei As Double
+        Dim KnX_min As Double
+        Dim KnY_min As Double
+        Dim KnZ_min As Double
 
-        Ulankei = 1000000000
-		Urankei = 1000000000
+        KnX_min = 1000000000
+		KnY_min = 1000000000
 
-        Uunkei = 1000000000
+        KnZ_min = 1000000000
 
         ' The bounding box covers the first eight nodes of every element row, regardless of AnfEl
         ' and EndEl, so the framing does not change with the element range.
         For j = 1 To 99999
 			For i = 4 To 11
 				If System.Math.Abs(ElPar(j, i)) > 0 Then
-					If KnKLS(1, System.Math.Abs(ElPar(j, i)), 1) > Olankei Then
-						Olankei = KnKLS(1, System.Math.Abs(ElPar(j, i)), 1)
+					If KnKLS(1, System.Math.Abs(ElPar(j, i)), 1) > KnX_max Then
+						KnX_max = KnKLS(1, System.Math.Abs(ElPar(j, i)), 1)
 					Else
-						Olankei = Olankei
+						KnX_max = KnX_max
 					End If
-					If KnKLS(1, System.Math.Abs(ElPar(j, i)), 1) < Ulankei Then
-						Ulankei = KnKLS(1, System.Math.Abs(ElPar(j, i)), 1)
+					If KnKLS(1, System.Math.Abs(ElPar(j, i)), 1) < KnX_min Then
+						KnX_min = KnKLS(1, System.Math.Abs(ElPar(j, i)), 1)
 					Else
-						Ulankei = Ulankei
-					End If
-					
-					If KnKLS(1, System.Math.Abs(ElPar(j, i)), 2) > Orankei Then
-						Orankei = KnKLS(1, System.Math.Abs(ElPar(j, i)), 2)
-					Else
-						Orankei = Orankei
-					End If
-					If KnKLS(1, System.Math.Abs(ElPar(j, i)), 2) < Urankei Then
-						Urankei = KnKLS(1, System.Math.Abs(ElPar(j, i)), 2)
-					Else
-						Urankei = Urankei
+						KnX_min = KnX_min
 					End If
 					
-					If KnKLS(1, System.Math.Abs(ElPar(j, i)), 3) > Ounkei Then
-						Ounkei = KnKLS(1, System.Math.Abs(ElPar(j, i)), 3)
+					If KnKLS(1, System.Math.Abs(ElPar(j, i)), 2) > KnY_max Then
+						KnY_max = KnKLS(1, System.Math.Abs(ElPar(j, i)), 2)
 					Else
-						Ounkei = Ounkei
+						KnY_max = KnY_max
 					End If
-					If KnKLS(1, System.Math.Abs(ElPar(j, i)), 3) < Uunkei Then
-						Uunkei = KnKLS(1, System.Math.Abs(ElPar(j, i)), 3)
+					If KnKLS(1, System.Math.Abs(ElPar(j, i)), 2) < KnY_min Then
+						KnY_min = KnKLS(1, System.Math.Abs(ElPar(j, i)), 2)
 					Else
-						Uunkei = Uunkei
+						KnY_min = KnY_min
+					End If
+					
+					If KnKLS(1, System.Math.Abs(ElPar(j, i)), 3) > KnZ_max Then
+						KnZ_max = KnKLS(1, System.Math.Abs(ElPar(j, i)), 3)
+					Else
+						KnZ_max = KnZ_max
+					End If
+					If KnKLS(1, System.Math.Abs(ElPar(j, i)), 3) < KnZ_min Then
+						KnZ_min = KnKLS(1, System.Math.Abs(ElPar(j, i)), 3)
+					Else
+						KnZ_min = KnZ_min
 					End If
 				End If
 			Next i
@@ -637,7 +637,7 @@ Module Block_E
 		
 		' DX is the box diagonal and serves as the model size for scaling. Example: a 2 x 3 x 6
 		' box gives DX = 7; a 700 x 560 window then gives Mass = min(100, 80) = 80.
-		DX = System.Math.Sqrt((Olankei - Ulankei) * (Olankei - Ulankei) + (Orankei - Urankei) * (Orankei - Urankei) + (Ounkei - Uunkei) * (Ounkei - Uunkei))
+		DX = System.Math.Sqrt((KnX_max - KnX_min) * (KnX_max - KnX_min) + (KnY_max - KnY_min) * (KnY_max - KnY_min) + (KnZ_max - KnZ_min) * (KnZ_max - KnZ_min))
 		
 		St(1, 1) = DX
 		St(2, 1) = DX
@@ -766,9 +766,9 @@ Module Block_E
 						For k = 1 To 4
 							' Nodes are centred on the box midpoint so the model rotates about its
 							' centre. Kompo < 0 adds the displacement scaled by Fakto.
-							JKOO(1, 0) = KnKLS(1, System.Math.Abs(ElPar(j, Ecken(i, k) + 3)), 1) - (Ulankei + Olankei) / 2
-							JKOO(2, 0) = KnKLS(1, System.Math.Abs(ElPar(j, Ecken(i, k) + 3)), 2) - (Urankei + Orankei) / 2
-							JKOO(3, 0) = KnKLS(1, System.Math.Abs(ElPar(j, Ecken(i, k) + 3)), 3) - (Uunkei + Ounkei) / 2
+							JKOO(1, 0) = KnKLS(1, System.Math.Abs(ElPar(j, Ecken(i, k) + 3)), 1) - (KnX_min + KnX_max) / 2
+							JKOO(2, 0) = KnKLS(1, System.Math.Abs(ElPar(j, Ecken(i, k) + 3)), 2) - (KnY_min + KnY_max) / 2
+							JKOO(3, 0) = KnKLS(1, System.Math.Abs(ElPar(j, Ecken(i, k) + 3)), 3) - (KnZ_min + KnZ_max) / 2
 							If Kompo < 0 Then
 								JKOO(1, 0) = JKOO(1, 0) + KnVKo(System.Math.Abs(ElPar(j, Ecken(i, k) + 3)), 1) * Fakto
 								JKOO(2, 0) = JKOO(2, 0) + KnVKo(System.Math.Abs(ElPar(j, Ecken(i, k) + 3)), 2) * Fakto
@@ -836,9 +836,9 @@ Module Block_E
                     If Para = 2 Then ErPar(schritt, 1) = 201
 					ErPar(schritt, 25) = j
 					For i = 1 To 4
-						JKOO(1, 0) = KnKLS(1, System.Math.Abs(ElPar(j, i + 3)), 1) - (Ulankei + Olankei) / 2
-						JKOO(2, 0) = KnKLS(1, System.Math.Abs(ElPar(j, i + 3)), 2) - (Urankei + Orankei) / 2
-						JKOO(3, 0) = KnKLS(1, System.Math.Abs(ElPar(j, i + 3)), 3) - (Uunkei + Ounkei) / 2
+						JKOO(1, 0) = KnKLS(1, System.Math.Abs(ElPar(j, i + 3)), 1) - (KnX_min + KnX_max) / 2
+						JKOO(2, 0) = KnKLS(1, System.Math.Abs(ElPar(j, i + 3)), 2) - (KnY_min + KnY_max) / 2
+						JKOO(3, 0) = KnKLS(1, System.Math.Abs(ElPar(j, i + 3)), 3) - (KnZ_min + KnZ_max) / 2
 						If Kompo < 0 Then
 							JKOO(1, 0) = JKOO(1, 0) + KnVKo(System.Math.Abs(ElPar(j, i + 3)), 1) * Fakto
 							JKOO(2, 0) = JKOO(2, 0) + KnVKo(System.Math.Abs(ElPar(j, i + 3)), 2) * Fakto
