@@ -10,7 +10,7 @@ Partial Module Block_D
         '* i1    Set method (1=Analytical method / other=Gauss integral method)                     *
         '********************************************************************************************
         Dim i, i2, k, k1, k2, l, l1, l2 As Integer
-        Dim Price_H As Double
+        Dim Summe_H As Double
         Dim MatPar1 As Double
         Dim KoorK(24) As Double
         Dim Cko2(3, 8) As Double
@@ -39,7 +39,7 @@ Partial Module Block_D
                 W(k) = W(k) * 2.0
             Next k
             '***
-            Price_H = 0.0
+            Summe_H = 0.0
             ''''''''''''''''
             'Elements' cycle
             For i = 1 To KnPar(KNr, 16)
@@ -85,7 +85,7 @@ Partial Module Block_D
                             D022_5(Xs1, Xs2, Jakob, KoorK, Detjs, Resx, Resy)
                             '*********************************************
                             '*********************************************
-                            Price_H = Price_H + Cko2(1, l1) *
+                            Summe_H = Summe_H + Cko2(1, l1) *
                                 W(k) * W(k1) * Detjs * MatPar1 * 10.0
                             '*********************************************
                         Next k1
@@ -102,9 +102,9 @@ Partial Module Block_D
             H_SF_d_new(Pa(67), 1) = 0.0
             H_SF_d_new(Pa(67), 2) = 0.0
             H_SF_d_new(Pa(67), 3) = 0.0
-            H_SF_d_new(Pa(67), 4) = Price_H
-            H_SF_d_new(Pa(67), 5) = Price_H
-            H_SF_d_new(Pa(67), 6) = Price_H
+            H_SF_d_new(Pa(67), 4) = Summe_H
+            H_SF_d_new(Pa(67), 5) = Summe_H
+            H_SF_d_new(Pa(67), 6) = Summe_H
             ''''''''''''''''''''''''''''''''''''
             'kteri byste meli zadat rucne,
             If KNr = 6 Then
