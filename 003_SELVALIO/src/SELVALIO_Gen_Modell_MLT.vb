@@ -580,8 +580,8 @@ Module SELVALIO_Gen_Modell_MLT
 
         Status.Show()
         Status.TextBox1.Text = Prog_txt_Statusbox
-        Dim SandMerke As String
-        SandMerke = Prog_txt_Statusbox
+        Dim temp_Statustext As String
+        temp_Statustext = Prog_txt_Statusbox
         Status.Status.Text = 0
         Status.Refresh()
         ' As a background thread, the worker does not keep the process alive when the application
@@ -596,9 +596,9 @@ Module SELVALIO_Gen_Modell_MLT
         Do
             Status.ProgressBar1.Value = Prog_Progress
             Status.Status.Text = Prog_Progress
-            If SandMerke <> Prog_txt_Statusbox Then
+            If temp_Statustext <> Prog_txt_Statusbox Then
                 Status.TextBox1.Text = Prog_txt_Statusbox
-                SandMerke = Prog_txt_Statusbox
+                temp_Statustext = Prog_txt_Statusbox
             End If
 
             current = Now
@@ -996,7 +996,7 @@ Show_end:
         Dim ElPar_vari As Integer
         Dim KnKLS_vari(,,) As Double = New Double(0, 0, 0) {}
         Dim ElPar_vari2(,) As Integer = New Integer(0, 0) {}
-        Dim Knumbernum_new As Long
+        Dim KnNumber_new As Long
         Dim ElNumber_vari As Integer
         Dim AnzahlKn_neu As Integer
         Dim i As Integer
@@ -1023,7 +1023,7 @@ Show_end:
             End If
         Next
         ' The new count is all nodes minus the unreferenced ones.
-        Knumbernum_new = KnKLS(0, 0, 0) - ElPar_vari
+        KnNumber_new = KnKLS(0, 0, 0) - ElPar_vari
         ElNumber_vari = ElPar(0, 0)
 
         ' Daten in Hilfgröße kopieren
@@ -1033,7 +1033,7 @@ Show_end:
         ' below read from them.
         ElPar_vari2 = ElPar
         ' KnKLS
-        ReDim KnKLS(6, Knumbernum_new, 12)
+        ReDim KnKLS(6, KnNumber_new, 12)
         ReDim ElPar(ElNumber_vari, 23)
 
         AnzahlKn_neu = 0
