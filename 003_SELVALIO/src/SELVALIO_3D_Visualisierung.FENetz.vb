@@ -51,7 +51,7 @@ Partial Module SELVALIO_3D_Visualisierung
 
         Dim ElArr(1) As Integer
 
-        Dim macht As Double
+        Dim leg_max As Double
 
         Dim CV_wert() As Double
         Dim CV_Knoten() As Integer
@@ -88,10 +88,10 @@ Partial Module SELVALIO_3D_Visualisierung
         'Text geglättet mit Rasteranpassung
         Gx.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAliasGridFit
 
-        ' macht is the larger magnitude of ANA_Kompo(1) and ANA_Kompo(2); for example, -40 and 25
+        ' leg_max is the larger magnitude of ANA_Kompo(1) and ANA_Kompo(2); for example, -40 and 25
         ' give 40. A nonzero ANA_Skala_Optionen(4) overrides it further down.
-        If Abs(ANA_Kompo(2)) >= Abs(ANA_Kompo(1)) Then macht = Abs(ANA_Kompo(2))
-        If Abs(ANA_Kompo(2)) < Abs(ANA_Kompo(1)) Then macht = Abs(ANA_Kompo(1))
+        If Abs(ANA_Kompo(2)) >= Abs(ANA_Kompo(1)) Then leg_max = Abs(ANA_Kompo(2))
+        If Abs(ANA_Kompo(2)) < Abs(ANA_Kompo(1)) Then leg_max = Abs(ANA_Kompo(1))
 
         ' Kv1 sizes ANA_Elemente_Darst; if ANA_Ber_Methode is neither 1 nor 2, it stays 0.
         If ANA_Ber_Methode = 2 Then
@@ -125,18 +125,18 @@ Partial Module SELVALIO_3D_Visualisierung
         Call SELVALIO_3D_Reihenfolge_sortieren_neu(DFQ_No, XSize, StartY)
 
 
-        ' Only with ANA_Auswahl_Schicht(0) = 0 are the limits in ANA_Kompo, and with them macht,
+        ' Only with ANA_Auswahl_Schicht(0) = 0 are the limits in ANA_Kompo, and with them leg_max,
         ' rebuilt from the shown elements; otherwise the earlier limits remain.
         If ANA_Auswahl_Schicht(0) = 0 Then
             Call SELVALIO_3D_MinMax(Kompo, DFQ_No, ElArr, ANA_Kompo)
 
-            If Abs(ANA_Kompo(2)) >= Abs(ANA_Kompo(1)) Then macht = Abs(ANA_Kompo(2))
-            If Abs(ANA_Kompo(2)) < Abs(ANA_Kompo(1)) Then macht = Abs(ANA_Kompo(1))
+            If Abs(ANA_Kompo(2)) >= Abs(ANA_Kompo(1)) Then leg_max = Abs(ANA_Kompo(2))
+            If Abs(ANA_Kompo(2)) < Abs(ANA_Kompo(1)) Then leg_max = Abs(ANA_Kompo(1))
         End If
 
         '_______________________
 
-        If ANA_Skala_Optionen(4) <> 0 Then macht = ANA_Skala_Optionen(4)
+        If ANA_Skala_Optionen(4) <> 0 Then leg_max = ANA_Skala_Optionen(4)
 
         '___ Bild mittig verschieben ___
 
@@ -455,7 +455,7 @@ Partial Module SELVALIO_3D_Visualisierung
                             speicherx = 0
                             ' speicherx is set to 0 before each call; when it comes back as 1,
                             ' none of the returned pixels are drawn.
-                            Call FEM_Transform3D.FEM3D_Pixel_Element(ANA_Skala_Optionen(1), ANA_Skala_Optionen(2), anzPixel, FNo, MPoint2D, CV_wert, CV, macht, speicherx, ANA_Skala_Optionen(3))
+                            Call FEM_Transform3D.FEM3D_Pixel_Element(ANA_Skala_Optionen(1), ANA_Skala_Optionen(2), anzPixel, FNo, MPoint2D, CV_wert, CV, leg_max, speicherx, ANA_Skala_Optionen(3))
                             If speicherx <> 1 Then
                                 'Positionblesen auf dem Bildschirm ausgeben
                                 For i = 1 To anzPixel
