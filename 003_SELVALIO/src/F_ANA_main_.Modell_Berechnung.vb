@@ -361,7 +361,7 @@ Module SELVALIO_MLT
         Dim F_VELTEVIA_Status As New VELTEVIA.F_VELTEVIA_Status_
 
         Dim Time_alt As Date = Date.Now 'aktuelle Zeit
-        Dim Time_Empty As Date = Date.Now
+        Dim Time_Start As Date = Date.Now
         Dim Time_Akt As Date = Date.Now 'aktuelle Zeit
 
         F_VELTEVIA_Status.Text = "ADMLT3D"
@@ -404,7 +404,7 @@ Module SELVALIO_MLT
 
                 F_VELTEVIA_Status.Show()
 
-                F_VELTEVIA_Status.Time_Dauer.Text = DateDiff(DateInterval.Minute, Time_Empty, Time_alt)
+                F_VELTEVIA_Status.Time_Dauer.Text = DateDiff(DateInterval.Minute, Time_Start, Time_alt)
 
             End If
 
