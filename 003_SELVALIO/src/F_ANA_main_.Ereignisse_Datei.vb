@@ -364,7 +364,7 @@ Partial Public Class F_ANA_main_
     End Sub
 
     Private Sub Combo_Auswahl_TProfil_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Combo_Auswahl_TProfil.SelectedIndexChanged
-        Dim Counter%, Draht_Diam#
+        Dim Counter%, temp_TOF#
 
         Select Case (Combo_TProfil.SelectedIndex + 1)
 
@@ -378,8 +378,8 @@ Partial Public Class F_ANA_main_
                 If Counter <> 0 Then
                     ' Maps the 1-based RDO entry to a value in steps of 5, from -12.5 up: RDO_1
                     ' gives -12.5, RDO_3 gives -2.5 and RDO_13 gives 47.5.
-                    Draht_Diam = -12.5 + 5 * (Counter - 1)
-                    TextBox_TOF.Text = Draht_Diam
+                    temp_TOF = -12.5 + 5 * (Counter - 1)
+                    TextBox_TOF.Text = temp_TOF
 
                 End If
 
