@@ -30,7 +30,7 @@ Public Class F_ANA_Gen_Belastung_FEM3D_
     End Sub
     Private Sub BelastungLadenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BelastungLadenToolStripMenuItem.Click
         Dim ANA_Belastung_Dat_Auswahl(,) As Object
-        Dim Band As Integer
+        Dim temp_Error As Integer
         Dim Name As String
         ReDim ANA_Belastung_Dat_Auswahl(1, 1)
         Dim F_ANA_Gen_Belastung_open As New F_ANA_Gen_Belastung_open_
@@ -77,9 +77,9 @@ Public Class F_ANA_Gen_Belastung_FEM3D_
                 Name = F_ANA_Gen_Belastung_open.DataGrid_Datei.Rows(Prog_Abfrage - 1).Cells(0).Value()
                 If Name <> "" Then
                     ANA_Raster_Bel_Name = Name
-                    AD_DatVerw.SELVALIO_DatV.SELVALIO_Gen_Belastung_FEM3D_laden(Name, ANA_Raster_Bel, ANA_Raster_Bel_Koord, Band)
-                    ' Redraw only when the load call leaves Band at 0.
-                    If Band = 0 Then
+                    AD_DatVerw.SELVALIO_DatV.SELVALIO_Gen_Belastung_FEM3D_laden(Name, ANA_Raster_Bel, ANA_Raster_Bel_Koord, temp_Error)
+                    ' Redraw only when the load call leaves temp_Error at 0.
+                    If temp_Error = 0 Then
                         SELVALIO_Gen_Modell_FEM3D.SELVALIO_Gen_Belastung_FEM_erstellen(Me, ANA_Raster_Bel(0, 2), ANA_Raster_Bel(0, 3), ANA_Raster_Bel(0, 4), 1)
                     End If
                 End If
