@@ -281,8 +281,8 @@ Partial Module SELVALIO_Gen_Modell_FEM3D
     ''' </summary>
     Public Sub SELVALIO_Gen_3D_Modell_Material(ByVal F_ANA_main As F_ANA_main_)
         Dim p As Object
-        Dim temp_Wand_Dicke As Double
-        Dim temp_Wand_Wichte As Double
+        Dim temp_EModul As Double
+        Dim temp_Querdehnzahl As Double
 
         ' ReDim without Preserve resets every flag, so layers left over from a previous run are
         ' not marked. Layer indices above 99 would overflow this array.
@@ -291,12 +291,12 @@ Partial Module SELVALIO_Gen_Modell_FEM3D
         'Material
         For p = 1 To ANA_Aufbau(0, 0) - 1
             SMa(p) = 1
-            temp_Wand_Dicke = F_ANA_main.ANA_DataGrid_TProfil.Rows(p - 1).Cells(4).Value
-            ' The thickness is scaled by 1000, so 0.25 in the grid becomes 250. MaPar is not
+            temp_EModul = F_ANA_main.ANA_DataGrid_TProfil.Rows(p - 1).Cells(4).Value
+            ' The E-modulus is scaled by 1000, so 5000 in the grid becomes 5000000. MaPar is not
             ' cleared here, so rows beyond the current layer count keep their earlier values.
-            MaPar(p, 1) = temp_Wand_Dicke * 1000
-            temp_Wand_Wichte = ANA_Aufbau(p, 7)
-            MaPar(p, 4) = temp_Wand_Wichte
+            MaPar(p, 1) = temp_EModul * 1000
+            temp_Querdehnzahl = ANA_Aufbau(p, 7)
+            MaPar(p, 4) = temp_Querdehnzahl
             MaPar(p, 7) = 0 ' Is_Kreisprofil
             MaPar(p, 8) = 0 ' Is_Ersatzprofil (abz begr, abm begr)
 
