@@ -223,7 +223,7 @@ Module SELVALIO_KAufbau
         Dim anz_Schichten As Integer
         Dim temp_Dicke_ges As Double
         Dim Bmp_Bef_Aufbau As Bitmap                                                            ' Festlegung der Arbeitsfläche
-        Dim Slz_Bef_Aufbau As String
+        Dim Pfad_Bef_Aufbau As String
 
         ' --Übergabe der Konstruktionsdaten in Modul
         If Not ANA_Aufbau(0, 0) = 0 Then
@@ -248,12 +248,12 @@ Module SELVALIO_KAufbau
             ' Prog_Projekt_Pfad is joined without a separator, so it must end with a backslash.
             ' Without ANA_Name nothing is saved and the preview is cleared. Bitmap.Save does not
             ' create folders, so Analyse\<name> has to exist.
-            Slz_Bef_Aufbau = Prog_Projekt_Pfad
+            Pfad_Bef_Aufbau = Prog_Projekt_Pfad
             If Not ANA_Name = "" Then
-                Slz_Bef_Aufbau = Prog_Projekt_Pfad + "Analyse\" + ANA_Name + "\" + ANA_Name + ".bmp" ' Pfad + Name festlegen
+                Pfad_Bef_Aufbau = Prog_Projekt_Pfad + "Analyse\" + ANA_Name + "\" + ANA_Name + ".bmp" ' Pfad + Name festlegen
 
                 ' --speichern
-                Bmp_Bef_Aufbau.Save(Slz_Bef_Aufbau.Replace("\", "/"))
+                Bmp_Bef_Aufbau.Save(Pfad_Bef_Aufbau.Replace("\", "/"))
 
                 ' --Darstellung in Picbox GUI
                 If F_ANA_main.Picbox_Vorschau.Image IsNot Nothing Then F_ANA_main.Picbox_Vorschau.Image.Dispose()
