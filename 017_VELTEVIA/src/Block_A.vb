@@ -49,8 +49,8 @@ Module Block_A
             If AG_Typ <> 3 Then
                 ' Types 3 and 4 skip these ReDims, so ElPar, KnPar and KnKLS keep the contents of
                 ' earlier calls. That is what lets type 3 add a block beside those already loaded.
-                ReDim ElPar(99999, 23) : ReDim KnPar(99999, 35)
-                ReDim KnKLS(6, 99999, 12)
+                ReDim ElPar(MaxElKn, 23) : ReDim KnPar(MaxElKn, 35)
+                ReDim KnKLS(6, MaxElKn, 12)
                 ReDim KnTE(5)
                 ReDim ErPar(150006, 25) : ReDim NlPar(999, 15)
 
@@ -555,25 +555,25 @@ Module Block_A
                 ' and jumps to Lab_EBENE, where nothing happens for type 1. Type 1 therefore ends
                 ' after the parameters.
                 If AG_Typ = 1 Or AG_Typ = 3 Then   'von FE-Format
-                    ReDim SZo(99999)   'FF-ZOD
-                    ReDim SGe(99999)   'FF-GEO
-                    ReDim SKn(99999)   'FF-KND
+                    ReDim SZo(MaxElKn)   'FF-ZOD
+                    ReDim SGe(MaxElKn)   'FF-GEO
+                    ReDim SKn(MaxElKn)   'FF-KND
                     ReDim SEl(396)   'FF-ELD
                     ReDim SPl(396)   'FF-PLD
                     ReDim SVe(396)
                     ReDim SVp(396)
-                    ReDim SKl(99999)   'FF-KLD
-                    ReDim SKs(99999)   'FF-KSD
-                    ReDim SKv(99999)    'FF-VGD
-                    ReDim SKf(99999)   'FF-FDD
-                    ReDim STp(99999)
-                    ReDim SFt(99999)
+                    ReDim SKl(MaxElKn)   'FF-KLD
+                    ReDim SKs(MaxElKn)   'FF-KSD
+                    ReDim SKv(MaxElKn)    'FF-VGD
+                    ReDim SKf(MaxElKn)   'FF-FDD
+                    ReDim STp(MaxElKn)
+                    ReDim SFt(MaxElKn)
                     ReDim SGv(1)
                     ReDim SZb(999) : ReDim SZt(999) : ReDim SZf(999)
                     ReDim SZp(999)
                     ReDim SPa(5118)
 
-                    ReDim SNN(99999) : ReDim SNK(99999) : ReDim SNE(99999)
+                    ReDim SNN(MaxElKn) : ReDim SNK(MaxElKn) : ReDim SNE(MaxElKn)
                     If AG_Typ = 1 Then
                         GoTo Lab_EBENE
                     End If
@@ -584,7 +584,7 @@ Module Block_A
             ' BKi is rebuilt for each block. It maps file node numbers of this block only, and 0
             ' means not loaded.
             If AG_Typ = 3 Then   'von FEM-Zeitbereich
-                ReDim BKi(99999)
+                ReDim BKi(MaxElKn)
                 iFn = 0
             End If
 
@@ -594,7 +594,7 @@ Module Block_A
                 If Pa(63) = 2 Then  'Blocks
                 Else
                     Name_KG = "" : Name_ID = "" : Name_HT = ""
-                    FOpen(DFile, 7, 255, 99999, SFile, Name_KG, Name_ID, Name_HT, SKn, iStat)
+                    FOpen(DFile, 7, 255, MaxElKn, SFile, Name_KG, Name_ID, Name_HT, SKn, iStat)
                     DAT_KDG.DAT_KGD_oeffnen_txt(DFile, HTREC)
                 End If
             Else
@@ -619,7 +619,7 @@ Module Block_A
                             iGef = 0
                             Do While iGef = 0
                                 iFn = iFn + 1
-                                If iFn > 99999 Then
+                                If iFn > MaxElKn Then
                                     iGef = 1
                                     GoTo Knot_max_Erreicht
                                 End If
@@ -649,7 +649,7 @@ Module Block_A
 
             Else
 
-                For i1 = 1 To 99999
+                For i1 = 1 To MaxElKn
                     If SKn(i1) > 0 Then
 
                         Pa(4) = Pa(4) + 1
@@ -658,7 +658,7 @@ Module Block_A
                             iGef = 0
                             Do While iGef = 0
                                 iFn = iFn + 1
-                                If iFn > 99999 Then
+                                If iFn > MaxElKn Then
                                     iGef = 1
                                     GoTo Knot_max_Erreicht
                                 End If
@@ -689,12 +689,12 @@ Module Block_A
                 If Pa(63) = 2 Then  'Blocks
                 Else
                     Name_KG = "" : Name_ZU = "" : Name_ID = "" : Name_HT = ""
-                    FOpen(DFile, 1, 255, 99999, SFile, Name_KG, Name_ID, Name_HT, SZo, iStat)
+                    FOpen(DFile, 1, 255, MaxElKn, SFile, Name_KG, Name_ID, Name_HT, SZo, iStat)
                     DAT_ZOD.DAT_ZOD_oeffnen_txt(DFile, HTREC)
 
                     ' The ZuD index goes into SNN and its records into KnREC. Only the file path
                     ' below uses them.
-                    FOpen(DFile, 2, 255, 99999, SFile, Name_ZU, Name_ID, Name_HT, SNN, iStat2)
+                    FOpen(DFile, 2, 255, MaxElKn, SFile, Name_ZU, Name_ID, Name_HT, SNN, iStat2)
                     DAT_ZuD.DAT_ZuD_oeffnen_txt(DFile, KnREC)
                 End If
             Else
@@ -719,7 +719,7 @@ Module Block_A
                             iGef = 0
                             Do While iGef = 0
                                 iFn = iFn + 1
-                                If iFn > 99999 Then
+                                If iFn > MaxElKn Then
                                     iGef = 1
                                     GoTo EL_max_Erreicht
                                 End If
@@ -782,7 +782,7 @@ Module Block_A
 
             Else
 
-                For i1 = 1 To 99999
+                For i1 = 1 To MaxElKn
                     If SZo(i1) > 0 Then
 
                         Pa(1) = Pa(1) + 1
@@ -790,7 +790,7 @@ Module Block_A
                             iGef = 0
                             Do While iGef = 0
                                 iFn = iFn + 1
-                                If iFn > 99999 Then
+                                If iFn > MaxElKn Then
                                     iGef = 1
                                     GoTo EL_max_Erreicht
                                 End If
@@ -892,13 +892,13 @@ Module Block_A
             End If
 
             'Sichern Art der Vorgaben in zkl KVGD KFDD S
-            ReDim SKl(99999)
+            ReDim SKl(MaxElKn)
             ' Only the first pass runs. i1 = 1 puts the three values in components 1 to 3.
             For i1 = 1 To 1
                 If i1 = 1 Then
                     If Pa(99) = 0 Then
                         Name_KG = "" : Name_ID = "" : Name_HT = ""
-                        FOpen(DFile, 8, 255, 99999, SFile, Name_KG, Name_ID, Name_HT, SNN, iStat)
+                        FOpen(DFile, 8, 255, MaxElKn, SFile, Name_KG, Name_ID, Name_HT, SNN, iStat)
                         DAT_KLD.DAT_KLD_oeffnen_txt(DFile, HTREC)
                     Else
                         Stop
@@ -916,7 +916,7 @@ Module Block_A
                 ' Only the first index entry is tested. If it is 0, the whole file is treated as
                 ' empty.
                 If SNN(1) <> 0 Then
-                    For i2 = 1 To 99999
+                    For i2 = 1 To MaxElKn
                         If SNN(i2) > 0 Then     'Anzahl
                             If Pa(99) = 2 And i1 = 1 Then
                                 Stop
@@ -941,7 +941,7 @@ Module Block_A
                             ' are skipped.
                             For j = i4 To i5
                                 If AG_Typ = 3 Then
-                                    If j > 0 And j <= 99999 Then
+                                    If j > 0 And j <= MaxElKn Then
                                         jj = BKi(j)
                                     Else
                                         jj = 0
@@ -949,7 +949,7 @@ Module Block_A
                                 Else
                                     jj = j
                                 End If
-                                If jj > 0 And jj <= 99999 Then
+                                If jj > 0 And jj <= MaxElKn Then
                                     For c = 1 To 3
 
                                         k = c + (i1 - 1) * 3   'Komponente
@@ -984,15 +984,15 @@ Module Block_A
             Next i1
 
             'Sichern Art der Vorgaben in zkl KVGD KFDD S
-            ReDim SKv(99999)
-            ReDim STp(99999)
-            ReDim SFt(99999)
+            ReDim SKv(MaxElKn)
+            ReDim STp(MaxElKn)
+            ReDim SFt(MaxElKn)
             For i1 = 1 To 1
                 For i2 = 1 To 1
                     If i1 = 1 And i2 = 1 Then
                         If Pa(99) = 0 Then
                             Name_KG = "" : Name_ID = "" : Name_HT = ""
-                            FOpen(DFile, 11, 255, 99999, SFile, Name_KG, Name_ID, Name_HT, SNN, iStat)
+                            FOpen(DFile, 11, 255, MaxElKn, SFile, Name_KG, Name_ID, Name_HT, SNN, iStat)
                             DAT_VGD.DAT_VGD_oeffnen_txt(DFile, HTREC)
                         Else
                             Stop
@@ -1032,7 +1032,7 @@ Module Block_A
                         Stop
                     End If
                     If SNN(1) <> 0 Then
-                        For i3 = 1 To 99999
+                        For i3 = 1 To MaxElKn
                             If SNN(i3) > 0 Then     'Anzahl
                                 If Pa(99) = 2 And i2 = 1 And i1 = 1 Then
                                     Stop
@@ -1054,7 +1054,7 @@ Module Block_A
                                 End If
                                 For j = i4 To i5
                                     If AG_Typ = 3 Then
-                                        If j > 0 And j <= 99999 Then
+                                        If j > 0 And j <= MaxElKn Then
                                             jj = BKi(j)
                                         Else
                                             jj = 0
@@ -1067,7 +1067,7 @@ Module Block_A
 
                                             k = c
                                             ii = 3
-                                            If jj > 0 And jj <= 99999 Then
+                                            If jj > 0 And jj <= MaxElKn Then
 
                                                 If Vi(c) = 0 Then
 
@@ -1098,7 +1098,7 @@ Module Block_A
                                                 k = c + (i2 - 1) * 3
                                                 ii = i1 + 2
 
-                                                If jj > 0 And jj <= 99999 Then
+                                                If jj > 0 And jj <= MaxElKn Then
                                                     ' Unlike KLD and FDD, a written zero here is stored
                                                     ' and marked. Only a field of exactly 13 spaces
                                                     ' counts as empty.
@@ -1134,7 +1134,7 @@ Module Block_A
                                                 k = c + (i2 - 1) * 3
                                                 ii = i1 + 2
 
-                                                If jj > 0 And jj <= 99999 Then
+                                                If jj > 0 And jj <= MaxElKn Then
                                                     Stop
                                                     If VxAlt(c) <> "          " Then
                                                         Stop
@@ -1165,12 +1165,12 @@ Module Block_A
                 Next i2
             Next i1
 
-            ReDim SKf(99999) 'Anzahl Vorg. Knot
+            ReDim SKf(MaxElKn) 'Anzahl Vorg. Knot
             For i1 = 1 To 1
                 If i1 = 1 Then
                     If Pa(99) = 0 Then
                         Name_KG = "" : Name_ID = "" : Name_HT = ""
-                        FOpen(DFile, 13, 255, 99999, SFile, Name_KG, Name_ID, Name_HT, SNN, iStat)
+                        FOpen(DFile, 13, 255, MaxElKn, SFile, Name_KG, Name_ID, Name_HT, SNN, iStat)
                         DAT_FDD.DAT_FDD_oeffnen_txt(DFile, HTREC)
                     Else
                         Stop
@@ -1186,7 +1186,7 @@ Module Block_A
                     Stop
                 End If
                 If SNN(1) <> 0 Then
-                    For i2 = 1 To 99999
+                    For i2 = 1 To MaxElKn
                         If SNN(i2) > 0 Then
                             If Pa(99) = 2 And i1 = 1 Then
                                 Stop
@@ -1208,7 +1208,7 @@ Module Block_A
                             End If
                             For j = i4 To i5
                                 If AG_Typ = 3 Then
-                                    If j > 0 And j <= 99999 Then
+                                    If j > 0 And j <= MaxElKn Then
                                         jj = BKi(j)
                                     Else
                                         jj = 0
@@ -1216,7 +1216,7 @@ Module Block_A
                                 Else
                                     jj = j
                                 End If
-                                If jj > 0 And jj <= 99999 Then
+                                If jj > 0 And jj <= MaxElKn Then
                                     For c = 1 To 3
 
                                         k = c + (i1 - 1) * 3
@@ -1333,7 +1333,7 @@ EL_max_Erreicht:
             Stop
             'Elemente durchlaufen und die des Blocks rausnehmen
             If AG_Typ = 3 Then
-                For iEl = 1 To 99999
+                For iEl = 1 To MaxElKn
 
                     If BZo(iEl, 2) = iBlock Then
                         For iZo = 1 To 23
@@ -1353,7 +1353,7 @@ Knot_max_Erreicht:
 
             'Knoten durchlaufen und die des Blocks rausnehmen
             If AG_Typ = 3 Then
-                For iKn = 1 To 99999
+                For iKn = 1 To MaxElKn
 
                     If BKn(iKn, 2) = iBlock Then
                         For iZo = 1 To 12
@@ -1385,10 +1385,10 @@ Lab_EBENE:
             If Pa(63) = 2 Then  'Blocks
             Else
                 Name_KG = "" : Name_ID = "" : Name_HT = ""
-                FOpen(DFile, 29, 255, 99999, SFile, Name_KG, Name_ID, Name_HT, SGe, iStat)
+                FOpen(DFile, 29, 255, MaxElKn, SFile, Name_KG, Name_ID, Name_HT, SGe, iStat)
                 DAT_GED.DAT_GED_oeffnen_txt(DFile, HTREC)
 
-                For i1 = 1 To 99999
+                For i1 = 1 To MaxElKn
                     If SGe(i1) > 0 Then
 
                         i2 = SGe(i1) + 2
