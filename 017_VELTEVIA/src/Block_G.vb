@@ -32,8 +32,8 @@ Module Block_G
         D_ext(23) = "XXX"
 
         ' ReDim without Preserve empties the node and element slot tables and the block list.
-        ReDim BZo(99999, 2)
-        ReDim BKn(99999, 2)
+        ReDim BZo(MaxElKn, 2)
+        ReDim BKn(MaxElKn, 2)
         ReDim BListe(99, 23)
 
         iBlock = 0
@@ -158,16 +158,16 @@ Module Block_G
         VgNum = 0
 
         ' ReDim without Preserve zeroes the face bits and BKi for the new block.
-        ReDim SNN(99999)
-        ReDim SNK(99999)
-        ReDim SNE(99999)
+        ReDim SNN(MaxElKn)
+        ReDim SNK(MaxElKn)
+        ReDim SNE(MaxElKn)
 
         Dim AnzZer As Double = 1
         Dim c4 As Integer
 
         Dim p As Integer
         MKnNr = 1
-        ReDim BKi(99999)
+        ReDim BKi(MaxElKn)
         FlagKn = 0
 
         ' c4 is the final value of p: one step per node of the (2*BSka(1)+1)-wide rows in every
@@ -290,7 +290,7 @@ Module Block_G
 
         ZoNum = 0
         ZuNum = 0
-        ReDim BEi(99999)
+        ReDim BEi(MaxElKn)
 
         Dim ElNr As Integer
         Dim l1, l2, l3, l4, l5, l6, l7, l8, l9 As Integer
@@ -540,7 +540,7 @@ CCC: 'Fehler aL Speicher voll
 
             j1 = j1 + 1
 
-            If j1 > 99999 Then
+            If j1 > MaxElKn Then
                 i = 1
                 Stop
                 j1 = 0
@@ -565,7 +565,7 @@ CCC: 'Fehler aL Speicher voll
     Sub G08_2()
         Dim j1, j2 As Integer
 
-        For j1 = 1 To 99999
+        For j1 = 1 To MaxElKn
             If BKn(j1, 1) <> 0 And BKn(j1, 2) = iBlock Then
                 For j2 = 0 To 35
                     KnPar(j1, j2) = 0
@@ -596,7 +596,7 @@ CCC: 'Fehler aL Speicher voll
             ' is free.
             i1 = i1 + 1
 
-            If i1 > 99999 Then
+            If i1 > MaxElKn Then
                 i = 1
                 i1 = 0
                 Exit Sub
@@ -614,7 +614,7 @@ CCC: 'Fehler aL Speicher voll
 
     Sub G08_4()
         Dim j1, j2 As Integer
-        For j1 = 1 To 99999
+        For j1 = 1 To MaxElKn
             ' Releases every element slot owned by iBlock and clears its ElPar row.
             If BZo(j1, 1) <> 0 And BZo(j1, 2) = iBlock Then
                 For j2 = 1 To 23
@@ -1390,7 +1390,7 @@ CCC: 'Fehler aL Speicher voll
     Sub G10_7()
         Dim i, j As Integer
 
-        For i = 1 To 99999
+        For i = 1 To MaxElKn
             If BKn(i, 1) <> 0 And BKn(i, 2) = iBlock Then
                 For j = 1 To 3
                     If KnInf(i, j, 1) = True Then
@@ -1528,7 +1528,7 @@ CCC: 'Fehler aL Speicher voll
     Sub G11_1()
         Dim i, j As Integer
 
-        For i = 1 To 99999
+        For i = 1 To MaxElKn
             If BKn(i, 1) <> 0 And BKn(i, 2) = iBlock Then
 
                 For j = 1 To 3
@@ -1666,7 +1666,7 @@ CCC: 'Fehler aL Speicher voll
     Sub G12_1()
         Dim i, j As Integer
 
-        For i = 1 To 99999
+        For i = 1 To MaxElKn
             If BKn(i, 1) <> 0 And BKn(i, 2) = iBlock Then
 
                 For j = 1 To 3
@@ -1701,7 +1701,7 @@ CCC: 'Fehler aL Speicher voll
         ggLN = 0
         FlagPosi = 0
 
-        For i = 1 To 99999
+        For i = 1 To MaxElKn
             ggLN = ggLN + 1
             Status(1) = Int(ggLN / AnzKni * 100 + 1.1)
 
@@ -1715,7 +1715,7 @@ CCC: 'Fehler aL Speicher voll
                     BKn(i, 1) = FlagPosi
                     BKn(i, 2) = BlNr
 
-                    For j = i + 1 To 99999
+                    For j = i + 1 To MaxElKn
                         KnoNr1 = BKn(j, 2)
                         If KnoNr1 <> 0 Then
                             ' Only nodes from different source blocks are merged; duplicate nodes
@@ -1805,7 +1805,7 @@ CCC: 'Fehler aL Speicher voll
 
         BlNum = 0
         ' Elements of the joined blocks get consecutive numbers and move to iBlock.
-        For i = 1 To 99999
+        For i = 1 To MaxElKn
             KnoNr = BZo(i, 2)
             If KnoNr <> 0 Then
                 If Block(KnoNr) <> 0 Then
@@ -1886,7 +1886,7 @@ CCC: 'Fehler aL Speicher voll
 
             If Block(i) <> 0 Then
 
-                For i1 = 1 To 99999
+                For i1 = 1 To MaxElKn
                     AnzBl = AnzBl + 1
                     Status(1) = Int(AnzBl / AnzKni * 100 + 1.1)
 
@@ -1898,7 +1898,7 @@ CCC: 'Fehler aL Speicher voll
 
                             If Block(j) <> 0 Then
 
-                                For i2 = 1 To 99999
+                                For i2 = 1 To MaxElKn
 
                                     If BZo(i2, 2) = j And ElPar(i2, 1) <> 64 Then
                                         For j2 = 1 To 6
@@ -2287,7 +2287,7 @@ Loop1:
         ' together with the elements already there.
         For i = 1 To 99
             If Block(i) <> 0 Then
-                For j1 = 1 To 99999
+                For j1 = 1 To MaxElKn
                     If BZo(j1, 2) = i Then BZo(j1, 2) = BlNr
                 Next j1
             End If
@@ -2295,7 +2295,7 @@ Loop1:
 
         'Hier Zonen
         BlNum = 0
-        For i = 1 To 99999
+        For i = 1 To MaxElKn
             If BZo(i, 2) = BlNr Then
                 BlNum = BlNum + 1
                 BZo(i, 1) = BlNum
@@ -2307,7 +2307,7 @@ Loop1:
         BlNum = 0
         For i = 1 To 99
             If Block(i) <> 0 Then
-                For i3 = 1 To 99999
+                For i3 = 1 To MaxElKn
                     If BKn(i3, 2) = i Then
                         BlNum = BlNum + 1
                         BKn(i3, 1) = BlNum
