@@ -34,7 +34,7 @@ Module Block_G
         ' ReDim without Preserve empties the node and element slot tables and the block list.
         ReDim BZo(MaxElKn, 2)
         ReDim BKn(MaxElKn, 2)
-        ReDim BListe(99, 23)
+        ReDim BListe(MaxBlock, 23)
 
         iBlock = 0
 
@@ -77,7 +77,7 @@ Module Block_G
 
             Next i
         Else
-            ReDim BListe(99, 23)
+            ReDim BListe(MaxBlock, 23)
         End If
     End Sub
 
@@ -1819,11 +1819,11 @@ CCC: 'Fehler aL Speicher voll
 
         ' Source flags are cleared before BListe(BlNr,0) is set, so iBlock stays marked present
         ' even when it is one of the joined blocks.
-        For i = 1 To 99
+        For i = 1 To MaxBlock
             If Block(i) <> 0 Then BListe(i, 0) = 0
         Next i
 
-        ReDim Block(99)
+        ReDim Block(MaxBlock)
 
         BListe(BlNr, 0) = 1
 
@@ -1870,7 +1870,7 @@ CCC: 'Fehler aL Speicher voll
 
         Dim AnzBl As Integer
 
-        For i = 1 To 99
+        For i = 1 To MaxBlock
             If Block(i) <> 0 Then
                 AnzBl = AnzBl + 1
             End If
@@ -1882,7 +1882,7 @@ CCC: 'Fehler aL Speicher voll
 
         AnzBl = 0
 
-        For i = 1 To 99
+        For i = 1 To MaxBlock
 
             If Block(i) <> 0 Then
 
@@ -1894,7 +1894,7 @@ CCC: 'Fehler aL Speicher voll
                     ' iBlock, are never coupled themselves.
                     If BZo(i1, 2) = i And ElPar(i1, 1) <> 64 Then
                         ' j > i visits each pair of blocks once.
-                        For j = i + 1 To 99
+                        For j = i + 1 To MaxBlock
 
                             If Block(j) <> 0 Then
 
@@ -2285,7 +2285,7 @@ Loop1:
 
         ' All elements of the selected blocks are filed under BlNr and numbered consecutively
         ' together with the elements already there.
-        For i = 1 To 99
+        For i = 1 To MaxBlock
             If Block(i) <> 0 Then
                 For j1 = 1 To MaxElKn
                     If BZo(j1, 2) = i Then BZo(j1, 2) = BlNr
@@ -2305,7 +2305,7 @@ Loop1:
         ' Nodes are renumbered block by block in ascending block order. Each node stays separate;
         ' only the type-64 elements connect the blocks.
         BlNum = 0
-        For i = 1 To 99
+        For i = 1 To MaxBlock
             If Block(i) <> 0 Then
                 For i3 = 1 To MaxElKn
                     If BKn(i3, 2) = i Then
@@ -2322,11 +2322,11 @@ Loop1:
 M1:
         G08_4()
 aa:
-        For i = 1 To 99
+        For i = 1 To MaxBlock
             If Block(i) <> 0 Then BListe(i, 0) = 0
         Next i
 
-        ReDim Block(99)
+        ReDim Block(MaxBlock)
 
         BListe(BlNr, 0) = 1
 
