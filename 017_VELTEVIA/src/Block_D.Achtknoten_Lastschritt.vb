@@ -388,7 +388,7 @@ Partial Module Block_D
         Prozess(2) = 1
 
         ' ReDim without Preserve discards any previous SNN contents.
-        ReDim SNN(99999)
+        ReDim SNN(MaxElKn)
 
         ' And binds tighter than Or, so this reads (Pa(76) = 0 And Pa(62) >= 5) Or Pa(76) = 3.
         If Pa(76) = 0 And Pa(62) >= 5 Or Pa(76) = 3 Then
