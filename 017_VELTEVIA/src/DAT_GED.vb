@@ -38,7 +38,7 @@ Module DAT_GED
             Next
             FileClose(1)
             ' Cleared on every read, so groups not listed in the file end up as 0.
-            ReDim SGe(99999)
+            ReDim SGe(MaxElKn)
             'SGE
             For IP = 1 To ZNr
                 ' Lines without a positive number in columns 1-5 are skipped. Example: "   12
