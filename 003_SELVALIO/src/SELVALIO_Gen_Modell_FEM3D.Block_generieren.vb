@@ -62,9 +62,9 @@ Partial Module SELVALIO_Gen_Modell_FEM3D
         Prozess(1) = -2 : Status(1) = 0 : ADFEM_3D_Gen("G08_2", 0) : ADFEM_3D_Gen("G08_4", 0)
 
         KgNum = 0 : KlNum = 0 : FdNum = 0 : BgNum = 0 : VgNum = 0
-        ReDim SNN(99999) : ReDim SNK(99999) : ReDim SNE(99999)
+        ReDim SNN(MaxElKn) : ReDim SNK(MaxElKn) : ReDim SNE(MaxElKn)
         NoNeu = 1
-        ReDim BKi(99999)
+        ReDim BKi(MaxElKn)
         ElNr = 0
         AnzEl = ANA_Raster_Mod_Koord(0, 0, 1)
         ReDim KnLi(AnzEl, 20)
@@ -130,7 +130,7 @@ Partial Module SELVALIO_Gen_Modell_FEM3D
             Next j
         Next Ebene
 
-        ZoNum = 0 : ZuNum = 0 : ReDim BEi(99999)
+        ZoNum = 0 : ZuNum = 0 : ReDim BEi(MaxElKn)
         j1 = 0
         For Ebene = 1 To AnzEl
             ZoNum = ZoNum + 1
@@ -315,7 +315,7 @@ Koppeln_Weiter:
         no = 0
         Do While no = 0
             j1 = j1 + 1
-            If j1 > 99999 Then no = 1 : Debugger.Break() : j1 = 0 : Exit Sub
+            If j1 > MaxElKn Then no = 1 : Debugger.Break() : j1 = 0 : Exit Sub
             If BKn(j1, 1) = 0 And BKn(j1, 2) = 0 Then
                 no = 1
                 Pa(4) = Pa(4) + 1 : BKn(j1, 1) = KgNum : BKn(j1, 2) = iBlock : KnPos = j1
@@ -331,7 +331,7 @@ Koppeln_Weiter:
         no = 0
         Do While no = 0
             i1 = i1 + 1
-            If i1 > 99999 Then no = 1 : i1 = 0 : Exit Sub
+            If i1 > MaxElKn Then no = 1 : i1 = 0 : Exit Sub
             If BZo(i1, 1) = 0 And BZo(i1, 2) = 0 Then
                 no = 1
                 Pa(1) = Pa(1) + 1 : BZo(i1, 1) = ZoNum : BZo(i1, 2) = iBlock : ElPos = i1
@@ -372,7 +372,7 @@ Koppeln_Weiter:
         Dim KLi As Integer
 
         Knr = 0
-        For j0 = 1 To 99999
+        For j0 = 1 To MaxElKn
             If BKn(j0, 1) <> 0 Then
                 Knr = Knr + 1 : NoList(Knr) = j0
                 kn1x = KnKLS(1, j0, 1) : kn1y = KnKLS(1, j0, 2) : kn1z = KnKLS(1, j0, 3)
@@ -397,7 +397,7 @@ Koppeln_Weiter:
 
         ' Slot k is rewritten with the k-th node found above, and every remaining node is tagged
         ' with the current iBlock.
-        For j0 = 1 To 99999
+        For j0 = 1 To MaxElKn
             If NoList(j0) <> 0 Then
                 BKn(j0, 1) = j0 : BKn(j0, 2) = iBlock
                 For i0 = 1 To 3
