@@ -658,7 +658,7 @@ Show_end:
         ' merging (cells × layers × 20) must stay below 999999, and the element count (cells ×
         ' layers) must stay below 99999.
         ReDim KnKLS(1, 999999, 3)
-        ReDim ElPar(99999, 23)                                   ' ElementParameter redimentsionieren
+        ReDim ElPar(MaxElKn, 23)                                   ' ElementParameter redimentsionieren
         ' The layers meshed are rows 1 to ANA_Aufbau(0, 0) - 1. This matches the parameter dialog,
         ' which shows the depth from row ANA_Aufbau(0, 0) - 1 as the last one. With fewer than two
         ' rows no layer is generated.
@@ -844,7 +844,7 @@ Show_end:
         Next
 
         ' Bodendreieckselement-Blockzuweisung
-        ReDim BEi(99999)
+        ReDim BEi(MaxElKn)
         For Blocknum = 1 To NumRasterKnoten
             ' Ziegelelemente erstellen
             ZoNum = ZoNum + 1                                                  ' Elementanzahl erhöhen
