@@ -51,8 +51,8 @@ Partial Module SELVALIO_3D_Visualisierung
 
             ' ReDim without Preserve clears element and node data from any earlier model before
             ' the mesh is generated.
-            ReDim MELSADEX.Mod_1.ElPar(99999, 23)
-            ReDim MELSADEX.Mod_1.KnKLS(6, 99999, 12)
+            ReDim MELSADEX.Mod_1.ElPar(MELSADEX.Mod_1.MaxElKn, 23)
+            ReDim MELSADEX.Mod_1.KnKLS(6, MELSADEX.Mod_1.MaxElKn, 12)
             MELSADEX.Mod_1.Pa(63) = 1
 
             ADFEM_3D_Gen("A01", 2)
