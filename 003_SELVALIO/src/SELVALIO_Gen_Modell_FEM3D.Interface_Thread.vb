@@ -68,7 +68,7 @@ Partial Module SELVALIO_Gen_Modell_FEM3D
             ANA_Modell_3D_Interface = New Object(ANA_Aufbau(0, 0) - 2, 3) {}
             ' Reset the flags so only interfaces from this run are marked. Interface numbers run
             ' from 1 to 99.
-            ReDim SMi(99)
+            ReDim SMi(MaxMate)
 
             imat = 0
             For i = 1 To ANA_Aufbau(0, 0) - 2

@@ -286,7 +286,7 @@ Partial Module SELVALIO_Gen_Modell_FEM3D
 
         ' ReDim without Preserve resets every flag, so layers left over from a previous run are
         ' not marked. Layer indices above 99 would overflow this array.
-        ReDim SMa(99)
+        ReDim SMa(MaxMate)
 
         'Material
         For p = 1 To ANA_Aufbau(0, 0) - 1
