@@ -73,7 +73,7 @@ Module DAT_KLD
 
         ' Without a file SNN(1..99999) is zeroed and keeps its current size.
         If IO.File.Exists(NFile) = False Then
-            For i = 1 To 99999
+            For i = 1 To MaxElKn
                 SNN(i) = 0
             Next i
             Exit Sub

@@ -91,7 +91,7 @@ Module DAT_VGD
         ' A missing file zeroes SNN(1..99999), growing SNN to span that range first if needed.
         If Not System.IO.File.Exists(NFile) Then
             If SNN Is Nothing OrElse UBound(SNN) < MaxElKn Then ReDim Preserve SNN(MaxElKn)
-            For i = 1 To 99999
+            For i = 1 To MaxElKn
                 SNN(i) = 0
             Next
             Exit Sub
