@@ -37,7 +37,7 @@ Module DAT_ZuD
         Next
         FileClose(1)
         LiNum = 0
-        For iEle = 1 To 99999
+        For iEle = 1 To MaxElKn
             ' SNN maps the element's column-2 value to its line; an unset entry gives i = 2, and
             ' the eight nodes are zeroed.
             i = SNN(ElPar(iEle, 2)) + 2
