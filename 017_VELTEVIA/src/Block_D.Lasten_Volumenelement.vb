@@ -156,7 +156,7 @@ Partial Module Block_D
 
 
     ' Every element number up to 99999 is scanned; entries with ElPar(i,1) = 0 are skipped.
-    For i As Integer = 1 To 99999
+    For i As Integer = 1 To MaxElKn
       If Math.Abs(ElPar(i, 1)) > 0 Then
         For ii As Integer = 1 To 20
           sKnr = Math.Abs(ElPar(i, 3 + ii))
@@ -213,7 +213,7 @@ Partial Module Block_D
       ' The upper bound is exclusive, so y runs 1..Pa(2). Each iteration writes only its own f(y).
       Parallel.For(1, Pa(2) + 1, Sub(y As Integer)
                                    'Offset
-                                   For i = 1 To 99999 'alle Elemente
+                                   For i = 1 To MaxElKn 'alle Elemente
                                      ' f(y) becomes the sum of the element numbers assigned to
                                      ' group y, or zero if there are none.
                                      If SZo(i) = y Then
