@@ -149,7 +149,7 @@ Partial Module Block_D
                 End If
             End If
             i = i + 1
-        Loop Until i > 99999
+        Loop Until i > MaxElKn
 
         For ie = 1 To Pa(1) 'Start DO LOOP for all elements
             loop_int = ie / Pa(1) * 100
@@ -700,7 +700,7 @@ Partial Module Block_D
 
         nnfo = 0
 
-        For i = 1 To 99999
+        For i = 1 To MaxElKn
             n = 0
             For j = 1 To KnPar(i, 16)
                 ' Column 16 - j, so j = 1 reads column 15, downward. Codes are compared with their
