@@ -36,7 +36,7 @@ Module Block_E
         KpMax(3) = -1000000000
 		
 		' Clears the plotted columns before values are accumulated into them.
-		For i = 1 To 99999
+		For i = 1 To MaxElKn
 			For j = 1 To 3
 				KnVKo(i, 3 + j) = 0
 			Next j
@@ -66,7 +66,7 @@ Module Block_E
 		' returning. Callers therefore always get no = 0, and a missing file shows only as zero
 		' values.
 		If no = 1 Then
-			For sl = 1 To 99999
+			For sl = 1 To MaxElKn
 				For j = 1 To 6
 					KnVKo(sl, j) = 0
 				Next j
@@ -79,7 +79,7 @@ Module Block_E
 		Dim brKn As New System.IO.BinaryReader(fsKn)
 		Try
 		
-		For sl = 1 To 99999
+		For sl = 1 To MaxElKn
 			If KnPar(sl, 16) > 0 Then
 				
 				Nd = System.Math.Abs(SKn(sl))
@@ -115,7 +115,7 @@ Module Block_E
 		' |Kompo| > 100 plots displacements. Columns 1 to 3 are copied into 4 to 6, min/max cover
 		' only nodes that have elements, and the strain and stress files are never opened.
 		If System.Math.Abs(Kompo) > 100 Then
-            For sl = 1 To 99999
+            For sl = 1 To MaxElKn
                 For si = 1 To 3
                     KnVKo(sl, 3 + si) = KnVKo(sl, si)
                     If System.Math.Abs(KnPar(sl, 16)) > 0 Then
@@ -127,7 +127,7 @@ Module Block_E
 
             Exit Sub
         Else
-            For sl = 1 To 99999
+            For sl = 1 To MaxElKn
                 For si = 1 To 3
                     KnVKo(sl, 3 + si) = 0
                 Next si
@@ -183,7 +183,7 @@ Module Block_E
         Dim brVz As New System.IO.BinaryReader(fsVz)
         Try
 
-        For sl = 1 To 99999
+        For sl = 1 To MaxElKn
             If KnPar(sl, 16) > 0 Then
 
                 Nl = KnPar(sl, 16)
@@ -596,7 +596,7 @@ Module Block_E
 
         ' The bounding box covers the first eight nodes of every element row, regardless of AnfEl
         ' and EndEl, so the framing does not change with the element range.
-        For j = 1 To 99999
+        For j = 1 To MaxElKn
 			For i = 4 To 11
 				If System.Math.Abs(ElPar(j, i)) > 0 Then
 					If KnKLS(1, System.Math.Abs(ElPar(j, i)), 1) > KnX_max Then
