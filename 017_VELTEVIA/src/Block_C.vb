@@ -18,7 +18,7 @@ Module Block_C
         Pa(68) = 0
         Pa(69) = 0
         Pa(70) = 0
-        For IE = 1 To 99999
+        For IE = 1 To MaxElKn
             If SZo(IE) <> 0 Then
 
                 'Update output list
@@ -58,7 +58,7 @@ Module Block_C
                         ' Node numbers follow in columns 4 to 23. Each valid node has this element
                         ' removed from its link list.
                         [IN] = ElPar(IE, 3 + I)
-                        If [IN] > 0 And [IN] <= 99999 Then
+                        If [IN] > 0 And [IN] <= MaxElKn Then
                             Call C01_1(IE, [IN])
                         End If
                     Next
@@ -98,7 +98,7 @@ Module Block_C
 
         Pa(8) = 0
         Pa(9) = 0
-        For [IN] = 1 To 99999
+        For [IN] = 1 To MaxElKn
             If SKn([IN]) <> 0 Then
 
                 If KnPar([IN], 16) > 0 Then
@@ -276,7 +276,7 @@ Module Block_C
             Next
         Next
 
-        For IE = 1 To 99999
+        For IE = 1 To MaxElKn
             If SZo(IE) <> 0 Then
 
                 'Only With & Without vertices finite elements are taken into the account
@@ -376,7 +376,7 @@ Module Block_C
         Next
 
         Pa(5) = 0
-        For [IN] = 1 To 99999
+        For [IN] = 1 To MaxElKn
             ' Nodes with at least one neighbour get consecutive numbers 1..Pa(5); all others get
             ' 0.
             If (SKn([IN]) <> 0 And Numb([IN]) > 0) Then
@@ -410,7 +410,7 @@ Module Block_C
 
         'Release 'list of elements'
         IkZap = 0
-        For IE = 1 To 99999
+        For IE = 1 To MaxElKn
             If SZo(IE) <> 0 Then
 
                 ' ListG1 ends with the position of the last element that touches each node.
@@ -428,7 +428,7 @@ Module Block_C
         IkZap = IkZap + 1
         ' The backward pass, counting down from the last position, leaves each node with the position of its
         ' first element.
-        For IE = 99999 To 1 Step -1
+        For IE = MaxElKn To 1 Step -1
             If SZo(IE) <> 0 Then
 
                 IkZap = IkZap - 1
@@ -512,7 +512,7 @@ Module Block_C
         End If
 
         'STUPID chart creation
-        For IE = 1 To 99999
+        For IE = 1 To MaxElKn
             ' Adjacency is rebuilt in SNK numbers with the same 20 + 100 slot layout as in C04,
             ' again leaving out type 92.
             If (SZo(IE) <> 0 AndAlso ElPar(IE, 1) <> 92) Then
@@ -801,7 +801,7 @@ Module Block_C
         If (KD >= DBand) Then GoTo 95
         ' Index 0 maps to 0, so nodes with SNK 0 keep 0 after the permutation.
         IPERM(0) = 0
-        For I = 1 To 99999
+        For I = 1 To MaxElKn
             SNK(I) = IPERM(SNK(I))
         Next I
         Exit Sub
@@ -890,7 +890,7 @@ Module Block_C
 
         '1.List elements with their lowest node numbers
         Nel = 0
-        For IE = 1 To 99999
+        For IE = 1 To MaxElKn
             If SZo(IE) <> 0 Then
                 ' Only corner nodes set the sort key: 8 for types 22 and 64, and 4 for types 12
                 ' and 54. Bars 92 and 82 are left out of the list.
@@ -1017,10 +1017,10 @@ Module Block_C
                 End If
             End If
             [IN] = [IN] + 1
-        Loop Until [IN] > 99999
+        Loop Until [IN] > MaxElKn
 
         'Add suppressed nodes at the end of solution vector (DOF = Npoin-Ncon)
-        For [IN] = 1 To 99999
+        For [IN] = 1 To MaxElKn
             If (KnPar([IN], 16) > 0 And SNK([IN]) = 0) Then
 
                 'Do condensation
@@ -1055,7 +1055,7 @@ Module Block_C
         Next
 
         'List active bar elements (Cex)
-        For IE = 1 To 99999
+        For IE = 1 To MaxElKn
             ' Rejected elements carry a negated type from C01, so they cannot match 92 or 82 here.
             If (ElPar(IE, 1) = 92 Or ElPar(IE, 1) = 82) Then
                 Pa(3) = Pa(3) + 1
