@@ -349,8 +349,7 @@ Module VELLATO_Allg
                     Zustand.Stop()
                 End If
 
-                Dim Zaehler_t As Integer = System.Threading.Interlocked.Increment(Zaehler)
-                Prog_Progress = CInt(Zaehler_t / DimZeile * 100)
+                Prog_Progress = CInt(System.Threading.Interlocked.Increment(Zaehler) / DimZeile * 100)
 
             End Sub)
 
