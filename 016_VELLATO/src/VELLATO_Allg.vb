@@ -490,13 +490,13 @@ Module VELLATO_Allg
         '*** Dimensionierung Ergebnisarray
         '******************************************************************************************
 
-        Dim temp_Geh As Integer
+        Dim temp_maxPaket As Integer
         Dim R_Anz_Max As Integer
         Dim DOF_ND As Integer
 
         ' Upper size of one load packet. It must be positive; with zero or less, the splitting
         ' loops below never finish.
-        temp_Geh = SPP_Para_BerOpt(16)
+        temp_maxPaket = SPP_Para_BerOpt(16)
 
         ReDim SPP_Daten_eps_plastisch_Kn(SPP_KoordKn(0, 0), Anz_NZ, 6) '*(Kn_Nr, NZ, Erg_eps_pl_Kn)
 
@@ -564,12 +564,12 @@ Module VELLATO_Allg
                             ' This pass only counts packets so the arrays can be sized. It must
                             ' split exactly like the fill pass below, or the fill pass writes past
                             ' the array end.
-                            If Anteil > temp_Geh Then
+                            If Anteil > temp_maxPaket Then
                                 Rest = Anteil
                                 Do While Rest > 0
                                     R_Anz_RL1 = R_Anz_RL1 + 1
-                                    Rest = Rest - temp_Geh
-                                    If Rest < temp_Geh Then
+                                    Rest = Rest - temp_maxPaket
+                                    If Rest < temp_maxPaket Then
                                         If Rest >= 1 Then
                                             R_Anz_RL1 = R_Anz_RL1 + 1
                                             Rest = 0
@@ -587,12 +587,12 @@ Module VELLATO_Allg
                     If SPP_Temp_Jahreszeit(2, Temp_Spalte) > 0 Then
                         Anteil = AUE_Paket * SPP_Temp_Jahreszeit(2, Temp_Spalte) / 100
                         If Anteil > 0 Then
-                            If Anteil > temp_Geh Then
+                            If Anteil > temp_maxPaket Then
                                 Rest = Anteil
                                 Do While Rest > 0
                                     R_Anz_RL2 = R_Anz_RL2 + 1
-                                    Rest = Rest - temp_Geh
-                                    If Rest < temp_Geh Then
+                                    Rest = Rest - temp_maxPaket
+                                    If Rest < temp_maxPaket Then
                                         If Rest >= 1 Then
                                             R_Anz_RL2 = R_Anz_RL2 + 1
                                             Rest = 0
@@ -610,12 +610,12 @@ Module VELLATO_Allg
                     If SPP_Temp_Jahreszeit(3, Temp_Spalte) > 0 Then
                         Anteil = AUE_Paket * SPP_Temp_Jahreszeit(3, Temp_Spalte) / 100
                         If Anteil > 0 Then
-                            If Anteil > temp_Geh Then
+                            If Anteil > temp_maxPaket Then
                                 Rest = Anteil
                                 Do While Rest > 0
                                     R_Anz_RL3 = R_Anz_RL3 + 1
-                                    Rest = Rest - temp_Geh
-                                    If Rest < temp_Geh Then
+                                    Rest = Rest - temp_maxPaket
+                                    If Rest < temp_maxPaket Then
                                         If Rest >= 1 Then
                                             R_Anz_RL3 = R_Anz_RL3 + 1
                                             Rest = 0
@@ -633,12 +633,12 @@ Module VELLATO_Allg
                     If SPP_Temp_Jahreszeit(4, Temp_Spalte) > 0 Then
                         Anteil = AUE_Paket * SPP_Temp_Jahreszeit(4, Temp_Spalte) / 100
                         If Anteil > 0 Then
-                            If Anteil > temp_Geh Then
+                            If Anteil > temp_maxPaket Then
                                 Rest = Anteil
                                 Do While Rest > 0
                                     R_Anz_RL4 = R_Anz_RL4 + 1
-                                    Rest = Rest - temp_Geh
-                                    If Rest < temp_Geh Then
+                                    Rest = Rest - temp_maxPaket
+                                    If Rest < temp_maxPaket Then
                                         If Rest >= 1 Then
                                             R_Anz_RL4 = R_Anz_RL4 + 1
                                             Rest = 0
@@ -691,11 +691,11 @@ Module VELLATO_Allg
                     If SPP_Temp_Jahreszeit(1, Temp_Spalte) > 0 Then
                         Anteil = AUE_Paket * SPP_Temp_Jahreszeit(1, Temp_Spalte) / 100
                         If Anteil > 0 Then
-                            ' Splits Anteil into packets of temp_Geh plus one remainder. With
-                            ' temp_Geh = 1000: 2500 gives 1000, 1000, 500; 2000.5 gives 1000,
+                            ' Splits Anteil into packets of temp_maxPaket plus one remainder. With
+                            ' temp_maxPaket = 1000: 2500 gives 1000, 1000, 500; 2000.5 gives 1000,
                             ' 1000.5, because a remainder below 1 is folded into the last full
                             ' packet; 800 gives a single packet of 800.
-                            If Anteil > temp_Geh Then
+                            If Anteil > temp_maxPaket Then
                                 Rest = Anteil
                                 Do While Rest > 0
                                     R_Anz_RL1 = R_Anz_RL1 + 1
@@ -704,9 +704,9 @@ Module VELLATO_Allg
                                     ' packet.
                                     R_RL1(R_Anz_RL1, 1) = ALK_Nr
                                     R_RL1(R_Anz_RL1, 2) = TOF_Nr
-                                    R_RL1(R_Anz_RL1, 3) = temp_Geh
-                                    Rest = Rest - temp_Geh
-                                    If Rest < temp_Geh Then
+                                    R_RL1(R_Anz_RL1, 3) = temp_maxPaket
+                                    Rest = Rest - temp_maxPaket
+                                    If Rest < temp_maxPaket Then
                                         If Rest >= 1 Then
                                             R_Anz_RL1 = R_Anz_RL1 + 1
                                             R_RL1(R_Anz_RL1, 1) = ALK_Nr
@@ -714,7 +714,7 @@ Module VELLATO_Allg
                                             R_RL1(R_Anz_RL1, 3) = Rest
                                             Rest = 0
                                         Else
-                                            R_RL1(R_Anz_RL1, 3) = temp_Geh + Rest
+                                            R_RL1(R_Anz_RL1, 3) = temp_maxPaket + Rest
                                             Rest = 0
                                         End If
                                     End If
@@ -731,15 +731,15 @@ Module VELLATO_Allg
                     If SPP_Temp_Jahreszeit(2, Temp_Spalte) > 0 Then
                         Anteil = AUE_Paket * SPP_Temp_Jahreszeit(2, Temp_Spalte) / 100
                         If Anteil > 0 Then
-                            If Anteil > temp_Geh Then
+                            If Anteil > temp_maxPaket Then
                                 Rest = Anteil
                                 Do While Rest > 0
                                     R_Anz_RL2 = R_Anz_RL2 + 1
                                     R_RL2(R_Anz_RL2, 1) = ALK_Nr
                                     R_RL2(R_Anz_RL2, 2) = TOF_Nr
-                                    R_RL2(R_Anz_RL2, 3) = temp_Geh
-                                    Rest = Rest - temp_Geh
-                                    If Rest < temp_Geh Then
+                                    R_RL2(R_Anz_RL2, 3) = temp_maxPaket
+                                    Rest = Rest - temp_maxPaket
+                                    If Rest < temp_maxPaket Then
                                         If Rest >= 1 Then
                                             R_Anz_RL2 = R_Anz_RL2 + 1
                                             R_RL2(R_Anz_RL2, 1) = ALK_Nr
@@ -747,7 +747,7 @@ Module VELLATO_Allg
                                             R_RL2(R_Anz_RL2, 3) = Rest
                                             Rest = 0
                                         Else
-                                            R_RL2(R_Anz_RL2, 3) = temp_Geh + Rest
+                                            R_RL2(R_Anz_RL2, 3) = temp_maxPaket + Rest
                                             Rest = 0
                                         End If
                                     End If
@@ -764,15 +764,15 @@ Module VELLATO_Allg
                     If SPP_Temp_Jahreszeit(3, Temp_Spalte) > 0 Then
                         Anteil = AUE_Paket * SPP_Temp_Jahreszeit(3, Temp_Spalte) / 100
                         If Anteil > 0 Then
-                            If Anteil > temp_Geh Then
+                            If Anteil > temp_maxPaket Then
                                 Rest = Anteil
                                 Do While Rest > 0
                                     R_Anz_RL3 = R_Anz_RL3 + 1
                                     R_RL3(R_Anz_RL3, 1) = ALK_Nr
                                     R_RL3(R_Anz_RL3, 2) = TOF_Nr
-                                    R_RL3(R_Anz_RL3, 3) = temp_Geh
-                                    Rest = Rest - temp_Geh
-                                    If Rest < temp_Geh Then
+                                    R_RL3(R_Anz_RL3, 3) = temp_maxPaket
+                                    Rest = Rest - temp_maxPaket
+                                    If Rest < temp_maxPaket Then
                                         If Rest >= 1 Then
                                             R_Anz_RL3 = R_Anz_RL3 + 1
                                             R_RL3(R_Anz_RL3, 1) = ALK_Nr
@@ -780,7 +780,7 @@ Module VELLATO_Allg
                                             R_RL3(R_Anz_RL3, 3) = Rest
                                             Rest = 0
                                         Else
-                                            R_RL3(R_Anz_RL3, 3) = temp_Geh + Rest
+                                            R_RL3(R_Anz_RL3, 3) = temp_maxPaket + Rest
                                             Rest = 0
                                         End If
                                     End If
@@ -797,15 +797,15 @@ Module VELLATO_Allg
                     If SPP_Temp_Jahreszeit(4, Temp_Spalte) > 0 Then
                         Anteil = AUE_Paket * SPP_Temp_Jahreszeit(4, Temp_Spalte) / 100
                         If Anteil > 0 Then
-                            If Anteil > temp_Geh Then
+                            If Anteil > temp_maxPaket Then
                                 Rest = Anteil
                                 Do While Rest > 0
                                     R_Anz_RL4 = R_Anz_RL4 + 1
                                     R_RL4(R_Anz_RL4, 1) = ALK_Nr
                                     R_RL4(R_Anz_RL4, 2) = TOF_Nr
-                                    R_RL4(R_Anz_RL4, 3) = temp_Geh
-                                    Rest = Rest - temp_Geh
-                                    If Rest < temp_Geh Then
+                                    R_RL4(R_Anz_RL4, 3) = temp_maxPaket
+                                    Rest = Rest - temp_maxPaket
+                                    If Rest < temp_maxPaket Then
                                         If Rest >= 1 Then
                                             R_Anz_RL4 = R_Anz_RL4 + 1
                                             R_RL4(R_Anz_RL4, 1) = ALK_Nr
@@ -813,7 +813,7 @@ Module VELLATO_Allg
                                             R_RL4(R_Anz_RL4, 3) = Rest
                                             Rest = 0
                                         Else
-                                            R_RL4(R_Anz_RL4, 3) = temp_Geh + Rest
+                                            R_RL4(R_Anz_RL4, 3) = temp_maxPaket + Rest
                                             Rest = 0
                                         End If
                                     End If
