@@ -1998,12 +1998,12 @@ Module VELLATO_Allg
 
         Dim temp_KnotenNr(4) As Integer 'Knotennummer allgemein
         Dim temp_Sort_List As New SortedList 'Zwischenspeicher Knotennummer und zugehörige Schicht
-        Dim temp_Steinnr(2) As Integer 'Schicht Nummer
-        Dim temp_ind_Steinnr As Integer
+        Dim temp_Schichtnr(2) As Integer 'Schicht Nummer
+        Dim temp_ind_Schichtnr As Integer
         Dim temp_ADS_ABS_neu As Double
 
         temp_Element1 = SPP_ElNrZuord(0, 0) 'Anzahl der Elemente
-        temp_ind_Steinnr = SPP_ElNrZuord(temp_Element1, 5)
+        temp_ind_Schichtnr = SPP_ElNrZuord(temp_Element1, 5)
         L_eps_pl_12 = 0
         temp_KnotenNr(3) = SPP_ElNrZuord(temp_Element1, 3)
         ' Depth of the lowest mesh line, taken from corner 3 of the last element.
@@ -2042,13 +2042,13 @@ Module VELLATO_Allg
                 End If
             Next
 
-            temp_Steinnr(1) = SPP_KoordKn(temp_KnotenNr(1), 3)
-            temp_Steinnr(2) = SPP_KoordKn(temp_KnotenNr(2), 3)
+            temp_Schichtnr(1) = SPP_KoordKn(temp_KnotenNr(1), 3)
+            temp_Schichtnr(2) = SPP_KoordKn(temp_KnotenNr(2), 3)
 
             '*** Abfrage Schichtwechsel
-            If temp_Steinnr(1) < temp_Steinnr(2) Then
+            If temp_Schichtnr(1) < temp_Schichtnr(2) Then
 
-                If SPP_Aufbau(temp_Steinnr(1), 6) = 0 Then
+                If SPP_Aufbau(temp_Schichtnr(1), 6) = 0 Then
 
                     temp_AUE_Paket_neu = 1
 
@@ -2060,9 +2060,9 @@ Module VELLATO_Allg
 
             End If
 
-            If temp_Steinnr(1) > temp_Steinnr(2) Then
+            If temp_Schichtnr(1) > temp_Schichtnr(2) Then
 
-                If SPP_Aufbau(temp_Steinnr(2), 6) = 0 Then
+                If SPP_Aufbau(temp_Schichtnr(2), 6) = 0 Then
 
                     temp_AUE_Paket_neu = 1
 
