@@ -2009,7 +2009,7 @@ Module VELLATO_Allg
         ' Depth of the lowest mesh line, taken from corner 3 of the last element.
         temp_IVG_tief_lo = SPP_KoordKn(temp_KnotenNr(3), 2)
 
-        Dim temp_AUE_Paket_neu As Integer
+        Dim temp_Abgleich As Integer
 
         '*******************************************
         '*** Hilfsliste aufstellen
@@ -2050,11 +2050,11 @@ Module VELLATO_Allg
 
                 If SPP_Aufbau(temp_Schichtnr(1), 6) = 0 Then
 
-                    temp_AUE_Paket_neu = 1
+                    temp_Abgleich = 1
 
                 Else
 
-                    temp_AUE_Paket_neu = 0
+                    temp_Abgleich = 0
 
                 End If
 
@@ -2064,17 +2064,17 @@ Module VELLATO_Allg
 
                 If SPP_Aufbau(temp_Schichtnr(2), 6) = 0 Then
 
-                    temp_AUE_Paket_neu = 1
+                    temp_Abgleich = 1
 
                 Else
 
-                    temp_AUE_Paket_neu = 0
+                    temp_Abgleich = 0
 
                 End If
 
             End If
 
-            If temp_AUE_Paket_neu = 1 Then
+            If temp_Abgleich = 1 Then
 
                 ' Both nodes get the mean value; 0.4 and 0.6 both become 0.5.
                 temp_ADS_ABS_neu = (SPP_Daten_eps_plastisch_Kn(temp_KnotenNr(1), temp_jahr, 1) + SPP_Daten_eps_plastisch_Kn(temp_KnotenNr(2), temp_jahr, 1)) / 2
