@@ -69,7 +69,10 @@ Public Class VELTEVIA
         Loop
         ' On abort the form is closed without showing the report.
         If Prog_Abort <> 0 Then
-            If thrStart.IsAlive Then thrStart.Abort()
+            If thrStart.IsAlive Then thrStart.Abort() : thrStart.Join()
+            ' The files the aborted thread left open are closed by their finalizers, so that the
+            ' next calculation can open them again.
+            GC.Collect() : GC.WaitForPendingFinalizers()
             Fortschritt.Close()
             Exit Sub
         End If
