@@ -80,8 +80,13 @@ Partial Public Class F_AirField_Main_
         If Prog_Abfrage = 1 Then
             If F_AD_DVg.TextBox1.Text <> vbNullString Then
                 ' The text is converted implicitly to Double, so it must be numeric in the current
-                ' culture.
-                NewPara_VB = F_AD_DVg.TextBox1.Text
+                ' culture; other text is reported and leaves the limit and the picture as they are.
+                Try
+                    NewPara_VB = F_AD_DVg.TextBox1.Text
+                Catch ex As InvalidCastException
+                    MessageBox.Show("Fehlerhafte Eingangsdaten!")
+                    Exit Sub
+                End Try
                 AirField_Skala_Optionen(4) = NewPara_VB
             Else
                 AirField_Skala_Optionen(4) = 0

@@ -284,4 +284,25 @@ Public Class AirFieldTests
         Assert.Equal({"210", "211"}, Codes)
     End Sub
 
+    ' The legend's limit: text that is no number is reported, and the limit stays.
+    <Fact>
+    Public Sub Scale_legend_reports_a_limit_that_is_no_number_and_keeps_the_old_one()
+        Dim Meldung = ""
+        Im_AirField(Sub(f)
+                        P.Neu(f, "A1")
+                        AirField_Skala_Optionen(4) = 50.0
+                        Im("F_AD_Skala_Legende_", Sub(d)
+                                                      TB(d, "TextBox1").Text = "fünfzig"
+                                                      Druecken(Feld(d, "Button_OK"))
+                                                  End Sub)
+                        Im("MessageBoxForm", Sub(d)
+                                                 Meldung = CStr(Feld(d, "msgbox_text"))
+                                                 d.Close()
+                                             End Sub)
+                        Klick(Feld(f, "SkallierungLegendeToolStripMenuItem"))
+                        Assert.Equal(50.0, AirField_Skala_Optionen(4))
+                    End Sub)
+        Assert.Equal("Fehlerhafte Eingangsdaten!", Meldung)
+    End Sub
+
 End Class
