@@ -49,9 +49,14 @@ Partial Public Class F_RDO_Asphalt_Q_main_
         F_Legende_Skala.ShowDialog()
         If Prog_Abfrage = 1 Then
             If F_Legende_Skala.TextBox1.Text <> vbNullString Then
-                ' CDbl parses with the current culture. An empty box stores 0, which means no
-                ' scale.
-                W_Zahl = CDbl(F_Legende_Skala.TextBox1.Text)
+                ' CDbl parses with the current culture; other text is reported and leaves the
+                ' scale and the picture as they are. An empty box stores 0, which means no scale.
+                Try
+                    W_Zahl = CDbl(F_Legende_Skala.TextBox1.Text)
+                Catch ex As InvalidCastException
+                    MessageBox.Show("Fehlerhafte Eingangsdaten!")
+                    Exit Sub
+                End Try
                 RDO_Q_Skala_Optionen(4) = W_Zahl
             Else
                 RDO_Q_Skala_Optionen(4) = 0

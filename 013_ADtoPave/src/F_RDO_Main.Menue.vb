@@ -184,10 +184,16 @@ Partial Public Class F_RDO_Main
 
         If Prog_Abfrage = 1 Then
             ' Comparing a String with Nothing also matches the empty string, so a cleared box
-            ' stores 0. Text that CDbl cannot read in the current culture raises
-            ' InvalidCastException here.
+            ' stores 0. Text that CDbl cannot read in the current culture is reported and leaves
+            ' option 4 and the chart unchanged.
             If F_RDO_Q_Visual_SkalaLegende.TextBox1.Text <> Nothing Then
-                Dim MaxSkala As Double = CDbl(F_RDO_Q_Visual_SkalaLegende.TextBox1.Text)
+                Dim MaxSkala As Double
+                Try
+                    MaxSkala = CDbl(F_RDO_Q_Visual_SkalaLegende.TextBox1.Text)
+                Catch ex As InvalidCastException
+                    MessageBox.Show("Fehlerhafte Eingangsdaten!")
+                    Exit Sub
+                End Try
                 RDO_Q_Skala_Optionen(4) = MaxSkala
             Else
                 RDO_Q_Skala_Optionen(4) = 0

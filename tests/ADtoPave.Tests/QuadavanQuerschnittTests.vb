@@ -237,4 +237,25 @@ Public Class QuadavanQuerschnittTests
         Assert.Equal(0, Prog_RDO_Pruef(8))
     End Sub
 
+    ' The legend's limit: text that is no number is reported, and the limit stays.
+    <Fact>
+    Public Sub Cross_section_legend_reports_a_limit_that_is_no_number_and_keeps_the_old_one()
+        Dim Meldung = ""
+        Im_Fenster(Sub(f)
+                       Neu(f, "Q1")
+                       RDO_Q_Skala_Optionen(4) = 5000.0
+                       Im("F_AD_Skala_Legende_", Sub(d)
+                                                     TB(d, "TextBox1").Text = "fünftausend"
+                                                     Klick(Feld(d, "Button_OK"))
+                                                 End Sub)
+                       Im("MessageBoxForm", Sub(d)
+                                                Meldung = CStr(Feld(d, "msgbox_text"))
+                                                d.Close()
+                                            End Sub)
+                       Klick(Feld(f, "SkallierungLegendeToolStripMenuItem"))
+                       Assert.Equal(5000.0, RDO_Q_Skala_Optionen(4))
+                   End Sub)
+        Assert.Equal("Fehlerhafte Eingangsdaten!", Meldung)
+    End Sub
+
 End Class
