@@ -369,6 +369,25 @@ Public Class ProgrammTests
         Assert.False(File.Exists(Einst & "Firmen_Logo.BLD"))
     End Sub
 
+    ' The percentile window: a calculation with its boxes left empty is reported.
+    <Fact>
+    Public Sub Percentile_window_reports_empty_input()
+        Dim Meldungen As New List(Of String)
+        Fenster(Sub()
+                    Using f As New ADtoPave.F_Percentil_test
+                        f.Show()
+                        For Each Knopf In {"Button_StdNV_Percentil", "Button_FVert_Percentil"}
+                            Beantworten("MessageBoxForm", Sub(d)
+                                                              Meldungen.Add(CStr(Feld(d, "msgbox_text")))
+                                                              d.Close()
+                                                          End Sub)
+                            Klick(Feld(f, Knopf))
+                        Next
+                    End Using
+                End Sub)
+        Assert.Equal({"Fehlerhafte Eingangsdaten!", "Fehlerhafte Eingangsdaten!"}, Meldungen)
+    End Sub
+
     ''' <summary>A project with two material databases (PMS among them), a test evaluation and an RDO calculation.</summary>
     Private Function Verwaltung() As String
         Dim Ordner = Projekt("Verw")
