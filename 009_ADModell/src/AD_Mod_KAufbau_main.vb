@@ -68,7 +68,7 @@ Public Class AD_Mod_Kaufbau_main
                 If Mod_MatKennung = "" Then
 
                     For index = 1 To MDB_Daten_Steif(0, 0)
-                        If MDB_Daten_Steif(index, 1) = temp_Aufbau(zähler, 3) Then
+                        If MDB_Daten_Steif(index, 1) = temp_Aufbau(zähler, 2) Then
                             Mod_MatKennung = MDB_Daten_Steif(index, 2)
                         End If
                     Next
