@@ -818,9 +818,9 @@ Module VA_UniAxial_ImKK_main
                         ' unshifted.
                         temp_offset = 0
                     End If
-                    ' The upper bound is the stage's cycle span, so this relies on at most one row
+                    ' The upper bound is the stage's cycle count, so this relies on at most one row
                     ' per cycle number within the stage.
-                    ReDim temp_arr_Daten(temp_i_t1 - temp_t1, 6)
+                    ReDim temp_arr_Daten(temp_i_t1 - temp_t1 + 1, 6)
                     For i = 1 To VA_MWD_Daten_long(0, 0)
                         If VA_MWD_Daten_long(i, 1) >= temp_t1 And VA_MWD_Daten_long(i, 1) <= temp_i_t1 Then
                             temp_arr_Daten(0, 0) = temp_arr_Daten(0, 0) + 1
@@ -847,7 +847,7 @@ Module VA_UniAxial_ImKK_main
                     '*** ausgelesen und gemittelt werden.
                     temp_t1 = temp_Bereiche(i_LS, 1)
                     temp_i_t1 = temp_Bereiche(i_LS, 2)
-                    ReDim temp_arr_Daten(temp_i_t1 - temp_t1, 6)
+                    ReDim temp_arr_Daten(temp_i_t1 - temp_t1 + 1, 6)
                     temp_arr_Daten(0, 0) = 0
                     '
                     For i = 1 To VA_MWD_Daten_long(0, 0)

@@ -522,6 +522,32 @@ Public Class SelmevoTests
                    End Sub)
     End Sub
 
+    ' Two load stages of 1200 cycles, each cycle recorded, F from 5 to 1000 N, then from 10 to
+    ' 2000 N: the impulse creep curve evaluates and stores each stage.
+    <Fact>
+    Public Sub Impulse_creep_curve_stores_each_load_stage_with_the_mean_forces_of_its_cycles()
+        Dim Datei = Messdatei("ImKK.TXT", Zyklen(2400, 8, 1, Function(N, w)
+                                                                  Dim Fu = If(N <= 1200, 5, 10), Fo = If(N <= 1200, 1000, 2000)
+                                                                  Dim F = Fu + (Fo - Fu) * (1 - Math.Cos(w)) / 2
+                                                                  Dim v = 0.1 * N ^ 0.3 + F / 10000
+                                                                  Return {50, F, 0, 0, v, v}
+                                                              End Function))
+        Dim Weiter As Action = Nothing, Antworten = 0
+        Weiter = Sub() Beantworten("F_VA_UniAxial_ImKK_Laststufen", Sub(d)
+                                                                         Antworten += 1
+                                                                         Klick(Feld(d, "Button_weiter"))
+                                                                         If Antworten < 3 Then Weiter()
+                                                                     End Sub)
+        Im_Fenster(Sub(f)
+                       Neue_Serie(f, "DSV2", 6)
+                       Einlesen(f, "StB_Button_DateiEinlesen", Datei, "K1;;60;150;2,4;20;1;2400;1;2400")
+                       Klick(Feld(f, "StB_Button_DatenAuslesen"))
+                       Weiter()
+                       Klick(Feld(f, "StB_Button_Auswertung_VD"))
+                       Assert.Equal(2, CInt(VA_AWG_ZF_Erg(0, 1)))
+                   End Sub)
+    End Sub
+
     <Fact>
     Public Sub Uniaxial_stiffness_is_stress_over_vertical_strain()
         Dim Datei = Sinusversuch()
