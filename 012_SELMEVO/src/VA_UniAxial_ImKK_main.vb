@@ -848,6 +848,7 @@ Module VA_UniAxial_ImKK_main
                     temp_t1 = temp_Bereiche(i_LS, 1)
                     temp_i_t1 = temp_Bereiche(i_LS, 2)
                     ReDim temp_arr_Daten(temp_i_t1 - temp_t1 + 1, 6)
+                    ReDim temp_arr_La_Para(4)
                     temp_arr_Daten(0, 0) = 0
                     '
                     For i = 1 To VA_MWD_Daten_long(0, 0)

@@ -523,7 +523,7 @@ Public Class SelmevoTests
     End Sub
 
     ' Two load stages of 1200 cycles, each cycle recorded, F from 5 to 1000 N, then from 10 to
-    ' 2000 N: the impulse creep curve evaluates and stores each stage.
+    ' 2000 N: the impulse creep curve stores each stage with the mean forces of its own cycles.
     <Fact>
     Public Sub Impulse_creep_curve_stores_each_load_stage_with_the_mean_forces_of_its_cycles()
         Dim Datei = Messdatei("ImKK.TXT", Zyklen(2400, 8, 1, Function(N, w)
@@ -545,6 +545,8 @@ Public Class SelmevoTests
                        Weiter()
                        Klick(Feld(f, "StB_Button_Auswertung_VD"))
                        Assert.Equal(2, CInt(VA_AWG_ZF_Erg(0, 1)))
+                       Assert.Equal(1000.0, CDbl(Func_2.Str2Val(VA_AWG_ZF_Erg(3, 8))))
+                       Assert.Equal(2000.0, CDbl(Func_2.Str2Val(VA_AWG_ZF_Erg(4, 8))))
                    End Sub)
     End Sub
 
