@@ -39,8 +39,13 @@ Public Class Func_4
         Cn = C / A
         Dn = D / A
         P2 = Cn - Bn ^ 2 / 3
+        ' At a triple root P2 is zero and at a double root the two terms of H cancel, but rounding
+        ' leaves about 1E-16 of the terms they are made of, with either sign: within that they count
+        ' as zero.
+        If Math.Abs(P2) <= 1.0E-14 * (Math.Abs(Cn) + Bn ^ 2) Then P2 = 0
         Q2 = 2 * Bn ^ 3 / 27 - Bn * Cn / 3 + Dn
         H = (Q2 / 2) ^ 2 + (P2 / 3) ^ 3
+        If Math.Abs(H) <= 1.0E-14 * (Math.Abs(Q2) * (Math.Abs(Bn) ^ 3 + Math.Abs(Bn * Cn) + Math.Abs(Dn)) + P2 ^ 2 * (Math.Abs(Cn) + Bn ^ 2)) Then H = 0
 
         'Lösung der kubischen Gleichung x_hoch3 + px + q = 0
         u = AD_math_sqrt3((-(Q2 / 2)) + System.Math.Sqrt(H))

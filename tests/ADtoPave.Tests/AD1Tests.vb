@@ -43,6 +43,10 @@ Public Class AD1Tests
         Func_4.AD_math_Poly3(New Double() {0, 1, 0, 1, 10}, EW)
         Assert.Equal(1.0, EW(0))
         Assert.Equal(-2.0, EW(1), 6)
+        ' (x - 1.3)³: rounding leaves p and the discriminant about 1E-15 and 2E-31, not 0
+        Func_4.AD_math_Poly3(New Double() {0, 1, -3.9, 5.07, -2.197}, EW)
+        Assert.Equal(3.0, EW(0))
+        Assert.All({EW(1), EW(2), EW(3)}, Sub(r) Assert.Equal(1.3, r, 6))
     End Sub
 
     <Fact>
@@ -68,6 +72,19 @@ Public Class AD1Tests
         Assert.Equal(4.0, HSp(1), 6)
         Assert.Equal(0.0, HSp(2), 6)
         Assert.Equal(-4.0, HSp(3), 6)
+    End Sub
+
+    <Fact>
+    Public Sub AD_math_HauptSp_of_a_tensor_with_a_repeated_principal_stress()
+        ' An xy shear of 1 on 3, 3 and 4: principal values 4 twice and 2; rounding leaves the
+        ' discriminant about 3E-16 instead of 0.
+        Dim t(3, 3) As Double
+        t(1, 1) = 3 : t(2, 2) = 3 : t(1, 2) = 1 : t(2, 1) = 1 : t(3, 3) = 4
+        Dim HSp(3) As Double
+        Func_4.AD_math_HauptSp(t, HSp)
+        Assert.Equal(4.0, HSp(1), 6)
+        Assert.Equal(4.0, HSp(2), 6)
+        Assert.Equal(2.0, HSp(3), 6)
     End Sub
 
 End Class
