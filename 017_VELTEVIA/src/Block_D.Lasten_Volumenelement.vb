@@ -139,8 +139,6 @@ Partial Module Block_D
   Public Sub D01()
 
     Dim f(1) As Integer
-    Dim c, Ko, ff As Double
-    Dim iot As Integer
 
     Prozess(1) = 1
     Prozess(2) = 0
@@ -212,6 +210,9 @@ Partial Module Block_D
       Prog_thread_ID = Thread.CurrentThread.ManagedThreadId
       ' The upper bound is exclusive, so y runs 1..Pa(2). Each iteration writes only its own f(y).
       Parallel.For(1, Pa(2) + 1, Sub(y As Integer)
+                                   ' Each iteration keeps its own file offset and values.
+                                   Dim c, Ko, ff As Double
+                                   Dim iot As Integer
                                    'Offset
                                    For i = 1 To MaxElKn 'alle Elemente
                                      ' f(y) becomes the sum of the element numbers assigned to
