@@ -82,10 +82,10 @@ Module DAT_ZuD
                 If kn > 0 Then
                     ' LiNum is reused here as the per-node counter.
                     LiNum = KnPar(kn, 16) + 1
-                    ' A 17th element for one node hits Stop.
+                    ' A node keeps at most 16 elements (columns 0 to 15), as in Block_A's reading; a
+                    ' 17th is neither stored nor counted.
                     If LiNum > 16 Then
                         'FEHLER
-                        Stop
                     Else
                         KnPar(kn, 16) = LiNum
                         KnPar(kn, -(7 + LiNum) + 23) = iEle
