@@ -130,9 +130,10 @@ Partial Module P_ZALDETEC_RDO_RSO_Det
                         ' with CR+LF. For "ab"+CRLF+"c" the stored lines are "ab" and "c", with a
                         ' count of 2.
                         Z_Ende = I + 2
-                    Else
-                        ' Each non-CR character rewrites the entry after the last CR with the rest
-                        ' of the text, so the last line is kept even without a closing newline.
+                    ElseIf I >= Z_Ende Then
+                        ' Each non-CR character but the skipped LF rewrites the entry after the last
+                        ' CR with the rest of the text, so the last line is kept even without a
+                        ' closing newline, and a closing newline adds no empty line.
                         ZALDETEC_RDO_Text(1, Z_Start + 1) = Mid(Inhalt_Text, Z_Ende, Text_L)
                         ZALDETEC_RDO_Text(1, 0) = Z_Start + 1
                     End If
@@ -159,7 +160,7 @@ Partial Module P_ZALDETEC_RDO_RSO_Det
                         ZALDETEC_RDO_Text(2, 0) = Z_Start
 
                         Z_Ende = I + 2
-                    Else
+                    ElseIf I >= Z_Ende Then
                         ZALDETEC_RDO_Text(2, Z_Start + 1) = Mid(Inhalt_Text, Z_Ende, Text_L)
                         ZALDETEC_RDO_Text(2, 0) = Z_Start + 1
                     End If

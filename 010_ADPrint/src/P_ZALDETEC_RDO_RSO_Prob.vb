@@ -85,7 +85,7 @@ Module P_ZALDETEC_RDO_RSO_Prob
                         ZALDETEC_RDO_Text(k, Z_Start) = Mid(Inhalt_Text, Z_Ende, I - Z_Ende)
                         ZALDETEC_RDO_Text(k, 0) = Z_Start
                         Z_Ende = I + 2
-                    Else
+                    ElseIf I >= Z_Ende Then
                         ZALDETEC_RDO_Text(k, Z_Start + 1) = Mid(Inhalt_Text, Z_Ende, Text_L)
                         ZALDETEC_RDO_Text(k, 0) = Z_Start + 1
                     End If

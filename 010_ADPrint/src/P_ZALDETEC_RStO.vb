@@ -156,7 +156,7 @@ Module P_ZALDETEC_RStO
                     ZALDETEC_RStO_Text(1, i) = Mid(tempText, j, k - j)
                     ZALDETEC_RStO_Text(1, 0) = i
                     j = k + 2
-                Else
+                ElseIf k >= j Then
                     ZALDETEC_RStO_Text(1, i + 1) = Mid(tempText, j, tempLen)
                     ZALDETEC_RStO_Text(1, 0) = i + 1
                 End If
@@ -178,7 +178,7 @@ Module P_ZALDETEC_RStO
                     ZALDETEC_RStO_Text(2, i) = Mid(tempText, j, k - j)
                     ZALDETEC_RStO_Text(2, 0) = i
                     j = k + 2
-                Else
+                ElseIf k >= j Then
                     ZALDETEC_RStO_Text(2, i + 1) = Mid(tempText, j, tempLen)
                     ZALDETEC_RStO_Text(2, 0) = i + 1
                 End If

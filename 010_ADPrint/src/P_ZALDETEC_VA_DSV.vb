@@ -110,16 +110,16 @@ Module P_ZALDETEC_VA_DSV
             temp_i = 0
             temp_j = 1
             ' Splits the dialog text into lines at each CR. temp_j jumps two characters to skip CR
-            ' and LF, so this assumes Windows line breaks. On every other character the remainder
-            ' from temp_j is written to the next slot, so the last line is kept even without a
-            ' trailing line break.
+            ' and LF, so this assumes Windows line breaks. On every other character from temp_j on
+            ' the remainder is written to the next slot, so the last line is kept even without a
+            ' trailing line break, and a trailing line break adds no empty line.
             For temp_lft = 1 To temp_len
                 If Mid(temp_txt, temp_lft, 1) = vbCr Then
                     temp_i = temp_i + 1
                     ZALDETEC_VA_Text(1, temp_i) = Mid(temp_txt, temp_j, temp_lft - temp_j)
                     ZALDETEC_VA_Text(1, 0) = temp_i
                     temp_j = temp_lft + 2
-                Else
+                ElseIf temp_lft >= temp_j Then
                     ZALDETEC_VA_Text(1, temp_i + 1) = Mid(temp_txt, temp_j, temp_len)
                     ZALDETEC_VA_Text(1, 0) = temp_i + 1
                 End If
@@ -143,7 +143,7 @@ Module P_ZALDETEC_VA_DSV
                     ZALDETEC_VA_Text(2, temp_i) = Mid(temp_txt, temp_j, temp_lft - temp_j)
                     ZALDETEC_VA_Text(2, 0) = temp_i
                     temp_j = temp_lft + 2
-                Else
+                ElseIf temp_lft >= temp_j Then
                     ZALDETEC_VA_Text(2, temp_i + 1) = Mid(temp_txt, temp_j, temp_len)
                     ZALDETEC_VA_Text(2, 0) = temp_i + 1
                 End If

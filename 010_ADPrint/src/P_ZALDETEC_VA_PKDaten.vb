@@ -93,7 +93,7 @@ Module P_ZALDETEC_VA_PKDaten
                     ZALDETEC_VA_Text(1, Zeilen) = Mid(m_PrintText, Anfang, Zähler - Anfang)
                     ZALDETEC_VA_Text(1, 0) = Zeilen
                     Anfang = Zähler + 2
-                Else
+                ElseIf Zähler >= Anfang Then
                     ZALDETEC_VA_Text(1, Zeilen + 1) = Mid(m_PrintText, Anfang, Text_Länge)
                     ZALDETEC_VA_Text(1, 0) = Zeilen + 1
                 End If
@@ -113,7 +113,7 @@ Module P_ZALDETEC_VA_PKDaten
                     ZALDETEC_VA_Text(2, Zeilen) = Mid(m_PrintText, Anfang, Zähler - Anfang)
                     ZALDETEC_VA_Text(2, 0) = Zeilen
                     Anfang = Zähler + 2
-                Else
+                ElseIf Zähler >= Anfang Then
                     ZALDETEC_VA_Text(2, Zeilen + 1) = Mid(m_PrintText, Anfang, Text_Länge)
                     ZALDETEC_VA_Text(2, 0) = Zeilen + 1
                 End If

@@ -88,7 +88,7 @@ Module P_ZALDETEC_VA_SZSV
                     ZALDETEC_VA_Text(k, Zeilen) = Mid(m_PrintText, Anfang, Zähler - Anfang)
                     ZALDETEC_VA_Text(k, 0) = Zeilen
                     Anfang = Zähler + 2
-                Else
+                ElseIf Zähler >= Anfang Then
                     ZALDETEC_VA_Text(k, Zeilen + 1) = Mid(m_PrintText, Anfang, Text_Länge)
                     ZALDETEC_VA_Text(k, 0) = Zeilen + 1
                 End If

@@ -121,7 +121,7 @@ Module P_ZALDETEC_VA_TSRST
                     ZALDETEC_VA_Text(1, PK_Pos) = Mid(PK_Text, PK_Pos_von, n - PK_Pos_von)
                     ZALDETEC_VA_Text(1, 0) = PK_Pos
                     PK_Pos_von = n + 2
-                Else
+                ElseIf n >= PK_Pos_von Then
                     ZALDETEC_VA_Text(1, PK_Pos + 1) = Mid(PK_Text, PK_Pos_von, Txt_Len)
                     ZALDETEC_VA_Text(1, 0) = PK_Pos + 1
                 End If
@@ -144,7 +144,7 @@ Module P_ZALDETEC_VA_TSRST
                     ZALDETEC_VA_Text(2, PK_Pos) = Mid(PK_Text, PK_Pos_von, n - PK_Pos_von)
                     ZALDETEC_VA_Text(2, 0) = PK_Pos
                     PK_Pos_von = n + 2
-                Else
+                ElseIf n >= PK_Pos_von Then
                     ZALDETEC_VA_Text(2, PK_Pos + 1) = Mid(PK_Text, PK_Pos_von, Txt_Len)
                     ZALDETEC_VA_Text(2, 0) = PK_Pos + 1
                 End If

@@ -96,17 +96,17 @@ Module P_ZALDETEC_VA_UTST
             lo_Para1 = 0
             l_tmpPos = 1
             ' Splits the edited text back into lines. Each vbCr ends a line, and the start of the
-            ' next line skips one more character, the vbLf of vbNewLine. Every other character
-            ' rewrites the following slot with the rest of the text, so text after the last line
-            ' break still counts as a line. Example: "A" & vbCrLf & "B" gives lines "A" and "B"
-            ' with a count of 2. A trailing vbCrLf adds one more, empty line.
+            ' next line skips one more character, the vbLf of vbNewLine. Every other character from
+            ' there on rewrites the following slot with the rest of the text, so text after the last
+            ' line break still counts as a line. Example: "A" & vbCrLf & "B" gives lines "A" and "B"
+            ' with a count of 2. A trailing vbCrLf adds no empty line.
             For lo_Para = 1 To l_tmpKopfTextLänge
                 If Mid(l_tmpStr1, lo_Para, 1) = vbCr Then
                     lo_Para1 = lo_Para1 + 1
                     ZALDETEC_VA_Text(1, lo_Para1) = Mid(l_tmpStr1, l_tmpPos, lo_Para - l_tmpPos)
                     ZALDETEC_VA_Text(1, 0) = lo_Para1
                     l_tmpPos = lo_Para + 2
-                Else
+                ElseIf lo_Para >= l_tmpPos Then
                     ZALDETEC_VA_Text(1, lo_Para1 + 1) = Mid(l_tmpStr1, l_tmpPos, l_tmpKopfTextLänge)
                     ZALDETEC_VA_Text(1, 0) = lo_Para1 + 1
                 End If
@@ -126,7 +126,7 @@ Module P_ZALDETEC_VA_UTST
                     ZALDETEC_VA_Text(2, lo_Para1) = Mid(l_tmpStr1, l_tmpPos, lo_Para - l_tmpPos)
                     ZALDETEC_VA_Text(2, 0) = lo_Para1
                     l_tmpPos = lo_Para + 2
-                Else
+                ElseIf lo_Para >= l_tmpPos Then
                     ZALDETEC_VA_Text(2, lo_Para1 + 1) = Mid(l_tmpStr1, l_tmpPos, l_tmpKopfTextLänge)
                     ZALDETEC_VA_Text(2, 0) = lo_Para1 + 1
                 End If

@@ -107,7 +107,7 @@ Module P_ZALDETEC_VA_zSEV
                     ZALDETEC_VA_Text(1, 0) = Zeilen_Anzahl
                     ' i + 2 skips the LF after the CR, so this relies on CR LF line breaks.
                     Zeichen_AnfPos = i + 2
-                Else
+                ElseIf i >= Zeichen_AnfPos Then
                     ZALDETEC_VA_Text(1, Zeilen_Anzahl + 1) = Mid$(Printer_Text, Zeichen_AnfPos, Zeichen_Anzahl)
                     ZALDETEC_VA_Text(1, 0) = Zeilen_Anzahl + 1
                 End If
@@ -127,7 +127,7 @@ Module P_ZALDETEC_VA_zSEV
                     ZALDETEC_VA_Text(2, Zeilen_Anzahl) = Mid$(Printer_Text, Zeichen_AnfPos, i - Zeichen_AnfPos)
                     ZALDETEC_VA_Text(2, 0) = Zeilen_Anzahl
                     Zeichen_AnfPos = i + 2
-                Else
+                ElseIf i >= Zeichen_AnfPos Then
                     ZALDETEC_VA_Text(2, Zeilen_Anzahl + 1) = Mid$(Printer_Text, Zeichen_AnfPos, Zeichen_Anzahl)
                     ZALDETEC_VA_Text(2, 0) = Zeilen_Anzahl + 1
                 End If

@@ -68,6 +68,20 @@ Public Class PrintTests
         Assert.Equal(2, Seiten(AddressOf P_Dok_Print.Dok_Print_DSV))
     End Sub
 
+    ' The dialog gives the stored lines back each ending in a line break; taken back they stay the
+    ' same lines, print after print, with no empty line added each time.
+    <Fact>
+    Public Sub Project_lines_stay_as_they_were_over_several_prints()
+        ZALDETEC_VA_Text(1, 0) = 1 : ZALDETEC_VA_Text(1, 1) = "Projekt A"
+        ZALDETEC_RStO_Text(1, 0) = 1 : ZALDETEC_RStO_Text(1, 1) = "Projekt A"
+        ZALDETEC_RStO_KAufbau = {Nothing, 4, 1, 1, 700}   ' the structure that the RStO report's page 2 draws
+        For Each Druck In New Action() {AddressOf P_Dok_Print.Dok_Print_TSRST, AddressOf P_Dok_Print.Dok_Print_zSEV, AddressOf P_Dok_Print.Dok_Print_RStO, AddressOf P_Dok_Print.Dok_Print_RStO}
+            Seiten(Druck)
+        Next
+        Assert.Equal({1, 1}, {CInt(ZALDETEC_VA_Text(1, 0)), CInt(ZALDETEC_RStO_Text(1, 0))})
+        Assert.Equal({"Projekt A", "Projekt A"}, {CStr(ZALDETEC_VA_Text(1, 1)), CStr(ZALDETEC_RStO_Text(1, 1))})
+    End Sub
+
     <Fact>
     Public Sub Probabilistic_RSO_report_gives_cover_and_failure_probabilities()
         Prog_RDO_RSO_Name = "RSO1"
