@@ -297,7 +297,7 @@ Partial Module P_ZALDETEC_RDO_RSO_Det
                 Next
 
                 ' The date block is printed only when ZALDETEC_RDO_Text(0, 1) is nonzero.
-                If ZALDETEC_RDO_Text(0, 1) <> 0 Then
+                If ZALDETEC_RDO_Text(0, 1) <> "0" Then
                     al_x = 25
                     al_y = 250
 

@@ -187,7 +187,7 @@ Module P_ZALDETEC_RDO_RSO_Prob
                 For n = 1 To ZALDETEC_RDO_Text(2, 0)
                     e.Graphics.DrawString(ZALDETEC_RDO_Text(2, n), br_font_bold_12, br_brush_schwarz, New PointF(60, 200 + (n - 1) * 6))
                 Next
-                If ZALDETEC_RDO_Text(0, 1) <> 0 Then
+                If ZALDETEC_RDO_Text(0, 1) <> "0" Then
                     e.Graphics.DrawString("Datum :", br_font_bold_12, br_brush_schwarz, New PointF(25, 250))
                     e.Graphics.DrawString(ZALDETEC_RDO_Text(0, 1), br_font_bold_12, br_brush_schwarz, New PointF(60, 250))
                 End If

@@ -416,7 +416,7 @@ Module P_ZALDETEC_RStO
                     e.Graphics.DrawString(tempText, tempFont_gr_Title, tempSolidBrush_Black, tempPosition)
                 Next
 
-                If ZALDETEC_RStO_Text(0, 1) <> 0 Then
+                If ZALDETEC_RStO_Text(0, 1) <> "0" Then
                     tempRec_X_DZ = 25
                     tempRec_Y_DZ = 250
                     tempPosition = New PointF(tempRec_X_DZ, tempRec_Y_DZ)

@@ -380,7 +380,7 @@ Module P_ZALDETEC_VA_DSV
                     e.Graphics.DrawString(TextPrintString, temp_Font_12, temp_brush, temp_Punkt)
                 Next temp_cnt
                 'DATUM und USER ausgeben, wenn USER-NAme vorhanden'
-                If ZALDETEC_VA_Text(0, 1) <> 0 Then
+                If ZALDETEC_VA_Text(0, 1) <> "0" Then
                     'Datum-Rubrik'
                     x = 25
                     y = 250

@@ -319,7 +319,7 @@ Module P_ZALDETEC_VA_PKDaten
                     e.Graphics.DrawString(TextStr, Font12b, blackBrush, p)
                 Next
 
-                If ZALDETEC_VA_Text(0, 1) <> 0 Then
+                If ZALDETEC_VA_Text(0, 1) <> "0" Then
                     xxx_Start = 25
                     yyy_Start = 250
                     Zeile_X = xxx_Start

@@ -204,7 +204,7 @@ Module P_ZALDETEC_VA_SZSV
             For n = 1 To ZALDETEC_VA_Text(2, 0)
                 e.Graphics.DrawString(ZALDETEC_VA_Text(2, n), Font12b, blackBrush, New PointF(60, 200 + (n - 1) * 6))
             Next
-            If ZALDETEC_VA_Text(0, 1) <> 0 Then
+            If ZALDETEC_VA_Text(0, 1) <> "0" Then
                 e.Graphics.DrawString("Datum :", Font12b, blackBrush, New PointF(25, 250))
                 e.Graphics.DrawString(ZALDETEC_VA_Text(0, 1), Font12b, blackBrush, New PointF(60, 250))
             End If

@@ -414,7 +414,7 @@ Module P_ZALDETEC_VA_TSRST
                 Next
 
                 ' --- Datum
-                If ZALDETEC_VA_Text(0, 1) <> 0 Then
+                If ZALDETEC_VA_Text(0, 1) <> "0" Then
 
                     PosX = 25
 

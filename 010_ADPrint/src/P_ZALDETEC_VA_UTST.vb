@@ -361,7 +361,7 @@ Module P_ZALDETEC_VA_UTST
 
                 Next lo_para
 
-                If ZALDETEC_VA_Text(0, 1) <> 0 Then
+                If ZALDETEC_VA_Text(0, 1) <> "0" Then
 
                     x = 25
                     y = 250

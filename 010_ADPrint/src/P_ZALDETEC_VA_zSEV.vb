@@ -300,7 +300,7 @@ Module P_ZALDETEC_VA_zSEV
                     e.Graphics.DrawString(Text_Bez, Schriftart_x12_kn, Schriftfarbe, pos_anf)
                 Next i
                 'Datum
-                If ZALDETEC_VA_Text(0, 1) <> 0 Then
+                If ZALDETEC_VA_Text(0, 1) <> "0" Then
                     x1 = 25 : y1 = 250
                     pos_anf = New PointF(x1, y1)
                     Text_Bez = "Datum :"

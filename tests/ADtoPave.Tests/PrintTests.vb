@@ -18,10 +18,10 @@ Public Class PrintTests
         Directory.Delete(Basis, True)
     End Sub
 
-    Private Shared Function Seiten(ByVal Druck As Action) As Integer
+    Private Shared Function Seiten(ByVal Druck As Action, Optional ByVal Datum As String = Nothing) As Integer
         Dim n = 0
         Starten(Sub()
-                       Druck_zaehlen(Sub(x) n = x)
+                       Druck_zaehlen(Sub(x) n = x, Datum)
                        Druck()
                    End Sub)
         Return n
@@ -52,8 +52,11 @@ Public Class PrintTests
         Assert.Equal(3, Seiten(Sub() P_Dok_Print.Dok_Print_SZSV(2)))
     End Sub
 
-    <Fact>
-    Public Sub Compression_report_gives_cover_and_result_page_of_its_specimens()
+    ' with today's date as the dialog fills it in, or with a date typed in words (no number)
+    <Theory>
+    <InlineData(Nothing)>
+    <InlineData("17. Dezember 2026")>
+    Public Sub Compression_report_gives_cover_and_result_page_of_its_specimens(ByVal Datum As String)
         ' the creep curve parameters of two specimens, as the DSV evaluation stores them
         Directory.CreateDirectory(Prog_Projekt_Pfad & "Versuche/DSVD")
         For i = 1 To 2
@@ -65,7 +68,7 @@ Public Class PrintTests
             AD_DatVerw.SELMEVO_DatV.VA_AWG_DSV_ErgE_speichern("DSVD", "D" & i, Daten, {Nothing, "D" & i, 2.4, 60, 150, 0}, {0, 0.5 * i, 0.25, 0, 0, 0, 0.99})
         Next
         ZALDETEC_VA_VD = Tabelle(2, 13, "DSVD", "D")
-        Assert.Equal(2, Seiten(AddressOf P_Dok_Print.Dok_Print_DSV))
+        Assert.Equal(2, Seiten(AddressOf P_Dok_Print.Dok_Print_DSV, Datum))
     End Sub
 
     ' The dialog gives the stored lines back each ending in a line break; taken back they stay the

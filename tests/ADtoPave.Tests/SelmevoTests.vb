@@ -48,10 +48,14 @@ Friend Module VA_Hilfe
         Next
     End Sub
 
-    ''' <summary>Answers the settings dialog with OK and the preview by printing its document through a
-    ''' PreviewPrintController: the pages printed until HasMorePages ends (-1 if it never ends).</summary>
-    Public Sub Druck_zaehlen(ByVal Ergebnis As Action(Of Integer))
-        Im("F_Print_Main", Sub(d) Klick(Feld(d, "Button_OK")))
+    ''' <summary>Answers the settings dialog with OK (the date box first set to Datum, if given) and the preview
+    ''' by printing its document through a PreviewPrintController: the pages printed until HasMorePages
+    ''' ends (-1 if it never ends).</summary>
+    Public Sub Druck_zaehlen(ByVal Ergebnis As Action(Of Integer), Optional ByVal Datum As String = Nothing)
+        Im("F_Print_Main", Sub(d)
+                                If Datum IsNot Nothing Then CType(Feld(d, "TextDatum"), TextBox).Text = Datum
+                                Klick(Feld(d, "Button_OK"))
+                            End Sub)
         Im("PrintPreviewDialog", Sub(d)
                                           Dim n = 0, Ende = False
                                           Dim Dok = CType(d, PrintPreviewDialog).Document
