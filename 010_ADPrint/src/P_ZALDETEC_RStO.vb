@@ -1068,11 +1068,12 @@ Module P_ZALDETEC_RStO
 
                     Dim tempZaehler_EDTA As Integer
                     ' Load classes print in bands of 11, each band four rows high (LK, AL [t],
-                    ' DTA, EDTA). CInt rounds the division to the nearest whole number, with
-                    ' halves going to even. Example: 22 classes give 2 bands, classes 1 to 11 and
-                    ' 12 to 22.
-                    Dim tempCount_EDTA_LK As Integer = CInt(tempCount_EDTA / 11)
+                    ' DTA, EDTA). The division is rounded up, so a part band counts as a band.
+                    ' Example: 12 to 22 classes give 2 bands, classes 1 to 11 and 12 on. Without
+                    ' classes the B table starts from the title's row.
+                    Dim tempCount_EDTA_LK As Integer = CInt(Math.Ceiling(tempCount_EDTA / 11))
                     tempZaehler_EDTA = 0
+                    tempRec_y = tempRec_Y_DZ
                     For z = 1 To tempCount_EDTA_LK
                         For j = 1 To 4
                             tempRec_X_DZ = 25

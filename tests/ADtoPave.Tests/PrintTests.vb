@@ -85,6 +85,47 @@ Public Class PrintTests
         Assert.Equal({"Projekt A", "Projekt A"}, {CStr(ZALDETEC_VA_Text(1, 1)), CStr(ZALDETEC_RStO_Text(1, 1))})
     End Sub
 
+    ' Method 2.2's load classes print on page 3 in bands of 11, the B table below the last band:
+    ' 3 classes take one band as 11 do, 12 take two.
+    <Fact>
+    Public Sub RStO_report_prints_every_load_class_of_method_2_2()
+        ZALDETEC_RStO_BZahl = New Object(12) {22, 1500, 4.5, "", 1, 1, 1, 0.02, 0, 1, "1.000", "Bk1,0", 1}
+        ZALDETEC_BZahl = New Object(1, 11) {}
+        ZALDETEC_RStO_KAufbau = {Nothing, 4, 1, 1, 700}
+        ' the lowest pixel row drawn on page 3, right of the margin
+        Dim Unten = Function(n As Integer)
+                        ZALDETEC_RStO_EDTA = New Object(n, 4) {}
+                        ZALDETEC_RStO_EDTA(0, 0) = n
+                        For i = 1 To n
+                            ZALDETEC_RStO_EDTA(i, 2) = i : ZALDETEC_RStO_EDTA(i, 3) = 10 : ZALDETEC_RStO_EDTA(i, 4) = 1
+                        Next
+                        Dim Seite As Bitmap = Nothing
+                        Starten(Sub()
+                                    Im("F_Print_Main", Sub(d) Klick(Feld(d, "Button_OK")))
+                                    Im("PrintPreviewDialog", Sub(d)
+                                                                 Dim Vorschau As New Printing.PreviewPrintController()
+                                                                 Dim Dok = CType(d, PrintPreviewDialog).Document
+                                                                 Dok.PrintController = Vorschau
+                                                                 Try
+                                                                     Dok.Print()
+                                                                 Finally
+                                                                     d.Close()
+                                                                 End Try
+                                                                 Seite = CType(Vorschau.GetPreviewPageInfo()(2).Image, Bitmap)
+                                                             End Sub)
+                                    P_Dok_Print.Dok_Print_RStO()
+                                End Sub)
+                        For y = Seite.Height - 1 To 0 Step -1
+                            For x = Seite.Width \ 5 To Seite.Width * 9 \ 10
+                                If Seite.GetPixel(x, y).R < 128 Then Return y
+                            Next
+                        Next
+                        Return 0
+                    End Function
+        Assert.Equal(Unten(11), Unten(3))
+        Assert.True(Unten(12) > Unten(11))
+    End Sub
+
     <Fact>
     Public Sub Probabilistic_RSO_report_gives_cover_and_failure_probabilities()
         Prog_RDO_RSO_Name = "RSO1"
