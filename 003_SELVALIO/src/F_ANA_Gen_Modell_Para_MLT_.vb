@@ -33,6 +33,11 @@ Public Class F_ANA_Gen_Modell_Para_MLT_
             ANA2_txt_yMass.Text = ANA_Modell_Para(2)
         End If
 
+        ' A box locked by the caller already shows the depth of the layers.
+        If ANA_Modell_Para(3) <> 0 And ANA2_txt_zMass.Enabled Then
+            ANA2_txt_zMass.Text = ANA_Modell_Para(3)
+        End If
+
         If ANA_Modell_Para(4) <> 0 Then
             ' Mesh grade is stored 1-based (1 = fein, 3 = grob); 0 means unset.
             ANA2_combo_GradVerm.SelectedIndex = ANA_Modell_Para(4) - 1

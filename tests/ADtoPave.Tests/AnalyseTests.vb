@@ -186,6 +186,22 @@ Public Class AnalyseTests
     End Sub
 
     <Fact>
+    Public Sub The_multilayer_model_dialog_shows_the_stored_z_extent_again()
+        Dim Alt = CType(ANA_Modell_Para.Clone(), Object())
+        Try
+            ANA_Modell_Para = {Nothing, 1, 2, 3, 0}
+            Fenster(Sub()
+                        Using d As New F_ANA_Gen_Modell_Para_MLT_
+                            d.SELVALIO_Modell_Para_setzen_MLT()
+                            Assert.Equal({"1", "2", "3"}, {Ctl(d, "ANA2_txt_xMass").Text, Ctl(d, "ANA2_txt_yMass").Text, Ctl(d, "ANA2_txt_zMass").Text})
+                        End Using
+                    End Sub)
+        Finally
+            ANA_Modell_Para = Alt
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Multilayer_variant_writes_node_results_and_reads_them_back()
         Projekt()
         ANA_Name = "T"
