@@ -43,8 +43,9 @@ Public Class F_ANA_Gen_Modell_Para_FEM3D_
         If ANA_Raster_Mod_Koord(0, 0, 0) <> 0 Then
             ' The spacing is stored in metres and the combo holds centimetre strings. Multiplying
             ' by 100 and converting to String lets SelectedItem match an item, for example 0.2
-            ' becomes "20".
-            Dim ausg As String = ANA_Raster_Mod_Koord(0, 0, 0) * 100
+            ' becomes "20". The grid holds the cell size, the list entry times 3 for mittel and
+            ' times 9 for grob, so that factor is taken off again: 0.6 at mittel shows "20".
+            Dim ausg As String = ANA_Raster_Mod_Koord(0, 0, 0) * 100 / 3 ^ (ANA_Modell_Para(4) - 1)
             ANA2_combo_Raster.SelectedItem = ausg
         End If
 

@@ -50,8 +50,9 @@ Public Class F_ANA_Gen_Modell_Para_MLT_
         If ANA_Raster_Mod_Koord(0, 0, 0) <> Nothing Then
 
             ' Metres back to the centimetre entry, e.g. 0.04 gives "4", which must equal a list
-            ' entry to be selected.
-            Dim str As String = ANA_Raster_Mod_Koord(0, 0, 0) * 100
+            ' entry to be selected. The cell size is the entry times 3 (mittel) or 9 (grob), so
+            ' that factor is taken off: 0.12 at mittel gives "4".
+            Dim str As String = ANA_Raster_Mod_Koord(0, 0, 0) * 100 / 3 ^ (ANA_Modell_Para(4) - 1)
             ANA2_combo_Raster.SelectedItem = str
 
         End If

@@ -491,9 +491,9 @@ Partial Module SELVALIO_Gen_Modell_FEM3D
         Dim temp_Mod_Bemy As Double = ANA_Modell_Para(2)
         Dim temp_Raster As Double
         ' The base size is read from ANA_Raster_Mod_Koord(0, 0, 0), and the end of this procedure
-        ' overwrites that slot with the result. Each call with index 2 or 3 therefore multiplies
-        ' the previously stored size again, e.g. 0.5 becomes 1.5, then 4.5. Only 1, 2 and 3 set
-        ' temp_Raster; any other index leaves it at 0.
+        ' overwrites that slot with the result, e.g. 0.5 becomes 1.5 at index 2. Both dialogs write
+        ' the base from their list before each call and show the stored size divided back. Only 1,
+        ' 2 and 3 set temp_Raster; any other index leaves it at 0.
         Dim temp_Index As Integer = ANA_Modell_Para(4)
         Select Case temp_Index
             Case 1
@@ -555,8 +555,8 @@ Partial Module SELVALIO_Gen_Modell_FEM3D
                 End If
             Next icount_y
         Next icount_x
-        ' The header is written after the ReDim cleared it. (0,0,0) is also the base size that the
-        ' next call multiplies.
+        ' The header is written after the ReDim cleared it. (0,0,0) then holds the cell size, which
+        ' the load refinement reads as the grid size.
         ANA_Raster_Mod_Koord(0, 0, 0) = Math.Round(temp_Raster, 4)
         ' This is the count of cells actually written, which can be less than the array size.
         ANA_Raster_Mod_Koord(0, 0, 1) = temp_Raster_Anzahl    ' Anzahl der Rasterelemente

@@ -202,6 +202,37 @@ Public Class AnalyseTests
     End Sub
 
     <Fact>
+    Public Sub A_coarser_mesh_keeps_its_grid_when_the_model_dialog_is_confirmed_again()
+        Dim Alt = CType(ANA_Modell_Para.Clone(), Object())
+        Try
+            ANA_Name = "Saeule" : ReDim ANA_Aufbau(1, 7) : ReDim ANA_Modell_Para_Rand(6, 2, 3) : Innen = Nothing
+            ANA_Modell_Para = {Nothing, 0, 0, 0, 0}
+            Fenster(Sub()
+                        ' mesh grade mittel on the 20 cm list entry: cells of 3 x 20 cm
+                        Antwort("F_ANA_Gen_Modell_Para_FEM3D_", Sub(d)
+                                                                    Ctl(d, "ANA2_txt_xMass").Text = "1,8"
+                                                                    Ctl(d, "ANA2_txt_yMass").Text = "1,8"
+                                                                    Ctl(d, "ANA2_txt_zMass").Text = "0,5"
+                                                                    Combo(d, "ANA2_combo_GradVerm").SelectedIndex = 1
+                                                                    Combo(d, "ANA2_combo_Raster").SelectedItem = "20"
+                                                                    Klick(Ctl(d, "Button1"))
+                                                                End Sub)
+                        Statisch("SELVALIO_Gen_Modell_FEM3D", "SELVALIO_Mod_FEM3D_Parameter_bearbeiten")
+                        Assert.Equal({0.6, 9.0}, {ANA_Raster_Mod_Koord(0, 0, 0), ANA_Raster_Mod_Koord(0, 0, 1)})
+                        ' opened again and confirmed as it shows: 20 cm stays chosen
+                        Antwort("F_ANA_Gen_Modell_Para_FEM3D_", Sub(d)
+                                                                    Klick(Ctl(d, "Button1"))
+                                                                End Sub)
+                        Statisch("SELVALIO_Gen_Modell_FEM3D", "SELVALIO_Mod_FEM3D_Parameter_bearbeiten")
+                        If Innen IsNot Nothing Then ExceptionDispatchInfo.Capture(Innen).Throw()
+                        Assert.Equal({0.6, 9.0}, {ANA_Raster_Mod_Koord(0, 0, 0), ANA_Raster_Mod_Koord(0, 0, 1)})
+                    End Sub)
+        Finally
+            ANA_Modell_Para = Alt
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Multilayer_variant_writes_node_results_and_reads_them_back()
         Projekt()
         ANA_Name = "T"
