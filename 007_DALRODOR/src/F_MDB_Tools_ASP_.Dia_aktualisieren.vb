@@ -246,11 +246,13 @@ Partial Public Class F_MDB_Tools_ASP_
                     Temp_Bkr = MDB_Daten_Steif(MDB_Mat_Nr, 7)
                     Temp_Kd_x = MDB_Daten_Steif(MDB_Mat_Nr, 8)
                     MDB_E_Modul = E_Modul_Typ3(Temp_Kd_x, Temp_Akm, Temp_Bkm, Temp_Ckm, Temp_Akr, Temp_Bkr, MDB_f, MDB_TZ)
+                    ' Reduced frequency with the shift m = A1 / A2 about T_R (column 8), where chart
+                    ' 1 draws this modulus.
+                    MDB_x_Stern = AD_1.Func_2.Prob_xi_MasterE(Temp_Ckm / Temp_Akr, MDB_TZ, Temp_Kd_x, MDB_f)
                 End If
 
                 MDB_ASP_txt_E.Text = MDB_E_Modul.ToString("n0")
-                ' MDB_x_Stern is set only in the type 1 branch, so for the other types it keeps
-                ' its initial 0.
+                ' Type 2 has no x*, so it keeps its initial 0.
                 MDB_ASP_txt_x.Text = MDB_x_Stern.ToString("n6")
 
                 ' Type 2 has no x* value, so only chart 2 gets a marker for it.

@@ -399,6 +399,39 @@ Public Class MaterialdatenbankTests
     End Sub
 
     <Fact>
+    Public Sub Asphalt_tools_of_a_type_4_database_give_the_reduced_frequency_of_the_modulus()
+        Dim x As String = ""
+        Im_Fenster(Sub(f)
+                       Im("F_MDB_neu_", Sub(d)
+                                            CType(Feld(d, "TextBox_MDB_Bez"), TextBox).Text = "NeuDB"
+                                            CType(Feld(d, "ComboBox_MDB_Typ"), ComboBox).SelectedIndex = 3
+                                            Klick(Feld(d, "Button_OK"))
+                                        End Sub)
+                       Klick(Feld(f, "PicBox_MDBNew"))
+                       ' the template's AC11_DS as type 4: E_min, E_max, A1 = b3 m, A2 = b3, B = b4, T_R
+                       Name_geben("AC11_T")
+                       Im("F_MDB_Material_Para_", Sub(p)
+                                                      CType(Feld(p, "MDB_combo_MatK"), ComboBox).SelectedItem = "ADS"
+                                                      Dim w = {"50", "35000", "-33000", "-1,5", "0,7", "20"}
+                                                      For i = 0 To 5 : Grid(p, "MDB_DataGrid_Steif").Rows(i).Cells(1).Value = w(i) : Next
+                                                      Klick(Feld(p, "Button_OK"))
+                                                  End Sub)
+                       Klick(Feld(f, "PicBox_MatNew"))
+                       Im("F_MDB_Tools_ASP_", Sub(t)
+                                                  CType(Feld(t, "MDB_Combo_Mat_MGA"), ComboBox).SelectedIndex = 0
+                                                  CType(Feld(t, "MDB_ASP_txt_T"), TextBox).Text = "0"
+                                                  CType(Feld(t, "MDB_ASP_txt_f"), TextBox).Text = "10"
+                                                  Klick(Feld(t, "MDB_Button_akt"))
+                                                  x = CType(Feld(t, "MDB_ASP_txt_x"), TextBox).Text
+                                                  t.Close()
+                                              End Sub)
+                       Klick(Feld(f, "ToolsFürAsphaltToolStripMenuItem"))
+                   End Sub)
+        ' x = log10(10 Hz) + A1 / A2 (1/273,15 - 1/293,15) / ln 10
+        Assert.Equal(3.386415, Func_2.Str2Val(x), 6)
+    End Sub
+
+    <Fact>
     Public Sub Design_files_written_by_004_are_read_back_by_their_readers()
         Dim Aufbau(2, 7) As Object, Punkte(2, 5) As Object
         Aufbau(0, 0) = 2 : Punkte(0, 0) = 2 : Punkte(0, 1) = 1
