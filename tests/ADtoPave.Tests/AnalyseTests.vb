@@ -170,34 +170,23 @@ Public Class AnalyseTests
     End Sub
 
     <Fact>
-    Public Sub The_model_dialog_shows_the_stored_extents_again()
-        Dim Alt = CType(ANA_Modell_Para.Clone(), Object())
+    Public Sub The_model_dialogs_show_the_stored_extents_again()
+        Dim Alt = CType(ANA_Modell_Para.Clone(), Object()), Rand = ANA_Modell_Para_Rand
         Try
             ANA_Modell_Para = {Nothing, 1, 2, 3, 0}
+            ' no stored boundary conditions, whose springs the FEM3D dialog looks up by the layers' materials
+            ReDim ANA_Modell_Para_Rand(6, 2, 3)
             Fenster(Sub()
-                        Using d As New F_ANA_Gen_Modell_Para_FEM3D_
+                        Using d As New F_ANA_Gen_Modell_Para_FEM3D_, m As New F_ANA_Gen_Modell_Para_MLT_
                             d.SELVALIO_Modell_Para_setzen()
-                            Assert.Equal({"1", "2", "3"}, {Ctl(d, "ANA2_txt_xMass").Text, Ctl(d, "ANA2_txt_yMass").Text, Ctl(d, "ANA2_txt_zMass").Text})
+                            m.SELVALIO_Modell_Para_setzen_MLT()
+                            For Each f As Form In {d, m}
+                                Assert.Equal({"1", "2", "3"}, {Ctl(f, "ANA2_txt_xMass").Text, Ctl(f, "ANA2_txt_yMass").Text, Ctl(f, "ANA2_txt_zMass").Text})
+                            Next
                         End Using
                     End Sub)
         Finally
-            ANA_Modell_Para = Alt
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub The_multilayer_model_dialog_shows_the_stored_z_extent_again()
-        Dim Alt = CType(ANA_Modell_Para.Clone(), Object())
-        Try
-            ANA_Modell_Para = {Nothing, 1, 2, 3, 0}
-            Fenster(Sub()
-                        Using d As New F_ANA_Gen_Modell_Para_MLT_
-                            d.SELVALIO_Modell_Para_setzen_MLT()
-                            Assert.Equal({"1", "2", "3"}, {Ctl(d, "ANA2_txt_xMass").Text, Ctl(d, "ANA2_txt_yMass").Text, Ctl(d, "ANA2_txt_zMass").Text})
-                        End Using
-                    End Sub)
-        Finally
-            ANA_Modell_Para = Alt
+            ANA_Modell_Para = Alt : ANA_Modell_Para_Rand = Rand
         End Try
     End Sub
 
