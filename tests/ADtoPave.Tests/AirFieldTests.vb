@@ -291,15 +291,7 @@ Public Class AirFieldTests
         Im_AirField(Sub(f)
                         P.Neu(f, "A1")
                         AirField_Skala_Optionen(4) = 50.0
-                        Im("F_AD_Skala_Legende_", Sub(d)
-                                                      TB(d, "TextBox1").Text = "fünfzig"
-                                                      Druecken(Feld(d, "Button_OK"))
-                                                  End Sub)
-                        Im("MessageBoxForm", Sub(d)
-                                                 Meldung = CStr(Feld(d, "msgbox_text"))
-                                                 d.Close()
-                                             End Sub)
-                        Klick(Feld(f, "SkallierungLegendeToolStripMenuItem"))
+                        Meldung = Legende_Grenzwert(f, "fünfzig")
                         Assert.Equal(50.0, AirField_Skala_Optionen(4))
                     End Sub)
         Assert.Equal("Fehlerhafte Eingangsdaten!", Meldung)

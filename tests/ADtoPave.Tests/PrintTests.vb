@@ -101,18 +101,7 @@ Public Class PrintTests
                         Next
                         Dim Seite As Bitmap = Nothing
                         Starten(Sub()
-                                    Im("F_Print_Main", Sub(d) Klick(Feld(d, "Button_OK")))
-                                    Im("PrintPreviewDialog", Sub(d)
-                                                                 Dim Vorschau As New Printing.PreviewPrintController()
-                                                                 Dim Dok = CType(d, PrintPreviewDialog).Document
-                                                                 Dok.PrintController = Vorschau
-                                                                 Try
-                                                                     Dok.Print()
-                                                                 Finally
-                                                                     d.Close()
-                                                                 End Try
-                                                                 Seite = CType(Vorschau.GetPreviewPageInfo()(2).Image, Bitmap)
-                                                             End Sub)
+                                    Druck_zaehlen(Sub(Anzahl) Exit Sub, Bilder:=Sub(b) Seite = CType(b(2).Image, Bitmap))
                                     P_Dok_Print.Dok_Print_RStO()
                                 End Sub)
                         For y = Seite.Height - 1 To 0 Step -1

@@ -244,15 +244,7 @@ Public Class QuadavanQuerschnittTests
         Im_Fenster(Sub(f)
                        Neu(f, "Q1")
                        RDO_Q_Skala_Optionen(4) = 5000.0
-                       Im("F_AD_Skala_Legende_", Sub(d)
-                                                     TB(d, "TextBox1").Text = "fünftausend"
-                                                     Klick(Feld(d, "Button_OK"))
-                                                 End Sub)
-                       Im("MessageBoxForm", Sub(d)
-                                                Meldung = CStr(Feld(d, "msgbox_text"))
-                                                d.Close()
-                                            End Sub)
-                       Klick(Feld(f, "SkallierungLegendeToolStripMenuItem"))
+                       Meldung = Legende_Grenzwert(f, "fünftausend")
                        Assert.Equal(5000.0, RDO_Q_Skala_Optionen(4))
                    End Sub)
         Assert.Equal("Fehlerhafte Eingangsdaten!", Meldung)

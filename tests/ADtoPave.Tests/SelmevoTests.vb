@@ -50,8 +50,8 @@ Friend Module VA_Hilfe
 
     ''' <summary>Answers the settings dialog with OK (the date box first set to Datum, if given) and the preview
     ''' by printing its document through a PreviewPrintController: the pages printed until HasMorePages
-    ''' ends (-1 if it never ends).</summary>
-    Public Sub Druck_zaehlen(ByVal Ergebnis As Action(Of Integer), Optional ByVal Datum As String = Nothing)
+    ''' ends (-1 if it never ends), and to Bilder, if given, the pages as the preview drew them.</summary>
+    Public Sub Druck_zaehlen(ByVal Ergebnis As Action(Of Integer), Optional ByVal Datum As String = Nothing, Optional ByVal Bilder As Action(Of PreviewPageInfo()) = Nothing)
         Im("F_Print_Main", Sub(d)
                                 If Datum IsNot Nothing Then CType(Feld(d, "TextDatum"), TextBox).Text = Datum
                                 Klick(Feld(d, "Button_OK"))
@@ -63,13 +63,15 @@ Friend Module VA_Hilfe
                                                                         n += 1
                                                                         Ende = Not e.HasMorePages
                                                                     End Sub
-                                          Dok.PrintController = New PreviewPrintController()
+                                          Dim Vorschau As New PreviewPrintController()
+                                          Dok.PrintController = Vorschau
                                           Try
                                               Dok.Print()
                                           Finally
                                               d.Close()
                                           End Try
                                           Ergebnis(If(Ende, n, -1))
+                                          If Bilder IsNot Nothing Then Bilder(Vorschau.GetPreviewPageInfo())
                                       End Sub)
     End Sub
 

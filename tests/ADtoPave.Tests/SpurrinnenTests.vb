@@ -137,6 +137,22 @@ Friend Module Modulhilfen
         GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(g, {New DataGridViewCellEventArgs(Spalte, Zeile)})
     End Sub
 
+    ''' <summary>Types Text as the limit into the scale legend dialog that the window's menu item opens and
+    ''' confirms it; the message that is then shown.</summary>
+    Public Function Legende_Grenzwert(ByVal f As Form, ByVal Text As String) As String
+        Dim Meldung = ""
+        Im("F_AD_Skala_Legende_", Sub(d)
+                                      TB(d, "TextBox1").Text = Text
+                                      Druecken(Feld(d, "Button_OK"))
+                                  End Sub)
+        Im("MessageBoxForm", Sub(d)
+                                 Meldung = CStr(Feld(d, "msgbox_text"))
+                                 d.Close()
+                             End Sub)
+        Klick(Feld(f, "SkallierungLegendeToolStripMenuItem"))
+        Return Meldung
+    End Function
+
     Public Function TB(ByVal f As Form, ByVal Name As String) As TextBox
         Return CType(Feld(f, Name), TextBox)
     End Function
