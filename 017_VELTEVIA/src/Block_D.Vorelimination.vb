@@ -495,6 +495,8 @@ Partial Module Block_D
                                 End If
                                 nfron = nfron - 1
                             Loop While nfron > 0
+                            ' The eliminated dof is cleared from locel, so a restart at 300 skips it.
+                            locel(ievab) = 0
 
                             If ifail = 0 Then Continue For
                             ifail = 0

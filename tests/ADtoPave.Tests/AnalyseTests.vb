@@ -465,6 +465,43 @@ Public Class AnalyseTests
                   End Sub)
     End Sub
 
+    ''' <summary>Calls a routine of VELTEVIA's solver modules (Block_C, Block_D, Block_E), which are Friend.</summary>
+    Private Shared Function Block(ByVal Modul As String, ByVal Name As String, ParamArray Args() As Object) As Object
+        Return GetType(VELTEVIA.VELTEVIA).Assembly.GetType("VELTEVIA." & Modul, True).
+            GetMethod(Name, BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic).Invoke(Nothing, Args)
+    End Function
+
+    <Fact>
+    Public Sub Frontal_elimination_retries_a_small_pivot_once_the_next_dof_is_eliminated()
+        Dim Pa = CType(MELSADEX.Mod_1.Pa.Clone(), Integer()), Sf = CType(MELSADEX.Mod_1.SKf.Clone(), Integer())
+        Dim nd = MELSADEX.Mod_1.ndofn, Log = CType(MELSADEX.Mod_2.Dat_Log.Clone(), String())
+        Try
+            ' one 8-node element (type 12) whose nodes all end in it: 24 dofs, unit stiffness but K11 = 0 and
+            ' K12 = 1; dof 1 waits until dof 2 is eliminated, then takes the pivot -1, so det K = -1
+            MELSADEX.Mod_1.ndofn = 3
+            ReDim MELSADEX.Mod_1.ElPar(MELSADEX.Mod_1.MaxElKn, 23) : ReDim MELSADEX.Mod_1.KnPar(MELSADEX.Mod_1.MaxElKn, 35)
+            MELSADEX.Mod_1.ElPar(1, 1) = 12
+            For k = 1 To 8 : MELSADEX.Mod_1.ElPar(1, 3 + k) = -k : MELSADEX.Mod_1.SKf(k) = 0 : Next
+            MELSADEX.Mod_1.SNE(1) = 1
+            ReDim MELSADEX.Mod_3.H_ST_d(1, 1830) : ReDim MELSADEX.Mod_3.H_FE_d(24, 25) : ReDim MELSADEX.Mod_3.H_FE_i(24, 2)
+            Dim ll = 0
+            For r = 1 To 24
+                For c = r To 24
+                    ll += 1
+                    MELSADEX.Mod_3.H_ST_d(1, ll) = If(r = c, If(r = 1, 0, 1), If(r = 1 And c = 2, 1, 0))
+                Next
+            Next
+            For Each i In {1, 2, 5, 13} : MELSADEX.Mod_2.Dat_Log(i) = Path.GetTempFileName() : Next
+            For Each i In {7, 72, 82, 22} : MELSADEX.Mod_1.Pa(i) = 0 : Next
+            MELSADEX.Mod_1.Pa(1) = 1 : MELSADEX.Mod_1.Pa(16) = -1 : MELSADEX.Mod_1.Pa(21) = 24 : MELSADEX.Mod_1.Pa(62) = 1 : MELSADEX.Mod_1.Pa(63) = 2
+            Block("Block_D", "D021_par")
+            Assert.Equal({24, 2, 1}, {MELSADEX.Mod_1.Pa(22), MELSADEX.Mod_3.H_FE_i(1, 2), MELSADEX.Mod_3.H_FE_i(2, 2)})
+            Assert.Equal({-1.0, 0}, {MELSADEX.Mod_1.det, MELSADEX.Mod_1.iexp})
+        Finally
+            MELSADEX.Mod_1.Pa = Pa : MELSADEX.Mod_1.SKf = Sf : MELSADEX.Mod_1.ndofn = nd : MELSADEX.Mod_2.Dat_Log = Log
+        End Try
+    End Sub
+
     <Fact>
     Public Sub The_solver_is_cancelled_while_it_runs_and_calculates_again_after()
         Projekt()
