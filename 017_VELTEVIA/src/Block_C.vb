@@ -148,9 +148,9 @@ Module Block_C
                 ' Number of steps of length NlPar(I,8) between the previous section and this one.
                 ' The 0.1 absorbs rounding; e.g. 10 / 2.5 gives 4.
                 NDiv = Int(0.1 + Math.Abs(DN) / Math.Abs(NlPar(I, 8)))
-                ' The steps must land exactly on this section's position, otherwise Stop is
+                ' The steps must land on this section's position within 1e-6, otherwise Stop is
                 ' reached.
-                If (Math.Abs(NlPar(N, 7) + NDiv * NlPar(I, 8) - NlPar(I, 7)) > 0.0#) Then
+                If (Math.Abs(NlPar(N, 7) + NDiv * NlPar(I, 8) - NlPar(I, 7)) > 0.000001) Then
                     Stop
                 Else
                     For J = 1 To NDiv

@@ -503,6 +503,21 @@ Public Class AnalyseTests
     End Sub
 
     <Fact>
+    Public Sub Load_steps_of_decimal_length_reach_their_section()
+        Dim Pa = CType(MELSADEX.Mod_1.Pa.Clone(), Integer())
+        Try
+            ' steps of 0,1 from 0 to the section at 0,3: three stations
+            ReDim MELSADEX.Mod_1.NlPar(999, 15)
+            MELSADEX.Mod_1.SZp(1) = 1 : MELSADEX.Mod_1.NlPar(1, 7) = 0.3 : MELSADEX.Mod_1.NlPar(1, 8) = 0.1
+            Block("Block_C", "C03")
+            Assert.Equal(3, MELSADEX.Mod_1.Pa(10))
+            Assert.Equal(0.3, MELSADEX.Mod_1.NlPar(3, 9), 9)
+        Finally
+            MELSADEX.Mod_1.SZp(1) = 0 : MELSADEX.Mod_1.Pa = Pa
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub The_solver_is_cancelled_while_it_runs_and_calculates_again_after()
         Projekt()
         ImFenster(Sub(f)
