@@ -480,12 +480,13 @@ Module Block_E
 	''' <summary>
 	''' Para 1 builds the visible faces from row 1 of ErPar, Para 2 builds rows from 150001 with
 	''' colour 201 and no hiding, and Para 3 tests the point (ee, ff) against the faces that were
-	''' built.
+	''' built and returns in g the element of the face hit, 0 for none.
 	''' </summary>
-	Sub E03(ByVal Para As Integer, ByVal XSize As Integer, ByVal YSize As Integer, ByVal WinkX As Double, ByVal WinkY As Double, ByVal WinkZ As Double, ByVal PosX As Integer, ByVal PosY As Integer, ByVal Zo As Double, ByVal AnfEl As Integer, ByVal EndEl As Integer, ByVal Kompo As Integer, ByVal Fakto As Double, ByVal MinWe As Double, ByVal MaxWe As Double, ByVal KpMin() As Double, ByVal KpMax() As Double, ByVal ee As Double, ByVal ff As Double, ByVal OKoord() As Double, ByVal g As Integer)
+	Sub E03(ByVal Para As Integer, ByVal XSize As Integer, ByVal YSize As Integer, ByVal WinkX As Double, ByVal WinkY As Double, ByVal WinkZ As Double, ByVal PosX As Integer, ByVal PosY As Integer, ByVal Zo As Double, ByVal AnfEl As Integer, ByVal EndEl As Integer, ByVal Kompo As Integer, ByVal Fakto As Double, ByVal MinWe As Double, ByVal MaxWe As Double, ByVal KpMin() As Double, ByVal KpMax() As Double, ByVal ee As Double, ByVal ff As Double, ByVal OKoord() As Double, ByRef g As Integer)
 		
 		Dim i, j, k, m As Integer
-		Dim Mass As Double
+		' The scale E04 sets while drawing (Para 1 or 2) is kept for the hit test (Para 3).
+		Static Mass As Double
 		Dim DX, RadX, RadY, RadZ As Double
 		Dim H(3, 3) As Double
 		Dim HX(3, 3) As Double
@@ -1080,7 +1081,7 @@ Module Block_E
 		End If
 	End Sub
 	
-    Sub E04(ByVal XSize As Integer, ByVal YSize As Integer, ByVal Polygon(,) As Double, ByVal Steuer(,) As Double, ByVal PosX As Integer, ByVal PosY As Integer, ByVal Zo As Double, ByVal Mass As Double)
+    Sub E04(ByVal XSize As Integer, ByVal YSize As Integer, ByVal Polygon(,) As Double, ByVal Steuer(,) As Double, ByVal PosX As Integer, ByVal PosY As Integer, ByVal Zo As Double, ByRef Mass As Double)
 
         Dim MX(2), MY(2) As Double
         Stop

@@ -518,6 +518,31 @@ Public Class AnalyseTests
     End Sub
 
     <Fact>
+    Public Sub Hit_test_returns_the_element_under_the_point()
+        Dim Alt = {MELSADEX.Mod_1.Farbe, MELSADEX.Mod_1.iscol, MELSADEX.Mod_1.ikoord, MELSADEX.Mod_1.SZo(1)}, Tiefe = MELSADEX.Mod_1.Tiefe
+        Try
+            ' one face (type 12) of 1 m x 1 m, drawn in 200 x 200 pixels about (100, 100); the point there is on it
+            ReDim MELSADEX.Mod_1.ElPar(MELSADEX.Mod_1.MaxElKn, 23)
+            MELSADEX.Mod_1.ElPar(1, 1) = 12 : MELSADEX.Mod_1.SZo(1) = 1
+            Dim Ecke = {{0, 0}, {1, 0}, {1, 1}, {0, 1}}
+            For k = 1 To 4
+                MELSADEX.Mod_1.ElPar(1, 3 + k) = k
+                MELSADEX.Mod_1.KnKLS(1, k, 1) = Ecke(k - 1, 0) : MELSADEX.Mod_1.KnKLS(1, k, 2) = Ecke(k - 1, 1) : MELSADEX.Mod_1.KnKLS(1, k, 3) = 0
+            Next
+            MELSADEX.Mod_1.Farbe = 0 : MELSADEX.Mod_1.iscol = 1 : MELSADEX.Mod_1.ikoord = 0 : MELSADEX.Mod_1.Tiefe = 0
+            Dim Aufruf = Function(Para As Integer) As Integer
+                             Dim a As Object() = {Para, 200, 200, 0.0, 0.0, 0.0, 100, 100, 1.0, 1, 1, 1, 1.0, 0.0, 0.0, New Double(3) {}, New Double(3) {}, 100.0, 100.0, New Double(27) {}, -1}
+                             Block("Block_E", "E03", a)
+                             Return CInt(a(20))
+                         End Function
+            Aufruf(1)
+            Assert.Equal(1, Aufruf(3))
+        Finally
+            MELSADEX.Mod_1.Farbe = Alt(0) : MELSADEX.Mod_1.iscol = Alt(1) : MELSADEX.Mod_1.ikoord = Alt(2) : MELSADEX.Mod_1.SZo(1) = Alt(3) : MELSADEX.Mod_1.Tiefe = Tiefe
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub The_solver_is_cancelled_while_it_runs_and_calculates_again_after()
         Projekt()
         ImFenster(Sub(f)
