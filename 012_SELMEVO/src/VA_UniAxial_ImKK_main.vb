@@ -1869,6 +1869,7 @@ Module VA_UniAxial_ImKK_main
                 End If
             Else
                 temp_MatGruppe = MDB_Daten_Steif(temp_MatAuswahl, 1)
+                temp_MatNr = temp_MatAuswahl
             End If
             'Material überschreiben bzw ein neues Material anlegen...
             Select Case Prog_SPN_index

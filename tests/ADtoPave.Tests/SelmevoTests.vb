@@ -556,6 +556,29 @@ Public Class SelmevoTests
                    End Sub)
     End Sub
 
+    ' The impulse creep model parameters taken into a material picked from the list (AC11_DS of the
+    ' example database): the parameter dialog shows that material's fatigue data, -4 and 2.
+    <Fact>
+    Public Sub Impulse_creep_parameters_into_a_listed_material_show_its_data()
+        Beispiel_Datenbank()
+        Dim Erm As Object() = Nothing
+        Im_Fenster(Sub(f)
+                       Dim g As DataGridView = Feld(f, "VA_AWT_DataGrid_ImKK_Para")
+                       g.RowCount = 2   ' the rows of A and B, as their determination leaves them
+                       Im("F_MDB_Mat_neu_VA_", Sub(d)
+                                                    CType(Feld(d, "Combo_Mat_Auswahl"), ComboBox).SelectedIndex = 1
+                                                    Klick(Feld(d, "Button_OK"))
+                                                End Sub)
+                       Im("F_MDB_Material_Para_", Sub(d)
+                                                       Dim e As DataGridView = Feld(d, "MDB_DataGrid_Erm")
+                                                       Erm = {e.Rows(0).Cells(1).Value, e.Rows(1).Cells(1).Value}
+                                                       d.Close()
+                                                   End Sub)
+                       GetType(SELMEVO.SELMEVO_main).Assembly.GetType("SELMEVO.VA_UniAxial_ImKK_main").GetMethod("VA_UniAxial_ImKK_Para_uebernehmen").Invoke(Nothing, {f, 0})
+                   End Sub)
+        Assert.Equal({-4.0, 2.0}, Erm.Select(Function(v) Func_2.Str2Val(v)))
+    End Sub
+
     <Fact>
     Public Sub Uniaxial_stiffness_is_stress_over_vertical_strain()
         Dim Datei = Sinusversuch()
