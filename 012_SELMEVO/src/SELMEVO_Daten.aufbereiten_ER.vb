@@ -315,8 +315,7 @@ Partial Module SELMEVO_Daten
                     p_emax = p_inst
                     p_emin = p_inst ' ermöglicht, dass die termin. Änderung je Ergebnis bestimmt werden kann
                 End If
-                ' Only modes 2 and 3 restart T_max and T_min per run. In modes 4 and 5 the range
-                ' keeps growing from the start sample on.
+                ' Every mode restarts T_max and T_min per run, as at the start sample.
                 Select Case VA_PM_config(pm_pos, 5)
                     Case Is = 2 '"alpha_T_delta_T_m"
                         tau_h = (VA_MWD_Rohdaten(i1, 15) + VA_MWD_Rohdaten(i1, 16)) / 2 - prozessmodell ' Zeitkonstante Anfangswert 
@@ -324,6 +323,14 @@ Partial Module SELMEVO_Daten
                         T_min = tau_h
                     Case Is = 3 '"alpha_T_delta_T_bar"
                         tau_h = (VA_MWD_Rohdaten(i1, 15) + VA_MWD_Rohdaten(i1, 16) + VA_MWD_Rohdaten(i1, 17)) / 3 - prozessmodell ' Zeitkonstante Anfangswert
+                        T_max = tau_h
+                        T_min = tau_h
+                    Case Is = 4 '"alpha_T_delta_T_Rep2"
+                        tau_h = (VA_MWD_Rohdaten(i1, 15) + VA_MWD_Rohdaten(i1, 16)) / 2 ' Zeitkonstante Anfangswert
+                        T_max = tau_h
+                        T_min = tau_h
+                    Case Is = 5 '"alpha_T_delta_T_Rep3"
+                        tau_h = (VA_MWD_Rohdaten(i1, 15) + VA_MWD_Rohdaten(i1, 16) + VA_MWD_Rohdaten(i1, 17)) / 3 ' Zeitkonstante Anfangswert
                         T_max = tau_h
                         T_min = tau_h
                 End Select

@@ -829,6 +829,27 @@ Public Class SelmevoTests
                    End Sub)
     End Sub
 
+    ' Process model 4 in the dynamic evaluation, which reads no window: three pressure runs
+    ' of 15 samples rising from 20, 40 and 60 °C by 0.1 per sample; each stored run keeps its own
+    ' temperature span of 1.4 K.
+    <Fact>
+    Public Sub Prepared_runs_of_process_model_4_keep_their_own_temperature_span()
+        VA_PM_config(0, 3) = 1 : VA_PM_config(1, 5) = 4 : VA_PM_config(1, 6) = 0
+        VA_AWG_config(1, 2) = 2 : VA_AWG_config(3, 2) = 1
+        VA_MWD_Rohdaten = New Object(45, 20) {}
+        VA_MWD_Rohdaten(0, 0) = 45
+        For i = 1 To 45
+            For k = 1 To 20 : VA_MWD_Rohdaten(i, k) = 0.0 : Next
+            VA_MWD_Rohdaten(i, 2) = (i - 1) \ 15 + 2
+            VA_MWD_Rohdaten(i, 15) = 20 * ((i - 1) \ 15 + 1) + 0.1 * ((i - 1) Mod 15)
+            VA_MWD_Rohdaten(i, 16) = VA_MWD_Rohdaten(i, 15)
+        Next
+        GetType(SELMEVO.SELMEVO_main).Assembly.GetType("SELMEVO.SELMEVO_Daten").GetMethod("VA_MWD_Daten_aufbereiten_ER").Invoke(Nothing, {0, Nothing})
+        Assert.Equal(2.0, VA_MWD_Daten_long(0, 0))
+        Assert.Equal(1.4, VA_MWD_Daten_long(1, 3), 6)
+        Assert.Equal(1.4, VA_MWD_Daten_long(2, 3), 6)
+    End Sub
+
     <Fact>
     Public Sub Empty_series_and_unfit_raw_data_are_refused()
         Dim Falsch = Basis & "daten/falsch.TXT"
