@@ -739,6 +739,7 @@ Public Class F_VA_PMConfig_
             VA_PM_config(0, 1) = temp_w(1)
             VA_PM_config(0, 2) = temp_w(2)
             VA_PM_config(0, 3) = temp_w(3)
+            Combo_PM_local_global.SelectedIndex = -1
             Combo_PM_local_global.SelectedIndex = temp_w(1) - 1
             Combo_PM_Bez.SelectedIndex = temp_w(3) - 1
             Exit Sub
@@ -816,6 +817,7 @@ Public Class F_VA_PMConfig_
             VA_PM_config(0, 1) = temp_w(1)
             VA_PM_config(0, 2) = temp_w(2)
             VA_PM_config(0, 3) = temp_w(3)
+            Combo_PM_local_global.SelectedIndex = -1
             Combo_PM_local_global.SelectedIndex = temp_w(1) - 1
             Combo_PM_Bez.SelectedIndex = temp_w(3) - 1
             Exit Sub

@@ -755,6 +755,36 @@ Public Class SelmevoTests
                    End Sub)
     End Sub
 
+    ' An add whose name the project's own configurations (zyklSV alone) already have, cancelled at the
+    ' overwrite question, loads the global list again: deleting its chosen Probe deletes Probe there alone.
+    <Fact>
+    Public Sub Deleting_after_an_add_cancelled_at_the_overwrite_question_deletes_from_the_list_shown()
+        For Each n In {"VA_PM_config.CFG", "VA_PM_config_Zuordnung.CFG"}
+            File.WriteAllText(Prog_Projekt_Pfad & "Versuche/" & n, File.ReadAllText(Basis & "appdata/PM_Konfiguration/" & n).Replace("Konfigurationen: 2", "Konfigurationen: 1").Replace("Probe" & vbTab, "zyklSV" & vbTab))
+        Next
+        Im_Fenster(Sub(f)
+                       Im("F_VA_PMConfig_", Sub(d)
+                                                     Im("F_VA_neu_", Sub(n)
+                                                                              CType(Feld(n, "TextBox_Bez"), TextBox).Text = "zyklSV"
+                                                                              Klick(Feld(n, "Button_OK"))
+                                                                          End Sub)
+                                                     Im("F_VA_PMConfig_bearbeiten_", Sub(b)
+                                                                                              CType(Feld(b, "Combo_PM_local_global"), ComboBox).SelectedIndex = 1
+                                                                                              CType(Feld(b, "VA_PM_horiz_combo"), ComboBox).SelectedIndex = 1
+                                                                                              Klick(Feld(b, "Button_OK"))
+                                                                                          End Sub)
+                                                     Im("F_VA_Hinweis_", Sub(h) Klick(Feld(h, "Button_Abbrechen")))
+                                                     Klick(Feld(d, "PicBox_PMCNew"))
+                                                     Im("F_VA_Hinweis_", Sub(h) Klick(Feld(h, "Button_OK")))
+                                                     Klick(Feld(d, "PicBox_PMCDelete"))
+                                                     d.Close()
+                                                 End Sub)
+                       Klick(Feld(f, "PicBox_PMConfig"))
+                   End Sub)
+        Assert.Contains("Anzahl Konfigurationen: 1", File.ReadAllText(Basis & "appdata/PM_Konfiguration/VA_PM_config.CFG"))
+        Assert.Contains("zyklSV", File.ReadAllText(Prog_Projekt_Pfad & "Versuche/VA_PM_config.CFG"))
+    End Sub
+
     <Fact>
     Public Sub Fatigue_function_parameters_are_taken_into_the_material_database()
         Beispiel_Datenbank()
