@@ -756,6 +756,7 @@ Module P_ZALDETEC_VA_DSV
         Exit Sub
 
 ErrH:
+        m_AktPage = 0
         Exit Sub
     End Sub
 

@@ -616,7 +616,8 @@ Module P_ZALDETEC_VA_PKDaten
         End Select
         Exit Sub
 ENDE:
-
+        m_AktPage = 0
+        ZALDETEC_VA_VD(0, 1) = 0
     End Sub
 
 

@@ -224,8 +224,8 @@ Module P_ZALDETEC_VA_TSRST
 
         Dim FO As New F_ZALDETEC_VA_Formeln_
 
-        ' Any error jumps to Fehler, which disposes the graphics and leaves HasMorePages False,
-        ' ending the document.
+        ' Any error jumps to Fehler, which leaves HasMorePages False, ending the document, and
+        ' resets the page counter.
         On Error GoTo Fehler
         ' * * * * * 
         e.Graphics.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
@@ -619,7 +619,7 @@ Module P_ZALDETEC_VA_TSRST
         Exit Sub
 
 Fehler:
-
+        m_AktPage = 0
 
     End Sub
 

@@ -649,7 +649,7 @@ Module P_ZALDETEC_VA_UTST
 ' Any error while drawing a page ends up here. HasMorePages stays at its default of False, so no
 ' further page follows.
 on_err:
-
+        m_AktPage = 0
     End Sub
     ''' <summary>
     ''' Rebuilds the module-level chart on every render of page 2. The x axis is fixed at -30 to 30

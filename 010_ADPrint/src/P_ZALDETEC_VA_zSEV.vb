@@ -172,7 +172,7 @@ Module P_ZALDETEC_VA_zSEV
     ''' </summary>
     Public Sub PrintPage_VA_zSEV(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
         Dim Form_Druck = New AD_Print.F_ZALDETEC_VA_Formeln_
-        ' Any error ends the page at the handler, which disposes the page graphics.
+        ' Any error ends the page at the handler, which resets the page counter.
         On Error GoTo Fehler_Print_Prev
         Dim Text_Bez As String
         Dim Text_Seite As String
@@ -486,6 +486,7 @@ Module P_ZALDETEC_VA_zSEV
         End Select
         Exit Sub
 Fehler_Print_Prev:
+        m_AktPage = 0
         Exit Sub
     End Sub
     ''' <summary>

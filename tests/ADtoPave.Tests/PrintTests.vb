@@ -52,11 +52,13 @@ Public Class PrintTests
         Assert.Equal(3, Seiten(Sub() P_Dok_Print.Dok_Print_SZSV(2)))
     End Sub
 
-    ' with today's date as the dialog fills it in, or with a date typed in words (no number)
+    ' with today's date as the dialog fills it in, or with a date typed in words (no number); a blank
+    ' strain cell stops page 2 at its mean, and the page count starts anew for printing from the preview
     <Theory>
     <InlineData(Nothing)>
     <InlineData("17. Dezember 2026")>
-    Public Sub Compression_report_gives_cover_and_result_page_of_its_specimens(ByVal Datum As String)
+    <InlineData(Nothing, "")>
+    Public Sub Compression_report_gives_cover_and_result_page_of_its_specimens(ByVal Datum As String, Optional ByVal Dehnung As Object = 0.5)
         ' the creep curve parameters of two specimens, as the DSV evaluation stores them
         Directory.CreateDirectory(Prog_Projekt_Pfad & "Versuche/DSVD")
         For i = 1 To 2
@@ -68,7 +70,9 @@ Public Class PrintTests
             AD_DatVerw.SELMEVO_DatV.VA_AWG_DSV_ErgE_speichern("DSVD", "D" & i, Daten, {Nothing, "D" & i, 2.4, 60, 150, 0}, {0, 0.5 * i, 0.25, 0, 0, 0, 0.99})
         Next
         ZALDETEC_VA_VD = Tabelle(2, 13, "DSVD", "D")
+        ZALDETEC_VA_VD(2, 10) = Dehnung : ZALDETEC_VA_VD(2, 12) = Dehnung
         Assert.Equal(2, Seiten(AddressOf P_Dok_Print.Dok_Print_DSV, Datum))
+        Assert.Equal(0L, m_AktPage)
     End Sub
 
     ' The dialog gives the stored lines back each ending in a line break; taken back they stay the
