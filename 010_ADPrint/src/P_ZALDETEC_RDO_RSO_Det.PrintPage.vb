@@ -1429,10 +1429,9 @@ Partial Module P_ZALDETEC_RDO_RSO_Det
                 ZALDETEC_RDO_chart1.Width = 1000
                 ZALDETEC_RDO_chart1.Height = 500
 
-                ' MDB_Daten_Steif(0, 1) selects the stiffness model. Models 1 and 4 build the
-                ' master curve chart, model 2 the stiffness-temperature chart, and model 3 builds
-                ' no chart here.
-                If MDB_Daten_Steif(0, 1) = 1 Or MDB_Daten_Steif(0, 1) = 4 Then
+                ' MDB_Daten_Steif(0, 1) selects the stiffness model. Models 1, 3 and 4 build the
+                ' master curve chart, model 2 the stiffness-temperature chart.
+                If MDB_Daten_Steif(0, 1) = 1 Or MDB_Daten_Steif(0, 1) = 3 Or MDB_Daten_Steif(0, 1) = 4 Then
                     ar_point = New PointF(25, al_y)
                     as_text = "Hauptkurve des absoluten E-Moduls für Asphaltmaterialien"
                     e.Graphics.DrawString(as_text, br_font_10, br_brush_schwarz, ar_point)
@@ -1638,7 +1637,7 @@ Partial Module P_ZALDETEC_RDO_RSO_Det
                 ZALDETEC_RDO_chart1.Width = 1000
                 ZALDETEC_RDO_chart1.Height = 500
 
-                If MDB_Daten_Steif(0, 1) = 1 Or MDB_Daten_Steif(0, 1) = 2 Then
+                If MDB_Daten_Steif(0, 1) >= 1 And MDB_Daten_Steif(0, 1) <= 4 Then
 
                     ZALDETEC_RDO_chart1_Ermued_erstellen()
                     ar_point = New PointF(25, al_y)
@@ -1657,7 +1656,7 @@ Partial Module P_ZALDETEC_RDO_RSO_Det
                 as_REC3(1) = "Mat.-Bez."
                 as_REC3(2) = "Kennung"
 
-                If MDB_Daten_Steif(0, 1) = 2 Or MDB_Daten_Steif(0, 1) = 1 Then
+                If MDB_Daten_Steif(0, 1) >= 1 And MDB_Daten_Steif(0, 1) <= 4 Then
                     as_REC3(0) = "Parameter der Ermüdungsfunktion für Asphaltmaterialien"
                     as_REC3(3) = "k"
                     as_REC3(4) = "n"

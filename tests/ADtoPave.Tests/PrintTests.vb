@@ -119,6 +119,34 @@ Public Class PrintTests
         Assert.True(Unten(12) > Unten(11))
     End Sub
 
+    ' Page 5 of the RDO/RSO report, the material annex, with the linearised master curve (stiffness
+    ' models 3 and 4): its two charts are the master curve and the fatigue function, not the chart
+    ' that an earlier page left.
+    <Theory>
+    <InlineData(3)>
+    <InlineData(4)>
+    Public Sub RDO_report_annex_draws_master_curve_and_fatigue_function(ByVal Modell As Integer)
+        ZALDETEC_RDO_Mat = New Object(1, 3) {}
+        ZALDETEC_RDO_Mat(0, 0) = 1 : ZALDETEC_RDO_Mat(1, 2) = "AC11_DS"
+        Mod_3.MDB_Daten_Steif = New Object(,) {{1, Modell, 0, 0, 0, 0, 0, 0, 0}, {0, "AC11_DS", "ADS", 500, 30000, -1.5, 0.5, 0.3, 20}}
+        Mod_3.MDB_Daten_Ermued = New Object(,) {{1, 0, 0, 0, 0}, {0, "AC11_DS", "ADS", 1000, -4}}
+        ' the report's module and its shared chart (Friend)
+        Dim Det = GetType(P_Dok_Print).Assembly.GetType("AD_Print.P_ZALDETEC_RDO_RSO_Det")
+        Dim Diagramm = CType(Det.GetField("ZALDETEC_RDO_chart1").GetValue(Nothing), DataVisualization.Charting.Chart)
+        Dim Diagramme As New List(Of String)
+        Fenster(Sub()
+                    Diagramm.Series.Clear() : Diagramm.ChartAreas.Clear() : Diagramm.Legends.Clear()
+                    Dim Gezeichnet As Windows.Forms.PaintEventHandler = Sub() Diagramme.Add(Diagramm.ChartAreas.Select(Function(a) a.AxisX.Title).FirstOrDefault())
+                    AddHandler Diagramm.Paint, Gezeichnet
+                    m_AktPage = 4
+                    Using b As New Bitmap(10, 10), g = Graphics.FromImage(b)
+                        Det.GetMethod("PrintPage_RDO_RSO_Det").Invoke(Nothing, {Nothing, New Printing.PrintPageEventArgs(g, Rectangle.Empty, Rectangle.Empty, New Printing.PageSettings())})
+                    End Using
+                    RemoveHandler Diagramm.Paint, Gezeichnet
+                End Sub)
+        Assert.Equal({"log10fkorr [-]", "elastische Anfangsdehnung [promille]"}, Diagramme)
+    End Sub
+
     <Fact>
     Public Sub Probabilistic_RSO_report_gives_cover_and_failure_probabilities()
         Prog_RDO_RSO_Name = "RSO1"
