@@ -269,21 +269,20 @@ Partial Module P_ZALDETEC_RDO_RSO_Det
                 ' Logo an der richtigen Stelle einfügen
                 If ZALDETEC_RDO_Text(0, 0) = 1 Then
 
-                    Dim ieZoom As Integer
+                    Dim ieZoom As Double
 
                     ' Bild vergroessern oder verkleinern abhaengig von Bildgroesse und Bildformat
                     ' Bild wird relativ zum groessten Wert skaliert
                     If ZALDETEC_RDO_Logo.Width >= ZALDETEC_RDO_Logo.Height Then
-                        ' The side ratio is rounded to a whole number. 400 × 150 px gives 2.67 →
-                        ' 3, so the logo is 30 × 10 mm. CInt rounds halves to even, so 1.5 → 2 and
-                        ' 2.5 → 2. Any ratio below 1.5 gives 1 and a 30 × 30 mm square.
-                        ieZoom = CInt(ZALDETEC_RDO_Logo.Width / ZALDETEC_RDO_Logo.Height)
+                        ' The shorter side keeps the side ratio in whole millimetres. 400 × 150 px
+                        ' gives 2.67, so the logo is 30 × 11 mm; a square gives 30 × 30 mm.
+                        ieZoom = ZALDETEC_RDO_Logo.Width / ZALDETEC_RDO_Logo.Height
 
                         ' The logo's top edge lines up with the Bearbeiter line at 200 mm, 150 mm
                         ' from the left.
                         e.Graphics.DrawImage(ZALDETEC_RDO_Logo, New Rectangle(150, al_y, 30, CInt(30 / ieZoom)))
                     Else
-                        ieZoom = CInt(ZALDETEC_RDO_Logo.Height / ZALDETEC_RDO_Logo.Width)
+                        ieZoom = ZALDETEC_RDO_Logo.Height / ZALDETEC_RDO_Logo.Width
 
                         e.Graphics.DrawImage(ZALDETEC_RDO_Logo, New Rectangle(150, al_y, CInt(30 / ieZoom), 30))
                     End If

@@ -175,12 +175,12 @@ Module P_ZALDETEC_RDO_RSO_Prob
                 Next
                 e.Graphics.DrawString("Bearbeiter :", br_font_bold_12, br_brush_schwarz, New PointF(25, 200))
                 If ZALDETEC_RDO_Text(0, 0) = 1 Then
-                    Dim ieZoom As Integer
+                    Dim ieZoom As Double
                     If ZALDETEC_RDO_Logo.Width >= ZALDETEC_RDO_Logo.Height Then
-                        ieZoom = CInt(ZALDETEC_RDO_Logo.Width / ZALDETEC_RDO_Logo.Height)
+                        ieZoom = ZALDETEC_RDO_Logo.Width / ZALDETEC_RDO_Logo.Height
                         e.Graphics.DrawImage(ZALDETEC_RDO_Logo, New Rectangle(150, 200, 30, CInt(30 / ieZoom)))
                     Else
-                        ieZoom = CInt(ZALDETEC_RDO_Logo.Height / ZALDETEC_RDO_Logo.Width)
+                        ieZoom = ZALDETEC_RDO_Logo.Height / ZALDETEC_RDO_Logo.Width
                         e.Graphics.DrawImage(ZALDETEC_RDO_Logo, New Rectangle(150, 200, CInt(30 / ieZoom), 30))
                     End If
                 End If

@@ -391,20 +391,19 @@ Module P_ZALDETEC_RStO
                 ' The logo box is 30 mm on its longer side, placed at x = 150 mm with its top
                 ' aligned to the editor block.
                 If ZALDETEC_RStO_Text(0, 0) = 1 Then
-                    Dim breite As Integer
-                    Dim hoehe As Integer
-                    ' CInt rounds the side ratio to a whole number, with halves going to the even
-                    ' number. The shorter side then becomes 30 divided by that integer. Examples:
-                    ' a 300 x 100 px image gives ratio 3 and a 30 x 10 mm box. A 250 x 100 px
-                    ' image gives 2.5, which rounds to 2, so the box is 30 x 15 mm. A square image
+                    Dim breite As Double
+                    Dim hoehe As Double
+                    ' The shorter side becomes 30 divided by the side ratio, rounded to whole
+                    ' millimetres. Examples: a 300 x 100 px image gives ratio 3 and a 30 x 10 mm
+                    ' box. A 250 x 100 px image gives 2.5, so the box is 30 x 12 mm. A square image
                     ' gives 30 x 30 mm.
                     If ZALDETEC_RStO_Logo.Width >= ZALDETEC_RStO_Logo.Height Then
-                        breite = CInt(ZALDETEC_RStO_Logo.Width / ZALDETEC_RStO_Logo.Height)
+                        breite = ZALDETEC_RStO_Logo.Width / ZALDETEC_RStO_Logo.Height
                         e.Graphics.DrawImage(ZALDETEC_RStO_Logo, New Rectangle(150, tempRec_Y_DZ, 30, CInt(30 / breite)))
                     Else
-                        ' Portrait images get the same rounding on height / width; a 100 x 200 px
-                        ' image gives a 15 x 30 mm box.
-                        hoehe = CInt(ZALDETEC_RStO_Logo.Height / ZALDETEC_RStO_Logo.Width)
+                        ' Portrait images likewise on height / width; a 100 x 200 px image gives a
+                        ' 15 x 30 mm box.
+                        hoehe = ZALDETEC_RStO_Logo.Height / ZALDETEC_RStO_Logo.Width
                         e.Graphics.DrawImage(ZALDETEC_RStO_Logo, New Rectangle(150, tempRec_Y_DZ, CInt(30 / hoehe), 30))
                     End If
                 End If

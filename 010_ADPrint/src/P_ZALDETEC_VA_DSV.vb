@@ -361,11 +361,11 @@ Module P_ZALDETEC_VA_DSV
                 If ZALDETEC_VA_Text(0, 0) = 1 Then
                     ' Flag 1 is set only when the logo checkbox was checked and editor lines
                     ' exist.
-                    Dim aspect_ratio As Integer
+                    Dim aspect_ratio As Double
                     If ZALDETEC_VA_Logo.Width >= ZALDETEC_VA_Logo.Height Then
                         ' Logo box is 30 mm on the longer side and 30 divided by the ratio on the
-                        ' other. The ratio is an Integer and is rounded: 600×200 gives 3, so the
-                        ' box is 30×10 mm, while 400×300 gives 1 and a 30×30 box.
+                        ' other, in whole millimetres: 600×200 gives 3, so the box is 30×10 mm,
+                        ' while 400×300 gives 1.33 and a 30×22 box.
                         aspect_ratio = ZALDETEC_VA_Logo.Width / ZALDETEC_VA_Logo.Height
                         e.Graphics.DrawImage(ZALDETEC_VA_Logo, New Rectangle(150, y, 30, 30 / aspect_ratio))
                     Else

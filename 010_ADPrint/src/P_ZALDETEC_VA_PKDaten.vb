@@ -302,7 +302,7 @@ Module P_ZALDETEC_VA_PKDaten
                 e.Graphics.DrawString(m_Text_Art, Font12b, blackBrush, p)
                 xxx_Start = 60
                 If ZALDETEC_VA_Text(0, 0) = 1 Then
-                    Dim c As Integer
+                    Dim c As Double
                     If ZALDETEC_VA_Logo.Width >= ZALDETEC_VA_Logo.Height Then
                         c = (ZALDETEC_VA_Logo.Width) / (ZALDETEC_VA_Logo.Height)
                         e.Graphics.DrawImage(ZALDETEC_VA_Logo, New Rectangle(150, yyy_Start, 30, 30 / c))

@@ -192,7 +192,7 @@ Module P_ZALDETEC_VA_SZSV
             Next
             e.Graphics.DrawString("Bearbeiter :", Font12b, blackBrush, New PointF(25, 200))
             If ZALDETEC_VA_Text(0, 0) = 1 Then
-                Dim c As Integer
+                Dim c As Double
                 If ZALDETEC_VA_Logo.Width >= ZALDETEC_VA_Logo.Height Then
                     c = ZALDETEC_VA_Logo.Width / ZALDETEC_VA_Logo.Height
                     e.Graphics.DrawImage(ZALDETEC_VA_Logo, New Rectangle(150, 200, 30, 30 / c))

@@ -390,14 +390,14 @@ Module P_ZALDETEC_VA_TSRST
                 ''***************************************************************************
                 ''   Logo 
                 ''***************************************************************************
-                Dim Ratio As Integer
+                Dim Ratio As Double
 
                 If ZALDETEC_VA_Text(0, 0) = 1 Then
                     ' When set by DruckRoutine_VA_TSRST, the flag is 1 only if the logo file was
                     ' found and loaded into ZALDETEC_VA_Logo, because the checkbox is disabled and
-                    ' unchecked otherwise. The longer side is fixed at 30 mm. Ratio is an Integer,
-                    ' so the aspect ratio is rounded: a 300 x 200 logo gives 1.5, rounded to 2,
-                    ' and prints at 30 x 15 mm.
+                    ' unchecked otherwise. The longer side is fixed at 30 mm and the other keeps
+                    ' the aspect ratio in whole millimetres: a 300 x 200 logo gives 1.5 and prints
+                    ' at 30 x 20 mm.
                     If ZALDETEC_VA_Logo.Width >= ZALDETEC_VA_Logo.Height Then
                         Ratio = ZALDETEC_VA_Logo.Width / ZALDETEC_VA_Logo.Height
                         e.Graphics.DrawImage(ZALDETEC_VA_Logo, New Rectangle(150, PosY, 30, 30 / Ratio))

@@ -335,18 +335,17 @@ Module P_ZALDETEC_VA_UTST
                 ' only after it has been set.
                 If ZALDETEC_VA_Text(0, 0) = 1 Then
                     If ZALDETEC_VA_Logo.Width >= ZALDETEC_VA_Logo.Height Then
-                        ' The ratio is rounded to an Integer, so the logo keeps its aspect only
-                        ' roughly. Example: 400 x 150 px gives 2.67, which rounds to 3, so the
-                        ' logo is 30 x 10 mm. 300 x 200 px gives 1.5, which rounds to 2, so it is
-                        ' 30 x 15 mm.
-                        Dim RissBreiteBild As Integer = ZALDETEC_VA_Logo.Width / ZALDETEC_VA_Logo.Height
+                        ' The shorter side keeps the aspect ratio in whole millimetres. Example:
+                        ' 400 x 150 px gives 2.67, so the logo is 30 x 11 mm. 300 x 200 px gives
+                        ' 1.5, so it is 30 x 20 mm.
+                        Dim RissBreiteBild As Double = ZALDETEC_VA_Logo.Width / ZALDETEC_VA_Logo.Height
                         Dim RissHoeheBild As Integer = 30 / RissBreiteBild
                         Dim RissCoordRectangle As New Rectangle(150, y, 30, RissHoeheBild)
                         e.Graphics.DrawImage(ZALDETEC_VA_Logo, RissCoordRectangle)
                     Else
-                        ' Portrait logos are 30 mm tall. Example: 150 x 400 px gives 3, so the
-                        ' logo is 10 mm wide.
-                        Dim RissBreiteBild As Integer = ZALDETEC_VA_Logo.Height / ZALDETEC_VA_Logo.Width
+                        ' Portrait logos are 30 mm tall. Example: 150 x 400 px gives 2.67, so the
+                        ' logo is 11 mm wide.
+                        Dim RissBreiteBild As Double = ZALDETEC_VA_Logo.Height / ZALDETEC_VA_Logo.Width
                         Dim RissHoeheBild As Integer = 30 / RissBreiteBild
                         Dim RissCoordRectangle As New Rectangle(150, y, RissHoeheBild, 30)
                         e.Graphics.DrawImage(ZALDETEC_VA_Logo, RissCoordRectangle)

@@ -280,13 +280,13 @@ Module P_ZALDETEC_VA_zSEV
                 x1 = 60
                 'Firmen Logo
                 If ZALDETEC_VA_Text(0, 0) = 1 Then
-                    Dim breit, hoch, faktor As Integer
+                    Dim breit, hoch As Integer, faktor As Double
                     breit = ZALDETEC_VA_Logo.Width
                     hoch = ZALDETEC_VA_Logo.Height
                     If breit >= hoch Then
-                        ' faktor is an Integer, so the ratio is rounded. A 300 x 200 px logo gives
-                        ' 1.5 → 2 and prints 30 x 15 mm, while 400 x 300 px gives 1 and prints 30
-                        ' x 30 mm.
+                        ' The shorter side keeps the ratio in whole millimetres. A 300 x 200 px
+                        ' logo gives 1.5 and prints 30 x 20 mm, 400 x 300 px gives 1.33 and prints
+                        ' 30 x 22 mm.
                         faktor = breit / hoch
                         e.Graphics.DrawImage(ZALDETEC_VA_Logo, New Rectangle(150, y1, 30, 30 / faktor))
                     Else

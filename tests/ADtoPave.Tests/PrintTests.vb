@@ -46,6 +46,30 @@ Public Class PrintTests
         Assert.Equal(3, Seiten(AddressOf P_Dok_Print.Dok_Print_PKDaten))
     End Sub
 
+    ' The company logo beside the editor lines on the cover keeps its proportions: 7 by 5 prints
+    ' 30 by 21 mm, not square.
+    <Fact>
+    Public Sub Specimen_data_report_prints_the_logo_in_its_proportions()
+        ZALDETEC_VA_VD = Tabelle(1, 21, 0)
+        ZALDETEC_VA_Text(2, 0) = 1 : ZALDETEC_VA_Text(2, 1) = "Labor"
+        Directory.CreateDirectory(Basis & "appdata/Einstellungen")
+        Using Logo As New Bitmap(140, 100), g = Graphics.FromImage(Logo)
+            g.Clear(Color.Black)
+            Logo.Save(Basis & "appdata/Einstellungen/Firmen_Logo.BLD", Imaging.ImageFormat.Png)
+        End Using
+        Dim Seite As Bitmap = Nothing
+        Starten(Sub()
+                    Druck_zaehlen(Sub(n) Exit Sub, Bilder:=Sub(b) Seite = CType(b(0).Image, Bitmap))
+                    P_Dok_Print.Dok_Print_PKDaten()
+                End Sub)
+        ' the dark pixels in the page's lower right quarter: the logo's (at x 150 mm, y 200 mm)
+        Dim Dunkel = From x In Enumerable.Range(Seite.Width \ 2, Seite.Width \ 2) From y In Enumerable.Range(Seite.Height \ 2, Seite.Height \ 2)
+                     Where Seite.GetPixel(x, y).R < 64 Select x, y
+        Dim Breite = Dunkel.Max(Function(p) p.x) - Dunkel.Min(Function(p) p.x) + 1
+        Dim Hoehe = Dunkel.Max(Function(p) p.y) - Dunkel.Min(Function(p) p.y) + 1
+        Assert.InRange(Breite / Hoehe, 1.35, 1.5)
+    End Sub
+
     <Fact>
     Public Sub Indirect_tensile_report_puts_40_specimens_on_a_page_after_the_cover()
         ZALDETEC_VA_VD = Tabelle(50, 25, "SZSV24")
