@@ -195,16 +195,16 @@ Module SELVALIO_KAufbau
             temp_Dicke_gesMin = temp_Dicke_gesMin + ANA_Aufbau(i, 4)
         Next
         ' --Falls minimale obere Deckenbeton um min. 80 cm > als geforeder -> OBB eingabe
-        If ANA_Aufbau(anz_Schicht - 1, 3) = "ATS" Then
-            ' With ATS as layer n-1 its thickness is kept and the box shows the resulting total in
-            ' cm, e.g. 300 mm + 150 mm gives 45.
+        If ANA_Aufbau(anz_Schicht - 1, 3) = "ATS" Or temp_Dicke_gesMin >= temp_Dicke_OBB Then
+            ' With ATS as layer n-1, or where the layers above already reach the required
+            ' thickness, its thickness is kept and the box shows the resulting total in cm, e.g.
+            ' 300 mm + 150 mm gives 45.
             F_ANA_main.TextBox_Dicke_OBB.Text = ((temp_Dicke_gesMin + ANA_Aufbau(anz_Schicht - 1, 4)) / 10)
         Else
             ' --- Falls mehr als die erforderliche OBB -> fehlende Dicke an UBB zuschlagen
             ANA_Aufbau(anz_Schicht - 1, 4) = temp_Dicke_OBB - temp_Dicke_gesMin
             ' Layer n-1 has just been given the rest of the required thickness, e.g. 800 mm
-            ' required and 300 mm above gives 500 mm; a larger sum gives a negative value. Column
-            ' 5 stores the required total.
+            ' required and 300 mm above gives 500 mm. Column 5 stores the required total.
             ANA_Aufbau(anz_Schicht - 1, 5) = temp_Dicke_OBB
         End If
         ' Grid row anz_Schicht - 2 is layer n-1, as rows are 0-based. Writing it back lets

@@ -133,6 +133,26 @@ Public Class AnalyseTests
                   End Sub)
     End Sub
 
+    ' The layers above the last but one already thicker than the required thickness (300 mm asphalt,
+    ' 20 cm required): the layer above the subgrade keeps its 150 mm, the box shows the total 45 cm.
+    <Fact>
+    Public Sub Layers_above_the_required_thickness_keep_the_layer_above_the_subgrade()
+        Projekt()
+        ImFenster(Sub(f)
+                      NeuBeantworten("Saeule")
+                      Klick(Feld(f, "PicBox_New"))
+                      Dim A(3, 5) As Object
+                      A(0, 1) = 3
+                      A(1, 1) = 1 : A(1, 2) = "AC11_DS" : A(1, 3) = "ADS" : A(1, 4) = 300 : A(1, 5) = "100 %"
+                      A(2, 1) = 2 : A(2, 2) = "AC16_BS" : A(2, 3) = "ABS" : A(2, 4) = 150 : A(2, 5) = "100 %"
+                      A(3, 1) = 3 : A(3, 2) = "Boden_1" : A(3, 3) = "Boden" : A(3, 4) = 0
+                      CType(Feld(f, "TextBox_Dicke_OBB"), TextBox).Text = "20"
+                      Statisch("SELVALIO_KAufbau", "SELVALIO_Konstruktion_fertig", A, f)
+                      Assert.Equal(150.0, CDbl(CType(Feld(f, "DataGrid_KAufbau"), DataGridView).Rows(1).Cells(3).Value))
+                      Assert.Equal("45", CType(Feld(f, "TextBox_Dicke_OBB"), TextBox).Text)
+                  End Sub)
+    End Sub
+
     <Fact>
     Public Sub A_taken_name_is_only_overwritten_after_OK_in_the_notice()
         Dim p = Projekt()
