@@ -102,18 +102,20 @@ Module AD_RSO_Asphalt_KAufbau
 
         'Ist die letzte Schicht der ATS, so ist die Dicke durch die Eingabe vorgegeben
         'Die Gesamtdicke wird dann ensprechend verändert
-        If Prog_Aufbau(temp_Index - 1, 3) = "ATS" Then
-            ' The textbox is in cm and thicknesses are in mm, hence the division by 10.
-            F_RSO_Asphalt_prob.TextBox_Dicke_OBB.Text = (temp_y + Prog_Aufbau(temp_Index - 1, 4)) / 10
-        Else
-            ' The layer above the soil takes up the rest of the total, and its depth in column 5
-            ' is the total. A total smaller than the layers above gives a negative thickness.
-            Prog_Aufbau(temp_Index - 1, 4) = temp_x - temp_y
-            Prog_Aufbau(temp_Index - 1, 5) = temp_x
+        ' A single layer has no layer above the soil, so nothing is fitted.
+        If temp_Index > 1 Then
+            If Prog_Aufbau(temp_Index - 1, 3) = "ATS" Then
+                ' The textbox is in cm and thicknesses are in mm, hence the division by 10.
+                F_RSO_Asphalt_prob.TextBox_Dicke_OBB.Text = (temp_y + Prog_Aufbau(temp_Index - 1, 4)) / 10
+            Else
+                ' The layer above the soil takes up the rest of the total, and its depth in column 5
+                ' is the total. A total smaller than the layers above gives a negative thickness.
+                Prog_Aufbau(temp_Index - 1, 4) = temp_x - temp_y
+                Prog_Aufbau(temp_Index - 1, 5) = temp_x
+            End If
+            ' Row temp_Index - 2 is the zero-based grid row of layer temp_Index - 1.
+            F_RSO_Asphalt_prob.DataGrid_KAufbau.Rows(temp_Index - 2).Cells(3).Value = Prog_Aufbau(temp_Index - 1, 4)
         End If
-        ' Row temp_Index - 2 is the zero-based grid row of layer temp_Index - 1. This needs at
-        ' least two layers; with only one, the row index is -1.
-        F_RSO_Asphalt_prob.DataGrid_KAufbau.Rows(temp_Index - 2).Cells(3).Value = Prog_Aufbau(temp_Index - 1, 4)
 
     End Sub
 

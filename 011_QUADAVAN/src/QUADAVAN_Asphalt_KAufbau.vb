@@ -180,17 +180,19 @@ Module QUADAVAN_Asphalt_KAufbau
 
         ' If the second-to-last layer is ATS, its entered thickness is kept and the text box is
         ' recomputed from the sum. Otherwise that layer takes what remains of the total. Example:
-        ' total 800 and layers above summing to 340 give 460.
-        If Prog_Aufbau(I_SZ - 1, 3) = "ATS" Then
-            F_RDO_Asphalt_main.TextBox_Dicke_OBB.Text = (D_OB + Prog_Aufbau(I_SZ - 1, 4)) / 10
-        Else
-            Prog_Aufbau(I_SZ - 1, 4) = D_OBB - D_OB
-            ' Column 5 keeps the total. Aufbau_laden restores the text box from column 5 of the
-            ' second-to-last row.
-            Prog_Aufbau(I_SZ - 1, 5) = D_OBB
+        ' total 800 and layers above summing to 340 give 460. A single layer has no such layer.
+        If I_SZ > 1 Then
+            If Prog_Aufbau(I_SZ - 1, 3) = "ATS" Then
+                F_RDO_Asphalt_main.TextBox_Dicke_OBB.Text = (D_OB + Prog_Aufbau(I_SZ - 1, 4)) / 10
+            Else
+                Prog_Aufbau(I_SZ - 1, 4) = D_OBB - D_OB
+                ' Column 5 keeps the total. Aufbau_laden restores the text box from column 5 of the
+                ' second-to-last row.
+                Prog_Aufbau(I_SZ - 1, 5) = D_OBB
+            End If
+            ' Grid rows are zero-based, so row I_SZ-2 is layer I_SZ-1.
+            F_RDO_Asphalt_main.DataGrid_KAufbau.Rows(I_SZ - 2).Cells(3).Value = Prog_Aufbau(I_SZ - 1, 4)
         End If
-        ' Grid rows are zero-based, so row I_SZ-2 is layer I_SZ-1.
-        F_RDO_Asphalt_main.DataGrid_KAufbau.Rows(I_SZ - 2).Cells(3).Value = Prog_Aufbau(I_SZ - 1, 4)
 
 
     End Sub
@@ -645,14 +647,16 @@ Module QUADAVAN_Asphalt_KAufbau
 
 
         ' An ATS layer keeps its thickness and recomputes the text box. Any other layer fills the
-        ' remaining total, for example 800 - 340 = 460.
-        If Prog_Aufbau(I_SZ - 1, 3) = "ATS" Then
-            F_RDO_Asphalt_main.TextBox_Dicke_OBB.Text = (D_OB + Prog_Aufbau(I_SZ - 1, 4)) / 10
-        Else
-            Prog_Aufbau(I_SZ - 1, 4) = D_OBB - D_OB
-            Prog_Aufbau(I_SZ - 1, 5) = D_OBB
+        ' remaining total, for example 800 - 340 = 460. A single layer has no layer to fill.
+        If I_SZ > 1 Then
+            If Prog_Aufbau(I_SZ - 1, 3) = "ATS" Then
+                F_RDO_Asphalt_main.TextBox_Dicke_OBB.Text = (D_OB + Prog_Aufbau(I_SZ - 1, 4)) / 10
+            Else
+                Prog_Aufbau(I_SZ - 1, 4) = D_OBB - D_OB
+                Prog_Aufbau(I_SZ - 1, 5) = D_OBB
+            End If
+            F_RDO_Asphalt_main.DataGrid_KAufbau.Rows(I_SZ - 2).Cells(3).Value = Prog_Aufbau(I_SZ - 1, 4)
         End If
-        F_RDO_Asphalt_main.DataGrid_KAufbau.Rows(I_SZ - 2).Cells(3).Value = Prog_Aufbau(I_SZ - 1, 4)
 
 
     End Sub

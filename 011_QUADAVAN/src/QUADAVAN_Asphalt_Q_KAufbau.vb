@@ -181,16 +181,18 @@ Module QUADAVAN_Asphalt_Q_KAufbau
 
         ' When the second-to-last layer is ATS, its own thickness is kept and the total in the
         ' text box is recomputed from it. Otherwise that layer absorbs the difference. Example:
-        ' text box 80 gives 800, layers above sum to 300, so the layer gets 500.
-        If AD_0.Mod_1.Prog_Aufbau(Zeilen - 1, 3) = "ATS" Then
-            F_RDO_Asphalt_Q_main.TextBox_Dicke_OBB.Text = (NO_alt + AD_0.Mod_1.Prog_Aufbau(Zeilen - 1, 4)) / 10
-        Else
-            AD_0.Mod_1.Prog_Aufbau(Zeilen - 1, 4) = (NO_neu - NO_alt)
-            AD_0.Mod_1.Prog_Aufbau(Zeilen - 1, 5) = (NO_neu)
+        ' text box 80 gives 800, layers above sum to 300, so the layer gets 500. A single layer
+        ' has no second-to-last layer, so nothing is fitted.
+        If Zeilen > 1 Then
+            If AD_0.Mod_1.Prog_Aufbau(Zeilen - 1, 3) = "ATS" Then
+                F_RDO_Asphalt_Q_main.TextBox_Dicke_OBB.Text = (NO_alt + AD_0.Mod_1.Prog_Aufbau(Zeilen - 1, 4)) / 10
+            Else
+                AD_0.Mod_1.Prog_Aufbau(Zeilen - 1, 4) = (NO_neu - NO_alt)
+                AD_0.Mod_1.Prog_Aufbau(Zeilen - 1, 5) = (NO_neu)
+            End If
+            ' The row index is Zeilen - 2, the grid row of the derived layer.
+            F_RDO_Asphalt_Q_main.DataGrid_KAufbau.Rows((Zeilen - 1) - 1).Cells(3).Value = AD_0.Mod_1.Prog_Aufbau(Zeilen - 1, 4)
         End If
-        ' The row index is Zeilen - 2, the grid row of the derived layer. The method therefore
-        ' expects at least two rows.
-        F_RDO_Asphalt_Q_main.DataGrid_KAufbau.Rows((Zeilen - 1) - 1).Cells(3).Value = AD_0.Mod_1.Prog_Aufbau(Zeilen - 1, 4)
 
 
     End Sub

@@ -1246,16 +1246,18 @@ raus:
 
         ' An ATS layer above the last layer keeps its entered thickness and the total box follows
         ' from it. Any other material there is stretched to reach the given total. Example: a
-        ' total of 800 and layers above summing to 300 give it 500.
-        If Prog_Aufbau(Temp_x - 1, 3) = "ATS" Then
-            F_RDO_Main.TextBox_Dicke_OBB.Text = (Temp_Dicke_Aufbau + Prog_Aufbau(Temp_x - 1, 4)) / 10
-        Else
-            Prog_Aufbau(Temp_x - 1, 4) = Temp_Dicke_Gesamt - Temp_Dicke_Aufbau
-            Prog_Aufbau(Temp_x - 1, 5) = Temp_Dicke_Gesamt
-        End If
+        ' total of 800 and layers above summing to 300 give it 500. A single row has no layer
+        ' above the last, so nothing is fitted.
+        If Temp_x > 1 Then
+            If Prog_Aufbau(Temp_x - 1, 3) = "ATS" Then
+                F_RDO_Main.TextBox_Dicke_OBB.Text = (Temp_Dicke_Aufbau + Prog_Aufbau(Temp_x - 1, 4)) / 10
+            Else
+                Prog_Aufbau(Temp_x - 1, 4) = Temp_Dicke_Gesamt - Temp_Dicke_Aufbau
+                Prog_Aufbau(Temp_x - 1, 5) = Temp_Dicke_Gesamt
+            End If
 
-        ' At least two rows are needed, because Rows(Temp_x - 2) is out of range for a single row.
-        F_RDO_Main.DataGrid_KAufbau.Rows(Temp_x - 2).Cells(3).Value = Prog_Aufbau(Temp_x - 1, 4)
+            F_RDO_Main.DataGrid_KAufbau.Rows(Temp_x - 2).Cells(3).Value = Prog_Aufbau(Temp_x - 1, 4)
+        End If
 
     End Sub
 

@@ -223,6 +223,9 @@ Public Class QuadavanQuerschnittTests
                                                End Sub)
                        ' a file with a structure, then a new one: that has none
                        Neu(f, "Q1")
+                       ' a single layer is taken as it is; the structure below replaces it
+                       Aufbau(f, "Boden_45 Boden 0")
+                       Assert.Equal(1, DG(f, "DataGrid_KAufbau").RowCount)
                        Aufbau(f)
                        Neu(f, "Q2")
                        Assert.Equal(0, CType(Feld(f, "DataGrid_KAufbau"), DataGridView).RowCount)
