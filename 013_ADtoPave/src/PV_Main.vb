@@ -875,8 +875,8 @@ Fehlerroutine:
             .Filter = "Projektdatei (*.ADP)|*.ADP"                              'Filter auswählen (Endung und Name)
             ' The current project name is offered as the default file name.
             .FileName = temp_name                                               'Filenamen belegen
-            .ShowDialog()                                                       'Dialog anzeigen
-            If (.FileName = "") Then
+            ' Cancel leaves the preset name in FileName, so the dialog's result tells it.
+            If (.ShowDialog() <> DialogResult.OK Or .FileName = "") Then       'Dialog anzeigen
                 Exit Sub                                                        'Bei Speicherunterbrechung (Abbrechen): Funktion beenden
             End If
             temp_pfad = .FileName                                               'Neuen Namen und Pfad festlegen

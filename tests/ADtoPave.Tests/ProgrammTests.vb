@@ -234,10 +234,14 @@ Public Class ProgrammTests
 
     <Fact>
     Public Sub Save_as_copies_the_project_and_switches_to_the_copy()
-        Projekt("Strasse")
+        Dim Quelle = Projekt("Strasse")
         Dim Ziel = Basis & "Kopie" & Path.DirectorySeparatorChar
         Directory.CreateDirectory(Ziel)
         Fenster(Sub()
+                    ' cancelled: the dialog's preset name is no target, the project stays
+                    Beantworten("DialogForm", Sub(f) CType(f.CancelButton, Button).PerformClick())
+                    Menue("SpeichernUnterToolStripMenuItem")
+                    Assert.Equal(Quelle, Prog_Projekt_Pfad)
                     Beantworten("DialogForm", Sub(f) Datei_waehlen(f, Ziel & "Kopie.ADP"))
                     Menue("SpeichernUnterToolStripMenuItem")
                 End Sub)
