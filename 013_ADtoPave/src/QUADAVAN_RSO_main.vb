@@ -644,9 +644,10 @@ raus:
         End If
 
         ' The reverse case moves from status 2 to 3 and restarts the RSO view, so that
-        ' RSO_A_Datei_oeffnen finds the probabilistic screen in place.
-        If Temp_Tool_01 = 2 And Temp_ModusMat_01 = 2 Then
-            If Prog_Tool_Status = 2 Then
+        ' RSO_A_Datei_oeffnen finds the probabilistic screen in place. A probabilistic RDO
+        ' project, listed in status 1 from RDO-P, needs that screen too.
+        If (Temp_Tool_01 = 1 Or Temp_Tool_01 = 2) And Temp_ModusMat_01 = 2 Then
+            If Prog_Tool_Status = 1 Or Prog_Tool_Status = 2 Then
                 Prog_Tool_Status = 3
                 RSO_A_Start(1)
             End If
