@@ -222,7 +222,9 @@ Public Class F_RDO_RSO_Datei_neu_
     Private Sub RDO_Button_OK_Click(sender As Object, e As EventArgs) Handles Button_OK.Click
 
         ' 1 means OK and 2 means Cancel. Hide keeps the instance alive, so the caller can still
-        ' read the public controls after the dialog returns.
+        ' read the public controls after the dialog returns. Without a name OK does nothing, as
+        ' the callers make the file's folder from it: an empty one is RDO or RDO-P itself.
+        If TextBox_Name.Text = "" Then Exit Sub
         Prog_Abfrage = 1
         Hide()
 

@@ -415,10 +415,11 @@ Ende:
             Exit Sub
         End If
 
-        ' Preset to 10 rather than 0. After the dialog, only 0 or 2 count as cancel.
+        ' Preset to 10 rather than 0. After the dialog, anything but OK (1) counts as cancel,
+        ' also the close box, which leaves the 10.
         Prog_Abfrage = 10
         Call F_neu_Datei.ShowDialog()
-        If Prog_Abfrage = 0 Or Prog_Abfrage = 2 Then
+        If Prog_Abfrage <> 1 Then
             Call F_neu_Datei.Close()
             Exit Sub
         End If

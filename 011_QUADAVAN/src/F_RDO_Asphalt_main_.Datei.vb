@@ -166,10 +166,11 @@ Partial Public Class F_RDO_Asphalt_main_
         Else
             '   Eingabe des Namens der Anlage über Objekt F_RDO_RSO_Datei_neu_
             Prog_Abfrage = 10
-            ' The same dialog as for a new design; 0 or 2 afterwards means cancel.
+            ' The same dialog as for a new design; anything but OK (1) afterwards means cancel,
+            ' also the close box, which leaves the 10.
             Meine_Anlage.ShowDialog()
             '   Übernehmen des Namens des Projekts...
-            If Prog_Abfrage = 0 Or Prog_Abfrage = 2 Then
+            If Prog_Abfrage <> 1 Then
                 Meine_Anlage.Close()
             Else
                 '   Fortsetzen nur, falls eingegebener Name der Anlage nicht gleich dem akutellen Dateinamen ist...

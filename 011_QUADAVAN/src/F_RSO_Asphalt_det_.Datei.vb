@@ -200,11 +200,11 @@ Partial Public Class F_RSO_Asphalt_det_
             Exit Sub
         End If
 
-        ' The same dialog is preset with 10 here rather than 0. Afterwards 0 or 2 still means it
-        ' was dismissed.
+        ' The same dialog is preset with 10 here rather than 0. Afterwards only OK (1) goes on;
+        ' Cancel (2) and the close box, which leaves the 10, mean it was dismissed.
         Prog_Abfrage = 10
         F_RDO_DAtei_Neu.ShowDialog()
-        If Prog_Abfrage = 0 Or Prog_Abfrage = 2 Then
+        If Prog_Abfrage <> 1 Then
             F_RDO_DAtei_Neu.Close()
             Exit Sub
         End If

@@ -43,9 +43,9 @@ Partial Public Class F_RSO_Asphalt_prob_
         M_Sp_Akt.ShowDialog()
 
 
-        ' Prog_Abfrage is set by the name dialog; 0 and 2 end the routine without copying
-        ' anything.
-        If Prog_Abfrage = 0 Or Prog_Abfrage = 2 Then
+        ' Prog_Abfrage is set by the name dialog; only its OK (1) goes on. Cancel (2) and the
+        ' close box, which leaves the preset 10, end the routine without copying anything.
+        If Prog_Abfrage <> 1 Then
             M_Sp_Akt.Close()
             Exit Sub
         End If

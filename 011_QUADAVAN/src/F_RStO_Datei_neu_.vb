@@ -31,7 +31,9 @@ Public Class F_RStO_Datei_neu_
 
     Private Sub Button_OK_Click(sender As Object, e As EventArgs) Handles Button_OK.Click
         ' 1 means OK and 2 means Cancel. Hide keeps the instance, so the caller can still read the
-        ' name and the method after the dialog returns.
+        ' name and the method after the dialog returns. Without a name OK does nothing: save as
+        ' makes the file's folder from it, and an empty one is the whole RStO folder.
+        If TextBox_Name.Text = "" Then Exit Sub
         Prog_Abfrage = 1
         Close()
     End Sub

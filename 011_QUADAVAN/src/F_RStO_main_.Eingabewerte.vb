@@ -37,11 +37,11 @@ Partial Public Class F_RStO_main_
             MessageBox.Show("Bitte neue Datei anlegen!")
             Exit Sub
         End If
-        ' The dialog sets Prog_Abfrage itself, so it is preset to 10 to tell a cancel (0 or 2)
-        ' apart from a confirmed name.
+        ' The dialog sets Prog_Abfrage itself: only OK (1) confirms a name. Cancel (2) and the
+        ' close box, which leaves the preset 10, end here.
         Prog_Abfrage = 10 'kein Schließen, kein ganz Schließen wenn Cancle Button gedrückt wird
         frmNeu.ShowDialog()
-        If Prog_Abfrage = 0 Or Prog_Abfrage = 2 Then
+        If Prog_Abfrage <> 1 Then
             frmNeu.Close()
             Exit Sub
         End If

@@ -236,7 +236,9 @@ Public Class F_RDO_RSO_Datei_neu
 
     Private Sub RDO_Button_OK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_OK.Click
         ' Prog_Abfrage is set to 1 for OK and 2 for Cancel. Hide keeps the form and its control
-        ' values in memory.
+        ' values in memory. Without a name OK does nothing: the callers make the file's folder
+        ' from it, and an empty one is the RDO or RDO-P folder itself.
+        If TextBox_Name.Text = "" Then Exit Sub
         Prog_Abfrage = 1
         Me.Hide()
     End Sub

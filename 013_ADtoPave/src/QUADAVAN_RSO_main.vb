@@ -687,7 +687,8 @@ raus:
             F_RDO_RSO_Datei_neu.ShowDialog()
         End If
 
-        If Prog_Abfrage = 0 Or Prog_Abfrage = 2 Then
+        ' Only OK (1) goes on; the close box leaves the 10.
+        If Prog_Abfrage <> 1 Then
             F_RDO_RSO_Datei_neu.Close()
             Exit Sub
         End If
