@@ -104,12 +104,13 @@ Module AD_RSO_Asphalt_KAufbau
         'Die Gesamtdicke wird dann ensprechend verändert
         ' A single layer has no layer above the soil, so nothing is fitted.
         If temp_Index > 1 Then
-            If Prog_Aufbau(temp_Index - 1, 3) = "ATS" Then
+            If Prog_Aufbau(temp_Index - 1, 3) = "ATS" Or temp_y >= temp_x Then
+                ' So does a layer whose layers above already reach the total.
                 ' The textbox is in cm and thicknesses are in mm, hence the division by 10.
                 F_RSO_Asphalt_prob.TextBox_Dicke_OBB.Text = (temp_y + Prog_Aufbau(temp_Index - 1, 4)) / 10
             Else
                 ' The layer above the soil takes up the rest of the total, and its depth in column 5
-                ' is the total. A total smaller than the layers above gives a negative thickness.
+                ' is the total.
                 Prog_Aufbau(temp_Index - 1, 4) = temp_x - temp_y
                 Prog_Aufbau(temp_Index - 1, 5) = temp_x
             End If

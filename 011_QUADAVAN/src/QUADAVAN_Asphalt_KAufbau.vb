@@ -178,11 +178,12 @@ Module QUADAVAN_Asphalt_KAufbau
         Next I_LF
 
 
-        ' If the second-to-last layer is ATS, its entered thickness is kept and the text box is
-        ' recomputed from the sum. Otherwise that layer takes what remains of the total. Example:
-        ' total 800 and layers above summing to 340 give 460. A single layer has no such layer.
+        ' If the second-to-last layer is ATS, or the layers above reach the total, its entered
+        ' thickness is kept and the text box is recomputed from the sum. Otherwise that layer takes
+        ' what remains of the total. Example: total 800 and layers above summing to 340 give 460. A
+        ' single layer has no such layer.
         If I_SZ > 1 Then
-            If Prog_Aufbau(I_SZ - 1, 3) = "ATS" Then
+            If Prog_Aufbau(I_SZ - 1, 3) = "ATS" Or D_OB >= D_OBB Then
                 F_RDO_Asphalt_main.TextBox_Dicke_OBB.Text = (D_OB + Prog_Aufbau(I_SZ - 1, 4)) / 10
             Else
                 Prog_Aufbau(I_SZ - 1, 4) = D_OBB - D_OB
@@ -646,10 +647,11 @@ Module QUADAVAN_Asphalt_KAufbau
         Next I_LF
 
 
-        ' An ATS layer keeps its thickness and recomputes the text box. Any other layer fills the
-        ' remaining total, for example 800 - 340 = 460. A single layer has no layer to fill.
+        ' An ATS layer, or one below layers that reach the total, keeps its thickness and recomputes
+        ' the text box. Any other layer fills the remaining total, for example 800 - 340 = 460. A
+        ' single layer has no layer to fill.
         If I_SZ > 1 Then
-            If Prog_Aufbau(I_SZ - 1, 3) = "ATS" Then
+            If Prog_Aufbau(I_SZ - 1, 3) = "ATS" Or D_OB >= D_OBB Then
                 F_RDO_Asphalt_main.TextBox_Dicke_OBB.Text = (D_OB + Prog_Aufbau(I_SZ - 1, 4)) / 10
             Else
                 Prog_Aufbau(I_SZ - 1, 4) = D_OBB - D_OB

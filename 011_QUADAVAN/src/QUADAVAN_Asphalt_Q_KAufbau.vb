@@ -179,12 +179,12 @@ Module QUADAVAN_Asphalt_Q_KAufbau
             NO_alt = NO_alt + AD_0.Mod_1.Prog_Aufbau(i, 4)
         Next
 
-        ' When the second-to-last layer is ATS, its own thickness is kept and the total in the
-        ' text box is recomputed from it. Otherwise that layer absorbs the difference. Example:
-        ' text box 80 gives 800, layers above sum to 300, so the layer gets 500. A single layer
-        ' has no second-to-last layer, so nothing is fitted.
+        ' When the second-to-last layer is ATS, or the layers above reach the total, its own
+        ' thickness is kept and the total in the text box is recomputed from it. Otherwise that
+        ' layer absorbs the difference. Example: text box 80 gives 800, layers above sum to 300, so
+        ' the layer gets 500. A single layer has no second-to-last layer, so nothing is fitted.
         If Zeilen > 1 Then
-            If AD_0.Mod_1.Prog_Aufbau(Zeilen - 1, 3) = "ATS" Then
+            If AD_0.Mod_1.Prog_Aufbau(Zeilen - 1, 3) = "ATS" Or NO_alt >= NO_neu Then
                 F_RDO_Asphalt_Q_main.TextBox_Dicke_OBB.Text = (NO_alt + AD_0.Mod_1.Prog_Aufbau(Zeilen - 1, 4)) / 10
             Else
                 AD_0.Mod_1.Prog_Aufbau(Zeilen - 1, 4) = (NO_neu - NO_alt)

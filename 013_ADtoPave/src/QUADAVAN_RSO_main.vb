@@ -1246,12 +1246,12 @@ raus:
             Temp_Dicke_Aufbau = Temp_Dicke_Aufbau + Prog_Aufbau(I, 4)
         Next
 
-        ' An ATS layer above the last layer keeps its entered thickness and the total box follows
-        ' from it. Any other material there is stretched to reach the given total. Example: a
-        ' total of 800 and layers above summing to 300 give it 500. A single row has no layer
-        ' above the last, so nothing is fitted.
+        ' An ATS layer above the last layer, or one whose layers above reach the total, keeps its
+        ' entered thickness and the total box follows from it. Any other material there is stretched
+        ' to reach the given total. Example: a total of 800 and layers above summing to 300 give it
+        ' 500. A single row has no layer above the last, so nothing is fitted.
         If Temp_x > 1 Then
-            If Prog_Aufbau(Temp_x - 1, 3) = "ATS" Then
+            If Prog_Aufbau(Temp_x - 1, 3) = "ATS" Or Temp_Dicke_Aufbau >= Temp_Dicke_Gesamt Then
                 F_RDO_Main.TextBox_Dicke_OBB.Text = (Temp_Dicke_Aufbau + Prog_Aufbau(Temp_x - 1, 4)) / 10
             Else
                 Prog_Aufbau(Temp_x - 1, 4) = Temp_Dicke_Gesamt - Temp_Dicke_Aufbau

@@ -139,13 +139,13 @@ Module VELLATO_KAufbau
 		End If
 		dicke_W = 0
 		' Layer anzz-1 takes up whatever remains of dicke_T. For example, dicke_T 800 and layers
-		' of 40, 80 and 150 give 800 - 270 = 530. An ATS layer keeps its own thickness, and the
-		' text box shows the sum instead.
+		' of 40, 80 and 150 give 800 - 270 = 530. An ATS layer, or one whose layers above already
+		' reach dicke_T, keeps its own thickness, and the text box shows the sum instead.
 		For i = 1 To anzz - 2
 			dicke_W = dicke_W + SPP_Aufbau(i, 4)
 		Next
 		If anzz > 1 Then
-			If SPP_Aufbau(anzz - 1, 3) = "ATS" Then
+			If SPP_Aufbau(anzz - 1, 3) = "ATS" Or dicke_W >= dicke_T Then
 				F_SPP_main.TextBox_Dicke_OBB.Text = (dicke_W + SPP_Aufbau(anzz - 1, 4)) / 10
 			Else
 				SPP_Aufbau(anzz - 1, 4) = dicke_T - dicke_W
