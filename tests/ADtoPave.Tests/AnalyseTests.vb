@@ -491,11 +491,22 @@ Public Class AnalyseTests
             GetMethod(Name, BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic).Invoke(Nothing, Args)
     End Function
 
+    ''' <summary>Runs Schritte on the solver's shared data (MELSADEX.Mod_1 to Mod_3) and puts all of it back after,
+    ''' as the other cases' projects read it.</summary>
+    Private Shared Sub Mit_Solverdaten(ByVal Schritte As Action)
+        Dim Felder = {GetType(MELSADEX.Mod_1), GetType(MELSADEX.Mod_2), GetType(MELSADEX.Mod_3)}.
+            SelectMany(Function(t) t.GetFields(BindingFlags.Static Or BindingFlags.Public)).Where(Function(fi) Not fi.IsLiteral AndAlso Not fi.IsInitOnly).ToList()
+        Dim Alt = Felder.Select(Function(fi) If(TypeOf fi.GetValue(Nothing) Is Array, CType(fi.GetValue(Nothing), Array).Clone(), fi.GetValue(Nothing))).ToList()
+        Try
+            Schritte()
+        Finally
+            For i = 0 To Felder.Count - 1 : Felder(i).SetValue(Nothing, Alt(i)) : Next
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Frontal_elimination_retries_a_small_pivot_once_the_next_dof_is_eliminated()
-        Dim Pa = CType(MELSADEX.Mod_1.Pa.Clone(), Integer()), Sf = CType(MELSADEX.Mod_1.SKf.Clone(), Integer())
-        Dim nd = MELSADEX.Mod_1.ndofn, Log = CType(MELSADEX.Mod_2.Dat_Log.Clone(), String())
-        Try
+        Mit_Solverdaten(Sub()
             ' one 8-node element (type 12) whose nodes all end in it: 24 dofs, unit stiffness but K11 = 0 and
             ' K12 = 1; dof 1 waits until dof 2 is eliminated, then takes the pivot -1, so det K = -1
             MELSADEX.Mod_1.ndofn = 3
@@ -517,30 +528,24 @@ Public Class AnalyseTests
             Block("Block_D", "D021_par")
             Assert.Equal({24, 2, 1}, {MELSADEX.Mod_1.Pa(22), MELSADEX.Mod_3.H_FE_i(1, 2), MELSADEX.Mod_3.H_FE_i(2, 2)})
             Assert.Equal({-1.0, 0}, {MELSADEX.Mod_1.det, MELSADEX.Mod_1.iexp})
-        Finally
-            MELSADEX.Mod_1.Pa = Pa : MELSADEX.Mod_1.SKf = Sf : MELSADEX.Mod_1.ndofn = nd : MELSADEX.Mod_2.Dat_Log = Log
-        End Try
+                        End Sub)
     End Sub
 
     <Fact>
     Public Sub Load_steps_of_decimal_length_reach_their_section()
-        Dim Pa = CType(MELSADEX.Mod_1.Pa.Clone(), Integer())
-        Try
+        Mit_Solverdaten(Sub()
             ' steps of 0,1 from 0 to the section at 0,3: three stations
             ReDim MELSADEX.Mod_1.NlPar(999, 15)
             MELSADEX.Mod_1.SZp(1) = 1 : MELSADEX.Mod_1.NlPar(1, 7) = 0.3 : MELSADEX.Mod_1.NlPar(1, 8) = 0.1
             Block("Block_C", "C03")
             Assert.Equal(3, MELSADEX.Mod_1.Pa(10))
             Assert.Equal(0.3, MELSADEX.Mod_1.NlPar(3, 9), 9)
-        Finally
-            MELSADEX.Mod_1.SZp(1) = 0 : MELSADEX.Mod_1.Pa = Pa
-        End Try
+                        End Sub)
     End Sub
 
     <Fact>
     Public Sub Hit_test_returns_the_element_under_the_point()
-        Dim Alt = {MELSADEX.Mod_1.Farbe, MELSADEX.Mod_1.iscol, MELSADEX.Mod_1.ikoord, MELSADEX.Mod_1.SZo(1)}, Tiefe = MELSADEX.Mod_1.Tiefe
-        Try
+        Mit_Solverdaten(Sub()
             ' one face (type 12) of 1 m x 1 m, drawn in 200 x 200 pixels about (100, 100); the point there is on it
             ReDim MELSADEX.Mod_1.ElPar(MELSADEX.Mod_1.MaxElKn, 23)
             MELSADEX.Mod_1.ElPar(1, 1) = 12 : MELSADEX.Mod_1.SZo(1) = 1
@@ -557,9 +562,7 @@ Public Class AnalyseTests
                          End Function
             Aufruf(1)
             Assert.Equal(1, Aufruf(3))
-        Finally
-            MELSADEX.Mod_1.Farbe = Alt(0) : MELSADEX.Mod_1.iscol = Alt(1) : MELSADEX.Mod_1.ikoord = Alt(2) : MELSADEX.Mod_1.SZo(1) = Alt(3) : MELSADEX.Mod_1.Tiefe = Tiefe
-        End Try
+                        End Sub)
     End Sub
 
     <Fact>
