@@ -90,6 +90,10 @@ Friend Module Dialoge
                                  ' idle moment a person always leaves first, in which the program notes its dialogs to
                                  ' give their windows back once hidden (AD_0.Mod_Dialoge), else left disabled
                                  Application.RaiseIdle(EventArgs.Empty)
+                                 ' a shared window (F_AD_Error) that the next step shows again counts as closed
+                                 Dim Zu = False
+                                 Dim Weg As EventHandler = Sub() If Not f.Visible Then Zu = True
+                                 AddHandler f.VisibleChanged, Weg
                                  Try
                                      Schritte(f)
                                      ' a dialog that refuses the answer fails the test instead of hanging it
@@ -97,7 +101,8 @@ Friend Module Dialoge
                                      Uhren.Add(Nach)
                                      AddHandler Nach.Tick, Sub()
                                                                Nach.Stop()
-                                                               If Not f.Visible Then Return
+                                                               RemoveHandler f.VisibleChanged, Weg
+                                                               If Zu OrElse Not f.Visible Then Return
                                                                If Fehler Is Nothing Then Fehler = New Exception(Typ & " blieb nach der Antwort offen")
                                                                f.Close()
                                                            End Sub
