@@ -280,7 +280,7 @@ Partial Module Block_D
         FileStreamStf.Close()
         binwriter.Close()
       End If
-      If Pa(62) > 5 Then
+      If Pa(62) >= 5 Then
         FileStreamStf = New FileStream(Dat_Log(1), FileMode.OpenOrCreate, FileAccess.ReadWrite)
         binwriter = New BinaryWriter(FileStreamStf)
         i = Math.Abs(SZo(ENr))
