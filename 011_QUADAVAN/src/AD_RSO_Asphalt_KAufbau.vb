@@ -105,7 +105,7 @@ Module AD_RSO_Asphalt_KAufbau
         ' A single layer has no layer above the soil, so nothing is fitted.
         If temp_Index > 1 Then
             If Prog_Aufbau(temp_Index - 1, 3) = "ATS" Or temp_y >= temp_x Then
-                ' So does a layer whose layers above already reach the total.
+                ' An ATS layer, or one whose layers above already reach the total, keeps its thickness.
                 ' The textbox is in cm and thicknesses are in mm, hence the division by 10.
                 F_RSO_Asphalt_prob.TextBox_Dicke_OBB.Text = (temp_y + Prog_Aufbau(temp_Index - 1, 4)) / 10
             Else
