@@ -1014,24 +1014,29 @@ Module VA_UniAxial_ImKK_main
                     '******************************************************************************************************
                     '*** Bestimmung der el Dehnung mit bezug auf den lezten auszuwertenden Kraft- bzgl Lastwechselbereich
                     Dim temp_i_start, temp_i_ende As Long
+                    Dim temp_gefunden As Boolean = False
                     ' The window for the elastic strain starts at the first row whose N lies at
                     ' most 500 cycles before the stage's end and whose row three further on is
-                    ' exactly three cycles later, so four consecutive cycles are recorded.
-                    ' Example: a stage ending at 20000 with rows 19500 to 19503 present gives
-                    ' VA_MWD_Para(3) = 19500 and VA_MWD_Para(4) = 19503.
+                    ' exactly three cycles later, so four consecutive cycles of the stage are
+                    ' recorded. Example: a stage ending at 20000 with rows 19500 to 19503 present
+                    ' gives VA_MWD_Para(3) = 19500 and VA_MWD_Para(4) = 19503. Without such rows
+                    ' the stage is not evaluated further, as after a failed fit.
                     temp_i_ende = temp_Bereiche(i_LS, 2)
-                    For i = 1 To VA_MWD_Daten_long(0, 0)
+                    For i = 1 To VA_MWD_Daten_long(0, 0) - 3
                         temp_i_start = VA_MWD_Daten_long(i, 1)
-                        If temp_i_start >= temp_i_ende - 500 Then
+                        If temp_i_start >= temp_i_ende - 500 And temp_i_start + 3 <= temp_i_ende Then
                             If VA_MWD_Daten_long(i + 3, 1) = temp_i_start + 3 Then
                                 VA_MWD_Para(3) = temp_i_start
                                 VA_MWD_Para(4) = temp_i_start + 3
+                                temp_gefunden = True
                                 Exit For
-                            Else
-                                MessageBox.Show("Lastwechselbereich für elastische Dehnung nicht gefunden!")
                             End If
                         End If
                     Next
+                    If Not temp_gefunden Then
+                        MessageBox.Show("Lastwechselbereich für elastische Dehnung nicht gefunden!")
+                        Exit Sub
+                    End If
                     temp_error = 0
                     ' Called only after VA_MWD_Para(3) and (4) hold the window. VA_MWD_Daten is
                     ' read after it returns.
@@ -1285,12 +1290,11 @@ Module VA_UniAxial_ImKK_main
                     temp_int_1 = temp_int_1 + 1
                     temp_String = F_VA_main.VA_AWT_DataGrid_ImKK.Rows.Item(i - 1).Cells(0).Value
                     For j = 1 To VA_AWG_ZF_Erg(0, 1)
-                        ' Values come from summary row 2 + i, the same position as table row i, so
-                        ' table row i must stand for summary row i.
-                        If VA_AWG_ZF_Erg(2 + i, 1) = temp_String Then
-                            temp_Werte(temp_int_1, 1) = VA_AWG_ZF_Erg(2 + i, 14) 'Eps(el) Bezug auf 100 LW
-                            temp_Werte(temp_int_1, 2) = VA_AWG_ZF_Erg(2 + i, 17)
-                            temp_Werte(temp_int_1, 3) = VA_AWG_ZF_Erg(2 + i, 18)
+                        ' Values come from summary row 2 + j, the row with the table row's name.
+                        If VA_AWG_ZF_Erg(2 + j, 1) = temp_String Then
+                            temp_Werte(temp_int_1, 1) = VA_AWG_ZF_Erg(2 + j, 14) 'Eps(el) Bezug auf 100 LW
+                            temp_Werte(temp_int_1, 2) = VA_AWG_ZF_Erg(2 + j, 17)
+                            temp_Werte(temp_int_1, 3) = VA_AWG_ZF_Erg(2 + j, 18)
                         End If
                     Next
                 End If
@@ -1407,10 +1411,10 @@ Module VA_UniAxial_ImKK_main
                 temp_string = F_VA_main.VA_AWT_DataGrid_ImKK.Rows.Item(i - 1).Cells(0).Value
                 temp_Werte(temp_int_1, 1) = temp_string 'TS.Bez.
                 For j = 1 To VA_AWG_ZF_Erg(0, 1)
-                    ' As in the chart routine, ε(el) is taken from summary row 2 + i, matching
-                    ' table row i.
-                    If VA_AWG_ZF_Erg(2 + i, 1) = temp_string Then
-                        temp_Werte(temp_int_1, 2) = VA_AWG_ZF_Erg(2 + i, 14) 'Eps(el) Bezug auf 100 LW
+                    ' As in the chart routine, ε(el) is taken from the summary row with the
+                    ' table row's name.
+                    If VA_AWG_ZF_Erg(2 + j, 1) = temp_string Then
+                        temp_Werte(temp_int_1, 2) = VA_AWG_ZF_Erg(2 + j, 14) 'Eps(el) Bezug auf 100 LW
                         Exit For
                     End If
                 Next

@@ -528,16 +528,21 @@ Public Class SelmevoTests
                    End Sub)
     End Sub
 
-    ' Two load stages of 1200 cycles, each cycle recorded, F from 5 to 1000 N, then from 10 to
-    ' 2000 N: the impulse creep curve stores each stage with the mean forces of its own cycles.
+    ' Two load stages of 1200 cycles, F from 5 to 1000 N, then from 10 to 2000 N.
+    Private Shared Function Kriechzyklen() As IEnumerable(Of Double())
+        Return Zyklen(2400, 8, 1, Function(N, w)
+                                      Dim Fu = If(N <= 1200, 5, 10), Fo = If(N <= 1200, 1000, 2000)
+                                      Dim F = Fu + (Fo - Fu) * (1 - Math.Cos(w)) / 2
+                                      Dim v = 0.1 * N ^ 0.3 + F / 10000
+                                      Return {50, F, 0, 0, v, v}
+                                  End Function)
+    End Function
+
+    ' Each cycle of both load stages recorded: the impulse creep curve stores each stage with the
+    ' mean forces of its own cycles.
     <Fact>
     Public Sub Impulse_creep_curve_stores_each_load_stage_with_the_mean_forces_of_its_cycles()
-        Dim Datei = Messdatei("ImKK.TXT", Zyklen(2400, 8, 1, Function(N, w)
-                                                                  Dim Fu = If(N <= 1200, 5, 10), Fo = If(N <= 1200, 1000, 2000)
-                                                                  Dim F = Fu + (Fo - Fu) * (1 - Math.Cos(w)) / 2
-                                                                  Dim v = 0.1 * N ^ 0.3 + F / 10000
-                                                                  Return {50, F, 0, 0, v, v}
-                                                              End Function))
+        Dim Datei = Messdatei("ImKK.TXT", Kriechzyklen())
         Dim Weiter As Action = Nothing, Antworten = 0
         Weiter = Sub() Beantworten("F_VA_UniAxial_ImKK_Laststufen", Sub(d)
                                                                          Antworten += 1
@@ -553,6 +558,61 @@ Public Class SelmevoTests
                        Assert.Equal(2, CInt(VA_AWG_ZF_Erg(0, 1)))
                        Assert.Equal(1000.0, CDbl(Func_2.Str2Val(VA_AWG_ZF_Erg(3, 8))))
                        Assert.Equal(2000.0, CDbl(Func_2.Str2Val(VA_AWG_ZF_Erg(4, 8))))
+                   End Sub)
+    End Sub
+
+    ' Only every other cycle recorded in the first stage's last 500: no four recorded cycles for
+    ' the elastic strain, which is reported once, and the stage is not stored.
+    <Fact>
+    Public Sub Impulse_creep_stage_without_four_recorded_cycles_at_its_end_is_reported_once()
+        Dim Datei = Messdatei("ImKK2.TXT", Kriechzyklen().Where(Function(z) z(1) <= 700 OrElse z(1) > 1200 OrElse z(1) Mod 2 = 0))
+        Dim Meldung = ""
+        Im_Fenster(Sub(f)
+                       Neue_Serie(f, "DSV3", 6)
+                       Einlesen(f, "StB_Button_DateiEinlesen", Datei, "K1;;60;150;2,4;20;1;2400;1;2400")
+                       Klick(Feld(f, "StB_Button_DatenAuslesen"))
+                       Im("F_VA_UniAxial_ImKK_Laststufen", Sub(d) Klick(Feld(d, "Button_weiter")))
+                       Im("MessageBoxForm", Sub(d)
+                                                Meldung = CStr(Feld(d, "msgbox_text"))
+                                                d.Close()
+                                            End Sub)
+                       Klick(Feld(f, "StB_Button_Auswertung_VD"))
+                       Assert.Equal(0, CInt(VA_AWG_ZF_Erg(0, 1)))
+                   End Sub)
+        Assert.Equal("Lastwechselbereich für elastische Dehnung nicht gefunden!", Meldung)
+    End Sub
+
+    ' Four impulse creep curves ε(pl) = 0.5·ε(el)·(log10(N + 1))^1.2 with ε(el) = 0.1 to 0.4 and A
+    ' = 1 to 4, the model table sorted by name downward: the model gives A = 0.5 and B = 1.2, and
+    ' reopened, the chart of A shows each specimen at its own ε(el).
+    <Fact>
+    Public Sub Impulse_creep_model_of_a_sorted_table_takes_each_specimens_elastic_strain()
+        Dim Daten = GetType(SELMEVO.SELMEVO_main).Assembly.GetType("SELMEVO.SELMEVO_Daten")
+        Im_Fenster(Sub(f)
+                       Neue_Serie(f, "IKM1", 6)
+                       For k = 1 To 4
+                           Dim d(CInt(VA_AWG_ZF_Erg(0, 2))) As Object
+                           d(0) = CInt(VA_AWG_ZF_Erg(0, 2)) : d(1) = "P" & k : d(14) = 0.1 * k : d(17) = k : d(18) = 1.2
+                           Daten.GetMethod("VA_AWG_ZF_hinzufuegen").Invoke(Nothing, {d})
+                           Dim Kurve(100, 2) As Double
+                           Kurve(0, 0) = 100
+                           For N = 1 To 100
+                               Kurve(N, 1) = N : Kurve(N, 2) = 0.05 * k * Math.Log10(N + 1) ^ 1.2
+                           Next
+                           AD_DatVerw.SELMEVO_DatV.VA_AWG_UniAxial_ImKK_ErgE_speichern("IKM1", "P" & k, Kurve)
+                       Next
+                       Daten.GetMethod("VA_AWG_ZF_Ansicht").Invoke(Nothing, {0, -1, f})
+                       Klick(Feld(f, "PicBox_Save"))
+                       Klick(Feld(f, "Button5"))
+                       Klick(Feld(f, "StB_Button_HK_Daten"))
+                       Dim g As DataGridView = Feld(f, "VA_AWT_DataGrid_ImKK")
+                       g.Sort(g.Columns(0), System.ComponentModel.ListSortDirection.Descending)
+                       Klick(Feld(f, "StB_Button_HK_bestimmen"))
+                       Assert.Equal(0.5, Zelle(f, "VA_AWT_DataGrid_ImKK_Para", 0), 3)
+                       Assert.Equal(1.2, Zelle(f, "VA_AWT_DataGrid_ImKK_Para", 1), 3)
+                       Serie_oeffnen(f, "IKM1")
+                       Dim A = CType(Feld(f, "VA_AWT_Chart_ParaA"), DataVisualization.Charting.Chart).Series(0).Points
+                       Assert.Equal({(0.4, 4.0), (0.3, 3.0), (0.2, 2.0), (0.1, 1.0)}, A.Select(Function(p) (Math.Round(p.XValue, 3), p.YValues(0))))
                    End Sub)
     End Sub
 
