@@ -809,33 +809,33 @@ Fehlerroutine:
         ' root anew after the copy.
         temp_Pfad_Quelle = temp_Projekt_Quelle & "Material\"
         temp_Pfad_Ziel = temp_Projekt_Ziel & "Material\"
-        ' Every one of the seven source subfolders must exist, since CopyDirectory throws for a
-        ' missing source folder.
-        My.Computer.FileSystem.CopyDirectory(temp_Pfad_Quelle, temp_Pfad_Ziel, True)
+        ' A subfolder the project lacks is left out, since CopyDirectory throws for a missing
+        ' source folder.
+        If Directory.Exists(temp_Pfad_Quelle) Then My.Computer.FileSystem.CopyDirectory(temp_Pfad_Quelle, temp_Pfad_Ziel, True)
         Prog_Progress = 14
         temp_Pfad_Quelle = temp_Projekt_Quelle & "Verkehr\"
         temp_Pfad_Ziel = temp_Projekt_Ziel & "Verkehr\"
-        My.Computer.FileSystem.CopyDirectory(temp_Pfad_Quelle, temp_Pfad_Ziel, True)
+        If Directory.Exists(temp_Pfad_Quelle) Then My.Computer.FileSystem.CopyDirectory(temp_Pfad_Quelle, temp_Pfad_Ziel, True)
         Prog_Progress = 29
         temp_Pfad_Quelle = temp_Projekt_Quelle & "RDO\"
         temp_Pfad_Ziel = temp_Projekt_Ziel & "RDO\"
-        My.Computer.FileSystem.CopyDirectory(temp_Pfad_Quelle, temp_Pfad_Ziel, True)
+        If Directory.Exists(temp_Pfad_Quelle) Then My.Computer.FileSystem.CopyDirectory(temp_Pfad_Quelle, temp_Pfad_Ziel, True)
         Prog_Progress = 43
         temp_Pfad_Quelle = temp_Projekt_Quelle & "RDO-P\"
         temp_Pfad_Ziel = temp_Projekt_Ziel & "RDO-P\"
-        My.Computer.FileSystem.CopyDirectory(temp_Pfad_Quelle, temp_Pfad_Ziel, True)
+        If Directory.Exists(temp_Pfad_Quelle) Then My.Computer.FileSystem.CopyDirectory(temp_Pfad_Quelle, temp_Pfad_Ziel, True)
         Prog_Progress = 57
         temp_Pfad_Quelle = temp_Projekt_Quelle & "RStO\"
         temp_Pfad_Ziel = temp_Projekt_Ziel & "RStO\"
-        My.Computer.FileSystem.CopyDirectory(temp_Pfad_Quelle, temp_Pfad_Ziel, True)
+        If Directory.Exists(temp_Pfad_Quelle) Then My.Computer.FileSystem.CopyDirectory(temp_Pfad_Quelle, temp_Pfad_Ziel, True)
         Prog_Progress = 71
         temp_Pfad_Quelle = temp_Projekt_Quelle & "Versuche\"
         temp_Pfad_Ziel = temp_Projekt_Ziel & "Versuche\"
-        My.Computer.FileSystem.CopyDirectory(temp_Pfad_Quelle, temp_Pfad_Ziel, True)
+        If Directory.Exists(temp_Pfad_Quelle) Then My.Computer.FileSystem.CopyDirectory(temp_Pfad_Quelle, temp_Pfad_Ziel, True)
         Prog_Progress = 86
         temp_Pfad_Quelle = temp_Projekt_Quelle & "Analyse\"
         temp_Pfad_Ziel = temp_Projekt_Ziel & "Analyse\"
-        My.Computer.FileSystem.CopyDirectory(temp_Pfad_Quelle, temp_Pfad_Ziel, True)
+        If Directory.Exists(temp_Pfad_Quelle) Then My.Computer.FileSystem.CopyDirectory(temp_Pfad_Quelle, temp_Pfad_Ziel, True)
         Prog_Progress = 100
 
     End Sub
@@ -1175,6 +1175,16 @@ Fehlerroutine:
         End With
 
         If (temp_p_pfad = "") Then
+            Exit Sub
+        End If
+        ' The chosen folder is emptied below, so it must not hold the archive itself.
+        If (Path.GetFullPath(temp_zipdatei_pfad).StartsWith(Path.GetFullPath(temp_p_pfad & Path.DirectorySeparatorChar))) Then
+            Select Case Prog_SPN_index
+                Case 1
+                    MessageBox.Show("Die Importdatei liegt im ausgewählten Verzeichnis!")
+                Case 2
+                    MessageBox.Show("The import file lies in the selected folder!")
+            End Select
             Exit Sub
         End If
 

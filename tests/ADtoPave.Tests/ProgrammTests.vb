@@ -254,6 +254,21 @@ Public Class ProgrammTests
         Assert.Equal("Kopie", Name_angezeigt())
     End Sub
 
+    ' A project without one of the seven subfolders, as an earlier version left it: the others are copied.
+    <Fact>
+    Public Sub Save_as_copies_a_project_that_lacks_a_subfolder()
+        Dim Quelle = Projekt("Alt")
+        Directory.Delete(Quelle & "RDO-P", True)
+        Dim Ziel = Basis & "Neu" & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(Ziel)
+        Fenster(Sub()
+                    Beantworten("DialogForm", Sub(f) Datei_waehlen(f, Ziel & "Neu.ADP"))
+                    Menue("SpeichernUnterToolStripMenuItem")
+                End Sub)
+        Assert.True(Directory.Exists(Ziel & "Analyse"))
+        Assert.Equal(Ziel, Prog_Projekt_Pfad)
+    End Sub
+
     <Fact>
     Public Sub Backup_export_zips_the_project_folder()
         Projekt("Strasse")
@@ -271,6 +286,18 @@ Public Class ProgrammTests
         End Using
     End Sub
 
+    ' Backup import as the user does it: the archive, the warning confirmed, the target folder.
+    Private Sub Importieren(ByVal Zip As String, ByVal Ziel As String)
+        Beantworten("DialogForm", Sub(f)
+                                      Beantworten("F_AD_Hinweis_", Sub(h)
+                                                                       Beantworten("DialogForm", Sub(g) Ordner_waehlen(g, Ziel))
+                                                                       Klick(Feld(h, "Button_OK"))
+                                                                   End Sub)
+                                      Datei_waehlen(f, Zip)
+                                  End Sub)
+        Menue("ÖffnenToolStripMenuItem1")
+    End Sub
+
     <Fact>
     Public Sub Backup_import_empties_the_folder_extracts_and_opens_the_project()
         Dim Quelle = Projekt("Strasse")
@@ -282,14 +309,7 @@ Public Class ProgrammTests
         Prog_Projekt_Name = ""
         Prog_Status = 0
         Fenster(Sub()
-                    Beantworten("DialogForm", Sub(f)
-                                                  Beantworten("F_AD_Hinweis_", Sub(h)
-                                                                                   Beantworten("DialogForm", Sub(g) Ordner_waehlen(g, Ziel))
-                                                                                   Klick(Feld(h, "Button_OK"))
-                                                                               End Sub)
-                                                  Datei_waehlen(f, Zip)
-                                              End Sub)
-                    Menue("ÖffnenToolStripMenuItem1")
+                    Importieren(Zip, Ziel)
                     Application.DoEvents()          ' PV_oeffnen's Application.Exit
                 End Sub)
         Assert.False(File.Exists(Ziel & "/alt.txt"))
@@ -298,6 +318,27 @@ Public Class ProgrammTests
         Assert.Equal("Strasse", Prog_Projekt_Name)
         Assert.Equal(Ziel, Prog_Projekt_Pfad.TrimEnd("/"c, "\"c))
         Assert.Equal(1, Prog_Status)
+    End Sub
+
+    ' The folder chosen for the import holds the archive: it is refused, and the archive stays.
+    <Fact>
+    Public Sub Backup_import_into_the_folder_of_its_archive_keeps_the_archive()
+        Dim Quelle = Projekt("Strasse")
+        Dim Ziel = Basis & "Import"
+        Dim Zip = Ziel & "/Strasse.zip"
+        Directory.CreateDirectory(Ziel)
+        ZipFile.CreateFromDirectory(Quelle, Zip)
+        Dim Gemeldet = False
+        Fenster(Sub()
+                    Beantworten("MessageBoxForm", Sub(m)
+                                                      Gemeldet = True
+                                                      m.Close()
+                                                  End Sub)
+                    Importieren(Zip, Ziel)
+                End Sub)
+        Assert.True(Gemeldet)
+        Assert.True(File.Exists(Zip))
+        Assert.Equal(Quelle, Prog_Projekt_Pfad)
     End Sub
 
     <Fact>
